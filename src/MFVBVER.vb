@@ -150,6 +150,7 @@ Module MFVBVER
 	Public Const JPRWFC As Integer = 8
 	Public Const JPRCOP As Integer = 9
 
+#If Not STANDINS Then
 	Declare Sub AYNUMI Lib "MFPSE43.dll" Alias "_AYNUMI@0" ()
 	'-----------------------------------------------------------------------
 
@@ -255,6 +256,7 @@ Module MFVBVER
 	''' MFBJ01.dll is loaded separately, on the first call to this routine.
 	''' </summary>
 	Declare Sub MFASPHC Lib "MFBJ01.dll" Alias "_MFASPHC@24" (ByRef Tin As Double, ByRef Npts As Integer, ByRef Pres As Double, ByRef Liqamt As Double, ByRef Ipoints As Integer, ByRef OKL As Integer)
+#End If
 
 	'-----------------------------------------------------------------------
 

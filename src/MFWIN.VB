@@ -396,6 +396,8 @@ Partial Friend Module MFWin
     Public Const BFFM_SELCHANGED As Short = 2
     Public Const BFFM_SETSTATUSTEXT As Decimal = 1124
     Public Const BFFM_SETSELECTION As Decimal = 1126
+    Public Const BFFM_SETSTATUSTEXTA As Integer = WM_USER + 100
+    Public Const BFFM_SETSELECTIONA As Integer = WM_USER + 102
     Public gCurrDirectory As String
     Public gCalledOptFrom As Object
     Public Const gMAXTICKS As Short = 20
@@ -417,10 +419,12 @@ Partial Friend Module MFWin
     Public grTempValPlot As String
     Public grTempUnitPlot As String
 
+#If Not STANDINS Then
     Public Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As Integer, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As String) As Integer
     Public Declare Function GetSystemMetrics Lib "user32" (ByVal nIndex As Integer) As Integer
     Public Declare Function SHBrowseForFolder Lib "shell32" (ByRef lpbi As BrowseInfo) As Integer
     Public Declare Function SHGetPathFromIDList Lib "shell32" (ByVal pidList As Integer, ByVal lpBuffer As String) As Integer
+#End If
 
     Public Sub ApplicationStartup()
         Dim CmdArgs(3) As String

@@ -3,10 +3,6 @@ Option Explicit On
 Imports System.IO
 Partial Module MFWin
 	
-	'UPGRADE_WARNING: Structure BrowseInfo may require marshalling attributes to be passed as an argument in this Declare statement. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="2EED02CB-5C0E-4DC1-AE94-4FAA3A30F51A"'
-	Public Declare Function SHBrowseForFolder Lib "shell32" (ByRef lpbi As BrowseInfo) As Integer
-	Public Declare Function SHGetPathFromIDList Lib "shell32" (ByVal pidList As Integer, ByVal lpBuffer As String) As Integer
-	Public Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As Integer, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As String) As Integer
 	
 	''' <summary>
 	''' Start-up order is licence, data files, engine paths, GUI licence, WFE permission, databank
@@ -539,14 +535,14 @@ Partial Module MFWin
 			Case BFFM_INITIALIZED
 				' Sets the directory specified in BrowseForFolder function in Dialog
 				Call SendMessage(hwnd, _
-				       BFFM_SETSELECTIONA, 1, gCurrDirectory)
+				       BFFM_SETSELECTION, 1, gCurrDirectory)
 			Case BFFM_SELCHANGED
 				' If Select changes Display the new Path
 				str = Space(MAX_PATH)
 				OkDclr = SHGetPathFromIDList(lp, str)
 				' Status text is updated only when the selected item has a file-system path.
 				If OkDclr = 1 Then Call SendMessage(hwnd, _
-				   BFFM_SETSTATUSTEXTA, 0, str)
+				   BFFM_SETSTATUSTEXT, 0, str)
 		End Select
 
 		BrowseCallbackProc = 0

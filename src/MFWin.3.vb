@@ -283,7 +283,7 @@ Partial Module MFWin
         ' Compared with the cached title so that an unchanged title sends no command. This relies
         ' on gFluidTitle being kept current by MFGetFluidTitle and by this routine.
         If aTitleCopy <> gFluidTitle Then
-            aCommand = "title " & Chr$(34) & aTitleCopy & Chr$(34) & " ;"
+            aCommand = "title " & Chr(34) & aTitleCopy & Chr(34) & " ;"
 
             Call MFCmdIn(aCommand, NErrs, NCmds)
             gFluidTitle = aTitleCopy
@@ -471,7 +471,7 @@ Partial Module MFWin
         Do While NCLArgs < MaxCLArgs
             ' A quoted argument is taken without its quotes, and may contain spaces and commas. An
             ' opening quote with no closing quote is not treated as a quote.
-            If Mid(TextIn, PosNow, 1) = Chr$(34) Then
+            If Mid(TextIn, PosNow, 1) = Chr(34) Then
                 aQuotePos = InStr(PosNow + 1, TextIn, Chr(34))
             Else
                 aQuotePos = 0
@@ -483,14 +483,14 @@ Partial Module MFWin
 
                 PosNow = aQuotePos + 1
             Else
-                aPosMin = InStr(PosNow, TextIn, Chr$(32)) 'space
-                aPosComma = InStr(PosNow, TextIn, Chr$(44)) ', (comma)
+                aPosMin = InStr(PosNow, TextIn, Chr(32)) 'space
+                aPosComma = InStr(PosNow, TextIn, Chr(44)) ', (comma)
                 If aPosComma > 0 Then
                     If aPosComma < aPosMin Then
                         aPosMin = aPosComma
                     End If
                 End If
-                aPosTab = InStr(PosNow, TextIn, Chr$(9)) 'tab
+                aPosTab = InStr(PosNow, TextIn, Chr(9)) 'tab
                 If aPosTab > 0 Then
                     If aPosTab < aPosMin Then
                         aPosMin = aPosTab

@@ -34,12 +34,12 @@ Partial Module MFWin
         'as the MBox reports the Error, we don't care to much!!!
 
         If ErrorFlag Then
-            Call MsgBox(Trim(GetNewMFOutput(EventLogging:=False, AppendToLog:=True)), MsgBoxStyle.Exclamation, MULTIFLASH)
+            Call MsgBox(Trim(GetNewMFOutput(False, True)), MsgBoxStyle.Exclamation, MULTIFLASH)
             GetStreamTypes = False
 
         Else
             Dim mNewMFOutPut As String
-            mNewMFOutPut = GetNewMFOutput(EventLogging:=True, AppendToLog:=True)
+            mNewMFOutPut = GetNewMFOutput(True, True)
 
             'mNewMFOutPut is the string containg the output from the
             'terminal
@@ -345,7 +345,7 @@ Partial Module MFWin
         If ErrorFlag Then Exit Sub
 
         Dim mNewMFOutPut As String
-        mNewMFOutPut = GetNewMFOutput(EventLogging:=True, AppendToLog:=True)
+        mNewMFOutPut = GetNewMFOutput(True, True)
 
         Dim CmdPos As Integer
 
@@ -755,7 +755,7 @@ Partial Module MFWin
 
         ' Only the text before the first NUL character is parsed. If the output has no NUL, the
         ' first line check exits and no sets are listed.
-        mNewMFOutPut = GetNewMFOutput(EventLogging:=False, AppendToLog:=True)
+        mNewMFOutPut = GetNewMFOutput(False, True)
 
         '   Find the 1st NUL character
         PreviousDelimPos = InStr(mNewMFOutPut, vbNullChar)

@@ -83,7 +83,7 @@ Partial Module PVTLab
         Dim i As Integer
         Dim errCode, errPos As Integer
         amfCommand = "Show pvtplot;"
-        status = MFCmdIn(amfCommand, errCode, errPos)
+        MFCmdIn(amfCommand, errCode, errPos)
         Dim Final As Boolean = True
         Dim Modify As Boolean = True
         amfOutput = GetNewMFOutput(Final, Modify)
@@ -391,7 +391,7 @@ Partial Module PVTLab
         AcharBegin = Mid(CompName, 2, 2)
         If Not (Left(AcharBegin, 1) = "C" AndAlso IsNumeric(Mid(AcharBegin, 2, 1))) Then
             amfCommand = "List puredata name " & CompName & ";"
-            status = MFCmdIn(amfCommand, errCode, errPos)
+            MFCmdIn(amfCommand, errCode, errPos)
             If errCode <> 0 Then
                 Ok = False
             Else
@@ -410,7 +410,7 @@ Partial Module PVTLab
         Dim ind As Integer
         amfCommand = "Show allunits amounts ;"
 
-        status = MFCmdIn(amfCommand, errCode, errPos)
+        MFCmdIn(amfCommand, errCode, errPos)
         If errCode <> 0 Then
             Dim Final As Boolean = False
             Dim Modify As Boolean = True
@@ -474,7 +474,7 @@ Partial Module PVTLab
         Dim SGS, GS, SGOR As String
         BlackoilAnal = False
         amfCommand = "show pvtanalysis;"
-        status = MFCmdIn(amfCommand, errCode, errPos)
+        MFCmdIn(amfCommand, errCode, errPos)
 
         Dim Final As Boolean = True
         Dim modify As Boolean = True
@@ -506,7 +506,7 @@ Partial Module PVTLab
         If NoAmtFluid = 0 And NoAmtPara = 0 Then
             'check whether BLack oil analysis
             amfCommand = "show blackoil;"
-            status = MFCmdIn(amfCommand, errCode, errPos)
+            MFCmdIn(amfCommand, errCode, errPos)
             Final = True
             modify = True
             amfOutput = GetNewMFOutput(Final, modify)

@@ -14,6 +14,7 @@ Module RegFunctions
     Public Const REG_SZ As Integer = 1
     Public Const REG_STRING As Integer = 1
     Public Const REG_DWORD As Integer = 4
+    Public Const REG_OPTION_NON_VOLATILE As Integer = 0
 
     'Top Access permissions
     Public Const SYNCHRONIZE As Integer = &H100000
@@ -45,6 +46,7 @@ Module RegFunctions
     ''' </summary>
     Public Const ERROR_SUCCESS As Integer = 0
 
+#If Not STANDINS Then
     'Function calls in the Advapi32.dll
 
     Public Declare Function RegCloseKey Lib "advapi32.dll" (ByVal lngHKey As Integer) As Integer
@@ -68,6 +70,7 @@ Module RegFunctions
     ''' For REG_SZ, cbData is in bytes and includes the terminating null.
     ''' </summary>
     Declare Function RegSetValueExString Lib "advapi32.dll" Alias "RegSetValueExA" (ByVal lngHKey As Integer, ByVal lpValueName As String, ByVal Reserved As Integer, ByVal dwType As Integer, ByVal lpValue As String, ByVal cbData As Integer) As Integer
+#End If
 
 
 	'Structures needed for Registry prototypes

@@ -17,6 +17,8 @@ Friend Class frmAsphaltenePrecipitationCurve
     Const MAXPLOTS As Integer = 500
 
     Const mDefaultUnits As Integer = 3
+    Const RND As Integer = 4, EXP_POINTS As Integer = 5, PLOT As Integer = 7
+    Const mdefaultNull As String = vbNullString
     ''' <summary>
     ''' Per-plot temperature value, temperature unit and legend text, indexed by plot number. The
     ''' plot count itself is limited to 50 elsewhere.

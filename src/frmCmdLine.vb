@@ -21,7 +21,7 @@ Friend Class frmCmdLine
         ' The command always goes out ending in a semicolon; blank input is sent as a lone ";".
         If Microsoft.VisualBasic.Right(Cmd, 1) <> ";" Then Cmd = Cmd & ";"
         MFWin.MFCmdIn(Cmd, CmdLine, Nvars)
-        MFWin.DispOut("Command line: " & Cmd)
+        MFWin.DispOut("Command line: " & Cmd, 1)
 
         'Update windows
         MFWin.UpdateInputDisplayStr()

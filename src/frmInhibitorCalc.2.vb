@@ -4,6 +4,7 @@ Imports FarPoint.Win.Spread.CellType
 Imports Microsoft.VisualBasic.Compatibility
 Partial Friend Class frmInhibitorCalc
     Inherits System.Windows.Forms.Form
+    Private Const eConSaltModel As Integer = SaltModels.SaltComponent, eElecNaClModel As Integer = SaltModels.NaCl, eIonFullModel As Integer = SaltModels.FullElectrolyte
 
     ''' <summary>
     ''' Maps the salinity page (1 to 3) and its checked radio button to a model constant. Returns 0

@@ -100,13 +100,13 @@ On Error GoTo 0
             RecentlyUsedFiles(intLoop) = vbNullString
         Next intLoop
 
-        subkey = "Software\Telbenix\MultiflashPSE\Version 4.3\GUI\" & mRECENTFILES & "\"
+        subkey = "Software\Telbenix\MultiflashPSE\Version 4.3\GUI\" & mRECENTFILELIST
         ' &H80000001 is HKEY_CURRENT_USER, so the list is per user.
         lRegError = RegOpenKeyEx(&H80000001, subkey, 0&, KEY_READ, hKey)
         If lRegError <> ERROR_SUCCESS Then
             ' Only read falls back to the 4.2 key; UpdateRecentlyUsedFiles always writes under
             ' 4.3. The first save therefore carries the older list forward.
-            subkey = "Software\Telbenix\MultiflashPSE\Version 4.2\GUI\" & mRECENTFILES & "\"
+            subkey = "Software\Telbenix\MultiflashPSE\Version 4.2\GUI\" & mRECENTFILELIST
             lRegError = RegOpenKeyEx(&H80000001, subkey, 0&, KEY_READ, hKey)
         End If
 		
@@ -354,7 +354,7 @@ DisplayRecentFilesError:
         Dim iLoop As Integer
         On Error GoTo UpdateRecentError
 
-        subkey = "Software\Telbenix\MultiflashPSE\Version 4.3\GUI\" & mRECENTFILES & "\"
+        subkey = "Software\Telbenix\MultiflashPSE\Version 4.3\GUI\" & mRECENTFILELIST
 
         lRegError = RegCreateKeyEx(&H80000001, subkey, 0, vbNullString, REG_OPTION_NON_VOLATILE, KEY_READ Or KEY_WRITE, 0, lret, 0)
 

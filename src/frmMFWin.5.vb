@@ -314,7 +314,7 @@ ErrorHandler:
 		' Get the current window style bits
 		lngWindowStyle = GetWindowLong(CInt(Me.Handle.ToInt32), GWL_STYLE)
 		' Set out the style bits we need
-		lngWindowStyle = (lngWindowStyle And Not WS_MINIMIZEBOX)
+		lngWindowStyle = (lngWindowStyle And Not T_WindowStyle.WS_MINIMIZEBOX)
 		' Write the resultant style bits
 		SetWindowLong(CInt(Me.Handle.ToInt32), GWL_STYLE, lngWindowStyle)
 		

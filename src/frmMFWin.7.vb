@@ -721,7 +721,6 @@ CalcWaxOut:
         End If
 
     End Sub
-    Private Const SC_CLOSE As Integer = &HF060
     Protected Overrides Sub WndProc(ByRef MsgVal As Message)
         ' &H112 is WM_SYSCOMMAND. The flag records a close request from the system menu or the
         ' close box. The message is still passed on, so the close goes ahead.

@@ -100,6 +100,7 @@ Imports VB = Microsoft.VisualBasic
 	Private mAmountValid As Boolean
 	Public mSpreadCurrPosition As Integer
 	
+#If Not STANDINS Then
 	''' <summary>
 	''' Window handles are declared as Integer, so a caller passes Handle (an IntPtr) through
 	''' ToInt32. The "A" alias picks the ANSI entry point, but no strings cross this call.
@@ -116,6 +117,7 @@ Imports VB = Microsoft.VisualBasic
 	''' SC_ command value such as SC_CLOSE or SC_MINIMIZE.
 	''' </summary>
 	Private Declare Function DeleteMenu Lib "user32.dll" (ByVal hMenu As Integer, ByVal nPosition As Integer, ByVal wFlags As Integer) As Integer
+#End If
 	
 	''' <summary>
 	''' This is the Win32 system command &amp;HF020 (61472). It must keep this exact value, because

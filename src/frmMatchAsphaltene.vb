@@ -113,9 +113,9 @@ Friend Class frmMatchAsphaltene
 		Dim CheckAmtHep, AmtHep As Double
 		Dim CheckBubten As Boolean
 		Dim CheckTasp, Checkten As Boolean
-		Dim CheckPasp, Checkpres As Boolean
+		Dim CheckPasp As Boolean
 		Dim CheckTasp2, Checkten2 As Boolean
-		Dim CheckPasp2, Checkpres2 As Boolean
+		Dim CheckPasp2 As Boolean
 		Dim CheckTRes, CheckTRes2 As Boolean
 		Dim CheckPRes, CheckPRes2 As Boolean
 		Dim TRes, TAsp2nd, TRes2, TBub2 As Double
@@ -275,7 +275,7 @@ Friend Class frmMatchAsphaltene
 		If Len(TempStr) Then
 			If IsNumeric(TempStr) Then
 				PBub2 = MF_CDbl(TempStr)
-				Checkpres2 = True
+				CheckPBub2 = True
 			Else
 				Call MsgBox("The value for asphaltene ADE pressure must be a number", MsgBoxStyle.Exclamation)
 				Exit Sub
@@ -322,7 +322,7 @@ Friend Class frmMatchAsphaltene
 			End If
 		End If
 		'Create asphaltene match command string
-		If (Checkten2 And Checkpres2) Then
+		If (Checkten2 And CheckPBub2) Then
 			If (CheckTasp2 And CheckPasp2) Then
 				MFCmd = "match asphaltene ade temperature " & Str(TBub2) & " pressure " & Str(PBub2) & " secondtemperature " & Str(TAsp2nd) & " secondpressure " & Str(PAsp2nd) & ";"
 			Else
@@ -340,7 +340,7 @@ Friend Class frmMatchAsphaltene
 					MFCmd = "match asphaltene titration " & Str(AmtHep) & " secondtemperature " & Str(TAsp2nd) & ";"
 				End If
 			ElseIf (Checkten2) Then 
-				If (Checkpres2) Then
+				If (CheckPBub2) Then
 					MFCmd = "match asphaltene titration " & Str(AmtHep) & " secondtemperature " & Str(TBub2) & " secondpressure " & Str(PBub2) & ";"
 				Else
 					MFCmd = "match asphaltene titration " & Str(AmtHep) & " secondtemperature " & Str(TBub2) & ";"

@@ -1,0 +1,534 @@
+Option Strict Off
+Option Explicit On
+' Stand-in for the property engine's tolerance, Reid vapour pressure, match (regression),
+' inhibitor and salinity commands (MFPSE43.dll), each by one simple method that the reply names,
+' and the blend helper that reads another problem file.
+
+Partial Friend Module EngineCalc
+
+	' ---- tolerance ---------------------------------------------------------------------------
+	Private Function SetTolAmounts(tokens As List(Of String), reply As System.Text.StringBuilder) As Integer
+		Dim i As Integer = 1
+		While i + 1 < tokens.Count
+			Dim idx As Integer = IndexOfComponent(tokens(i))
+			If idx < 0 Then Throw Fail(210, "Component " & tokens(i) & " not found")
+			If tokens(i + 1) = "*" Then
+				TolAmounts.Remove(idx + 1)
+			Else
+				Dim unit As String = ""
+				Dim v As Double = SplitValueUnit(tokens(i + 1), unit)
+				If Not Double.IsNaN(v) Then v = ToSI("AMOUNTS", v, If(unit = "", InU("AMOUNTS"), unit), Components(idx).MW)
+				If Double.IsNaN(v) OrElse v < 0 Then Throw Fail(220, "Invalid amount " & tokens(i + 1))
+				TolAmounts(idx + 1) = v
+			End If
+			i += 2
+		End While
+		Return 0
+	End Function
+
+	Private Function ShowTolAmounts(reply As System.Text.StringBuilder) As Integer
+		reply.Append("SECOND SET OF AMOUNTS (TOLERANCE CALCULATION)".PadRight(55) & ("(" & InU("AMOUNTS") & ")").PadLeft(21) & vbCrLf)
+		For i As Integer = 0 To Components.Count - 1
+			Dim v As Double = If(TolAmounts.ContainsKey(i + 1), TolAmounts(i + 1), 0)
+			reply.Append(((i + 1).ToString().PadLeft(3) & "  " & Components(i).Name).PadRight(55) & Num(FromSI("AMOUNTS", v, InU("AMOUNTS"), Components(i).MW)).PadLeft(21) & vbCrLf)
+		Next
+		Return 0
+	End Function
+
+	''' <summary>fractolerance: amount of the second fluid (tolamounts) that added to the problem fluid gives the fixed phase fraction at T, P.</summary>
+	Private Function FracTolerance(reply As System.Text.StringBuilder) As Integer
+		Dim m As CalcMix = GetMix()
+		If Double.IsNaN(EngineState.T) OrElse Double.IsNaN(EngineState.P) Then Throw Fail(310, "The temperature and pressure must be specified")
+		Dim n2(m.Count - 1) As Double
+		Dim tot2 As Double
+		For i As Integer = 0 To m.Count - 1
+			Dim gi As Integer = Components.IndexOf(m.C(i)) + 1
+			If TolAmounts.ContainsKey(gi) Then n2(i) = TolAmounts(gi) : tot2 += n2(i)
+		Next
+		If tot2 <= 0 Then Throw Fail(221, "The second set of amounts (tolamounts) has not been specified")
+		Dim pd As EnginePD = FindPD(FixedPD)
+		If pd Is Nothing Then pd = FirstPD("GAS")
+		If pd Is Nothing Then Throw Fail(232, "No fixed phase has been specified")
+		Dim gasPD As Boolean = UCase(pd.Type).StartsWith("GAS")
+		Dim target As Double = If(gasPD, FixedFrac, 1 - FixedFrac)
+		Dim mixAt As Func(Of Double, CalcMix) = Function(lam As Double)
+													Dim z(m.Count - 1) As Double
+													Dim n As Double = m.N + lam * tot2
+													For i As Integer = 0 To m.Count - 1 : z(i) = (m.Z(i) * m.N + lam * n2(i)) / n : Next
+													Return MixWithZ(m, z, n)
+												End Function
+		Dim g As Func(Of Double, Double) = Function(x As Double)
+											   Dim mm As CalcMix = mixAt(Math.Exp(x) - 1)
+											   Return Flash(mm, EngineState.T, EngineState.P).Beta - target
+										   End Function
+		Dim lx As Double = Bisect(g, 0, Math.Log(1000000.0 * m.N / tot2 + 1))
+		If Double.IsNaN(lx) Then Throw Fail(15806, "No amount of the second fluid gives phase " & pd.Name & " fraction " & FixedFrac & " at the given T and P")
+		Dim lam2 As Double = Math.Exp(lx) - 1
+		Dim mix As CalcMix = mixAt(lam2)
+		Dim r As VLEResult = Flash(mix, EngineState.T, EngineState.P)
+		reply.Append(TPLine(r.T, r.P))
+		reply.Append("Stand-in engine: tolerance by bisection on the amount of the second fluid added, phase split by " & VLE_METHOD.Replace("Stand-in engine: ", "") & vbCrLf)
+		reply.Append("Amount of second fluid added = " & Num(FromSI("AMOUNTS", lam2 * tot2, OutU("AMOUNTS"), MWPhase(m, n2.Select(Function(x) x / tot2).ToArray())), 8) & " " & OutU("AMOUNTS") &
+			" (" & Num(lam2, 6) & " times the second set)" & vbCrLf)
+		AppendPhaseTable(mix, r, "Fixed phase " & pd.Name & " fraction " & FixedFrac, reply)
+		Return 0
+	End Function
+
+	' ---- Reid vapour pressure ---------------------------------------------------------------
+	Private Function ReidP(reply As System.Text.StringBuilder) As Integer
+		Dim m As CalcMix = GetMix()
+		Const TR As Double = 310.927 ' 100 degF
+		Dim pb As Double = PBubble(m, TR), pd As Double = PDewPt(m, TR)
+		Dim g As Func(Of Double, Double) = Function(lp As Double)
+											   Dim p As Double = Math.Exp(lp)
+											   Dim r As VLEResult = Flash(m, TR, p)
+											   Dim vv As Double = r.Beta * VPhase(m, r.Y, TR, p, True)
+											   Dim vl As Double = (1 - r.Beta) * VPhase(m, r.X, TR, p, False)
+											   If vl <= 0 Then Return 1
+											   Return vv / vl - 4
+										   End Function
+		Dim lp0 As Double = Bisect(g, Math.Log(Math.Min(pd, pb) * 0.999), Math.Log(pb))
+		If Double.IsNaN(lp0) Then lp0 = Math.Log(pb)
+		Dim rvp As Double = Math.Exp(lp0)
+		reply.Append(TPLine(TR, rvp))
+		reply.Append("Stand-in engine: Reid vapour pressure = pressure at 100 degF where vapour/liquid volume = 4 (" & VLE_METHOD.Replace("Stand-in engine: ", "") & ")" & vbCrLf)
+		reply.Append("Reid vapour pressure = " & OutV("PRESSURE", rvp) & " " & OutU("PRESSURE") & vbCrLf)
+		reply.Append("True vapour pressure (bubble point at 100 degF) = " & OutV("PRESSURE", pb) & " " & OutU("PRESSURE") & vbCrLf)
+		Return 0
+	End Function
+
+	' ---- match ---------------------------------------------------------------------------------
+	Private Function MatchKey(s As String) As String
+		Dim w As String() = UCase(s).Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
+		Dim r As String = "MATCH"
+		Dim i As Integer = 1
+		If i < w.Length AndAlso w(i) = "INFO" Then i += 1
+		If i < w.Length AndAlso w(i) = "TABLE" Then r &= " TABLE" : i += 1
+		If i < w.Length AndAlso w(i) = "INFO" Then i += 1
+		If i < w.Length Then
+			Dim x As String = w(i)
+			For Each k As String In New String() {"VOLUME", "VISCOSITY", "PHASEFRACTION", "WAXPC", "BUBBLEPOINT", "DEWPOINT", "ASPHALTENE", "GOR"}
+				If x.Length >= 3 AndAlso k.StartsWith(x.Substring(0, 3)) Then x = k
+			Next
+			r &= " " & x
+		End If
+		Return r
+	End Function
+
+	Private Function InOut(prop As String, si As Double) As String
+		Return Num(FromSI(prop, si, InU(prop)))
+	End Function
+
+	Private Function RunMatch(tokens As List(Of String), subs As List(Of List(Of String)), reply As System.Text.StringBuilder) As Integer
+		Dim all As New List(Of String)(tokens)
+		If subs IsNot Nothing Then
+			For Each s As List(Of String) In subs : all.AddRange(s) : Next
+		End If
+		Dim key As String = MatchKey(String.Join(" ", all.Take(4).ToArray()))
+		Dim info As Boolean = all.Exists(Function(x) UCase(x) = "INFO")
+		If UCase(all(all.Count - 1)) = "ERASE" Then
+			Listings.Remove(key) : Stored.Remove(key)
+			Select Case key
+				Case "MATCH BUBBLEPOINT", "MATCH DEWPOINT", "MATCH TABLE PHASEFRACTION" : KMult = 1
+				Case "MATCH ASPHALTENE" : AsphMult = 1
+				Case "MATCH TABLE VOLUME" : VolMult = 1
+				Case "MATCH TABLE VISCOSITY" : ViscMult = 1
+				Case "MATCH TABLE WAXPC" : WaxMult = 1
+			End Select
+			Return 0
+		End If
+		Dim stmt As String = JoinTokens(tokens)
+		If subs IsNot Nothing Then
+			For Each s As List(Of String) In subs : stmt &= ";" & JoinTokens(s) : Next
+		End If
+		stmt &= If(key.StartsWith("MATCH TABLE"), ";;", ";")
+		Dim kv As Func(Of String, String) = Function(k As String)
+												For j As Integer = 0 To all.Count - 2
+													If UCase(all(j)) = k Then Return all(j + 1)
+												Next
+												Return "*"
+											End Function
+		Select Case key
+			Case "MATCH BUBBLEPOINT", "MATCH DEWPOINT", "MATCH GOR"
+				Dim dew As Boolean = key = "MATCH DEWPOINT"
+				Dim t As Double = InSI("TEMPERATURE", kv("TEMPERATURE")), p As Double = InSI("PRESSURE", kv("PRESSURE"))
+				Dim sb As New System.Text.StringBuilder
+				sb.Append("MATCH: " & If(dew, "DEWPOINT", "BUBBLEPOINT") & vbCrLf)
+				sb.Append("TEMPERATURE: " & If(Double.IsNaN(t), "", InOut("TEMPERATURE", t)) & vbCrLf)
+				sb.Append("PRESSURE: " & If(Double.IsNaN(p), "", InOut("PRESSURE", p)) & vbCrLf)
+				Listings("MATCH BUBBLEPOINT") = sb.ToString()
+				If dew Then Listings("MATCH DEWPOINT") = sb.ToString()
+				Stored(key) = stmt
+				If info OrElse Double.IsNaN(t) OrElse Double.IsNaN(p) Then Return 0
+				Dim m As CalcMix = GetMix()
+				Dim before As Double = If(dew, PDewPt(m, t), PBubble(m, t))
+				' least squares in ln P over one point: the K multiplier scales both pressures
+				KMult = KMult * p / before
+				Dim after As Double = If(dew, PDewPt(m, t), PBubble(m, t))
+				reply.Append("Stand-in engine: match of the " & If(dew, "dew", "bubble") & " point by one parameter, a multiplier on all Wilson K-values (least squares in ln P)" & vbCrLf)
+				reply.Append("  K multiplier = " & Num(KMult, 6) & vbCrLf)
+				reply.Append("  T (" & OutU("TEMPERATURE") & ") " & OutV("TEMPERATURE", t) & "   P experimental (" & OutU("PRESSURE") & ") " & OutV("PRESSURE", p) &
+					"   calculated before " & OutV("PRESSURE", before) & "   after " & OutV("PRESSURE", after) & vbCrLf)
+				Return 0
+			Case "MATCH ASPHALTENE"
+				Dim sub2 As String = If(all.Count > 2, UCase(all(2)), "DEFAULT")
+				Dim t As Double = InSI("TEMPERATURE", kv("TEMPERATURE")), p As Double = InSI("PRESSURE", kv("PRESSURE"))
+				Dim t2 As Double = InSI("TEMPERATURE", kv("SECONDTEMPERATURE")), p2 As Double = InSI("PRESSURE", kv("SECONDPRESSURE"))
+				Dim sb As New System.Text.StringBuilder
+				sb.Append("ASPHALTENE " & sub2 & vbCrLf)
+				If sub2 = "TITRATION" AndAlso all.Count > 3 Then sb.Append("TITRATION " & all(3) & vbCrLf)
+				sb.Append("TEMPERATURE: " & If(Double.IsNaN(t), "", InOut("TEMPERATURE", t)) & vbCrLf)
+				sb.Append("PRESSURE: " & If(Double.IsNaN(p), "", InOut("PRESSURE", p)) & vbCrLf)
+				sb.Append("TEMPERATURE2: " & If(Double.IsNaN(t2), "", InOut("TEMPERATURE", t2)) & vbCrLf)
+				sb.Append("PRESSURE2: " & If(Double.IsNaN(p2), "", InOut("PRESSURE", p2)) & vbCrLf)
+				Listings(key) = sb.ToString()
+				Stored(key) = stmt
+				If sub2 = "DEFAULT" Then AsphMult = 1 : Return 0
+				If info Then Return 0
+				' fit point: the (first) given T, P is an upper onset point
+				Dim tf As Double = If(Double.IsNaN(t), t2, t), pf As Double = If(Double.IsNaN(p), p2, p)
+				If Double.IsNaN(tf) OrElse Double.IsNaN(pf) Then Return 0
+				Dim m As CalcMix = GetMix()
+				Dim ai As List(Of Integer) = AsphIndices(m)
+				If ai.Count = 0 Then Throw Fail(260, "No asphaltene component is present in the mixture")
+				Dim ft As Double
+				Dim lnA As Double = Bisect(Function(x)
+											   Dim keep As Double = AsphMult
+											   AsphMult = Math.Exp(x)
+											   AsphAt(m, ai, tf, pf, ft)
+											   AsphMult = keep
+											   Return ft / m.N - 0.0000000001
+										   End Function, -10, 10)
+				If Double.IsNaN(lnA) Then Throw Fail(15806, "The asphaltene onset cannot be matched at the given point")
+				AsphMult = Math.Exp(lnA)
+				reply.Append("Stand-in engine: asphaltene match by one parameter, a multiplier on the asphaltene solubility limit, fitted to the onset point" & vbCrLf)
+				reply.Append("  solubility multiplier = " & Num(AsphMult, 6) & "   onset T (" & OutU("TEMPERATURE") & ") " & OutV("TEMPERATURE", tf) & "  P (" & OutU("PRESSURE") & ") " & OutV("PRESSURE", pf) & vbCrLf)
+				Return 0
+			Case Else
+				If key.StartsWith("MATCH TABLE") Then Return MatchTable(key, all, info, stmt, reply)
+		End Select
+		Throw Fail(270, "Unknown match type")
+	End Function
+
+	''' <summary>match table volume|viscosity|phasefraction|waxpc: one multiplier fitted by least squares (golden section on its logarithm).</summary>
+	Private Function MatchTable(key As String, all As List(Of String), info As Boolean, stmt As String, reply As System.Text.StringBuilder) As Integer
+		Dim kind As String = key.Substring(12)
+		Dim lists As New Dictionary(Of String, List(Of Double))(StringComparer.OrdinalIgnoreCase)
+		Dim cur As String = ""
+		Dim phase As String = "", soln As String = "", basis As String = "", unit As String = ""
+		Dim i As Integer = 3
+		While i < all.Count
+			Dim w As String = UCase(all(i))
+			Dim v As Double = ParseNumber(all(i))
+			If w = "INFO" Then
+			ElseIf Not Double.IsNaN(v) AndAlso cur <> "" Then
+				lists(cur).Add(v)
+			ElseIf w.StartsWith("TEMPERATURE") OrElse w.StartsWith("PRESSURE") OrElse w.EndsWith("S") AndAlso (w.Contains("FRACTION") OrElse w.Contains("VOLUME") OrElse w.Contains("DENSIT") OrElse w.Contains("VISCOSIT")) Then
+				cur = If(w.StartsWith("TEMPERATURE"), "T", If(w.StartsWith("PRESSURE"), "P", "V"))
+				If cur = "V" Then basis = w
+				If Not lists.ContainsKey(cur) Then lists(cur) = New List(Of Double)
+			ElseIf cur = "" AndAlso phase = "" Then
+				phase = all(i)
+			ElseIf cur = "" Then
+				soln &= If(soln = "", "", " ") & all(i)
+			Else
+				unit = all(i)
+			End If
+			i += 1
+		End While
+		For Each k As String In New String() {"T", "P", "V"}
+			If Not lists.ContainsKey(k) Then lists(k) = New List(Of Double)
+		Next
+		Dim dew As Boolean = kind = "DEWPOINT"
+		If dew Then lists("V") = New List(Of Double)(lists("P"))
+		Dim n As Integer = Math.Min(lists("T").Count, Math.Min(lists("P").Count, lists("V").Count))
+		If n = 0 Then Throw Fail(271, "match table " & LCase(kind) & ": no complete experimental points (temperatures, pressures and values)")
+		Dim ts(n - 1), ps(n - 1), ve(n - 1) As Double
+		For j As Integer = 0 To n - 1
+			ts(j) = ToSI("TEMPERATURE", lists("T")(j), InU("TEMPERATURE"))
+			ps(j) = ToSI("PRESSURE", lists("P")(j), InU("PRESSURE"))
+			ve(j) = lists("V")(j)
+		Next
+		Dim m As CalcMix = GetMix()
+		Dim pd As EnginePD = FindPD(phase)
+		Dim vapour As Boolean = pd IsNot Nothing AndAlso UCase(pd.Type).StartsWith("GAS")
+		Dim f As List(Of Integer) = Nothing
+		If kind = "WAXPC" Then f = WaxFormers(m)
+		' the calculated value of one point for the current parameters, in the units of the experimental values
+		Dim calc As Func(Of Integer, Double) =
+			Function(j As Integer)
+				Dim r As VLEResult = Flash(m, ts(j), ps(j))
+				Dim fr() As Double = If(vapour, r.Y, r.X)
+				Select Case kind
+					Case "VOLUME"
+						Dim vm As Double = VPhase(m, fr, ts(j), ps(j), vapour)
+						Dim u As String = If(unit <> "" AndAlso FindUnit("DENSITY", unit) IsNot Nothing, unit, InU("DENSITY"))
+						Return FromSI("DENSITY", 1 / vm, u, MWPhase(m, fr))
+					Case "VISCOSITY"
+						Dim mu As Double = If(vapour, 0.00001 * Math.Pow(ts(j) / T0, 0.7), 0.0001 * Math.Exp(MWPhase(m, fr) / 80) * Math.Exp(1500 * (1 / ts(j) - 1 / T0))) * ViscMult
+						Dim u As String = If(unit <> "" AndAlso FindUnit("VISCOSITY", unit) IsNot Nothing, unit, InU("VISCOSITY"))
+						Return FromSI("VISCOSITY", mu, u)
+					Case "PHASEFRACTION"
+						Return If(vapour OrElse pd Is Nothing, r.Beta, 1 - r.Beta)
+					Case "DEWPOINT"
+						Return FromSI("PRESSURE", PDewPt(m, ts(j)), InU("PRESSURE"))
+					Case "WAXPC"
+						If f.Count = 0 Then Return 0
+						Dim a, b, c As Double
+						WaxAt(m, f, ts(j), ps(j), a, b, c)
+						Return a / 100
+				End Select
+				Return Double.NaN
+			End Function
+		Dim before(n - 1) As Double
+		For j As Integer = 0 To n - 1 : before(j) = calc(j) : Next
+		Dim param As String = ""
+		If Not info Then
+			Dim setP As Action(Of Double) = Nothing
+			Select Case kind
+				Case "VOLUME" : setP = Sub(x) VolMult = x
+					param = "liquid volume multiplier"
+				Case "VISCOSITY" : setP = Sub(x) ViscMult = x
+					param = "viscosity multiplier"
+				Case "PHASEFRACTION", "DEWPOINT" : setP = Sub(x) KMult = x
+					param = "Wilson K-value multiplier"
+				Case "WAXPC" : setP = Sub(x) WaxMult = x
+					param = "wax solubility multiplier"
+			End Select
+			If kind = "VOLUME" AndAlso vapour Then param = "(ideal gas volume: no parameter)" : setP = Nothing
+			If setP IsNot Nothing Then
+				Dim sse As Func(Of Double, Double) = Function(lx As Double)
+														 setP(Math.Exp(lx))
+														 Dim s As Double
+														 For j As Integer = 0 To n - 1
+															 Dim d As Double = calc(j) - ve(j)
+															 s += d * d
+														 Next
+														 Return s
+													 End Function
+				' golden-section search on ln(parameter) in [-5, 5]
+				Dim a As Double = -5, b As Double = 5, gr As Double = (Math.Sqrt(5) - 1) / 2
+				Dim x1 As Double = b - gr * (b - a), x2 As Double = a + gr * (b - a)
+				Dim f1 As Double = sse(x1), f2 As Double = sse(x2)
+				For it As Integer = 1 To 80
+					If f1 < f2 Then
+						b = x2 : x2 = x1 : f2 = f1 : x1 = b - gr * (b - a) : f1 = sse(x1)
+					Else
+						a = x1 : x1 = x2 : f1 = f2 : x2 = a + gr * (b - a) : f2 = sse(x2)
+					End If
+				Next
+				setP(Math.Exp((a + b) / 2))
+				param &= " = " & Num(Math.Exp((a + b) / 2), 6)
+			End If
+		End If
+		Dim after(n - 1) As Double
+		For j As Integer = 0 To n - 1 : after(j) = calc(j) : Next
+		Dim isobar As Boolean = ps.All(Function(x) Math.Abs(x - ps(0)) < 0.000001 * ps(0))
+		Dim row As Func(Of Integer, Double, String) = Function(j As Integer, v As Double) (j + 1).ToString().PadLeft(6) & " " & Num(lists("T")(j)).PadLeft(19) & "  " & Num(If(dew, v, lists("P")(j))).PadLeft(21) & "  " & Num(v, 8)
+		Dim sb As New System.Text.StringBuilder
+		sb.Append("PHASE: " & UCase(phase) & vbCrLf)
+		If soln <> "" Then sb.Append("SOLUTION: " & UCase(soln) & vbCrLf)
+		If basis <> "" Then sb.Append("BASIS: " & basis & vbCrLf)
+		If kind = "WAXPC" Then sb.Append("WAX/" & If(basis.StartsWith("MOLE"), "MOLE%", "MASS%") & vbCrLf & "RELATIVE TO: " & UCase(phase) & vbCrLf)
+		sb.Append("TYPE OF PLOT: " & If(isobar, "ISOBAR", "ISOTHERM") & vbCrLf)
+		sb.Append("EXPERIMENTAL VALUES: " & n & vbCrLf)
+		sb.Append("     N  T (" & InU("TEMPERATURE") & ")".PadRight(12) & "P (" & InU("PRESSURE") & ")" & vbCrLf)
+		For j As Integer = 0 To n - 1 : sb.Append(row(j, ve(j)) & vbCrLf) : Next
+		sb.Append("CALCULATED VALUES: " & n & vbCrLf)
+		sb.Append("     N  T (" & InU("TEMPERATURE") & ")".PadRight(12) & "P (" & InU("PRESSURE") & ")" & vbCrLf)
+		For j As Integer = 0 To n - 1 : sb.Append(row(j, after(j)) & vbCrLf) : Next
+		Listings(key) = sb.ToString()
+		Stored(key) = stmt
+		reply.Append("Stand-in engine: match table " & LCase(kind) & " by one parameter fitted by least squares: " & If(info, "(data stored, no fit)", param) & vbCrLf)
+		reply.Append(sb.ToString())
+		Return 0
+	End Function
+
+	' ---- inhibitor ---------------------------------------------------------------------------
+	Private Function WaterIndex() As Integer
+		For i As Integer = 0 To Components.Count - 1
+			If NormalCAS(Components(i).CAS) = "007732-18-5" Then Return i
+		Next
+		Return -1
+	End Function
+
+	Private Function RunInhibitor(tokens As List(Of String), reply As System.Text.StringBuilder) As Integer
+		If tokens.Count > 1 AndAlso UCase(tokens(1)) = "ERASE" Then
+			Stored.Remove("INHIBITOR") : Listings.Remove("INHIBITOR")
+			Return 0
+		End If
+		If tokens.Count < 4 Then Throw Fail(280, "Expected: inhibitor mass|mole|volume ""name"" fraction ...")
+		Dim iw As Integer = WaterIndex()
+		If iw < 0 OrElse Double.IsNaN(Components(iw).Amount) OrElse Components(iw).Amount <= 0 Then Throw Fail(398, "No water is present in the mixture")
+		Dim basis As String = UCase(tokens(1))
+		If basis.StartsWith("MAS") Then basis = "MASS" Else If basis.StartsWith("VOL") Then basis = "VOLUME" Else basis = "MOLE"
+		Dim w As EngineComponent = Components(iw)
+		Dim nw As Double = w.Amount
+		Dim names As New List(Of EngineComponent), fr As New List(Of Double)
+		For i As Integer = 2 To tokens.Count - 2 Step 2
+			Dim c As EngineComponent = FindComponent(tokens(i))
+			If c Is Nothing Then Throw Fail(210, "Inhibitor " & tokens(i) & " is not a component of the mixture")
+			Dim f As Double = ParseNumber(tokens(i + 1))
+			If Double.IsNaN(f) OrElse f < 0 OrElse f >= 1 Then Throw Fail(13611, "Invalid inhibitor fraction " & tokens(i + 1) & " (must be in 0 to 1)")
+			names.Add(c) : fr.Add(f)
+		Next
+		Dim fsum As Double = fr.Sum()
+		If fsum >= 1 Then Throw Fail(13612, "The inhibitor fractions add up to 1 or more")
+		Dim massUnit As Boolean = FindUnit("AMOUNTS", InU("AMOUNTS")) IsNot Nothing AndAlso FindUnit("AMOUNTS", InU("AMOUNTS")).Kind = "m"
+		Dim sb As New System.Text.StringBuilder
+		For k As Integer = 0 To names.Count - 1
+			Dim c As EngineComponent = names(k)
+			Dim ratio As Double = fr(k) / (1 - fsum)
+			Dim n As Double
+			Select Case basis
+				Case "MASS" : n = ratio * nw * w.MW / c.MW
+				Case "VOLUME" : n = ratio * nw * VLiq(w) / VLiq(c)
+				Case Else : n = ratio * nw
+			End Select
+			c.Amount = n
+			sb.Append(c.Name & vbCrLf)
+			If massUnit Then
+				sb.Append("MASS OF INHIBITOR ADDED PER UNIT MASS OF WATER = " & Num(n * c.MW / (nw * w.MW), 8) & vbCrLf)
+			Else
+				sb.Append("MOLES OF INHIBITOR ADDED PER MOLE OF WATER = " & Num(n / nw, 8) & vbCrLf)
+			End If
+			sb.Append("AMOUNT OF INHIBITOR ADDED = " & Num(FromSI("AMOUNTS", n, InU("AMOUNTS"), c.MW), 8) & " " & InU("AMOUNTS") & vbCrLf)
+		Next
+		sb.Append("AMOUNT OF WATER PRESENT = " & Num(FromSI("AMOUNTS", nw, InU("AMOUNTS"), w.MW), 8) & " " & InU("AMOUNTS") & vbCrLf)
+		reply.Append(sb.ToString())
+		reply.Append("Stand-in engine: inhibitor amounts from the " & LCase(basis) & " fractions in the (water + inhibitor) phase: n = f/(1 - sum f) x water amount" & vbCrLf)
+		Stored("INHIBITOR") = JoinTokens(tokens) & ";"
+		Dim li As New System.Text.StringBuilder
+		li.Append("INHIBITOR INFO" & vbCrLf & basis & "FRACTIONS" & vbCrLf)
+		For k As Integer = 0 To names.Count - 1 : li.Append("""" & names(k).Name & """ " & Num(fr(k)) & vbCrLf) : Next
+		Listings("INHIBITOR") = li.ToString()
+		Return 0
+	End Function
+
+	' ---- salinity ------------------------------------------------------------------------------
+	Private Function RunSalinity(tokens As List(Of String), reply As System.Text.StringBuilder) As Integer
+		If tokens.Count > 1 AndAlso UCase(tokens(1)) = "ERASE" Then
+			Stored.Remove("SALINITY") : Listings.Remove("SALINITY")
+			Return 0
+		End If
+		If tokens.Count < 3 Then Throw Fail(290, "Expected: salinity saltcomp|elecnacl|electrolyte data")
+		Dim model As String = UCase(tokens(1))
+		Dim iw As Integer = WaterIndex()
+		If iw < 0 OrElse Double.IsNaN(Components(iw).Amount) OrElse Components(iw).Amount <= 0 Then Throw Fail(398, "No water is present in the mixture")
+		Dim w As EngineComponent = Components(iw)
+		Dim kgw As Double = w.Amount * w.MW / 1000
+		Dim sel As String = UCase(tokens(2))
+		Dim lines As New List(Of String)
+		Dim sg As Double = Double.NaN
+		Dim method As String
+		If sel = "TDS" Then
+			' total dissolved solids (mg per kg of solution) as the first salt component
+			Dim tds As Double = ParseNumber(tokens(3))
+			If Double.IsNaN(tds) OrElse tds < 0 OrElse tds >= 1000000.0 Then Throw Fail(13611, "Invalid TDS value")
+			Dim salt As EngineComponent = Components.Find(Function(c) c.DbType = 16 OrElse (model = "SALTCOMP" AndAlso c.TypeCode = "IO"))
+			If salt Is Nothing Then Throw Fail(495, "No salt component present in the mixture")
+			Dim kgs As Double = kgw * tds / (1000000.0 - tds)
+			salt.Amount = kgs * 1000 / salt.MW
+			lines.Add("TDS " & Num(tds))
+			For i As Integer = 4 To tokens.Count - 2
+				If UCase(tokens(i)) = "SPGRAVITY" Then sg = ParseNumber(tokens(i + 1))
+			Next
+			method = "salt amount = water mass x TDS/(1E6 - TDS) of component " & salt.Name
+		Else
+			' name value pairs: ion concentrations (mg/kg water), salt molalities (mol/kg), salt mole or mass fractions
+			If sel = "IONCONCENTRATIONS" OrElse sel.StartsWith("SALT") Then
+			Else
+				Throw Fail(290, "Unknown salinity data " & tokens(2))
+			End If
+			Dim newAmt As New Dictionary(Of EngineComponent, Double)
+			For i As Integer = 3 To tokens.Count - 2 Step 2
+				If UCase(tokens(i)) = "SPGRAVITY" Then sg = ParseNumber(tokens(i + 1)) : Continue For
+				Dim c As EngineComponent = FindIon(tokens(i))
+				If c Is Nothing AndAlso model = "ELECNACL" AndAlso sel = "IONCONCENTRATIONS" Then
+					' NaCl-equivalent model: ions without their own component count as the salt component
+					c = Components.Find(Function(x) x.DbType = 16)
+				End If
+				If c Is Nothing Then Throw Fail(495, "Salt or ion " & tokens(i) & " is not a component of the mixture")
+				Dim v As Double = ParseNumber(tokens(i + 1))
+				If Double.IsNaN(v) OrElse v < 0 Then Throw Fail(13611, "Invalid value " & tokens(i + 1) & " for " & tokens(i))
+				Dim na As Double
+				Select Case sel
+					Case "IONCONCENTRATIONS" : na = kgw * v / 1000 / c.MW ' mg per kg of water
+					Case "SALTMOLALITIES" : na = kgw * v
+					Case "SALTMOLEFRACTIONS" : na = w.Amount * v / Math.Max(1 - v, 0.000001)
+					Case Else : na = kgw * 1000 * v / Math.Max(1 - v, 0.000001) / c.MW
+				End Select
+				If newAmt.ContainsKey(c) Then newAmt(c) += na Else newAmt(c) = na
+				lines.Add(tokens(i) & " " & tokens(i + 1))
+			Next
+			For Each kv As KeyValuePair(Of EngineComponent, Double) In newAmt : kv.Key.Amount = kv.Value : Next
+			If lines.Count = 0 Then Throw Fail(13612, "No salinity values given")
+			method = "amounts from " & LCase(sel) & " relative to the water present"
+		End If
+		If Not Double.IsNaN(sg) AndAlso sel = "TDS" Then lines(0) &= " SPGRAVITY " & Num(sg)
+		reply.Append("Stand-in engine: salinity " & method & vbCrLf)
+		For Each c As EngineComponent In Components
+			If c.DbType = 16 OrElse c.TypeCode = "IO" Then reply.Append("  " & c.Name.PadRight(30) & Num(FromSI("AMOUNTS", If(Double.IsNaN(c.Amount), 0, c.Amount), OutU("AMOUNTS"), c.MW), 8) & " " & OutU("AMOUNTS") & vbCrLf)
+		Next
+		Stored("SALINITY") = JoinTokens(tokens) & ";"
+		Dim li As New System.Text.StringBuilder
+		li.Append("SALINITY INFO" & vbCrLf & model & vbCrLf)
+		If sel <> "TDS" Then li.Append(sel & vbCrLf)
+		For Each l As String In lines : li.Append(l & vbCrLf) : Next
+		Listings("SALINITY") = li.ToString()
+		Return 0
+	End Function
+
+	''' <summary>A component by name, synonym, formula, or by formula without its charge signs (Na for Na+).</summary>
+	Private Function FindIon(key As String) As EngineComponent
+		Dim c As EngineComponent = FindComponent(key)
+		If c IsNot Nothing Then Return c
+		For Each x As EngineComponent In Components
+			If x.Formula <> "" AndAlso String.Equals(x.Formula.TrimEnd("+"c, "-"c), Trim(key), StringComparison.OrdinalIgnoreCase) Then Return x
+		Next
+		Return Nothing
+	End Function
+
+	' ---- blend helper: components of another problem file --------------------------------------
+	''' <summary>Loads the file with the part-1 loader (MFFILE's routine) and restores the whole current state afterwards.</summary>
+	Private Function ReadProblemComponents(path As String) As List(Of EngineComponent)
+		' snapshot
+		Dim sComps As New List(Of EngineComponent)(Components)
+		Dim sModels As New List(Of EngineModel)(Models), sPDs As New List(Of EnginePD)(PDs)
+		Dim sBips As New List(Of EngineBipSet)(BipSets), sSts As New List(Of EngineStreamType)(StreamTypes)
+		Dim sIn As New Dictionary(Of String, String)(InUnits), sOut As New Dictionary(Of String, String)(OutUnits)
+		Dim sTitle As String = Title, sAct As String = ActiveStreamType
+		Dim sT As Double = EngineState.T, sP As Double = EngineState.P, sD As Double = Density, sH As Double = Enthalpy, sS As Double = Entropy, sU As Double = InternalEnergy, sV As Double = Volume
+		Dim sPure As String = PureData, sCPure As String = CPureData, sBipD As String = BipData, sBipA As String = BipDataArgs
+		Dim sPhys As String = PhysProps, sStart As Boolean = StartValues, sUse As Boolean = UseAmounts, sDH As String = DatumEnthalpy, sDS As String = DatumEntropy
+		Dim sReply As String = LastReply, sMsg As String = LastMessage
+		' my own state
+		Dim cStored As New Dictionary(Of String, String)(Stored), cList As New Dictionary(Of String, String)(Listings), cTol As New Dictionary(Of Integer, Double)(TolAmounts)
+		Dim cFix As Object() = {FixedPD, FixedFrac, FixedBasis, FixedSoln, FixedNucleation, EnvMaxPoints, EnvTmax, EnvTmin, EnvPmax, EnvPmin, EnvSet, KMult, VolMult, ViscMult, WaxMult, AsphMult, WaxAtStmt}
+		Dim result As New List(Of EngineComponent)
+		Dim code As Integer
+		Try
+			code = EngineCommands.LoadProblem(path)
+			For Each c As EngineComponent In Components : result.Add(c.Clone()) : Next
+		Finally
+			Components.Clear() : Components.AddRange(sComps)
+			Models.Clear() : Models.AddRange(sModels) : PDs.Clear() : PDs.AddRange(sPDs)
+			BipSets.Clear() : BipSets.AddRange(sBips) : StreamTypes.Clear() : StreamTypes.AddRange(sSts)
+			InUnits.Clear() : For Each kv As KeyValuePair(Of String, String) In sIn : InUnits(kv.Key) = kv.Value : Next
+			OutUnits.Clear() : For Each kv As KeyValuePair(Of String, String) In sOut : OutUnits(kv.Key) = kv.Value : Next
+			Title = sTitle : ActiveStreamType = sAct
+			EngineState.T = sT : EngineState.P = sP : Density = sD : Enthalpy = sH : Entropy = sS : InternalEnergy = sU : Volume = sV
+			PureData = sPure : CPureData = sCPure : BipData = sBipD : BipDataArgs = sBipA
+			PhysProps = sPhys : StartValues = sStart : UseAmounts = sUse : DatumEnthalpy = sDH : DatumEntropy = sDS
+			LastReply = sReply : LastMessage = sMsg
+			Stored.Clear() : For Each kv As KeyValuePair(Of String, String) In cStored : Stored(kv.Key) = kv.Value : Next
+			Listings.Clear() : For Each kv As KeyValuePair(Of String, String) In cList : Listings(kv.Key) = kv.Value : Next
+			TolAmounts.Clear() : For Each kv As KeyValuePair(Of Integer, Double) In cTol : TolAmounts(kv.Key) = kv.Value : Next
+			FixedPD = CStr(cFix(0)) : FixedFrac = CDbl(cFix(1)) : FixedBasis = CStr(cFix(2)) : FixedSoln = CStr(cFix(3)) : FixedNucleation = CBool(cFix(4))
+			EnvMaxPoints = CInt(cFix(5)) : EnvTmax = CDbl(cFix(6)) : EnvTmin = CDbl(cFix(7)) : EnvPmax = CDbl(cFix(8)) : EnvPmin = CDbl(cFix(9)) : EnvSet = CBool(cFix(10))
+			KMult = CDbl(cFix(11)) : VolMult = CDbl(cFix(12)) : ViscMult = CDbl(cFix(13)) : WaxMult = CDbl(cFix(14)) : AsphMult = CDbl(cFix(15)) : WaxAtStmt = CStr(cFix(16))
+		End Try
+		If code > 0 Then Throw Fail(385, "Cannot read the problem file " & path)
+		Return result
+	End Function
+End Module
