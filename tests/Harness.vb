@@ -12,7 +12,7 @@ Imports MFWin.MFVBVER
 ''' </summary>
 Friend Module Harness
     Private started As Boolean
-    Friend ReadOnly Property Main As MFWin.frmMFWin
+    Friend ReadOnly Property Main As Global.MFWin.frmMFWin
         Get
             Return MFWin.My.MyProject.Forms.frmMFWin
         End Get
@@ -45,6 +45,14 @@ Friend Module Harness
         Dim work = Path.Combine(Path.GetTempPath(), "mfwintests" & Process.GetCurrentProcess().Id)
         Directory.CreateDirectory(work)
         Environment.SetEnvironmentVariable("MFPSE43USR", work)
+        ' The engine's data files, installed in a lower-case folder as GetMFPaths expects (design.md).
+        Dim app = Path.Combine(work, "app")
+        Directory.CreateDirectory(app)
+        Dim exeDir = Path.GetDirectoryName(GetType(Global.MFWin.frmMFWin).Assembly.Location)
+        For Each name In {"infodata.bin", "infodata.idx", "mflash.msg", "mflash.mix", "mflash.err", "mflash.eix", "infobips.bin", "infobips.idx"}
+            File.Copy(Path.Combine(exeDir, name), Path.Combine(app, name), True)
+        Next
+        Environment.SetEnvironmentVariable("MFPSE43APP", app)
         Dim f = Main
         Dim load = [Delegate].CreateDelegate(GetType(EventHandler), f, "frmMFWin_Load")
         GetType(Form).GetEvent("Load").RemoveEventHandler(f, load)
@@ -56,7 +64,7 @@ Friend Module Harness
         CallPrivate(GetType(MFWin.MFWin), "GetMFPaths", args)
         Assert.Equal(0, CInt(args(1)))
         Dim usrPath As String = CStr(args(0))
-        ChDir(Path.GetDirectoryName(GetType(MFWin.frmMFWin).Assembly.Location))
+        ChDir(exeDir)
         Assert.Equal(0, MFSTR2(1, MFapp_path, 256, usrPath, 256))
         gWFECalc = True
         For i = 1 To NDBANK

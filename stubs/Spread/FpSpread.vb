@@ -263,7 +263,7 @@ Namespace FarPoint.Win.Spread
                     gc.Visible = col.Visible AndAlso col.Width > 0
                     gc.Resizable = If(col.Resizable, DataGridViewTriState.True, DataGridViewTriState.False)
                     gc.Frozen = c < s.FrozenColumnCount
-                    gc.ReadOnly = False
+                    gc.ReadOnly = KindOf(ct) = 2
                 Next
                 ' rows
                 Dim defH As Integer = Math.Max(CInt(s.Rows.Default.Height), 3)
@@ -288,6 +288,7 @@ Namespace FarPoint.Win.Spread
                             Dim ct As CellType.BaseCellType = s.DataArea.CellTypeOf(rkv.Key, ckv.Key)
                             If KindOf(ct) = 1 OrElse KindOf(ct) <> KindOf(s.DataArea.CellTypeOf(-1, ckv.Key)) Then
                                 mGrid.Rows(rkv.Key).Cells(ckv.Key) = NewCell(ct)
+                                mGrid.Rows(rkv.Key).Cells(ckv.Key).ReadOnly = KindOf(ct) = 2
                             End If
                         Next
                     Next
@@ -461,14 +462,6 @@ Namespace FarPoint.Win.Spread
         Private Sub mGrid_CellValuePushed(ByVal sender As Object, ByVal e As DataGridViewCellValueEventArgs) Handles mGrid.CellValuePushed
             If Not InSheet(e.RowIndex, e.ColumnIndex) Then Exit Sub
             Dim s As SheetView = Sheet()
-            If KindOf(s.DataArea.CellTypeOf(e.RowIndex, e.ColumnIndex)) = 2 Then
-                Dim b As Boolean = e.Value IsNot Nothing AndAlso CBool(e.Value)
-                s.SetValue(e.RowIndex, e.ColumnIndex, b)
-                Dim box As New FarPoint.Win.FpCheckBox With {.Checked = b, .Value = If(b, 1, 0)}
-                RaiseEvent ButtonClicked(Me, New EditorNotifyEventArgs(e.RowIndex, e.ColumnIndex, box))
-                RaiseEvent Change(Me, New ChangeEventArgs(e.RowIndex, e.ColumnIndex))
-                Exit Sub
-            End If
             Dim t As String = If(e.Value Is Nothing, "", e.Value.ToString())
             If t <> s.GetText(e.RowIndex, e.ColumnIndex) Then
                 s.SetText(e.RowIndex, e.ColumnIndex, t)
@@ -476,11 +469,19 @@ Namespace FarPoint.Win.Spread
             End If
         End Sub
 
-        Private Sub mGrid_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As EventArgs) Handles mGrid.CurrentCellDirtyStateChanged
-            If mGrid.IsCurrentCellDirty AndAlso TypeOf mGrid.CurrentCell Is DataGridViewCheckBoxCell Then
-                mGrid.CommitEdit(DataGridViewDataErrorContexts.Commit)
-            End If
-        End Sub
+        ''' <summary>Check boxes are read-only in the grid and toggled here, by click or space bar.</summary>
+        Private Function ToggleCheck(ByVal r As Integer, ByVal c As Integer) As Boolean
+            If Not InSheet(r, c) Then Return False
+            Dim s As SheetView = Sheet()
+            If KindOf(s.DataArea.CellTypeOf(r, c)) <> 2 OrElse s.DataArea.IsLocked(r, c) Then Return False
+            Dim v As Object = s.GetValue(r, c)
+            Dim b As Boolean = Not (v IsNot Nothing AndAlso (v.ToString().Equals("True", StringComparison.OrdinalIgnoreCase) OrElse v.ToString() = "1"))
+            s.SetValue(r, c, b)
+            Dim box As New FarPoint.Win.FpCheckBox With {.Checked = b, .Value = If(b, 1, 0)}
+            RaiseEvent ButtonClicked(Me, New EditorNotifyEventArgs(r, c, box))
+            RaiseEvent Change(Me, New ChangeEventArgs(r, c))
+            Return True
+        End Function
 
         Private Sub mGrid_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles mGrid.CellBeginEdit
             If Not InSheet(e.RowIndex, e.ColumnIndex) Then e.Cancel = True : Exit Sub
@@ -577,6 +578,7 @@ Namespace FarPoint.Win.Spread
         End Sub
 
         Private Sub mGrid_CellMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles mGrid.CellMouseClick
+            If e.Button = MouseButtons.Left Then ToggleCheck(e.RowIndex, e.ColumnIndex)
             RaiseEvent CellClick(Me, New CellClickEventArgs(e.RowIndex, e.ColumnIndex, e.X, e.Y, e.Button, e.ColumnIndex < 0, e.RowIndex < 0))
         End Sub
 
@@ -663,6 +665,9 @@ Namespace FarPoint.Win.Spread
             If s Is Nothing Then Return False
             Dim action As Object = Nothing
             If Not mInputMaps(If(pEditing, 1, 0)).Map.TryGetValue(pKeys, action) Then
+                If pKeys = Keys.Space AndAlso Not pEditing AndAlso mGrid.CurrentCell IsNot Nothing Then
+                    If ToggleCheck(mGrid.CurrentCell.RowIndex, mGrid.CurrentCell.ColumnIndex) Then Return True
+                End If
                 If pEditing OrElse Not AutoClipboard Then Return False
                 Select Case pKeys
                     Case Keys.Control Or Keys.C : s.ClipboardCopy() : Return True

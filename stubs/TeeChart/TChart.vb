@@ -365,7 +365,13 @@ Namespace Steema.TeeChart
             mChart = chart
         End Sub
 
+        ''' <summary>Shows the preview dialog. Without an installed printer the preview cannot be made
+        ''' (under Mono the dialog would repeat its error without end), so that is reported once.</summary>
         Public Sub Preview()
+            If PrinterSettings.InstalledPrinters.Count = 0 Then
+                MessageBox.Show(mChart.FindForm(), "No printers are installed.", "Print Preview", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return
+            End If
             Using doc As New PrintDocument, dlg As New PrintPreviewDialog
                 doc.DocumentName = mChart.Header.Text
                 doc.DefaultPageSettings.Landscape = Landscape
