@@ -1,11 +1,11 @@
-Option Strict Off
-Option Explicit On
-Imports System.Text
 ' Stand-in for the property engine MFPSE43.dll: the text interface behind MFIN - tokenizer,
 ' statement dispatcher and the commands that set the problem state (title, conditions, amounts,
 ' units, datum, components, models, BIP sets, phase descriptors, stream types, data sources),
 ' problem files (MFFILE, MFTIRD, write ... problem) and the message texts (MFDEMS).
 ' Calculations are handed to EngineCalc; listings are in EngineShow.vb.
+Option Strict Off
+Option Explicit On
+Imports System.Text
 Friend Module EngineCommands
 
 	Private Const Q As String = """"

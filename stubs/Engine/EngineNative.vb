@@ -1,11 +1,11 @@
-Option Strict Off
-Option Explicit On
-Imports System.Runtime.CompilerServices
 ' Stand-in for the property engine MFPSE43.dll: the managed routines that replace the Declares of
 ' MFVBVER.vb (compiled with STANDINS), except the calculation routines MFLIQDP, MFPHES, MFASPHC,
 ' MF_PVTSF_Convert and ERFATL_X (EngineCalc*.vb). Same names and parameter lists as the Declares;
 ' arrays arrive as their first element ByRef and the other elements are reached with Unsafe.Add.
 ' The licence routines never grant a licence.
+Option Strict Off
+Option Explicit On
+Imports System.Runtime.CompilerServices
 Partial Module MFVBVER
 
 	Private Const StandInVersion As String = "4.3.3"

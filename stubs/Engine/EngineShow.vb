@@ -1,9 +1,9 @@
-Option Strict Off
-Option Explicit On
-Imports System.Text
 ' Stand-in for the property engine MFPSE43.dll: the show and list queries that echo the problem
 ' state, in the fixed layouts the front end's parsers read (notes/engine-interface.md 2.1-2.5, 2.8),
 ' and the show problem script (also the problem file format).
+Option Strict Off
+Option Explicit On
+Imports System.Text
 Friend Module EngineShow
 
 	Private Const Q As String = """"
@@ -163,14 +163,15 @@ Friend Module EngineShow
 		Return Fail(r, 210, "No component in the problem matches " & LCase(w) & " " & arg)
 	End Function
 
-	''' <summary>Constant properties: name, SI unit, getter.</summary>
+	''' <summary>Constant properties: name, value, unit (temperatures and pressures in the input units, as amend reads them).</summary>
 	Private Function ConstantProps(c As EngineComponent) As List(Of String())
+		Dim tu As String = InputUnit("TEMPERATURE"), pu As String = InputUnit("PRESSURE")
 		Dim l As New List(Of String()) From {
 			New String() {"MW", Num(EngineCommands.MWOf(c)), "g/mol"},
-			New String() {"TCRIT", Num(c.Tc), "K"},
-			New String() {"PCRIT", Num(c.Pc), "Pa"},
+			New String() {"TCRIT", Num(FromSI("TEMPERATURE", c.Tc, tu)), tu},
+			New String() {"PCRIT", Num(FromSI("PRESSURE", c.Pc, pu)), pu},
 			New String() {"ACENTRICFACTOR", Num(c.Omega), ""},
-			New String() {"TBOIL", Num(c.Tb), "K"},
+			New String() {"TBOIL", Num(FromSI("TEMPERATURE", c.Tb, tu)), tu},
 			New String() {"SG", Num(c.SG), ""},
 			New String() {"CNUMBER", Num(EngineCommands.ComponentProperty(c, JCNUMB)), ""}}
 		For Each kv As KeyValuePair(Of String, String) In c.Data

@@ -1,9 +1,9 @@
-Option Strict Off
-Option Explicit On
 ' Stand-in for the property engine MFPSE43.dll: the problem state that commands set (components,
 ' conditions, units, models, phase descriptors, stream types ...), the unit tables with their real
 ' conversions, the component databank read from infodata.bin, and small helpers shared by the
 ' command dispatcher (EngineCommands.vb) and the calculations (EngineCalc*.vb).
+Option Strict Off
+Option Explicit On
 
 ''' <summary>One component of the problem or of the databank; values in SI (K, Pa, g/mol).</summary>
 Friend Class EngineComponent

@@ -207,27 +207,14 @@ Namespace FarPoint.Win.Spread
             Return If(ct Is Nothing, 0, ct.Kind)
         End Function
 
+        ' The grid holds text and check box cells; combo box cells are text cells edited through mCombo.
         Private Function NewColumn(ByVal ct As CellType.BaseCellType) As DataGridViewColumn
-            Select Case KindOf(ct)
-                Case 1
-                    Dim col As New DataGridViewComboBoxColumn With {.DisplayStyle = DataGridViewComboBoxDisplayStyle.DropDownButton}
-                    col.Items.AddRange(CType(ct, CellType.ComboBoxCellType).Items)
-                    Return col
-                Case 2
-                    Return New DataGridViewCheckBoxColumn
-            End Select
+            If KindOf(ct) = 2 Then Return New DataGridViewCheckBoxColumn
             Return New DataGridViewTextBoxColumn
         End Function
 
         Private Function NewCell(ByVal ct As CellType.BaseCellType) As DataGridViewCell
-            Select Case KindOf(ct)
-                Case 1
-                    Dim cell As New DataGridViewComboBoxCell With {.DisplayStyle = DataGridViewComboBoxDisplayStyle.DropDownButton}
-                    cell.Items.AddRange(CType(ct, CellType.ComboBoxCellType).Items)
-                    Return cell
-                Case 2
-                    Return New DataGridViewCheckBoxCell
-            End Select
+            If KindOf(ct) = 2 Then Return New DataGridViewCheckBoxCell
             Return New DataGridViewTextBoxCell
         End Function
 
@@ -251,7 +238,7 @@ Namespace FarPoint.Win.Spread
                     Dim ct As CellType.BaseCellType = s.DataArea.CellTypeOf(-1, c)
                     Dim gc As DataGridViewColumn = If(c < mGrid.Columns.Count, mGrid.Columns(c), Nothing)
                     Dim want As DataGridViewColumn = NewColumn(ct)
-                    If gc Is Nothing OrElse gc.GetType() IsNot want.GetType() OrElse KindOf(ct) = 1 Then
+                    If gc Is Nothing OrElse gc.GetType() IsNot want.GetType() Then
                         If gc IsNot Nothing Then mGrid.Columns.RemoveAt(c)
                         want.SortMode = DataGridViewColumnSortMode.NotSortable
                         mGrid.Columns.Insert(c, want)
@@ -286,7 +273,7 @@ Namespace FarPoint.Win.Spread
                             Dim cd As CellData = ckv.Value
                             If ckv.Key >= n OrElse ((cd.Style Is Nothing OrElse cd.Style.mCellType Is Nothing) AndAlso String.IsNullOrEmpty(cd.StyleName)) Then Continue For
                             Dim ct As CellType.BaseCellType = s.DataArea.CellTypeOf(rkv.Key, ckv.Key)
-                            If KindOf(ct) = 1 OrElse KindOf(ct) <> KindOf(s.DataArea.CellTypeOf(-1, ckv.Key)) Then
+                            If (KindOf(ct) = 2) <> (KindOf(s.DataArea.CellTypeOf(-1, ckv.Key)) = 2) Then
                                 mGrid.Rows(rkv.Key).Cells(ckv.Key) = NewCell(ct)
                                 mGrid.Rows(rkv.Key).Cells(ckv.Key).ReadOnly = KindOf(ct) = 2
                             End If
@@ -462,6 +449,7 @@ Namespace FarPoint.Win.Spread
         Private Sub mGrid_CellValuePushed(ByVal sender As Object, ByVal e As DataGridViewCellValueEventArgs) Handles mGrid.CellValuePushed
             If Not InSheet(e.RowIndex, e.ColumnIndex) Then Exit Sub
             Dim s As SheetView = Sheet()
+            If KindOf(s.DataArea.CellTypeOf(e.RowIndex, e.ColumnIndex)) = 2 Then Exit Sub
             Dim t As String = If(e.Value Is Nothing, "", e.Value.ToString())
             If t <> s.GetText(e.RowIndex, e.ColumnIndex) Then
                 s.SetText(e.RowIndex, e.ColumnIndex, t)
@@ -492,7 +480,79 @@ Namespace FarPoint.Win.Spread
                 Exit Sub
             End If
             mPending = False
+            If TypeOf ct Is CellType.ComboBoxCellType Then
+                e.Cancel = True
+                ShowCombo(e.RowIndex, e.ColumnIndex, CType(ct, CellType.ComboBoxCellType), False)
+                Exit Sub
+            End If
             RaiseEvent EditModeOn(Me, EventArgs.Empty)
+        End Sub
+
+        ' ---- the drop-down editor of combo box cells ----
+        Private WithEvents mCombo As ComboBox
+        Private mComboRow As Integer = -1, mComboColumn As Integer = -1
+
+        Private Sub ShowCombo(ByVal r As Integer, ByVal c As Integer, ByVal ct As CellType.ComboBoxCellType, ByVal pDrop As Boolean)
+            If mCombo Is Nothing Then
+                mCombo = New ComboBox With {.Visible = False}
+                mGrid.Controls.Add(mCombo)
+            End If
+            HideCombo()
+            Dim rc As Rectangle = mGrid.GetCellDisplayRectangle(c, r, False)
+            If rc.Width <= 0 Then Exit Sub
+            mComboRow = r : mComboColumn = c
+            mCombo.DropDownStyle = If(ct.Editable, ComboBoxStyle.DropDown, ComboBoxStyle.DropDownList)
+            mCombo.Items.Clear()
+            If ct.Items IsNot Nothing Then mCombo.Items.AddRange(ct.Items)
+            If ct.MaxDrop > 0 Then mCombo.MaxDropDownItems = ct.MaxDrop
+            If ct.Editable AndAlso ct.MaxLength > 0 Then mCombo.MaxLength = ct.MaxLength
+            Dim t As String = Sheet().GetText(r, c)
+            mCombo.SelectedIndex = mCombo.Items.IndexOf(t)
+            If ct.Editable Then mCombo.Text = t
+            mCombo.Bounds = New Rectangle(rc.Left, rc.Top, rc.Width, Math.Max(rc.Height, mCombo.PreferredHeight))
+            RaiseEvent EditModeOn(Me, EventArgs.Empty)
+            mCombo.Visible = True
+            mCombo.Focus()
+            If pDrop Then mCombo.DroppedDown = True
+        End Sub
+
+        Private Function CommitCombo() As Boolean
+            If mComboRow < 0 OrElse Not InSheet(mComboRow, mComboColumn) Then Return False
+            Dim s As SheetView = Sheet()
+            Dim t As String = mCombo.Text
+            If t = s.GetText(mComboRow, mComboColumn) Then Return False
+            s.SetText(mComboRow, mComboColumn, t)
+            RaiseEvent Change(Me, New ChangeEventArgs(mComboRow, mComboColumn))
+            Return True
+        End Function
+
+        Private Sub HideCombo()
+            If mCombo Is Nothing OrElse mComboRow < 0 Then Exit Sub
+            CommitCombo()
+            mComboRow = -1 : mComboColumn = -1
+            mCombo.Visible = False
+            RaiseEvent EditModeOff(Me, EventArgs.Empty)
+            If ContainsFocus Then mGrid.Focus()
+        End Sub
+
+        Private Sub mCombo_DropDownClosed(ByVal sender As Object, ByVal e As EventArgs) Handles mCombo.DropDownClosed
+            If mComboRow < 0 Then Exit Sub
+            Dim r As Integer = mComboRow, c As Integer = mComboColumn
+            CommitCombo()
+            RaiseEvent ComboCloseUp(Me, New EditorNotifyEventArgs(r, c, mCombo))
+        End Sub
+
+        Private Sub mCombo_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles mCombo.KeyDown
+            If e.KeyCode = Keys.Enter OrElse e.KeyCode = Keys.Tab Then
+                HideCombo() : e.Handled = True
+            ElseIf e.KeyCode = Keys.Escape Then
+                If mComboRow >= 0 Then mCombo.Text = Sheet().GetText(mComboRow, mComboColumn)
+                HideCombo() : e.Handled = True
+            End If
+        End Sub
+
+        Private Sub mCombo_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles mCombo.Leave
+            HideCombo()
         End Sub
 
         Private Sub mGrid_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles mGrid.CellEndEdit
@@ -512,22 +572,7 @@ Namespace FarPoint.Win.Spread
                 Dim max As Integer = 32767
                 If TypeOf ct Is CellType.TextCellType AndAlso CType(ct, CellType.TextCellType).MaxLength > 0 Then max = CType(ct, CellType.TextCellType).MaxLength
                 tb.MaxLength = max
-            ElseIf TypeOf e.Control Is ComboBox Then
-                Dim cb As ComboBox = CType(e.Control, ComboBox)
-                If TypeOf ct Is CellType.ComboBoxCellType Then
-                    Dim cbt As CellType.ComboBoxCellType = CType(ct, CellType.ComboBoxCellType)
-                    If cbt.MaxDrop > 0 Then cb.MaxDropDownItems = cbt.MaxDrop
-                End If
-                RemoveHandler cb.DropDownClosed, AddressOf Combo_DropDownClosed
-                AddHandler cb.DropDownClosed, AddressOf Combo_DropDownClosed
             End If
-        End Sub
-
-        Private Sub Combo_DropDownClosed(ByVal sender As Object, ByVal e As EventArgs)
-            Dim cc As DataGridViewCell = mGrid.CurrentCell
-            If cc Is Nothing Then Exit Sub
-            mGrid.CommitEdit(DataGridViewDataErrorContexts.Commit)
-            RaiseEvent ComboCloseUp(Me, New EditorNotifyEventArgs(cc.RowIndex, cc.ColumnIndex, CType(sender, Control)))
         End Sub
 
         Private Sub mGrid_DataError(ByVal sender As Object, ByVal e As DataGridViewDataErrorEventArgs) Handles mGrid.DataError
@@ -536,6 +581,7 @@ Namespace FarPoint.Win.Spread
 
         Private Sub mGrid_CellEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles mGrid.CellEnter
             If mSyncing > 0 OrElse Not InSheet(e.RowIndex, e.ColumnIndex) Then Exit Sub
+            If mComboRow >= 0 AndAlso (mComboRow <> e.RowIndex OrElse mComboColumn <> e.ColumnIndex) Then HideCombo()
             Dim s As SheetView = Sheet()
             Dim oldR As Integer = s.ActiveRowIndex, oldC As Integer = s.ActiveColumnIndex
             If oldR = e.RowIndex AndAlso oldC = e.ColumnIndex Then Exit Sub
@@ -578,12 +624,16 @@ Namespace FarPoint.Win.Spread
         End Sub
 
         Private Sub mGrid_CellMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles mGrid.CellMouseClick
-            If e.Button = MouseButtons.Left Then ToggleCheck(e.RowIndex, e.ColumnIndex)
+            If e.Button = MouseButtons.Left AndAlso Not ToggleCheck(e.RowIndex, e.ColumnIndex) AndAlso InSheet(e.RowIndex, e.ColumnIndex) Then
+                Dim ct As CellType.BaseCellType = Sheet().DataArea.CellTypeOf(e.RowIndex, e.ColumnIndex)
+                If TypeOf ct Is CellType.ComboBoxCellType AndAlso Not Sheet().DataArea.IsLocked(e.RowIndex, e.ColumnIndex) Then ShowCombo(e.RowIndex, e.ColumnIndex, CType(ct, CellType.ComboBoxCellType), True)
+            End If
             RaiseEvent CellClick(Me, New CellClickEventArgs(e.RowIndex, e.ColumnIndex, e.X, e.Y, e.Button, e.ColumnIndex < 0, e.RowIndex < 0))
         End Sub
 
         Private Sub mGrid_Scroll(ByVal sender As Object, ByVal e As ScrollEventArgs) Handles mGrid.Scroll
             If mSyncing > 0 Then Exit Sub
+            HideCombo()
             If e.ScrollOrientation = ScrollOrientation.VerticalScroll Then
                 Dim t As Integer = Math.Max(mGrid.FirstDisplayedScrollingRowIndex, 0)
                 If t <> mTop Then
@@ -630,6 +680,13 @@ Namespace FarPoint.Win.Spread
         End Sub
 
         Private Sub mGrid_CellPainting(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs) Handles mGrid.CellPainting
+            If InSheet(e.RowIndex, e.ColumnIndex) AndAlso TypeOf Sheet().DataArea.CellTypeOf(e.RowIndex, e.ColumnIndex) Is CellType.ComboBoxCellType Then
+                e.Paint(e.ClipBounds, DataGridViewPaintParts.All)
+                Dim w As Integer = Math.Min(16, e.CellBounds.Width \ 2)
+                ControlPaint.DrawComboButton(e.Graphics, New Rectangle(e.CellBounds.Right - w - 1, e.CellBounds.Top + 1, w, e.CellBounds.Height - 3), ButtonState.Normal)
+                e.Handled = True
+                Exit Sub
+            End If
             If e.ColumnIndex <> -1 OrElse e.RowIndex < 0 OrElse ActiveSheet Is Nothing Then Exit Sub
             e.PaintBackground(e.CellBounds, False)
             TextRenderer.DrawText(e.Graphics, ActiveSheet.RowHeaderText(e.RowIndex), If(e.CellStyle.Font, Font), e.CellBounds, SystemColors.ControlText,
@@ -663,6 +720,11 @@ Namespace FarPoint.Win.Spread
         Friend Function HandleKey(ByVal pKeys As Keys, ByVal pEditing As Boolean) As Boolean
             Dim s As SheetView = ActiveSheet
             If s Is Nothing Then Return False
+            If mComboRow >= 0 AndAlso mCombo.ContainsFocus Then
+                If pKeys <> Keys.Enter AndAlso pKeys <> Keys.Tab Then Return False
+                HideCombo()
+                pEditing = True
+            End If
             Dim action As Object = Nothing
             If Not mInputMaps(If(pEditing, 1, 0)).Map.TryGetValue(pKeys, action) Then
                 If pKeys = Keys.Space AndAlso Not pEditing AndAlso mGrid.CurrentCell IsNot Nothing Then
