@@ -396,8 +396,6 @@ Partial Friend Module MFWin
     Public Const BFFM_SELCHANGED As Short = 2
     Public Const BFFM_SETSTATUSTEXT As Decimal = 1124
     Public Const BFFM_SETSELECTION As Decimal = 1126
-    Public Const BFFM_SETSTATUSTEXTA As Integer = WM_USER + 100
-    Public Const BFFM_SETSELECTIONA As Integer = WM_USER + 102
     Public gCurrDirectory As String
     Public gCalledOptFrom As Object
     Public Const gMAXTICKS As Short = 20

@@ -2,7 +2,6 @@ Option Strict Off
 Option Explicit On
 Imports VB = Microsoft.VisualBasic
 Imports System.Math
-Imports eMFStatus = System.Int32
 Partial Module MFWin
 	
 	

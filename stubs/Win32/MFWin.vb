@@ -12,10 +12,10 @@ Partial Module MFWin
 	' Chosen paths by the id SHBrowseForFolder returned for them (ids from 1).
 	Private mBrowsedPaths As New List(Of String)
 
-	' Handles the messages the browse callback sends to the folder dialog: BFFM_SETSELECTIONA selects the
-	' folder named by lParam (wParam 1); the dialog has no status line for BFFM_SETSTATUSTEXTA.
+	' Handles the messages the browse callback sends to the folder dialog: BFFM_SETSELECTION selects the
+	' folder named by lParam (wParam 1); the dialog has no status line for BFFM_SETSTATUSTEXT.
 	Public Function SendMessage(ByVal hwnd As Integer, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As String) As Integer
-		If hwnd = mBROWSEWINDOW AndAlso mBrowseDialog IsNot Nothing AndAlso wMsg = BFFM_SETSELECTIONA AndAlso wParam <> 0 Then
+		If hwnd = mBROWSEWINDOW AndAlso mBrowseDialog IsNot Nothing AndAlso wMsg = BFFM_SETSELECTION AndAlso wParam <> 0 Then
 			mBrowseDialog.SelectedPath = Left(lParam, InStr(lParam & vbNullChar, vbNullChar) - 1)
 		End If
 		Return 0

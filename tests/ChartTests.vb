@@ -1,0 +1,249 @@
+Imports System.ComponentModel
+Imports MFWin.MFWin
+
+''' <summary>
+''' Chart jobs J35, J36 and J39-J41 (notes/jobs.md): phase envelope, solids envelopes, wax and
+''' asphaltene precipitation and liquid dropout curves, each from its toolbar button on a fluid
+''' that the test defines, with the chart form's buttons.
+''' </summary>
+Public Class ChartTests
+    Private Shared ReadOnly Property Main As Global.MFWin.frmMFWin
+        Get
+            Return Harness.Main
+        End Get
+    End Property
+
+    Private Shared ReadOnly Property Forms As Global.MFWin.My.MyProject.MyForms
+        Get
+            Return Global.MFWin.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>A fresh problem in K, bar and mol: components as the Select Components form inserts
+    ''' them, amounts typed into the composition grid, conditions typed into the main window.</summary>
+    Private Shared Sub DefineFluid(comps() As String, amounts() As String, t As String, p As String)
+        Harness.Start()
+        Harness.Engine("remove all;")
+        For Each pu In {"temperature ""K""", "pressure ""bar""", "amounts ""mol"""}
+            Harness.Engine("inputunit " & pu & ";")
+            Harness.Engine("outputunit " & pu & ";")
+        Next
+        MFGetUnits()
+        For i = 0 To comps.Length - 1
+            Harness.Engine("components insert " & Str(i + 1) & " """ & comps(i) & """;")
+        Next
+        MFGetCurrComps()
+        MFGetInputConditions()
+        Main.UpdateCompDisplay(ncurrcomp)
+        For i = 0 To amounts.Length - 1
+            Main.fpsComposition.ActiveSheet.SetText(i, 1, amounts(i))
+            Harness.CallPrivate(Main, "fpsComposition_Change", Main.fpsComposition, New FarPoint.Win.Spread.ChangeEventArgs(i, 1))
+        Next
+        For Each c In {New With {.i = 0S, .v = t}, New With {.i = 1S, .v = p}}
+            Main.txtCondIn(c.i).Text = c.v
+            Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "txtCondIn_Validating", Main.txtCondIn(c.i), New CancelEventArgs()))
+        Next
+    End Sub
+
+    ''' <summary>The commands that the Models form sends for an RKSA equation of state with gas,
+    ''' liquid and water phases, plus the extra statements given.</summary>
+    Private Shared Sub DefineModels(ParamArray extra() As String)
+        Dim s As Integer
+        For Each cmd In {"remove pds; remove models; remove bipsets;", "bipdata oilandgas infobips;", "bipset RKSABIP 1;",
+                         "model Mrksa rksa psat lden * RKSABIP;", "remove pd;", "pd Gas gas Mrksa * * * * * * ;",
+                         "pd Liquid1 liquid Mrksa * * * * * * ;", "key Liquid1 not 007732-18-5;",
+                         "pd Water liquid Mrksa * * * * * * ;", "key Water 007732-18-5;"}.Concat(extra)
+            Harness.Engine(cmd, s)
+            Assert.True(s <= 0, cmd & " -> " & Left(MFOutputText, 300))
+        Next
+        MFGetPDsEx()
+    End Sub
+
+    Private Shared Function NewOutput(before As String) As String
+        Dim now = Harness.OutputText()
+        Return If(now.StartsWith(before), now.Substring(before.Length), now)
+    End Function
+
+    ''' <summary>Clicks a toolbar button through the tool strip's ItemClicked handler.</summary>
+    Private Shared Function ClickToolbar(name As String, Optional answer As Func(Of Form, Boolean) = Nothing) As List(Of String)
+        Dim item = Main.tbrToolbar.Items(name)
+        Return Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "tbrToolbar_ItemClicked", Main.tbrToolbar, New ToolStripItemClickedEventArgs(item)), answer)
+    End Function
+
+    ''' <summary>Runs a form's private Click handler.</summary>
+    Private Shared Function Press(f As Form, handler As String, Optional answer As Func(Of Form, Boolean) = Nothing) As List(Of String)
+        Return Harness.WithDialogs(Sub() Harness.CallPrivate(f, handler, f, EventArgs.Empty), answer)
+    End Function
+
+    Private Shared Function Values(s As Steema.TeeChart.Styles.Series, x As Boolean) As Double()
+        Dim v = If(x, s.XValues, s.YValues)
+        Return Enumerable.Range(0, s.Count).Select(Function(i) v.Value(i)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub J35_PhaseEnvelope()
+        DefineFluid({"METHANE", "PROPANE", "N-PENTANE"}, {"0.5", "0.3", "0.2"}, "300", "10")
+        DefineModels()
+        Dim before = Harness.OutputText()
+        Assert.Empty(ClickToolbar("PhaseEnv"))
+        Dim env = Forms.frmPhaseEnvelope
+        Assert.True(env.Visible)
+        env.NUpDnMaxPoints.Value = 40
+        ' VLE AutoPlot: 40 points, then the graph asks to plot more and gets Yes (phenv continue).
+        Dim asked As String = ""
+        Dim boxes = Press(env, "cmdAutoPlot_Click", Function(fm)
+                                                        If TypeOf fm Is Global.MFWin.frmMessage Then
+                                                            asked = DirectCast(fm, Global.MFWin.frmMessage).lblMessage.Text
+                                                            Harness.CallPrivate(fm, "cmdYes_Click", fm, EventArgs.Empty)
+                                                            Return True
+                                                        End If
+                                                        Return False
+                                                    End Function)
+        Assert.Empty(boxes)
+        Assert.Contains("Maximum number of points reached", asked)
+        Assert.Contains("Phase envelope output:", NewOutput(before))
+        Dim g = Forms.frmPhEnvGraph
+        Assert.True(g.Visible)
+        Dim chart = g.TChart1
+        Assert.Equal(1, chart.Series.Count)
+        Dim xs = Values(chart.Series(0), True), ys = Values(chart.Series(0), False)
+        Assert.True(xs.Length > 40, "points: " & xs.Length)
+        Assert.Equal("V/L=0", chart.Series(0).Title)
+        ' Temperature (K) along X, pressure (bar) along Y: the bubble curve starts at pmin 0.1 bar
+        Assert.Equal("Temperature / K", chart.Axes.Bottom.Title.Caption)
+        Assert.Equal("Pressure / bar", chart.Axes.Left.Title.Caption)
+        Assert.InRange(ys.Min(), 0.09, 0.11)
+        Assert.True(xs.Max() > xs.Min() + 50)
+    End Sub
+    ''' <summary>The answer for a frmMessage question: Yes, keeping its text.</summary>
+    Private Shared Function AnswerYes(asked As List(Of String)) As Func(Of Form, Boolean)
+        Return Function(fm)
+                   If TypeOf fm IsNot Global.MFWin.frmMessage Then Return False
+                   asked.Add(DirectCast(fm, Global.MFWin.frmMessage).lblMessage.Text)
+                   Harness.CallPrivate(fm, "cmdYes_Click", fm, EventArgs.Empty)
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>Opens the phase envelope form from its toolbar button and empties its chart (Clear).</summary>
+    Private Shared Function OpenPhaseEnvelope() As Global.MFWin.frmPhaseEnvelope
+        DefineFluid({"METHANE", "PROPANE", "N-PENTANE"}, {"0.5", "0.3", "0.2"}, "300", "10")
+        DefineModels()
+        Press(Forms.frmPhEnvGraph, "cmdClear_Click")
+        Assert.Empty(ClickToolbar("PhaseEnv"))
+        Dim env = Forms.frmPhaseEnvelope
+        Assert.True(env.Visible)
+        Return env
+    End Function
+
+    <Fact>
+    Public Sub J35_PhaseEnvelopeChartButtons()
+        Dim env = OpenPhaseEnvelope()
+        Assert.Empty(Press(env, "cmdAutoPlot_Click"))
+        Dim g = Forms.frmPhEnvGraph, chart = g.TChart1
+        Assert.Equal(1, chart.Series.Count)
+
+        ' Add Data: one experimental series typed into the dialog, saved and plotted.
+        Assert.Empty(Press(g, "cmdAddData_Click", Function(fm)
+                                                      Dim d = TryCast(fm, Global.MFWin.frmAddExpGraphData)
+                                                      If d Is Nothing Then Return False
+                                                      d.txtSeriesTitle.Text = "Lab points"
+                                                      d.fpExpSeriesData.ActiveSheet.SetText(1, 0, "250")
+                                                      d.fpExpSeriesData.ActiveSheet.SetText(1, 1, "5")
+                                                      d.fpExpSeriesData.ActiveSheet.SetText(2, 0, "280")
+                                                      d.fpExpSeriesData.ActiveSheet.SetText(2, 1, "12")
+                                                      Harness.CallPrivate(d, "cmdSaveAndPlot_Click", d, EventArgs.Empty)
+                                                      Harness.CallPrivate(d, "cmdClose_Click", d, EventArgs.Empty)
+                                                      Return True
+                                                  End Function))
+        Assert.Equal(2, chart.Series.Count)
+        Assert.IsType(Of Steema.TeeChart.Styles.Points)(chart.Series(1))
+        Assert.Equal("Lab points", chart.Series(1).Title)
+        Assert.Equal({250.0, 280.0}, Values(chart.Series(1), True))
+        Assert.Equal({5.0, 12.0}, Values(chart.Series(1), False))
+
+        ' Options: the legend text of graph 1.
+        Assert.Empty(Press(g, "cmdOptions_Click", Function(fm)
+                                                      Dim d = TryCast(fm, Global.MFWin.frmPhEnvLegend)
+                                                      If d Is Nothing Then Return False
+                                                      d.NUpDnGraphNo.Value = 1
+                                                      d.txtLegend.Text = "Dew and bubble"
+                                                      Harness.CallPrivate(d, "cmdOK_Click", d, EventArgs.Empty)
+                                                      Return True
+                                                  End Function))
+        Assert.Equal("Dew and bubble", chart.Series(0).Title)
+
+        ' Copy puts a picture of the chart on the clipboard; Print finds no printer.
+        Clipboard.Clear()
+        Press(g, "cmdCopy_Click")
+        Assert.True(Clipboard.ContainsImage())
+        Assert.Equal({"Print Preview: No printers are installed."}, Press(g, "cmdPrint_Click"))
+
+        ' Write to Excel: a new Excel holds both series under their titles.
+        Dim running = Microsoft.Office.Interop.Excel.XlApplication.Running
+        Dim n = running.Count
+        Assert.Empty(Press(g, "cmdWriteToExcel_Click"))
+        Assert.Equal(n + 1, running.Count)
+        Dim xl = running(n)
+        Assert.True(xl.Visible)
+        Dim sheet = xl.Workbooks(0).Worksheets(1)
+        Assert.Equal("Dew and bubble", sheet.Cells(3, 1).Value)
+        Assert.Equal("Temperature / K", sheet.Cells(4, 1).Value)
+        Assert.Equal(chart.Series(0).XValues.Value(0), CDbl(sheet.Cells(5, 1).Value))
+        Assert.Equal(chart.Series(0).YValues.Value(1), CDbl(sheet.Cells(6, 2).Value))
+        Assert.Equal("Lab points", sheet.Cells(3, 3).Value)
+        Assert.Equal(280.0, CDbl(sheet.Cells(6, 3).Value))
+        Assert.Equal(2, xl.Workbooks(0).Charts(0).SeriesCollection.Count)
+
+        ' Right-click PT flash at the point under the mouse.
+        Dim t = chart.Series(0).XValues.Value(5), p = chart.Series(0).YValues.Value(5)
+        Dim x = chart.Series(0).CalcXPosValue(t), y = chart.Series(0).CalcYPosValue(p)
+        Harness.CallPrivate(g, "TChart1_MouseMove", chart, New MouseEventArgs(MouseButtons.None, 0, x, y, 0))
+        Harness.CallPrivate(g, "TChart1_OnMouseUp", chart, New MouseEventArgs(MouseButtons.Right, 1, x, y, 0))
+        Assert.True(g.mnuTeeChart.Enabled)
+        Dim before = Harness.OutputText()
+        Assert.Empty(Harness.WithDialogs(Sub() g.mnuPTflash.PerformClick()))
+        Dim o = NewOutput(before)
+        Assert.Contains("Flash at fixed T and P:", o)
+        Assert.InRange(CDbl(Main.txtCondIn(0).Text), t * 0.99, t * 1.01)
+        Assert.InRange(CDbl(Main.txtCondIn(1).Text), p * 0.97, p * 1.03)
+
+        ' Clear empties the chart and disables its buttons.
+        Press(g, "cmdClear_Click")
+        Assert.Equal(0, chart.Series.Count)
+        Assert.False(g.cmdWriteToExcel.Enabled)
+        Assert.False(gPhEnvGraphPresent)
+    End Sub
+
+    <Fact>
+    Public Sub J35_PhaseEnvelopePlotAndRedisplay()
+        Dim env = OpenPhaseEnvelope()
+        ' A temperature-stepped curve needs its start temperature.
+        env.optTempPress(1).Checked = True
+        env.txtTempInit.Text = ""
+        Assert.Equal({"Multiflash: You must specify initial value for temperature"}, Press(env, "cmdPlot_Click"))
+        ' Plot: the gas fraction 0.5 curve, stepped up in pressure from 1 bar.
+        env.optTempPress(0).Checked = True
+        env.optUpDown(0).Checked = True
+        env.txtPressInit.Text = "1"
+        env.cboPhases.SelectedIndex = env.cboPhases.FindStringExact("GAS")
+        env.cboBasis.SelectedIndex = 0
+        env.txtFPFrac.Text = "0.5"
+        Dim before = Harness.OutputText()
+        Assert.Empty(Press(env, "cmdPlot_Click"))
+        Assert.Contains("Phase envelope output:", NewOutput(before))
+        Dim chart = Forms.frmPhEnvGraph.TChart1
+        Assert.Equal(1, chart.Series.Count)
+        Assert.Equal("GAS = 0.5 mol", chart.Series(0).Title)
+        Dim ys = Values(chart.Series(0), False)
+        Assert.InRange(ys(0), 0.99, 1.01)
+        Assert.True(ys.Length > 5 AndAlso ys.Last() > ys(0))
+        ' Redisplay shows the kept curves again without adding one.
+        Forms.frmPhEnvGraph.Hide()
+        Assert.True(env.cmdRedisplay.Enabled)
+        Assert.Empty(Press(env, "cmdRedisplay_Click"))
+        Assert.True(Forms.frmPhEnvGraph.Visible)
+        Assert.Equal(1, chart.Series.Count)
+        Assert.Equal(ys, Values(chart.Series(0), False))
+    End Sub
+End Class
