@@ -679,11 +679,39 @@ Namespace FarPoint.Win.Spread
             e.CellStyle.Alignment = aligns(v, h)
         End Sub
 
+        ''' <summary>Text and combo cells draw their own text (clipped to the cell, or over empty cells to the
+        ''' right when AllowCellOverflow); row headers show the sheet's row header text.</summary>
         Private Sub mGrid_CellPainting(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs) Handles mGrid.CellPainting
-            If InSheet(e.RowIndex, e.ColumnIndex) AndAlso TypeOf Sheet().DataArea.CellTypeOf(e.RowIndex, e.ColumnIndex) Is CellType.ComboBoxCellType Then
-                e.Paint(e.ClipBounds, DataGridViewPaintParts.All)
-                Dim w As Integer = Math.Min(16, e.CellBounds.Width \ 2)
-                ControlPaint.DrawComboButton(e.Graphics, New Rectangle(e.CellBounds.Right - w - 1, e.CellBounds.Top + 1, w, e.CellBounds.Height - 3), ButtonState.Normal)
+            If InSheet(e.RowIndex, e.ColumnIndex) Then
+                Dim s As SheetView = Sheet()
+                Dim ct As CellType.BaseCellType = s.DataArea.CellTypeOf(e.RowIndex, e.ColumnIndex)
+                If KindOf(ct) = 2 Then Exit Sub
+                e.Paint(e.ClipBounds, DataGridViewPaintParts.All And Not DataGridViewPaintParts.ContentForeground)
+                Dim bounds As Rectangle = e.CellBounds
+                If KindOf(ct) = 1 Then
+                    Dim w As Integer = Math.Min(16, bounds.Width \ 2)
+                    ControlPaint.DrawComboButton(e.Graphics, New Rectangle(bounds.Right - w - 1, bounds.Top + 1, w, bounds.Height - 3), ButtonState.Normal)
+                    bounds.Width -= w + 1
+                End If
+                If Not (AllowCellOverflow AndAlso Overflows(e.RowIndex, e.ColumnIndex)) Then
+                    Dim st As StyleInfo = s.DataArea.Composite(e.RowIndex, e.ColumnIndex)
+                    Dim flags As TextFormatFlags = TextFormatFlags.SingleLine Or TextFormatFlags.NoPrefix Or TextFormatFlags.EndEllipsis
+                    Select Case st.HorizontalAlignment
+                        Case CellHorizontalAlignment.Center : flags = flags Or TextFormatFlags.HorizontalCenter
+                        Case CellHorizontalAlignment.Right : flags = flags Or TextFormatFlags.Right
+                    End Select
+                    Select Case st.VerticalAlignment
+                        Case CellVerticalAlignment.Top : flags = flags Or TextFormatFlags.Top
+                        Case CellVerticalAlignment.Bottom : flags = flags Or TextFormatFlags.Bottom
+                        Case Else : flags = flags Or TextFormatFlags.VerticalCenter
+                    End Select
+                    Dim sel As Boolean = (e.State And DataGridViewElementStates.Selected) <> 0
+                    Dim saved As Drawing2D.GraphicsState = e.Graphics.Save()
+                    e.Graphics.SetClip(Rectangle.Intersect(bounds, e.ClipBounds))
+                    TextRenderer.DrawText(e.Graphics, s.GetText(e.RowIndex, e.ColumnIndex), st.Font, New Rectangle(bounds.Left + 1, bounds.Top, bounds.Width - 2, bounds.Height),
+                                          If(sel, e.CellStyle.SelectionForeColor, st.ForeColor), flags)
+                    e.Graphics.Restore(saved)
+                End If
                 e.Handled = True
                 Exit Sub
             End If
@@ -692,6 +720,48 @@ Namespace FarPoint.Win.Spread
             TextRenderer.DrawText(e.Graphics, ActiveSheet.RowHeaderText(e.RowIndex), If(e.CellStyle.Font, Font), e.CellBounds, SystemColors.ControlText,
                                   TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.SingleLine)
             e.Handled = True
+        End Sub
+
+        ''' <summary>True when a text cell's text is wider than the cell.</summary>
+        Private Function Overflows(ByVal r As Integer, ByVal c As Integer) As Boolean
+            If Not InSheet(r, c) Then Return False
+            Dim s As SheetView = Sheet()
+            Dim t As String = s.GetText(r, c)
+            If t = "" OrElse KindOf(s.DataArea.CellTypeOf(r, c)) <> 0 Then Return False
+            Return TextRenderer.MeasureText(t, s.DataArea.Composite(r, c).Font).Width > mGrid.Columns(c).Width - 4
+        End Function
+
+        Private Sub mGrid_RowPostPaint(ByVal sender As Object, ByVal e As DataGridViewRowPostPaintEventArgs) Handles mGrid.RowPostPaint
+            If Not AllowCellOverflow OrElse Not InSheet(e.RowIndex, 0) Then Exit Sub
+            Dim s As SheetView = Sheet()
+            Dim r As Integer = e.RowIndex
+            Dim dataLeft As Integer = If(mGrid.RowHeadersVisible, mGrid.RowHeadersWidth, 0)
+            For c As Integer = 0 To mGrid.ColumnCount - 1
+                If Not mGrid.Columns(c).Displayed OrElse Not Overflows(r, c) Then Continue For
+                Dim st As StyleInfo = s.DataArea.Composite(r, c)
+                Dim t As String = s.GetText(r, c)
+                Dim need As Integer = TextRenderer.MeasureText(t, st.Font).Width + 4
+                Dim rc As Rectangle = mGrid.GetCellDisplayRectangle(c, r, False)
+                Dim left As Integer = rc.Right - mGrid.Columns(c).Width
+                Dim width As Integer = mGrid.Columns(c).Width
+                Dim n As Integer = c + 1
+                While width < need AndAlso n < mGrid.ColumnCount AndAlso n < s.ColumnCount AndAlso s.GetText(r, n) = ""
+                    If mGrid.Columns(n).Visible Then width += mGrid.Columns(n).Width
+                    n += 1
+                End While
+                Dim area As New Rectangle(left + 1, e.RowBounds.Top + 1, width - 2, e.RowBounds.Height - 2)
+                Dim clip As Rectangle = Rectangle.Intersect(area, New Rectangle(dataLeft, e.RowBounds.Top, mGrid.ClientSize.Width - dataLeft, e.RowBounds.Height))
+                If clip.Width <= 0 Then Continue For
+                Dim sel As Boolean = mGrid(c, r).Selected
+                Dim saved As Drawing2D.GraphicsState = e.Graphics.Save()
+                e.Graphics.SetClip(clip)
+                Using br As New SolidBrush(If(sel, s.SelectionBackColor, st.BackColor))
+                    e.Graphics.FillRectangle(br, area)
+                End Using
+                TextRenderer.DrawText(e.Graphics, t, st.Font, area, st.ForeColor, TextFormatFlags.Left Or TextFormatFlags.VerticalCenter Or TextFormatFlags.SingleLine Or TextFormatFlags.NoPrefix)
+                e.Graphics.Restore(saved)
+                c = n - 1
+            Next
         End Sub
 
         Private Sub mGrid_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles mGrid.KeyDown
