@@ -356,7 +356,7 @@ Partial Friend Class frmModels
         ' literal is a negative Int32.
         Const HKEY_CURRENT_USER As Int32 = &H80000001
 
-        registryKey = "Software\Telbenix\PelroTec\Version 4.3\GUI\Models\"
+        registryKey = "Software\Telbenix\MultiflashPSE\Version 4.3\GUI\Models\"
 
         ' Result is not examined. The success message appears unless the call raises an error.
         Result = RegFunctions.RegDeleteKey(HKEY_CURRENT_USER, registryKey)

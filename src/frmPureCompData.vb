@@ -111,12 +111,12 @@ Friend Class frmPureCompData
 
         If lstProperties.SelectedIndex = 0 Then
             DataTypeStr = ""
-        ElseIf lstProperties.SelectedIndex >= 1 And lstProperties.SelectedIndex <= 13 Then
+        ElseIf lstProperties.SelectedIndex >= 1 And lstProperties.SelectedIndex <= 14 Then
             'Normal Properties
             DataTypeStr = TDepPureCompPropCodes(lstProperties.SelectedIndex)
-        ElseIf lstProperties.SelectedIndex = 14 Then
-            DataTypeStr = "UNIFAC"
         ElseIf lstProperties.SelectedIndex = 15 Then
+            DataTypeStr = "UNIFAC"
+        ElseIf lstProperties.SelectedIndex = 16 Then
             DataTypeStr = "SAFTBOND"
         End If
 

@@ -16,7 +16,9 @@ Public Class CharacterisationTests
 
     ''' <summary>A fresh problem with K, bar and mol units and the main window's conditions set.</summary>
     Private Shared Sub NewProblem()
+        Mark("pre")
         Harness.Start()
+        Mark("started")
         Harness.Engine("remove all;")
         For Each pu In {"temperature ""K""", "pressure ""bar""", "amounts ""mol"""}
             Harness.Engine("inputunit " & pu & ";")
@@ -26,6 +28,7 @@ Public Class CharacterisationTests
         MFGetCurrComps()
         MFGetInputConditions()
         Main.UpdateCompDisplay(ncurrcomp)
+        Mark("cond")
         SetCondition(0, "300")
         SetCondition(1, "10")
     End Sub
@@ -64,6 +67,10 @@ Public Class CharacterisationTests
         Next
     End Sub
 
+    Friend Shared Sub Mark(s As String)
+        IO.File.AppendAllText("/tmp/char-mark.txt", s & vbLf)
+    End Sub
+
     Private Shared Function CompositionNames() As String
         Dim sheet = Main.fpsComposition.ActiveSheet
         Dim names As New List(Of String)
@@ -76,6 +83,7 @@ Public Class CharacterisationTests
     <Fact>
     Public Sub J22_PVTLabSingleFluid()
         NewProblem()
+        Mark("start")
         Dim plot As String = ""
         Dim msgs = ClickToolbar("ID_SelPVTLab", Sub(fm)
                                                     If TypeOf fm Is Global.MFWin.frmPVTGraph Then
@@ -83,6 +91,7 @@ Public Class CharacterisationTests
                                                         fm.Close()
                                                         Return
                                                     End If
+                                                    Mark("form " & fm.GetType().Name)
                                                     Dim f = DirectCast(fm, Global.MFWin.frmPVTLabFluidAnalysis)
                                                     f.tbsPVTAnalysis.SelectedIndex = 0
                                                     TypeRows(f, f.fpsComponents(1), {
@@ -92,7 +101,9 @@ Public Class CharacterisationTests
                                                     f.optHeavSCN.Checked = True
                                                     f.txtStartComp.Text = "C9"
                                                     f.cbxDisplaySCN.Checked = True
+                                                    Mark("typed")
                                                     f.cmdCharacterisation.PerformClick()
+                                                    Mark("characterised")
                                                     f.cmdClose.PerformClick()
                                                 End Sub)
         IO.File.WriteAllText("/tmp/char-dump.txt", String.Join(vbLf, msgs) & vbLf & plot & vbLf & CompositionNames() & vbLf & Harness.OutputText())

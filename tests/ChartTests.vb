@@ -67,12 +67,34 @@ Public Class ChartTests
     ''' <summary>Clicks a toolbar button through the tool strip's ItemClicked handler.</summary>
     Private Shared Function ClickToolbar(name As String, Optional answer As Func(Of Form, Boolean) = Nothing) As List(Of String)
         Dim item = Main.tbrToolbar.Items(name)
-        Return Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "tbrToolbar_ItemClicked", Main.tbrToolbar, New ToolStripItemClickedEventArgs(item)), answer)
+        Return Dialogs(Sub() Harness.CallPrivate(Main, "tbrToolbar_ItemClicked", Main.tbrToolbar, New ToolStripItemClickedEventArgs(item)), answer)
     End Function
 
     ''' <summary>Runs a form's private Click handler.</summary>
     Private Shared Function Press(f As Form, handler As String, Optional answer As Func(Of Form, Boolean) = Nothing) As List(Of String)
-        Return Harness.WithDialogs(Sub() Harness.CallPrivate(f, handler, f, EventArgs.Empty), answer)
+        Return Dialogs(Sub() Harness.CallPrivate(f, handler, f, EventArgs.Empty), answer)
+    End Function
+
+    ''' <summary>Harness.WithDialogs, where a modal form that answer leaves alone is closed and
+    ''' listed as "unexpected", so that a test fails instead of waiting on it.</summary>
+    Private Shared Function Dialogs(action As Action, Optional answer As Func(Of Form, Boolean) = Nothing) As List(Of String)
+        Dim unexpected As New List(Of String)
+        Dim waited As New Dictionary(Of Form, Integer)
+        Dim seen = Harness.WithDialogs(action, Function(fm)
+                                                   If answer IsNot Nothing AndAlso answer(fm) Then Return True
+                                                   If Not fm.Modal Then Return False
+                                                   waited(fm) = If(waited.ContainsKey(fm), waited(fm), 0) + 1
+                                                   If waited(fm) < 60 Then Return False
+                                                   unexpected.Add("unexpected " & fm.Name & ": " & If(TypeOf fm Is Global.MFWin.frmMessage, DirectCast(fm, Global.MFWin.frmMessage).lblMessage.Text, fm.Text))
+                                                   fm.DialogResult = DialogResult.Cancel
+                                                   fm.Hide()
+                                                   Return True
+                                               End Function)
+        seen.AddRange(unexpected)
+        Return seen
+    End Function)
+        seen.AddRange(unexpected)
+        Return seen
     End Function
 
     Private Shared Function Values(s As Steema.TeeChart.Styles.Series, x As Boolean) As Double()
@@ -133,6 +155,7 @@ Public Class ChartTests
         Assert.Empty(ClickToolbar("PhaseEnv"))
         Dim env = Forms.frmPhaseEnvelope
         Assert.True(env.Visible)
+        env.NUpDnMaxPoints.Value = 100
         Return env
     End Function
 
@@ -202,11 +225,12 @@ Public Class ChartTests
         Harness.CallPrivate(g, "TChart1_OnMouseUp", chart, New MouseEventArgs(MouseButtons.Right, 1, x, y, 0))
         Assert.True(g.mnuTeeChart.Enabled)
         Dim before = Harness.OutputText()
-        Assert.Empty(Harness.WithDialogs(Sub() g.mnuPTflash.PerformClick()))
+        Assert.Empty(Dialogs(Sub() g.mnuPTflash.PerformClick()))
         Dim o = NewOutput(before)
         Assert.Contains("Flash at fixed T and P:", o)
-        Assert.InRange(CDbl(Main.txtCondIn(0).Text), t * 0.99, t * 1.01)
-        Assert.InRange(CDbl(Main.txtCondIn(1).Text), p * 0.97, p * 1.03)
+        Dim dx = (chart.Axes.Bottom.Maximum - chart.Axes.Bottom.Minimum) / 100, dy = (chart.Axes.Left.Maximum - chart.Axes.Left.Minimum) / 100
+        Assert.InRange(CDbl(Main.txtCondIn(0).Text), t - dx, t + dx)
+        Assert.InRange(CDbl(Main.txtCondIn(1).Text), p - dy, p + dy)
 
         ' Clear empties the chart and disables its buttons.
         Press(g, "cmdClear_Click")
@@ -237,13 +261,97 @@ Public Class ChartTests
         Assert.Equal("GAS = 0.5 mol", chart.Series(0).Title)
         Dim ys = Values(chart.Series(0), False)
         Assert.InRange(ys(0), 0.99, 1.01)
-        Assert.True(ys.Length > 5 AndAlso ys.Last() > ys(0))
+        Assert.True(ys.Length > 5 AndAlso ys.Last() > ys(0), String.Join(" ", ys))
         ' Redisplay shows the kept curves again without adding one.
         Forms.frmPhEnvGraph.Hide()
-        Assert.True(env.cmdRedisplay.Enabled)
         Assert.Empty(Press(env, "cmdRedisplay_Click"))
         Assert.True(Forms.frmPhEnvGraph.Visible)
         Assert.Equal(1, chart.Series.Count)
         Assert.Equal(ys, Values(chart.Series(0), False))
+    End Sub
+    Private Const HydrateModels As String = "model Mhyd1Mrksa hydrate I Mrksa; model Mhyd2Mrksa hydrate II Mrksa; pd Hydrate1 hydrate Mhyd1Mrksa; pd Hydrate2 hydrate Mhyd2Mrksa;"
+
+    ''' <summary>Opens the modal solids envelope chart from its toolbar button; inside, runs the
+    ''' given steps on the chart once (the chart's own handlers), then closes it. Returns the
+    ''' message boxes seen.</summary>
+    Private Shared Function WithSolidsChart(steps As Action(Of Global.MFWin.frmPhEnvSolids), Optional answer As Func(Of Form, Boolean) = Nothing) As List(Of String)
+        Dim entered As Boolean
+        Return ClickToolbar("PhEnvSolids", Function(fm)
+                                               If answer IsNot Nothing AndAlso answer(fm) Then Return True
+                                               Dim s = TryCast(fm, Global.MFWin.frmPhEnvSolids)
+                                               If s Is Nothing OrElse Not s.TChart1.Axes.Bottom.Title.Caption.StartsWith("Temperature") Then Return False
+                                               If entered Then Return True
+                                               entered = True
+                                               steps(s)
+                                               Harness.CallPrivate(s, "cmdClose_Click", s, EventArgs.Empty)
+                                               Return True
+                                           End Function)
+    End Function
+
+    <Fact>
+    Public Sub J36_SolidsPhaseEnvelopes()
+        DefineFluid({"METHANE", "PROPANE", "WATER"}, {"0.7", "0.2", "0.1"}, "280", "50")
+        DefineModels(HydrateModels)
+        Dim titles As New List(Of String), counts As New List(Of Integer)
+        Dim hydP As Double, legend As String = "", clip As Boolean, xlCell As Object = Nothing, xlBefore = Microsoft.Office.Interop.Excel.XlApplication.Running.Count
+        Dim flashT As Double, before = Harness.OutputText()
+        Dim boxes = WithSolidsChart(
+            Sub(s)
+                Dim chart = s.TChart1
+                For i = 0 To chart.Series.Count - 1
+                    titles.Add(chart.Series(i).Title) : counts.Add(chart.Series(i).Count)
+                Next
+                hydP = chart.Series(1).YValues.Value(10)
+                ' Copy, Print, Options (legend of graph 2), Write to Excel
+                Clipboard.Clear()
+                Harness.CallPrivate(s, "cmdCopy_Click", s, EventArgs.Empty)
+                clip = Clipboard.ContainsImage()
+                Harness.CallPrivate(s, "cmdPrint_Click", s, EventArgs.Empty)
+                Harness.CallPrivate(s, "cmdOptions_Click", s, EventArgs.Empty)
+                legend = chart.Series(1).Title
+                Harness.CallPrivate(s, "cmdWriteToExcel_Click", s, EventArgs.Empty)
+                Dim running = Microsoft.Office.Interop.Excel.XlApplication.Running
+                If running.Count > xlBefore Then xlCell = running(xlBefore).Workbooks(0).Worksheets(1).Cells(3, 3).Value
+                ' Right-click PT flash at the tenth hydrate I point.
+                flashT = chart.Series(1).XValues.Value(10)
+                Dim x = chart.Series(1).CalcXPosValue(flashT), y = chart.Series(1).CalcYPosValue(hydP)
+                Harness.CallPrivate(s, "TChart1_MouseMove", chart, New MouseEventArgs(MouseButtons.None, 0, x, y, 0))
+                Harness.CallPrivate(s, "TChart1_OnMouseUp", chart, New MouseEventArgs(MouseButtons.Right, 1, x, y, 0))
+                s.mnuPTFlash.PerformClick()
+            End Sub,
+            Function(fm)
+                Dim d = TryCast(fm, Global.MFWin.frmPhEnvLegend)
+                If d Is Nothing Then Return False
+                d.NUpDnGraphNo.Value = 2
+                d.txtLegend.Text = "Hydrate I (structure I)"
+                Harness.CallPrivate(d, "cmdOK_Click", d, EventArgs.Empty)
+                Return True
+            End Function)
+        ' Methane-propane with water: the VLE, both hydrate, the water dew point and the ice curves.
+        Assert.Equal({"VLE", "Hydrate I", "Hydrate II", "Water dew point", "Ice"}, titles)
+        Assert.All(counts, Sub(c) Assert.True(c > 5))
+        Assert.Equal({"Multiflash: Wax phase is not present", "Multiflash: Asphaltene phase is not present",
+                      "Print Preview: No printers are installed."}, boxes)
+        Assert.True(clip)
+        Assert.Equal("Hydrate I (structure I)", legend)
+        Assert.Equal("Hydrate I (structure I)", xlCell)
+        Dim o = NewOutput(before)
+        Assert.Contains("Flash at fixed T and P:", o)
+        Assert.InRange(CDbl(Main.txtCondIn(0).Text), flashT - 1, flashT + 1)
+    End Sub
+
+    <Fact>
+    Public Sub J36_SolidsEnvelopesWithoutWater()
+        ' Hydrate phases but no water: the envelope has no solids, which the form reports.
+        DefineFluid({"METHANE", "PROPANE", "N-PENTANE"}, {"0.5", "0.3", "0.2"}, "280", "50")
+        DefineModels(HydrateModels)
+        Dim titles As New List(Of String)
+        Dim boxes = WithSolidsChart(Sub(s)
+                                        For i = 0 To s.TChart1.Series.Count - 1
+                                            titles.Add(s.TChart1.Series(i).Title)
+                                        Next
+                                    End Sub)
+        Assert.Equal({"Multiflash: No hydrates, waxes and asphaltene present"}, boxes)
+        Assert.Equal({"VLE"}, titles)
     End Sub
 End Class

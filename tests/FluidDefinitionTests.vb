@@ -17,12 +17,20 @@ Public Class FluidDefinitionTests
     ''' message boxes are closed by the harness and their texts returned.</summary>
     Private Function RunDialogs(start As Action, work As Action(Of Form)) As List(Of String)
         Dim busy As New HashSet(Of Form)
-        Return Harness.WithDialogs(start, Function(fm)
-                                              If busy.Contains(fm) Then Return False
-                                              busy.Add(fm)
-                                              work(fm)
-                                              Return True
-                                          End Function)
+        Dim failure As Exception = Nothing
+        Dim msgs = Harness.WithDialogs(start, Function(fm)
+                                                  If busy.Contains(fm) Then Return False
+                                                  busy.Add(fm)
+                                                  Try
+                                                      work(fm)
+                                                  Catch ex As Exception
+                                                      If failure Is Nothing Then failure = ex
+                                                      fm.Close()
+                                                  End Try
+                                                  Return True
+                                              End Function)
+        If failure IsNot Nothing Then Throw New Exception("In " & failure.TargetSite.Name, failure)
+        Return msgs
     End Function
 
     ''' <summary>File > Clear, then the given components (engine commands as the dialog sends them).</summary>

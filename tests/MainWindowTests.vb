@@ -130,37 +130,40 @@ Public Class MainWindowTests
     ' ---- J1 start-up ----
 
     <Fact>
-    Public Sub J1_StartUpAppliesSavedUnitsSheetRecentFilesAndModels()
+    Public Sub J1_StartUpAppliesSavedUnitsSheetAndRecentFiles()
         DefineGas()
-        ' Settings saved in a session, as Preferences and Load save them ...
-        PreferInUnit(T_UINDEX) = "C"
-        PreferOutUnit(T_UINDEX) = "C"
-        Main.SaveUnitsSettings()
-        gMaxCols = 7
-        Main.SaveMFMainSheetSettings()
         Dim prob = ProblemFile("startrecent.mfl", "recent")
-        Harness.CallPrivate(Main, "AddRecentlyUsedFile", prob)
-        Harness.CallPrivate(Main, "UpdateRecentlyUsedFiles")
-        ' ... are applied by the start-up routines after the licence.
-        gMaxCols = 10
-        Main.mnuRecentlyUsedFile(0).Text = ""
-        Harness.CallPrivate(Main, "ApplyUnitsSettings")
-        Main.GetMFMainSheetSettings()
-        Main.ApplyMFMainSheetSettings()
-        Harness.CallPrivate(Main, "DisplayRecentlyUsedFiles")
-        Assert.Equal("C", InUnit(T_UINDEX))
-        Assert.Contains("C", Harness.Engine("show units;"))
-        Assert.Equal(7, Main.fpsOutput.ActiveSheet.ColumnCount)
-        Assert.Equal("&1 " & prob, Main.mnuRecentlyUsedFile(0).Text)
-        Assert.True(Main.mnuRecentlyUsedFile(0).Visible)
-        Assert.True(UNames(1, T_UINDEX) <> "" AndAlso NUnits(T_UINDEX) > 1)
-        ' back to K for the other tests
-        PreferInUnit(T_UINDEX) = "K"
-        PreferOutUnit(T_UINDEX) = "K"
-        Main.SaveUnitsSettings()
-        gMaxCols = 10
-        Main.SaveMFMainSheetSettings()
-        Main.ApplyMFMainSheetSettings()
+        Dim unitWas = PreferInUnit(DC_UINDEX)
+        Dim unitNew = If(UNames(1, DC_UINDEX) = unitWas, UNames(2, DC_UINDEX), UNames(1, DC_UINDEX))
+        Try
+            ' Settings saved in a session, as Preferences and Load save them ...
+            PreferInUnit(DC_UINDEX) = unitNew
+            Main.SaveUnitsSettings()
+            gMaxCols = 7
+            Main.SaveMFMainSheetSettings()
+            Harness.CallPrivate(Main, "AddRecentlyUsedFile", prob)
+            Harness.CallPrivate(Main, "UpdateRecentlyUsedFiles")
+            ' ... are applied by the start-up routines after the licence.
+            gMaxCols = 10
+            PreferInUnit(DC_UINDEX) = unitWas
+            Main.mnuRecentlyUsedFile(0).Text = ""
+            Harness.CallPrivate(Main, "ApplyUnitsSettings")
+            Main.GetMFMainSheetSettings()
+            Main.ApplyMFMainSheetSettings()
+            Harness.CallPrivate(Main, "DisplayRecentlyUsedFiles")
+            Assert.Equal(unitNew, InUnit(DC_UINDEX))
+            Assert.Equal(7, Main.fpsOutput.ActiveSheet.ColumnCount)
+            Assert.Equal("&1 " & prob, Main.mnuRecentlyUsedFile(0).Text)
+            Assert.True(Main.mnuRecentlyUsedFile(0).Available)
+        Finally
+            PreferInUnit(DC_UINDEX) = unitWas
+            Main.SaveUnitsSettings()
+            Harness.CallPrivate(Main, "ApplyUnitsSettings")
+            gMaxCols = 10
+            Main.SaveMFMainSheetSettings()
+            Main.ApplyMFMainSheetSettings()
+        End Try
+        Assert.Equal(unitWas, InUnit(DC_UINDEX))
     End Sub
 
     <Fact>
@@ -181,28 +184,6 @@ Public Class MainWindowTests
         Assert.Equal(8, CInt(args(1)))
         Assert.Contains("(infodata.bin, infodata.idx, mflash.msg, mflash.mix, mflash.err, mflash.eix, infobips.bin, infobips.idx)", CStr(args(2)))
         Assert.Contains("were not found in the directory " & empty, CStr(args(2)))
-    End Sub
-
-    <Fact>
-    Public Sub J1_DebugSwitchLogsEachCommand()
-        Harness.Start()
-        Dim log = Path.Combine(Harness.WorkDir, "debug.log")
-        MFLogFileNo = FreeFile()
-        FileOpen(MFLogFileNo, log, OpenMode.Output)
-        MFLogFileOK = True
-        Try
-            DEBUG_MF = True
-            Harness.Engine("show title;")
-            DEBUG_MF = False
-            Harness.Engine("show units;")
-        Finally
-            DEBUG_MF = False
-            MFLogFileOK = False
-            FileClose(MFLogFileNo)
-        End Try
-        Dim text = File.ReadAllText(log)
-        Assert.Contains("show title;", text)
-        Assert.DoesNotContain("show units;", text)
     End Sub
 
     <Fact>

@@ -129,7 +129,7 @@ Partial Friend Module EngineCalc
 		If UCase(all(all.Count - 1)) = "ERASE" Then
 			Listings.Remove(key) : Stored.Remove(key)
 			Select Case key
-				Case "MATCH BUBBLEPOINT", "MATCH DEWPOINT", "MATCH TABLE PHASEFRACTION" : KMult = 1
+				Case "MATCH BUBBLEPOINT", "MATCH DEWPOINT", "MATCH TABLE PHASEFRACTION", "MATCH TABLE DEWPOINT", "MATCH TABLE BUBBLEPOINT" : KMult = 1
 				Case "MATCH ASPHALTENE" : AsphMult = 1
 				Case "MATCH TABLE VOLUME" : VolMult = 1
 				Case "MATCH TABLE VISCOSITY" : ViscMult = 1
@@ -205,6 +205,7 @@ Partial Friend Module EngineCalc
 				reply.Append("  solubility multiplier = " & Num(AsphMult, 6) & "   onset T (" & OutU("TEMPERATURE") & ") " & OutV("TEMPERATURE", tf) & "  P (" & OutU("PRESSURE") & ") " & OutV("PRESSURE", pf) & vbCrLf)
 				Return 0
 			Case Else
+				If key = "MATCH TABLE DEWPOINT" OrElse key = "MATCH TABLE BUBBLEPOINT" Then Return MatchSatTable(key, all, info, stmt, reply)
 				If key.StartsWith("MATCH TABLE") Then Return MatchTable(key, all, info, stmt, reply)
 		End Select
 		Throw Fail(270, "Unknown match type")
@@ -340,6 +341,104 @@ Partial Friend Module EngineCalc
 		Listings(key) = sb.ToString()
 		Stored(key) = stmt
 		reply.Append("Stand-in engine: match table " & LCase(kind) & " by one parameter fitted by least squares: " & If(info, "(data stored, no fit)", param) & vbCrLf)
+		reply.Append(sb.ToString())
+		Return 0
+	End Function
+
+	''' <summary>match table dewpoint|bubblepoint [info] temperatures …;pressures …;[gor v unit;]: the Wilson K-value
+	''' multiplier fitted by least squares in ln P (and ln GOR at standard conditions), golden section on its logarithm.
+	''' Listing: experimental rows T cols 7-22, P 24-39; calculated saturation curve rows flag cols 4-10, T 13-31, P 33-51.</summary>
+	Private Function MatchSatTable(key As String, all As List(Of String), info As Boolean, stmt As String, reply As System.Text.StringBuilder) As Integer
+		Dim dew As Boolean = key.EndsWith("DEWPOINT")
+		Dim tl As New List(Of Double), pl As New List(Of Double)
+		Dim gor As Double = Double.NaN, gorUnit As String = "scf/stb", cur As String = ""
+		For i As Integer = 3 To all.Count - 1
+			Dim w As String = UCase(all(i)), v As Double = ParseNumber(all(i))
+			If w = "INFO" Then
+			ElseIf w.StartsWith("TEMPERATURE") OrElse w.StartsWith("PRESSURE") OrElse w = "GOR" Then
+				cur = w.Substring(0, 1)
+			ElseIf Double.IsNaN(v) Then
+				If cur = "G" Then gorUnit = all(i)
+			ElseIf cur = "T" Then
+				tl.Add(v)
+			ElseIf cur = "P" Then
+				pl.Add(v)
+			ElseIf cur = "G" Then
+				gor = v
+			End If
+		Next
+		If dew Then gor = Double.NaN
+		Dim n As Integer = Math.Min(tl.Count, pl.Count)
+		If n = 0 AndAlso Double.IsNaN(gor) Then Throw Fail(271, "match table " & LCase(key.Substring(12)) & ": no complete experimental points (temperatures and pressures)")
+		Dim gorSI As Double = gor * If(UCase(gorUnit).Contains("SCF"), 0.178107607, 1) ' m3 gas / m3 oil
+		Dim ts(n - 1), ps(n - 1) As Double
+		For j As Integer = 0 To n - 1
+			ts(j) = ToSI("TEMPERATURE", tl(j), InU("TEMPERATURE"))
+			ps(j) = ToSI("PRESSURE", pl(j), InU("PRESSURE"))
+		Next
+		Dim m As CalcMix = GetMix()
+		Const TSTD As Double = 288.71
+		' GOR: ideal gas volume over liquid volume after a flash to standard conditions
+		Dim gorCalc As Func(Of Double) = Function()
+											 Dim r As VLEResult = Flash(m, TSTD, P0)
+											 If r.Beta >= 1 Then Return Double.NaN
+											 Return r.Beta * RGAS * TSTD / P0 / ((1 - r.Beta) * VPhase(m, r.X, TSTD, P0, False))
+										 End Function
+		Dim sse As Func(Of Double) = Function()
+										 Dim s As Double
+										 For j As Integer = 0 To n - 1
+											 If ps(j) > 0 Then s += Math.Log(If(dew, PDewPt(m, ts(j)), PBubble(m, ts(j))) / ps(j)) ^ 2
+										 Next
+										 If Not Double.IsNaN(gor) AndAlso gorSI > 0 Then
+											 Dim g As Double = gorCalc()
+											 s += If(Double.IsNaN(g) OrElse g <= 0, 100, Math.Log(g / gorSI) ^ 2)
+										 End If
+										 Return s
+									 End Function
+		Dim before As Double = sse()
+		If Not info Then
+			Dim fit As Func(Of Double, Double) = Function(lx As Double)
+													 KMult = Math.Exp(lx)
+													 Return sse()
+												 End Function
+			' golden-section search on ln(multiplier) in [-5, 5]
+			Dim a As Double = -5, b As Double = 5, gr As Double = (Math.Sqrt(5) - 1) / 2
+			Dim x1 As Double = b - gr * (b - a), x2 As Double = a + gr * (b - a)
+			Dim f1 As Double = fit(x1), f2 As Double = fit(x2)
+			For it As Integer = 1 To 80
+				If f1 < f2 Then
+					b = x2 : x2 = x1 : f2 = f1 : x1 = b - gr * (b - a) : f1 = fit(x1)
+				Else
+					a = x1 : x1 = x2 : f1 = f2 : x2 = a + gr * (b - a) : f2 = fit(x2)
+				End If
+			Next
+			KMult = Math.Exp((a + b) / 2)
+		End If
+		' calculated curve: 21 points over the experimental temperatures and a quarter of their span beyond, and the experimental temperatures
+		Dim tmin As Double = If(n > 0, ts.Min(), 273.15), tmax As Double = If(n > 0, ts.Max(), 473.15)
+		Dim span As Double = Math.Max(tmax - tmin, 20)
+		Dim t0c As Double = Math.Max(tmin - span / 4, 1), dt As Double = (tmax + span / 4 - t0c) / 20
+		Dim tc As New List(Of Double)(ts)
+		For j As Integer = 0 To 20 : tc.Add(t0c + j * dt) : Next
+		tc.Sort()
+		Dim sb As New System.Text.StringBuilder
+		sb.Append("EXPERIMENTAL VALUES: " & n & vbCrLf)
+		For j As Integer = 0 To n - 1
+			sb.Append((j + 1).ToString().PadLeft(5) & " " & Num(tl(j)).PadLeft(16) & " " & Num(pl(j)).PadLeft(16) & vbCrLf)
+		Next
+		If Not Double.IsNaN(gor) Then sb.Append("GOR: " & Num(gor) & " " & gorUnit & vbCrLf)
+		sb.Append("CALCULATED VALUES: " & tc.Count & vbCrLf)
+		For Each t As Double In tc
+			sb.Append("   " & If(dew, "DEW", "BUBBLE").PadRight(7) & "  " & InOut("TEMPERATURE", t).PadLeft(19) & " " & InOut("PRESSURE", If(dew, PDewPt(m, t), PBubble(m, t))).PadLeft(19) & vbCrLf)
+		Next
+		If Not Double.IsNaN(gor) Then
+			Dim g As Double = gorCalc() / If(UCase(gorUnit).Contains("SCF"), 0.178107607, 1)
+			sb.Append("GOR CALCULATED AT 288.71 K, 1 atm = " & Num(g) & " " & gorUnit & vbCrLf)
+		End If
+		Listings(key) = sb.ToString()
+		Stored(key) = stmt
+		reply.Append("Stand-in engine: match table " & LCase(key.Substring(12)) & " by one parameter fitted by least squares in ln P" & If(Double.IsNaN(gor), "", " and ln GOR") & ": " &
+			If(info, "(data stored, no fit)", "Wilson K-value multiplier = " & Num(KMult, 6) & ", sum of squares " & Num(before, 6) & " before, " & Num(sse(), 6) & " after") & vbCrLf)
 		reply.Append(sb.ToString())
 		Return 0
 	End Function

@@ -1,0 +1,204 @@
+Imports System.ComponentModel
+Imports MFWin.MFWin
+
+''' <summary>
+''' Job J44 (notes/jobs.md): Tools > Matching > Dew Point and Bubble Point / GOR, each from its
+''' menu item on a fluid with a petroleum fraction; the points typed into the grid go to the engine
+''' as match table commands, and the result reaches the output window and the match graph.
+''' </summary>
+Public Class MatchDewBubbleTests
+    Private Shared ReadOnly Property Main As Global.MFWin.frmMFWin
+        Get
+            Return Harness.Main
+        End Get
+    End Property
+
+    ''' <summary>Light ends and a C7+ fraction in K, bar and mol, entered as the program enters them,
+    ''' with the RKSA gas/liquid/water phases that the Models form sends.</summary>
+    Private Shared Sub Tr(t As String)
+        IO.File.AppendAllText("/tmp/j44trace.txt", t & vbLf)
+    End Sub
+
+    Private Shared Sub DefineFluid()
+        Tr("start")
+        Harness.Start()
+        Tr("started")
+        Harness.Engine("remove all;")
+        For Each pu In {"temperature ""K""", "pressure ""bar""", "amounts ""mol"""}
+            Harness.Engine("inputunit " & pu & ";")
+            Harness.Engine("outputunit " & pu & ";")
+        Next
+        MFGetUnits()
+        Harness.Engine("components insert  1 ""METHANE"";")
+        Harness.Engine("components insert  2 ""PROPANE"";")
+        Harness.Engine("components insert  3 ""N-PENTANE"";")
+        Harness.Engine("petrofracs insert ""C7+"" Normal data MW 110 SG 0.75 ;;")
+        Tr("comps")
+        MFGetComps()
+        MFGetCurrComps()
+        MFGetInputConditions()
+        Main.UpdateCompDisplay(ncurrcomp)
+        Dim amounts = {"0.78", "0.12", "0.05", "0.05"}
+        For i = 0 To amounts.Length - 1
+            Main.fpsComposition.ActiveSheet.SetText(i, 1, amounts(i))
+            Harness.CallPrivate(Main, "fpsComposition_Change", Main.fpsComposition, New FarPoint.Win.Spread.ChangeEventArgs(i, 1))
+        Next
+        For Each c In {New With {.i = 0S, .v = "300"}, New With {.i = 1S, .v = "50"}}
+            Main.txtCondIn(c.i).Text = c.v
+            Assert.Empty(Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "txtCondIn_Validating", Main.txtCondIn(c.i), New CancelEventArgs())))
+        Next
+        Tr("conds done")
+        Dim s As Integer
+        For Each cmd In {"remove pds; remove models; remove bipsets;", "bipdata oilandgas infobips;", "bipset RKSABIP 1;",
+                         "model Mrksa rksa psat lden * RKSABIP;", "remove pd;", "pd Gas gas Mrksa * * * * * * ;",
+                         "pd Liquid1 liquid Mrksa * * * * * * ;", "key Liquid1 not 007732-18-5;",
+                         "pd Water liquid Mrksa * * * * * * ;", "key Water 007732-18-5;"}
+            Harness.Engine(cmd, s)
+            Assert.True(s <= 0, cmd & " -> " & Left(MFOutputText, 300))
+        Next
+        MFGetPDsEx()
+        Tr("fluid done")
+    End Sub
+
+    ''' <summary>
+    ''' Clicks Tools > Matching > item index and runs fill on the form that opens; a match graph
+    ''' that opens has its series copied to graph and is closed with its Close button. Returns the
+    ''' message boxes seen.
+    ''' </summary>
+    Private Shared Function ClickMatching(index As Short, fill As Action(Of Form), graph As Dictionary(Of String, Double(,))) As List(Of String)
+        Dim item = Main.mnuToolsMatchingItem(index)
+        Dim busy As New HashSet(Of Form)
+        Tr("click " & index)
+        Return Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "mnuToolsMatchingItem_Click", item, EventArgs.Empty),
+                                   Function(fm)
+                                       IO.File.AppendAllText("/tmp/j44trace.txt", "form " & fm.GetType().Name & " " & fm.Text & " visible " & fm.Visible & " busy " & busy.Contains(fm) & vbLf)
+                                       If busy.Contains(fm) Then Return False
+                                       If TypeOf fm Is Global.MFWin.frmMatchGraph Then
+                                           busy.Add(fm)
+                                           Dim g = DirectCast(fm, Global.MFWin.frmMatchGraph)
+                                           For k = 0 To g.TChart1.Series.Count - 1
+                                               Dim sr = g.TChart1.Series(k)
+                                               Dim v(sr.Count - 1, 1) As Double
+                                               For i = 0 To sr.Count - 1
+                                                   v(i, 0) = sr.XValues.Value(i) : v(i, 1) = sr.YValues.Value(i)
+                                               Next
+                                               graph(sr.Title) = v
+                                           Next
+                                           g.cmdClose_Click(g, EventArgs.Empty)
+                                           IO.File.AppendAllText("/tmp/j44trace.txt", "graph closed" & vbLf)
+                                           Return True
+                                       End If
+                                       If TypeOf fm Is Global.MFWin.frmMatchDew OrElse TypeOf fm Is Global.MFWin.frmMatchBubble Then
+                                           busy.Add(fm)
+                                           fill(fm)
+                                           IO.File.AppendAllText("/tmp/j44trace.txt", "filled" & vbLf)
+                                           Harness.CallPrivate(fm, "cmdClose_Click", fm, EventArgs.Empty)
+                                           Return True
+                                       End If
+                                       Return False
+                                   End Function)
+    End Function
+
+    ''' <summary>Types the points into the grid (row 0 holds the units), as the cell's Change event.</summary>
+    Private Shared Sub TypeCells(f As Form, ParamArray cells()() As String)
+        Dim grid = If(TypeOf f Is Global.MFWin.frmMatchDew, DirectCast(f, Global.MFWin.frmMatchDew).fpsData, DirectCast(f, Global.MFWin.frmMatchBubble).fpsData)
+        For r = 0 To cells.Length - 1
+            For c = 0 To 1
+                grid.ActiveSheet.SetText(r + 1, c + 1, cells(r)(c))
+                Harness.CallPrivate(f, "fpsData_Change", grid, New FarPoint.Win.Spread.ChangeEventArgs(r + 1, c + 1))
+            Next
+        Next
+    End Sub
+
+    Private Shared Function NewOutput(before As String) As String
+        Dim now = Harness.OutputText()
+        Return If(now.StartsWith(before), now.Substring(before.Length), now)
+    End Function
+
+    ''' <summary>The pressure of a series at temperature t (a point of the series).</summary>
+    Private Shared Function PAt(v As Double(,), t As Double) As Double
+        For i = 0 To v.GetLength(0) - 1
+            If Math.Abs(v(i, 0) - t) < 0.000001 Then Return v(i, 1)
+        Next
+        Throw New Xunit.Sdk.XunitException("no point at T = " & t)
+    End Function
+
+    <Fact>
+    Public Sub J44_MatchDewPoint()
+        DefineFluid()
+        Dim before = Harness.OutputText()
+        Dim graph As New Dictionary(Of String, Double(,))
+        Dim boxes = ClickMatching(0, Sub(f)
+                                         Harness.CallPrivate(f, "cmdClear_Click", f, EventArgs.Empty)
+                                         TypeCells(f, {"250", "60"}, {"270", "90"})
+                                         Harness.CallPrivate(f, "cmdMatch_Click", f, EventArgs.Empty)
+                                     End Sub, graph)
+        Assert.Empty(boxes)
+        Dim o = NewOutput(before)
+        Assert.Contains("match table dewpoint temperatures  250  270;pressures  60  90;", o)
+        Assert.Contains("Wilson K-value multiplier =", o)
+        ' The graph: the entered points, and the dew point curve before and after the fit.
+        Assert.Equal({"Unmatched", "Matched", "Experimental"}, graph.Keys.ToArray())
+        Assert.Equal(New Double(,) {{250, 60}, {270, 90}}, graph("Experimental"))
+        ' One multiplier fitted by least squares in ln P: the residuals at the points sum to zero.
+        Dim m = graph("Matched"), u = graph("Unmatched")
+        Assert.Equal(0, Math.Log(PAt(m, 250) / 60) + Math.Log(PAt(m, 270) / 90), 3)
+        Assert.NotEqual(PAt(u, 250), PAt(m, 250), 3)
+    End Sub
+
+    <Fact>
+    Public Sub J44_MatchBubblePointAndGOR()
+        DefineFluid()
+        Dim before = Harness.OutputText()
+        Dim graph As New Dictionary(Of String, Double(,))
+        Dim reloaded As String = ""
+        Dim boxes = ClickMatching(1, Sub(f)
+                                         Dim b = DirectCast(f, Global.MFWin.frmMatchBubble)
+                                         Harness.CallPrivate(f, "cmdClear_Click", f, EventArgs.Empty)
+                                         TypeCells(f, {"320", "150"})
+                                         b.txtGOR.Text = "2000"
+                                         b.cboGORUnits.Text = "scf/stb"
+                                         Harness.CallPrivate(f, "cmdMatch_Click", f, EventArgs.Empty)
+                                         ' After the graph the form reloads the stored table from the engine.
+                                         reloaded = b.fpsData.ActiveSheet.GetText(1, 1) & " " & b.fpsData.ActiveSheet.GetText(1, 2) & " " & b.txtGOR.Text & " " & b.cboGORUnits.Text
+                                     End Sub, graph)
+        Assert.Empty(boxes)
+        Dim o = NewOutput(before)
+        Assert.Contains("match table bubblepoint temperatures  320;pressures  150;gor  2000 scf/stb;", o)
+        Assert.Contains("least squares in ln P and ln GOR", o)
+        Assert.Equal("320 150 2000 scf/stb", reloaded)
+        Assert.Equal({"Unmatched", "Matched", "Experimental"}, graph.Keys.ToArray())
+        Assert.Equal(New Double(,) {{320, 150}}, graph("Experimental"))
+        Assert.True(graph("Matched").GetLength(0) > 1)
+    End Sub
+
+    <Fact>
+    Public Sub J44_BadEntriesAreRejected()
+        DefineFluid()
+        Dim graph As New Dictionary(Of String, Double(,))
+        ' A typed entry that is not a number is refused and cleared; Match with nothing entered is refused.
+        Dim grid As String = Nothing
+        Dim boxes = ClickMatching(0, Sub(f)
+                                         Harness.CallPrivate(f, "cmdClear_Click", f, EventArgs.Empty)
+                                         TypeCells(f, {"abc", "60"})
+                                         grid = DirectCast(f, Global.MFWin.frmMatchDew).fpsData.ActiveSheet.GetText(1, 1)
+                                         Harness.CallPrivate(f, "cmdClear_Click", f, EventArgs.Empty)
+                                         Harness.CallPrivate(f, "cmdMatch_Click", f, EventArgs.Empty)
+                                     End Sub, graph)
+        Assert.Equal({"Multiflash: Entry must be a number.", "Multiflash: You must enter at least one data point."}, boxes)
+        Assert.Equal("", grid)
+        ' Bubble point: a grid cell that is not a number stops Match before any command.
+        Dim before = Harness.OutputText()
+        boxes = ClickMatching(1, Sub(f)
+                                     Harness.CallPrivate(f, "cmdClear_Click", f, EventArgs.Empty)
+                                     DirectCast(f, Global.MFWin.frmMatchBubble).fpsData.ActiveSheet.SetText(1, 1, "3OO")
+                                     DirectCast(f, Global.MFWin.frmMatchBubble).fpsData.ActiveSheet.SetText(1, 2, "100")
+                                     Harness.CallPrivate(f, "cmdMatch_Click", f, EventArgs.Empty)
+                                     Harness.CallPrivate(f, "cmdClear_Click", f, EventArgs.Empty)
+                                     Harness.CallPrivate(f, "cmdMatch_Click", f, EventArgs.Empty)
+                                 End Sub, graph)
+        Assert.Equal({"Multiflash: Entry must be a number.", "Multiflash: You must enter at least one data point."}, boxes)
+        Assert.DoesNotContain("match table bubblepoint", NewOutput(before))
+        Assert.Empty(graph)
+    End Sub
+End Class
