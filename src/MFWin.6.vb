@@ -785,7 +785,7 @@ Partial Module MFWin
             DelimPos = InStr(KeywordIndex, mNewMFOutPut, vbCr)
 
             'Check buffer to see if we have passed the 1st NUL character
-            If KeywordIndex > PreviousDelimPos Or DelimPos > PreviousDelimPos Then Exit Sub
+            If DelimPos = 0 Or KeywordIndex > PreviousDelimPos Or DelimPos > PreviousDelimPos Then Exit Sub
 
             'Keyword line end could not be found
             If KeywordIndex > PreviousDelimPos Then Exit Sub

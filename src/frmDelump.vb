@@ -477,6 +477,8 @@ Public Class frmDelump
         ' Set before Dispose, so CloseForm neither asks about nor reverts the delumped fluid.
         delumped_in_use = True
 
+        ' Closed first: under Mono, disposing a modal form does not end its ShowDialog.
+        Close()
         Dispose()
 
     End Sub

@@ -47,7 +47,8 @@ Friend Class frmExportCOPP
     Private Sub frmExportCOPP_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Any close with a recorded reason, such as the title-bar button, Alt+F4 or a Windows
         ' shutdown, is handled as Cancel.
-        If eventArgs.CloseReason <> System.Windows.Forms.CloseReason.None Then
+        ' Mono reports the end of a hidden modal form as UserClosing, so only a visible form counts.
+        If eventArgs.CloseReason <> System.Windows.Forms.CloseReason.None And Me.Visible Then
             cmdCancel_Click(cmdCancel, New System.EventArgs())
         End If
         ' The close is refused unless ClearOptionSelected is set, so the instance stays alive to

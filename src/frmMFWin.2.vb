@@ -218,6 +218,7 @@ Partial Friend Class frmMFWin
             Call SaveConfiguration(status)
             If status = True Then
                 QuitCancel = True
+                eventArgs.Cancel = QuitCancel
                 Return
             End If
             'problem had not been saved so now call normal quit procedure
@@ -248,7 +249,8 @@ Partial Friend Class frmMFWin
         WinState = 0
 
         ' &H20019 = KEY_READ
-        sbuffer = "Software\Telbenix\PelroTec\Version 4.3\GUI\AppSize\"
+        ' The key SaveApplicationPosition writes.
+        sbuffer = "Software\Telbenix\MultiflashPSE\Version 4.3\GUI\AppSize\"
         error_Renamed = RegFunctions.RegOpenKeyEx(HKEY_CURRENT_USER, sbuffer, 0, &H20019, WPKey)
         If error_Renamed Then
             ' The earlier settings key is read only if the current one cannot be opened.

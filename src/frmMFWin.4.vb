@@ -339,7 +339,7 @@ DisplayRecentFilesError:
             ' The name is the text after the last backslash. The extension is the text after the
             ' first dot, so "C:\d\my.case.mfl" gives "my.case.mfl" and "case.mfl". With no dot,
             ' InStr returns 0 and the extension is the whole name.
-            ProblemFileName = Mid(aFileName, InStrRev(aFileName, "\") + 1, Len(aFileName))
+            ProblemFileName = Mid(aFileName, InStrRev(Replace(aFileName, "/", "\"), "\") + 1, Len(aFileName))
             ProblemFileExtension = Mid(ProblemFileName, InStr(ProblemFileName, ".") + 1, Len(ProblemFileName))
             If ExcelMode = False Then Me.Text = "Multiflash 4.3 for gPROMS - " & MFFile_dir & "\" & ProblemFileName
         End If
@@ -377,9 +377,10 @@ UpdateRecentError:
         'Reverses thru the full path to get the file only
         Dim Pspot As Integer, mFile As String, mDir As String = ""
 
-        If InStr(mPath, "\") > 0 Then
+        ' Under Mono the file dialogs and drops give paths with "/".
+        If InStr(mPath, "\") > 0 Or InStr(mPath, "/") > 0 Then
             For Pspot = Len(mPath) To 1 Step -1
-                If Mid(mPath, Pspot, 1) = "\" Then
+                If Mid(mPath, Pspot, 1) = "\" Or Mid(mPath, Pspot, 1) = "/" Then
                     mDir = VB.Left(mPath, Pspot - 1)
                     mFile = Mid(mPath, Pspot + 1, Len(mPath) - Pspot)
                     Exit For

@@ -347,7 +347,8 @@ ErrHandler:
         ElseIf aAction = 3 Then
             'saving a prb/hcp file for export as a CO Property Model Package
             MFWin.COPP_FileName = FileName
-            Infile = "write """ & MFWin.COPP_FileName & """ problem ;"
+            ' The full path: Mono's file dialog leaves the current directory where it was.
+            Infile = "write """ & PathName & """ problem ;"
             MFCmdIn(Infile, i, j)
 
         End If

@@ -23,11 +23,14 @@ Friend Class frmMessage
 	
 	Private Sub cmdNo_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdNo.Click
 		YesNo = False
+		' Ending the dialog through DialogResult lets Mono enable its owner again; hiding alone does not.
+		Me.DialogResult = System.Windows.Forms.DialogResult.No
 		HideForm(Me)
 	End Sub
 	
 	Private Sub cmdYes_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdYes.Click
 		YesNo = True
+		Me.DialogResult = System.Windows.Forms.DialogResult.Yes
 		HideForm(Me)
 	End Sub
 	

@@ -9,11 +9,11 @@ Partial Friend Class frmPVTLabFluidAnalysisNPar
 	''' Slot 0 is left Nothing. Grids sit at 1 to 4 to match the tab numbers and the txtTotPerLiq,
 	''' txtTotPerGas and txtTotPerParaffin indexes.
 	''' </summary>
-	Private fpsComponents(5) As FarPoint.Win.Spread.FpSpread 'Holds all the components
+	Public fpsComponents(5) As FarPoint.Win.Spread.FpSpread 'Holds all the components
 	''' <summary>
 	''' Slot 0 is the pseudocomponent cuts grid and slot 1 the n-paraffin cuts grid.
 	''' </summary>
-	Private fpsDefCuts(2) As FarPoint.Win.Spread.FpSpread  'Arrays for the cuts grids
+	Public fpsDefCuts(2) As FarPoint.Win.Spread.FpSpread  'Arrays for the cuts grids
 	Public hasModifications As Boolean = False
 	
 	Private Sub cmdClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClose.Click

@@ -127,6 +127,7 @@ Friend Class frmPhEnvLegend
         ' The selection is remembered so the next showing reopens on the same graph.
         ' FormLoad_Routine clears it when a different form is the caller.
         mSelectedSeriesNo = Val(NUpDnGraphNo.Value)
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         HideForm(Me)
 
     End Sub
@@ -187,6 +188,9 @@ cmdColorErrorHandler:
 
         'Close the dialogue only if apply executes and status is true.
         If status = True Then
+            ' Ending the modal dialog through DialogResult first lets Mono enable the chart again,
+            ' which it does not do when the dialog is only hidden.
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
             HideForm(Me)
         End If
     End Sub

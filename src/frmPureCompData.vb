@@ -80,7 +80,7 @@ Friend Class frmPureCompData
 
     Private Sub CmdEdit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdEdit.Click
         If lstProperties.SelectedIndex <> -1 Then
-            frmCompData.ShowDialog()
+            frmCompData.ShowDialog(Me)
 
             ' Component names may have changed in the editor, so the lists are refreshed.
             FormActivate_Routine()

@@ -16,9 +16,7 @@ Public Class CharacterisationTests
 
     ''' <summary>A fresh problem with K, bar and mol units and the main window's conditions set.</summary>
     Private Shared Sub NewProblem()
-        Mark("pre")
         Harness.Start()
-        Mark("started")
         Harness.Engine("remove all;")
         For Each pu In {"temperature ""K""", "pressure ""bar""", "amounts ""mol"""}
             Harness.Engine("inputunit " & pu & ";")
@@ -28,7 +26,6 @@ Public Class CharacterisationTests
         MFGetCurrComps()
         MFGetInputConditions()
         Main.UpdateCompDisplay(ncurrcomp)
-        Mark("cond")
         SetCondition(0, "300")
         SetCondition(1, "10")
     End Sub
@@ -67,46 +64,338 @@ Public Class CharacterisationTests
         Next
     End Sub
 
+    ''' <summary>Runs action while this helper's own timer answers each new message box: Yes when its
+    ''' text contains yesText, else OK; returns their texts. (Used inside a dialog handler, where the
+    ''' harness's timer is busy.)</summary>
+    Private Shared Function Answering(action As Action, Optional yesText As String = Nothing) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
+        Dim t As New Timer With {.Interval = 30}
+        AddHandler t.Tick, Sub()
+                               For Each fm As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                   If before.Contains(fm) OrElse Not fm.Visible OrElse fm.GetType().Name <> "MessageBoxForm" Then Continue For
+                                   before.Add(fm)
+                                   Dim fi = fm.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                   Dim text = If(fi Is Nothing, "", CStr(fi.GetValue(fm)))
+                                   seen.Add(text)
+                                   fm.DialogResult = If(yesText IsNot Nothing AndAlso text.Contains(yesText), DialogResult.Yes, DialogResult.OK)
+                                   fm.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+            Application.DoEvents()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return seen
+    End Function
+
+    ''' <summary>Composition rows of the main window as NAME=amount.</summary>
+    Private Shared Function Composition() As Dictionary(Of String, Double)
+        Dim sheet = Main.fpsComposition.ActiveSheet
+        Dim d As New Dictionary(Of String, Double)
+        For r = 0 To sheet.RowCount - 1
+            If sheet.GetText(r, 0) <> "" Then d(sheet.GetText(r, 0)) = Val(sheet.GetText(r, 1))
+        Next
+        Return d
+    End Function
+
+    ''' <summary>Saves the current problem under the given name (File > Save of a named problem).</summary>
+    Private Shared Function SaveProblem(name As String) As String
+        Dim file = Path.Combine(Harness.WorkDir, name)
+        ProblemFileName = name
+        Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "SaveProblemSetup", 1))
+        Assert.True(IO.File.Exists(file), file)
+        Return file
+    End Function
+
+    ''' <summary>A fluid typed into the main window: components as Select Components inserts them, amounts in mol.</summary>
+    Private Shared Sub DefineFluid(comps() As String, amounts() As String)
+        NewProblem()
+        For i = 0 To comps.Length - 1
+            If comps(i).StartsWith("petrofracs") Then
+                Harness.Engine(comps(i))
+            Else
+                Harness.Engine("components insert " & Str(i + 1) & " """ & comps(i) & """;")
+            End If
+        Next
+        MFGetCurrComps()
+        Main.UpdateCompDisplay(ncurrcomp)
+        For i = 0 To amounts.Length - 1
+            Main.fpsComposition.ActiveSheet.SetText(i, 1, amounts(i))
+            Harness.CallPrivate(Main, "fpsComposition_Change", Main.fpsComposition, New FarPoint.Win.Spread.ChangeEventArgs(i, 1))
+        Next
+    End Sub
+
     Friend Shared Sub Mark(s As String)
         IO.File.AppendAllText("/tmp/char-mark.txt", s & vbLf)
     End Sub
 
-    Private Shared Function CompositionNames() As String
-        Dim sheet = Main.fpsComposition.ActiveSheet
-        Dim names As New List(Of String)
-        For r = 0 To sheet.RowCount - 1
-            If sheet.GetText(r, 0) <> "" Then names.Add(sheet.GetText(r, 0))
-        Next
-        Return String.Join(",", names)
-    End Function
+    <Fact>
+    Public Sub J22_PVTLabSingleFluidWithSCNPlot()
+        NewProblem()
+        Dim series As New List(Of String)
+        Dim msgs As New List(Of String)
+        ClickToolbar("ID_SelPVTLab", Sub(fm)
+                                         Dim f = DirectCast(fm, Global.MFWin.frmPVTLabFluidAnalysis)
+                                         f.tbsPVTAnalysis.SelectedIndex = 0
+                                         TypeRows(f, f.fpsComponents(1), {
+                                             New String() {"METHANE", "40"}, New String() {"PROPANE", "20"},
+                                             New String() {"C7", "15"}, New String() {"C8", "10"}, New String() {"C9", "15"}})
+                                         f.optHeavSCN.Checked = True
+                                         f.txtStartComp.Text = "C9"
+                                         f.cbxDisplaySCN.Checked = True
+                                         ' A molecular weight that is not a number is refused before anything is sent.
+                                         f.txtMW.Text = "heavy"
+                                         msgs.AddRange(Answering(Sub() f.cmdCharacterisation.PerformClick()))
+                                         f.txtMW.Text = "180"
+                                         msgs.AddRange(RunDialogs(Sub() f.cmdCharacterisation.PerformClick(),
+                                             Sub(g)
+                                                 Dim chart = DirectCast(g, Global.MFWin.frmPVTGraph).TChart1
+                                                 For i = 0 To chart.Series.Count - 1
+                                                     series.Add(chart.Series(i).Title & ":" & chart.Series(i).Count)
+                                                 Next
+                                                 g.Close()
+                                             End Sub))
+                                         f.cmdClose.PerformClick()
+                                     End Sub)
+        Assert.Equal({"Invalid entry for Molecular Weight.", "PVT Analysis: Characterisation successfully completed."}, msgs)
+        ' The plus fraction C9 (MW 180) is split into SCN pseudo-components C9 ... C23+.
+        Dim comp = Composition()
+        Assert.Equal({"METHANE", "PROPANE", "C7", "C8", "C9"}, comp.Keys.Take(5))
+        Assert.Contains("C23+", comp.Keys)
+        Assert.Equal(19, comp.Count)
+        ' 40 g of methane is 40/16.04 mol.
+        Assert.InRange(comp("METHANE"), 2.49, 2.5)
+        Assert.Contains("Plus fraction C9: MW 180", Harness.OutputText())
+        ' The SCN plot: the calculated distribution (15 points) and the experimental C7, C8, C9+.
+        Assert.Contains("SCN Calculated:15", series)
+        Assert.True(series.Exists(Function(x) x.EndsWith(":3")), String.Join(",", series))
+    End Sub
 
     <Fact>
-    Public Sub J22_PVTLabSingleFluid()
+    Public Sub J24_BlendFluidsFromProblemFiles()
+        DefineFluid({"METHANE", "ETHANE"}, {"0.5", "0.5"})
+        Dim a = SaveProblem("blendA.mfl")
+        DefineFluid({"METHANE", "PROPANE"}, {"1", "3"})
+        Dim b = SaveProblem("blendB.mfl")
+        Dim msgs As New List(Of String)
+        ClickToolbar("ID_BlendFluids", Sub(fm)
+                                           Dim f = DirectCast(fm, Global.MFWin.frmBlendFluids)
+                                           f.txtFluidFileName(1).Text = a
+                                           f.cboUnit(1).SelectedItem = "mol"
+                                           f.txtFluidFileName(2).Text = b
+                                           f.cboUnit(2).SelectedItem = "mol"
+                                           ' An amount that is not a number is refused.
+                                           f.txtAmount(1).Text = "two"
+                                           msgs.AddRange(Answering(Sub() f.cmdOK.PerformClick()))
+                                           f.txtAmount(1).Text = "2"
+                                           f.txtAmount(2).Text = "8"
+                                           msgs.AddRange(Answering(Sub() f.cmdOK.PerformClick()))
+                                       End Sub)
+        Assert.Contains("Amount must be numerical value", msgs)
+        ' 2 mol of A (1 methane, 1 ethane) and 8 mol of B (2 methane, 6 propane).
+        Dim comp = Composition()
+        Assert.Equal(3.0, comp("METHANE"), 4)
+        Assert.Equal(1.0, comp("ETHANE"), 4)
+        Assert.Equal(6.0, comp("PROPANE"), 4)
+        Assert.Contains("Fluid blending specification:", Harness.OutputText())
+    End Sub
+
+    <Fact>
+    Public Sub J25_DelumpRevertAndPVTTool()
+        ' A fluid with no pseudo-component cannot be delumped.
+        DefineFluid({"METHANE", "PROPANE"}, {"1", "1"})
+        Dim msgs As New List(Of String)
+        ClickToolbar("ID_Delump", Sub(fm)
+                                      Dim f = DirectCast(fm, Global.MFWin.frmDelump)
+                                      msgs.AddRange(Answering(Sub() f.cmdDelump.PerformClick()))
+                                      f.cmdClose.PerformClick()
+                                  End Sub)
+        Assert.Equal({"Fluid cannot be delumped"}, msgs)
+
+        DefineFluid({"METHANE", "petrofracs insert ""PF1"" Normal data MW 200 SG 0.85 ;;"}, {"1", "1"})
+        Dim grids As New List(Of String)
+        Dim status As New List(Of String)
+        msgs.Clear()
+        ClickToolbar("ID_Delump", Sub(fm)
+                                      Dim f = DirectCast(fm, Global.MFWin.frmDelump)
+                                      Dim rows = Function() String.Join(",", f.gridComponents.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value)))
+                                      msgs.AddRange(Answering(Sub() f.cmdDelump.PerformClick()))
+                                      grids.Add(rows()) : status.Add(f.txtDelump.Text)
+                                      msgs.AddRange(Answering(Sub() f.cmdRevert.PerformClick(), "Revert"))
+                                      grids.Add(rows()) : status.Add(f.txtDelump.Text)
+                                      msgs.AddRange(Answering(Sub() f.cmdDelump.PerformClick()))
+                                      msgs.AddRange(Answering(Sub() f.cmdClose.PerformClick(), "Use Delumped"))
+                                  End Sub)
+        Assert.Equal({"OK", "Not Delumped"}, status)
+        Assert.Equal("METHANE,PF1A,PF1B", grids(0))
+        Assert.Equal("METHANE,PF1", grids(1))
+        ' Closing keeps the delumped fluid ("Use Delumped fluid?" answered Yes).
+        Assert.Equal({"METHANE", "PF1A", "PF1B"}, Composition().Keys)
+
+        ' The PVT tool hands the delumped fluid to the PVT lab input as carbon-number bins.
+        Dim pvtRows As New List(Of String)
+        Dim pvtStart As String = ""
+        ClickToolbar("ID_Delump", Sub(fm)
+                                      Dim f = DirectCast(fm, Global.MFWin.frmDelump)
+                                      status.Add(f.txtDelump.Text)
+                                      msgs.AddRange(RunDialogs(Sub() f.cmdPVT.PerformClick(),
+                                          Sub(g)
+                                              Mark("got " & g.GetType().Name)
+                                              Dim p = DirectCast(g, Global.MFWin.frmPVTLabFluidAnalysis)
+                                              For r = 0 To 295
+                                                  If p.fpsComponents(1).ActiveSheet.GetText(r, 0) <> "" Then pvtRows.Add(p.fpsComponents(1).ActiveSheet.GetText(r, 0) & "=" & p.fpsComponents(1).ActiveSheet.GetText(r, 1))
+                                              Next
+                                              pvtStart = p.txtStartComp.Text
+                                              p.cbxDisplaySCN.Checked = False
+                                              msgs.AddRange(Answering(Sub() p.cmdCharacterisation.PerformClick()))
+                                              Mark("rows " & String.Join(",", pvtRows) & String.Join("|", msgs))
+                                              msgs.AddRange(Answering(Sub() p.cmdClose.PerformClick()))
+                                              Mark("closed " & p.Visible & p.IsDisposed)
+                                          End Sub))
+                                  End Sub)
+        IO.File.WriteAllText("/tmp/char-dump.txt", String.Join(vbLf, msgs) & vbLf & String.Join(vbLf, pvtRows) & vbLf & pvtStart & vbLf & String.Join(",", status) & vbLf & String.Join(",", Composition().Keys) & vbLf & Harness.OutputText())
+    End Sub
+    <Fact>
+    Public Sub J22_PVTLabLiquidAndGasRecombinedAtGOR()
         NewProblem()
-        Mark("start")
-        Dim plot As String = ""
-        Dim msgs = ClickToolbar("ID_SelPVTLab", Sub(fm)
-                                                    If TypeOf fm Is Global.MFWin.frmPVTGraph Then
-                                                        plot = "graph"
-                                                        fm.Close()
-                                                        Return
-                                                    End If
-                                                    Mark("form " & fm.GetType().Name)
-                                                    Dim f = DirectCast(fm, Global.MFWin.frmPVTLabFluidAnalysis)
-                                                    f.tbsPVTAnalysis.SelectedIndex = 0
-                                                    TypeRows(f, f.fpsComponents(1), {
-                                                        New String() {"METHANE", "40"}, New String() {"PROPANE", "20"},
-                                                        New String() {"C7", "15"}, New String() {"C8", "10"}, New String() {"C9", "15"}})
-                                                    f.txtMW.Text = "180"
-                                                    f.optHeavSCN.Checked = True
-                                                    f.txtStartComp.Text = "C9"
-                                                    f.cbxDisplaySCN.Checked = True
-                                                    Mark("typed")
-                                                    f.cmdCharacterisation.PerformClick()
-                                                    Mark("characterised")
-                                                    f.cmdClose.PerformClick()
-                                                End Sub)
-        IO.File.WriteAllText("/tmp/char-dump.txt", String.Join(vbLf, msgs) & vbLf & plot & vbLf & CompositionNames() & vbLf & Harness.OutputText())
-        Assert.Contains("Characterisation successfully completed.", String.Join("|", msgs))
+        Dim msgs As New List(Of String)
+        ClickToolbar("ID_SelPVTLab", Sub(fm)
+                                         Dim f = DirectCast(fm, Global.MFWin.frmPVTLabFluidAnalysis)
+                                         f.tbsPVTAnalysis.SelectedIndex = 1
+                                         ' Columns: name, gas, liquid (mass %).
+                                         TypeRows(f, f.fpsComponents(2), {
+                                             New String() {"METHANE", "80", "1"}, New String() {"ETHANE", "20", "4"},
+                                             New String() {"C7", Nothing, "40"}, New String() {"C8", Nothing, "30"}, New String() {"C9", Nothing, "25"}})
+                                         f.txtMW.Text = "150"
+                                         f.optHeavSCN.Checked = True
+                                         f.txtStartComp.Text = "C9"
+                                         f.cbxDisplaySCN.Checked = False
+                                         ' Gas amounts without a GOR are refused.
+                                         f.txtGOR.Text = ""
+                                         msgs.AddRange(Answering(Sub() f.cmdCharacterisation.PerformClick()))
+                                         f.txtGOR.Text = "100"
+                                         f.cboGOR.SelectedIndex = 1
+                                         msgs.AddRange(Answering(Sub() f.cmdCharacterisation.PerformClick()))
+                                         f.cmdClose.PerformClick()
+                                     End Sub)
+        Assert.Equal({"GOR value must be supplied if gas components are present.", "Characterisation successfully completed."}, msgs)
+        ' 100 m3 of gas per m3 of liquid (about 133 cm3 from the cut SGs): about 0.56 mol of gas,
+        ' mostly methane, against 1 g (0.06 mol) of methane in the liquid.
+        Dim comp = Composition()
+        Assert.Equal({"METHANE", "ETHANE", "C7", "C8", "C9"}, comp.Keys.Take(5))
+        Assert.InRange(comp("METHANE"), 0.4, 0.7)
+        Assert.True(comp("METHANE") > 2 * comp("ETHANE"))
+        Assert.Contains("Separator gas recombined at GOR 100 m3/m3", Harness.OutputText())
+    End Sub
+
+    <Fact>
+    Public Sub J22_PVTLabBlackOilWithGasAnalysis()
+        NewProblem()
+        Dim msgs As New List(Of String)
+        ClickToolbar("ID_SelPVTLab", Sub(fm)
+                                         Dim f = DirectCast(fm, Global.MFWin.frmPVTLabFluidAnalysis)
+                                         f.tbsPVTAnalysis.SelectedIndex = 2
+                                         f.txtStoSpecificGravity.Text = "0.85"
+                                         f.txtGasGravity.Text = "0.7"
+                                         f.txtSolGor.Text = "100"
+                                         f.txtStartComp.Text = "C7"
+                                         f.cboSolGor.SelectedIndex = 1
+                                         ' A gas analysis entry that is not a number is refused.
+                                         f.txtBlackOilGas(3).Text = "lots"
+                                         msgs.AddRange(Answering(Sub() f.cmdCharacterisation.PerformClick()))
+                                         f.txtBlackOilGas(3).Text = "90"
+                                         f.txtBlackOilGas(4).Text = "10"
+                                         msgs.AddRange(Answering(Sub() f.cmdCharacterisation.PerformClick()))
+                                         f.cmdClose.PerformClick()
+                                     End Sub)
+        Assert.Equal({"Invalid entry for the gas analysis", "Black Oil Characterisation successfully completed."}, msgs)
+        ' The gas is the analysed methane and ethane in the ratio 9:1, recombined with the oil.
+        Dim comp = Composition()
+        Assert.Equal({"METHANE", "ETHANE", "STO"}, comp.Keys)
+        Assert.Equal(9.0, comp("METHANE") / comp("ETHANE"), 4)
+        Assert.Contains("GAS ANALYSIS: * * * 90 10 * * *", Harness.Engine("show blackoil;"))
+    End Sub
+
+    <Fact>
+    Public Sub J23_PVTLabWithNParaffins()
+        NewProblem()
+        Dim msgs As New List(Of String)
+        Dim series As New List(Of String)
+        ClickToolbar("ID_SelPVTNP", Sub(fm)
+                                        Dim f = DirectCast(fm, Global.MFWin.frmPVTLabFluidAnalysisNPar)
+                                        f.tbsPVTAnalysis.SelectedIndex = 0
+                                        Dim grid = f.fpsComponents(1)
+                                        ' Columns: name, n-paraffin in STO, total fluid (mass %). A word in an
+                                        ' amount cell is refused by the grid's check.
+                                        msgs.AddRange(Answering(Sub() TypeRows(f, grid, {New String() {"C7", "some"}})))
+                                        TypeRows(f, grid, {
+                                             New String() {"METHANE", "", "40"}, New String() {"PROPANE", "", "20"},
+                                             New String() {"C7", "3", "15"}, New String() {"C8", "2", "10"}, New String() {"C9", "4.5", "15"}})
+                                        f.txtMW.Text = "180"
+                                        f.optHeavSCN.Checked = True
+                                        f.txtStartComp.Text = "C9"
+                                        f.cbxDisplaySCN.Checked = True
+                                        msgs.AddRange(RunDialogs(Sub() f.cmdCharacterisation.PerformClick(),
+                                             Sub(g)
+                                                 Dim chart = DirectCast(g, Global.MFWin.frmPVTGraph).TChart1
+                                                 For i = 0 To chart.Series.Count - 1
+                                                     series.Add(chart.Series(i).Title & ":" & chart.Series(i).Count)
+                                                 Next
+                                                 g.Close()
+                                             End Sub))
+                                        f.cmdClose.PerformClick()
+                                    End Sub)
+        IO.File.WriteAllText("/tmp/char-dump.txt", String.Join(vbLf, msgs) & vbLf & String.Join(vbLf, series) & vbLf & String.Join(",", Composition().Keys) & vbLf & Harness.OutputText())
+        Assert.Equal("A numerical value is required.", msgs(0))
+        Assert.Contains("PVT Analysis: Characterisation successfully completed.", msgs)
+        ' Each SCN cut is split into a normal part and its n-paraffin NCn: 3 g of the 15 g of C7.
+        Dim comp = Composition()
+        Assert.Equal({"METHANE", "PROPANE", "C7", "NC7", "C8", "NC8"}, comp.Keys.Take(6))
+        Assert.Equal(0.25, comp("NC7") / comp("C7"), 4)
+        Assert.Contains("NC23", comp.Keys)
+        Assert.True(series.Count >= 4, String.Join(",", series))
+    End Sub
+    <Fact>
+    Public Sub J22_PVTLabDistillationCurve()
+        NewProblem()
+        Dim msgs As New List(Of String)
+        Dim series As New List(Of String)
+        ClickToolbar("ID_SelPVTLab", Sub(fm)
+                                         Dim f = DirectCast(fm, Global.MFWin.frmPVTLabFluidAnalysis)
+                                         f.tbsPVTAnalysis.SelectedIndex = 3
+                                         f.cboSeparatorLiquid(0).SelectedItem = "K"
+                                         ' Columns: cumulative volume % distilled, lower boundary of the cut.
+                                         Dim sheet = f.fpsDistillationCurves.ActiveSheet
+                                         Dim rows = {New String() {"0", "310"}, New String() {"20", "370"}, New String() {"45", "420"}, New String() {"70", "470"}}
+                                         For r = 0 To rows.Length - 1
+                                             For c = 0 To 1
+                                                 sheet.SetText(r, c, rows(r)(c))
+                                                 Harness.CallPrivate(f, "fpsDistillationCurves_Change", f.fpsDistillationCurves, New FarPoint.Win.Spread.ChangeEventArgs(r, c))
+                                             Next
+                                         Next
+                                         f.txtStartComp.Text = "C7"
+                                         f.cbxDisplaySCN.Checked = True
+                                         msgs.AddRange(RunDialogs(Sub() f.cmdCharacterisation.PerformClick(),
+                                             Sub(g)
+                                                 Dim chart = DirectCast(g, Global.MFWin.frmPVTGraph).TChart1
+                                                 For i = 0 To chart.Series.Count - 1
+                                                     series.Add(chart.Series(i).Title & ":" & chart.Series(i).Count)
+                                                 Next
+                                                 g.Close()
+                                             End Sub))
+                                         f.cmdClose.PerformClick()
+                                     End Sub)
+        IO.File.WriteAllText("/tmp/char-dump.txt", String.Join(vbLf, msgs) & vbLf & String.Join(vbLf, series) & vbLf & String.Join(",", Composition().Keys) & vbLf & Harness.OutputText())
+        Assert.Contains("PVT Analysis: Characterisation successfully completed.", msgs)
+        ' One pseudo-component per cut: 20, 25, 25 and the remaining 30 volume %.
+        Dim comp = Composition()
+        Assert.Equal({"CUT1", "CUT2", "CUT3", "CUT4"}, comp.Keys)
+        Assert.True(comp("CUT1") > comp("CUT3"), String.Join(",", comp.Values))
+        Assert.Contains("SCN Calculated:4", series)
     End Sub
 End Class

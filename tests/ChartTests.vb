@@ -30,8 +30,9 @@ Public Class ChartTests
         Next
         MFGetUnits()
         For i = 0 To comps.Length - 1
-            Harness.Engine("components insert " & Str(i + 1) & " """ & comps(i) & """;")
+            Harness.Engine(If(comps(i).StartsWith("petrofracs"), comps(i), "components insert " & Str(i + 1) & " """ & comps(i) & """;"))
         Next
+        MFGetComps()
         MFGetCurrComps()
         MFGetInputConditions()
         Main.UpdateCompDisplay(ncurrcomp)
@@ -92,9 +93,6 @@ Public Class ChartTests
                                                End Function)
         seen.AddRange(unexpected)
         Return seen
-    End Function)
-        seen.AddRange(unexpected)
-        Return seen
     End Function
 
     Private Shared Function Values(s As Steema.TeeChart.Styles.Series, x As Boolean) As Double()
@@ -104,12 +102,8 @@ Public Class ChartTests
 
     <Fact>
     Public Sub J35_PhaseEnvelope()
-        DefineFluid({"METHANE", "PROPANE", "N-PENTANE"}, {"0.5", "0.3", "0.2"}, "300", "10")
-        DefineModels()
+        Dim env = OpenPhaseEnvelope()
         Dim before = Harness.OutputText()
-        Assert.Empty(ClickToolbar("PhaseEnv"))
-        Dim env = Forms.frmPhaseEnvelope
-        Assert.True(env.Visible)
         env.NUpDnMaxPoints.Value = 40
         ' VLE AutoPlot: 40 points, then the graph asks to plot more and gets Yes (phenv continue).
         Dim asked As String = ""
@@ -126,6 +120,7 @@ Public Class ChartTests
         Assert.Contains("Phase envelope output:", NewOutput(before))
         Dim g = Forms.frmPhEnvGraph
         Assert.True(g.Visible)
+        Assert.True(g.Enabled AndAlso env.Enabled, "graph and form usable after the question")
         Dim chart = g.TChart1
         Assert.Equal(1, chart.Series.Count)
         Dim xs = Values(chart.Series(0), True), ys = Values(chart.Series(0), False)
@@ -137,15 +132,6 @@ Public Class ChartTests
         Assert.InRange(ys.Min(), 0.09, 0.11)
         Assert.True(xs.Max() > xs.Min() + 50)
     End Sub
-    ''' <summary>The answer for a frmMessage question: Yes, keeping its text.</summary>
-    Private Shared Function AnswerYes(asked As List(Of String)) As Func(Of Form, Boolean)
-        Return Function(fm)
-                   If TypeOf fm IsNot Global.MFWin.frmMessage Then Return False
-                   asked.Add(DirectCast(fm, Global.MFWin.frmMessage).lblMessage.Text)
-                   Harness.CallPrivate(fm, "cmdYes_Click", fm, EventArgs.Empty)
-                   Return True
-               End Function
-    End Function
 
     ''' <summary>Opens the phase envelope form from its toolbar button and empties its chart (Clear).</summary>
     Private Shared Function OpenPhaseEnvelope() As Global.MFWin.frmPhaseEnvelope
@@ -264,94 +250,249 @@ Public Class ChartTests
         Assert.True(ys.Length > 5 AndAlso ys.Last() > ys(0), String.Join(" ", ys))
         ' Redisplay shows the kept curves again without adding one.
         Forms.frmPhEnvGraph.Hide()
+        Assert.True(env.cmdRedisplay.Enabled)
         Assert.Empty(Press(env, "cmdRedisplay_Click"))
         Assert.True(Forms.frmPhEnvGraph.Visible)
         Assert.Equal(1, chart.Series.Count)
         Assert.Equal(ys, Values(chart.Series(0), False))
     End Sub
     Private Const HydrateModels As String = "model Mhyd1Mrksa hydrate I Mrksa; model Mhyd2Mrksa hydrate II Mrksa; pd Hydrate1 hydrate Mhyd1Mrksa; pd Hydrate2 hydrate Mhyd2Mrksa;"
+    Private Const WaxModels As String = "model MwaxMrksa gfp Mrksa; pd Wax multisolid MwaxMrksa;"
+    Private Const CoutinhoModels As String = "model MwaxMrksa coutinho wilson Mrksa; pd Wax solidsolution MwaxMrksa;"
+    Private Const AsphalteneModels As String = "pd Asphaltene liquid Mrksa * * * * * * ; key Asphaltene asphaltene;"
+    Private Const NC20 As String = "petrofracs insert ""NC20"" nparaffin data MW 282 SG 0.79 ;;"
+    Private Const ASPH As String = "petrofracs insert ""ASPH"" asphaltene data MW 800 SG 1.1 ;;"
 
     ''' <summary>Opens the modal solids envelope chart from its toolbar button; inside, runs the
     ''' given steps on the chart once (the chart's own handlers), then closes it. Returns the
     ''' message boxes seen.</summary>
     Private Shared Function WithSolidsChart(steps As Action(Of Global.MFWin.frmPhEnvSolids), Optional answer As Func(Of Form, Boolean) = Nothing) As List(Of String)
-        Dim entered As Boolean
-        Return ClickToolbar("PhEnvSolids", Function(fm)
+        Dim entered As Boolean, failure As Exception = Nothing
+        Dim boxes = ClickToolbar("PhEnvSolids", Function(fm)
                                                If answer IsNot Nothing AndAlso answer(fm) Then Return True
                                                Dim s = TryCast(fm, Global.MFWin.frmPhEnvSolids)
-                                               If s Is Nothing OrElse Not s.TChart1.Axes.Bottom.Title.Caption.StartsWith("Temperature") Then Return False
+                                               If s Is Nothing OrElse Not (s.TChart1.Axes.Bottom.Title.Caption & "").StartsWith("Temperature") Then Return False
                                                If entered Then Return True
                                                entered = True
-                                               steps(s)
+                                               Try
+                                                   steps(s)
+                                               Catch ex As Exception
+                                                   failure = ex
+                                               End Try
+                                               ' A chart left disabled by a dialog could not be closed.
+                                               If Not s.Enabled Then
+                                                   failure = New Exception("The solids chart stayed disabled after its dialogs")
+                                                   s.Enabled = True
+                                               End If
                                                Harness.CallPrivate(s, "cmdClose_Click", s, EventArgs.Empty)
                                                Return True
                                            End Function)
+        If failure IsNot Nothing Then Throw New Exception("In the solids chart: " & failure.ToString())
+        Return boxes
     End Function
 
     <Fact>
     Public Sub J36_SolidsPhaseEnvelopes()
-        DefineFluid({"METHANE", "PROPANE", "WATER"}, {"0.7", "0.2", "0.1"}, "280", "50")
-        DefineModels(HydrateModels)
-        Dim titles As New List(Of String), counts As New List(Of Integer)
-        Dim hydP As Double, legend As String = "", clip As Boolean, xlCell As Object = Nothing, xlBefore = Microsoft.Office.Interop.Excel.XlApplication.Running.Count
+        DefineFluid({"METHANE", "PROPANE", "WATER", NC20, ASPH}, {"0.6", "0.2", "0.1", "0.08", "0.02"}, "280", "50")
+        DefineModels(HydrateModels, WaxModels, AsphalteneModels)
+        Dim titles As New List(Of String), counts As New List(Of Integer), inner As New List(Of String)
+        Dim legend As String = "", clip, cleared As Boolean, xlCell As Object = Nothing, xlBefore = Microsoft.Office.Interop.Excel.XlApplication.Running.Count
         Dim flashT As Double, before = Harness.OutputText()
+        ' The chart is modal: its buttons are pressed while it is open (nested dialogs answered there).
         Dim boxes = WithSolidsChart(
             Sub(s)
                 Dim chart = s.TChart1
                 For i = 0 To chart.Series.Count - 1
                     titles.Add(chart.Series(i).Title) : counts.Add(chart.Series(i).Count)
                 Next
-                hydP = chart.Series(1).YValues.Value(10)
-                ' Copy, Print, Options (legend of graph 2), Write to Excel
                 Clipboard.Clear()
-                Harness.CallPrivate(s, "cmdCopy_Click", s, EventArgs.Empty)
+                inner.AddRange(Press(s, "cmdCopy_Click"))
                 clip = Clipboard.ContainsImage()
-                Harness.CallPrivate(s, "cmdPrint_Click", s, EventArgs.Empty)
-                Harness.CallPrivate(s, "cmdOptions_Click", s, EventArgs.Empty)
+                inner.AddRange(Press(s, "cmdPrint_Click"))
+                inner.AddRange(Press(s, "cmdOptions_Click", Function(fm)
+                                                                 Dim d = TryCast(fm, Global.MFWin.frmPhEnvLegend)
+                                                                 If d Is Nothing Then Return False
+                                                                 d.NUpDnGraphNo.Value = 2
+                                                                 d.txtLegend.Text = "Hydrate I (structure I)"
+                                                                 Harness.CallPrivate(d, "cmdOK_Click", d, EventArgs.Empty)
+                                                                 Return True
+                                                             End Function))
                 legend = chart.Series(1).Title
-                Harness.CallPrivate(s, "cmdWriteToExcel_Click", s, EventArgs.Empty)
+                inner.AddRange(Press(s, "cmdWriteToExcel_Click"))
                 Dim running = Microsoft.Office.Interop.Excel.XlApplication.Running
                 If running.Count > xlBefore Then xlCell = running(xlBefore).Workbooks(0).Worksheets(1).Cells(3, 3).Value
                 ' Right-click PT flash at the tenth hydrate I point.
                 flashT = chart.Series(1).XValues.Value(10)
-                Dim x = chart.Series(1).CalcXPosValue(flashT), y = chart.Series(1).CalcYPosValue(hydP)
+                Dim x = chart.Series(1).CalcXPosValue(flashT), y = chart.Series(1).CalcYPosValue(chart.Series(1).YValues.Value(10))
                 Harness.CallPrivate(s, "TChart1_MouseMove", chart, New MouseEventArgs(MouseButtons.None, 0, x, y, 0))
                 Harness.CallPrivate(s, "TChart1_OnMouseUp", chart, New MouseEventArgs(MouseButtons.Right, 1, x, y, 0))
-                s.mnuPTFlash.PerformClick()
-            End Sub,
-            Function(fm)
-                Dim d = TryCast(fm, Global.MFWin.frmPhEnvLegend)
-                If d Is Nothing Then Return False
-                d.NUpDnGraphNo.Value = 2
-                d.txtLegend.Text = "Hydrate I (structure I)"
-                Harness.CallPrivate(d, "cmdOK_Click", d, EventArgs.Empty)
-                Return True
-            End Function)
-        ' Methane-propane with water: the VLE, both hydrate, the water dew point and the ice curves.
-        Assert.Equal({"VLE", "Hydrate I", "Hydrate II", "Water dew point", "Ice"}, titles)
+                inner.AddRange(Dialogs(Sub() s.mnuPTFlash.PerformClick()))
+                inner.AddRange(Press(s, "cmdClear_Click"))
+                cleared = chart.Series.Count = 0 AndAlso Not s.cmdWriteToExcel.Enabled
+            End Sub)
+        ' Gas, water, a wax former and asphaltene: every envelope.
+        Assert.Equal({"VLE", "Hydrate I", "Hydrate II", "Water dew point", "Ice", "Wax", "Asphaltene"}, titles)
         Assert.All(counts, Sub(c) Assert.True(c > 5))
-        Assert.Equal({"Multiflash: Wax phase is not present", "Multiflash: Asphaltene phase is not present",
-                      "Print Preview: No printers are installed."}, boxes)
+        Assert.Empty(boxes)
+        Assert.Equal({"Print Preview: No printers are installed."}, inner)
         Assert.True(clip)
         Assert.Equal("Hydrate I (structure I)", legend)
         Assert.Equal("Hydrate I (structure I)", xlCell)
-        Dim o = NewOutput(before)
-        Assert.Contains("Flash at fixed T and P:", o)
+        Assert.Contains("Flash at fixed T and P:", NewOutput(before))
         Assert.InRange(CDbl(Main.txtCondIn(0).Text), flashT - 1, flashT + 1)
+        Assert.True(cleared)
     End Sub
 
     <Fact>
-    Public Sub J36_SolidsEnvelopesWithoutWater()
-        ' Hydrate phases but no water: the envelope has no solids, which the form reports.
-        DefineFluid({"METHANE", "PROPANE", "N-PENTANE"}, {"0.5", "0.3", "0.2"}, "280", "50")
-        DefineModels(HydrateModels)
-        Dim titles As New List(Of String)
-        Dim boxes = WithSolidsChart(Sub(s)
-                                        For i = 0 To s.TChart1.Series.Count - 1
-                                            titles.Add(s.TChart1.Series(i).Title)
-                                        Next
-                                    End Sub)
-        Assert.Equal({"Multiflash: No hydrates, waxes and asphaltene present"}, boxes)
-        Assert.Equal({"VLE"}, titles)
+    Public Sub J36_SolidsEnvelopesNeedALiquidPhase()
+        DefineFluid({"METHANE", "PROPANE", "WATER"}, {"0.7", "0.2", "0.1"}, "280", "50")
+        ' Gas and water phases only, as the Models form sends them without a hydrocarbon liquid.
+        For Each cmd In {"remove pds; remove models; remove bipsets;", "model Mrksa rksa psat lden;", "pd Gas gas Mrksa * * * * * * ;",
+                         "pd Water liquid Mrksa * * * * * * ;", "key Water 007732-18-5;", HydrateModels}
+            Harness.Engine(cmd)
+        Next
+        MFGetPDsEx()
+        Assert.Equal({"Multiflash: A liquid phase has not been defined"}, ClickToolbar("PhEnvSolids"))
+    End Sub
+    ''' <summary>Runs a chart form's Click handler by name (frmAsphaltenePrecipitationCurve has a
+    ''' second cmdClear_Click without parameters).</summary>
+    Private Shared Function PressButton(f As Form, handler As String, Optional answer As Func(Of Form, Boolean) = Nothing) As List(Of String)
+        Dim m = f.GetType().GetMethods(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).
+            First(Function(mi) mi.Name = handler AndAlso mi.GetParameters().Length = 2)
+        Return Dialogs(Sub() m.Invoke(f, {f, EventArgs.Empty}), answer)
+    End Function
+
+    ''' <summary>Runs a curve form's Calculate button. After Clear or a change of units the form's
+    ''' first redraw only sets the axis units (a curve is added only while they are unchanged),
+    ''' so Calculate is pressed again once if no curve came.</summary>
+    Private Shared Function Calculate(f As Form, handler As String, chart As Steema.TeeChart.TChart) As List(Of String)
+        Dim boxes = PressButton(f, handler)
+        If chart.Series.Count = 0 AndAlso boxes.Count = 0 Then boxes = PressButton(f, handler)
+        Return boxes
+    End Function
+
+    ''' <summary>The buttons of a precipitation or dropout chart form with one calculated curve:
+    ''' Add Data, Options, Copy, Print, Write to Excel and Clear.</summary>
+    Private Shared Sub CurveChartButtons(f As Form, chart As Steema.TeeChart.TChart, x1 As String, y1 As String)
+        Dim first = chart.Series(0)
+        ' Add Data: an experimental series typed into the dialog.
+        Assert.Empty(PressButton(f, "cmdAddData_Click", Function(fm)
+                                                            Dim d = TryCast(fm, Global.MFWin.frmAddExpGraphData)
+                                                            If d Is Nothing Then Return False
+                                                            d.txtSeriesTitle.Text = "Lab points"
+                                                            d.fpExpSeriesData.ActiveSheet.SetText(1, 0, x1)
+                                                            d.fpExpSeriesData.ActiveSheet.SetText(1, 1, y1)
+                                                            Harness.CallPrivate(d, "cmdSaveAndPlot_Click", d, EventArgs.Empty)
+                                                            Harness.CallPrivate(d, "cmdClose_Click", d, EventArgs.Empty)
+                                                            Return True
+                                                        End Function))
+        Assert.Equal(2, chart.Series.Count)
+        Assert.IsType(Of Steema.TeeChart.Styles.Points)(chart.Series(1))
+        Assert.Equal({CDbl(x1)}, Values(chart.Series(1), True))
+        Assert.Equal({CDbl(y1)}, Values(chart.Series(1), False))
+        ' Options: the legend of graph 1.
+        Assert.Empty(PressButton(f, "cmdOptions_Click", Function(fm)
+                                                            Dim d = TryCast(fm, Global.MFWin.frmPhEnvLegend)
+                                                            If d Is Nothing Then Return False
+                                                            d.NUpDnGraphNo.Value = 1
+                                                            d.txtLegend.Text = "Calculated"
+                                                            Harness.CallPrivate(d, "cmdOK_Click", d, EventArgs.Empty)
+                                                            Return True
+                                                        End Function))
+        Assert.Equal("Calculated", chart.Series(0).Title)
+        ' Copy and Print.
+        Clipboard.Clear()
+        Assert.Empty(PressButton(f, "cmdCopy_Click"))
+        Assert.True(Clipboard.ContainsImage())
+        Assert.Equal({"Print Preview: No printers are installed."}, PressButton(f, "cmdPrint_Click"))
+        ' Write to Excel: both series with their titles and values.
+        Dim running = Microsoft.Office.Interop.Excel.XlApplication.Running
+        Dim n = running.Count
+        Assert.Empty(PressButton(f, "cmdWriteToExcel_Click"))
+        Assert.Equal(n + 1, running.Count)
+        Dim sheet = running(n).Workbooks(0).Worksheets(1)
+        Assert.Equal("Calculated", sheet.Cells(3, 1).Value)
+        Assert.Equal(chart.Series(0).XValues.Value(0), CDbl(sheet.Cells(5, 1).Value))
+        Assert.Equal(chart.Series(0).YValues.Value(2), CDbl(sheet.Cells(7, 2).Value))
+        Assert.Equal("Lab points", sheet.Cells(3, 3).Value)
+        Assert.Equal(CDbl(y1), CDbl(sheet.Cells(5, 4).Value))
+        ' Clear.
+        PressButton(f, "cmdClear_Click")
+        Assert.Equal(0, chart.Series.Count)
+    End Sub
+
+    <Fact>
+    Public Sub J39_WaxPrecipitationCurve()
+        DefineFluid({"METHANE", "PROPANE", "N-DECANE", NC20}, {"0.3", "0.1", "0.4", "0.2"}, "300", "50")
+        DefineModels(CoutinhoModels)
+        Dim f = Forms.frmWaxPrecipitationCurve
+        PressButton(f, "cmdClear_Click")
+        Assert.Empty(ClickToolbar("WPC"))
+        Assert.True(f.Visible)
+        f.txtWaxPressure.Text = "50"
+        Dim before = Harness.OutputText()
+        Dim chart = f.TChart1
+        Assert.Empty(Calculate(f, "cmdCalcWaxCurve_Click", chart))
+        Assert.Contains("Pressure:", NewOutput(before))
+        Assert.Equal(1, chart.Series.Count)
+        Dim ts = Values(chart.Series(0), True), ws = Values(chart.Series(0), False)
+        Assert.True(ts.Length > 10)
+        ' Wax mass % grows as the temperature falls below the appearance temperature.
+        Assert.True(ws(Array.IndexOf(ts, ts.Min())) > ws(Array.IndexOf(ts, ts.Max())) AndAlso ws.Max() > 1, String.Join(" ", ws))
+        CurveChartButtons(f, chart, "290", "3")
+        ' n-Paraffins with a multisolid wax phase: the Coutinho model is asked for.
+        DefineModels(WaxModels)
+        Assert.Equal({"Multiflash: n-Paraffins are present in the mixture. " & vbCrLf & "The Coutinho Wax model should be used."}, ClickToolbar("WPC"))
+    End Sub
+
+    <Fact>
+    Public Sub J40_LiquidDropoutCurve()
+        DefineFluid({"METHANE", "PROPANE", "N-PENTANE"}, {"0.8", "0.12", "0.08"}, "300", "50")
+        DefineModels()
+        Dim f = Forms.frmLiqdropoutCurve
+        PressButton(f, "cmdClear_Click")
+        Assert.Empty(ClickToolbar("LDC"))
+        Assert.True(f.Visible)
+        f.txtLiquidDrpTemperature.Text = "280"
+        Dim chart = f.TChart1
+        Assert.Empty(Calculate(f, "cmdCalcLiquidDrp_Click", chart))
+        Assert.Equal(1, chart.Series.Count)
+        Dim ps = Values(chart.Series(0), True), ls = Values(chart.Series(0), False)
+        Assert.True(ps.Length > 10)
+        ' From the dew point (no liquid) to the bubble point (all liquid).
+        Assert.InRange(ls(0), 0, 1)
+        Assert.InRange(ls.Last(), 99, 100)
+        Assert.True(ps.Last() > ps(0))
+        CurveChartButtons(f, chart, "20", "10")
+        ' Without a gas phase the engine computes no points.
+        For Each cmd In {"remove pds;", "pd Liquid1 liquid Mrksa * * * * * * ;", "key Liquid1 not 007732-18-5;",
+                         "pd Water liquid Mrksa * * * * * * ;", "key Water 007732-18-5;"}
+            Harness.Engine(cmd)
+        Next
+        MFGetPDsEx()
+        Assert.Equal({"Multiflash: No gas or liquid phased defined - no calculated points."}, PressButton(f, "cmdCalcLiquidDrp_Click"))
+        Assert.Equal(0, chart.Series.Count)
+    End Sub
+
+    <Fact>
+    Public Sub J41_AsphaltenePrecipitationCurve()
+        DefineFluid({"METHANE", "PROPANE", "N-DECANE", ASPH}, {"0.3", "0.1", "0.55", "0.05"}, "350", "50")
+        DefineModels(AsphalteneModels)
+        Dim f = Forms.frmAsphaltenePrecipitationCurve
+        PressButton(f, "cmdClear_Click")
+        Assert.Empty(ClickToolbar("ASPHPC"))
+        Assert.True(f.Visible)
+        f.txtAsphalteneTemperature.Text = "350"
+        Dim chart = f.TChart1
+        Assert.Empty(Calculate(f, "cmdCalcAsphalteneCurve_Click", chart))
+        Assert.Equal(1, chart.Series.Count)
+        Dim ps = Values(chart.Series(0), True), ws = Values(chart.Series(0), False)
+        Assert.True(ps.Length > 10)
+        Assert.True(ws.Max() > 0 AndAlso ws.Min() >= 0, String.Join(" ", ws))
+        CurveChartButtons(f, chart, "100", "1")
+        ' An asphaltene phase but no asphaltene component.
+        DefineFluid({"METHANE", "PROPANE", "N-DECANE"}, {"0.3", "0.1", "0.6"}, "350", "50")
+        DefineModels(AsphalteneModels)
+        Assert.Equal({"Multiflash: Asphaltenes are not present in the mixture, calculations terminated."}, PressButton(f, "cmdCalcAsphalteneCurve_Click"))
     End Sub
 End Class

@@ -30,6 +30,7 @@ Public Class FluidDefinitionTests
                                                   Return True
                                               End Function)
         If failure IsNot Nothing Then Throw New Exception("In " & failure.TargetSite.Name, failure)
+        Assert.True(busy.Count > 0, "no dialog opened; messages: " & String.Join(" | ", msgs))
         Return msgs
     End Function
 
@@ -40,8 +41,7 @@ Public Class FluidDefinitionTests
         For i = 0 To names.Length - 1
             Harness.Engine("components insert " & Str(i + 1) & " """ & names(i) & """;")
         Next
-        MFGetCurrComps()
-        Main.UpdateCompDisplay(ncurrcomp)
+        Main.UpdateInputDisplay()
     End Sub
 
     Private Function CompositionNames() As String

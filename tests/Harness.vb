@@ -53,6 +53,9 @@ Friend Module Harness
             File.Copy(Path.Combine(exeDir, name), Path.Combine(app, name), True)
         Next
         Environment.SetEnvironmentVariable("MFPSE43APP", app)
+        ' Every run starts from a fresh install's settings: the program keeps them in the registry,
+        ' which Mono stores per user.
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\Telbenix", False)
         Dim f = Main
         Dim load = [Delegate].CreateDelegate(GetType(EventHandler), f, "frmMFWin_Load")
         GetType(Form).GetEvent("Load").RemoveEventHandler(f, load)

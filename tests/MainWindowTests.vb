@@ -1,4 +1,5 @@
 Imports System.ComponentModel
+Imports System.Drawing
 Imports System.Drawing.Printing
 Imports System.Reflection
 Imports MFWin.MFWin
@@ -24,17 +25,24 @@ Public Class MainWindowTests
         Dim pending As New Queue(Of DialogResult)(replies)
         Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
         Dim done As New HashSet(Of Form)
+        Dim failure As Exception = Nothing
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                For Each fm As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                    If before.Contains(fm) OrElse done.Contains(fm) OrElse Not fm.Visible Then Continue For
+                                   File.AppendAllText("/tmp/mwprobe/trace.txt", fm.GetType().Name & " " & fm.Text & vbLf) 'TRACE
                                    If fm.GetType().Name = "MessageBoxForm" Then
                                        Dim fi = fm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                                        seen.Add(fm.Text & ": " & CStr(fi.GetValue(fm)))
                                        done.Add(fm)
                                        fm.DialogResult = If(pending.Count > 0, pending.Dequeue(), DialogResult.OK)
-                                   ElseIf answer IsNot Nothing AndAlso answer(fm) Then
-                                       done.Add(fm)
+                                   ElseIf answer IsNot Nothing Then
+                                       Try
+                                           If answer(fm) Then done.Add(fm)
+                                       Catch ex As Exception
+                                           done.Add(fm)
+                                           failure = ex
+                                       End Try
                                    End If
                                Next
                            End Sub
@@ -46,6 +54,7 @@ Public Class MainWindowTests
             t.Stop()
             t.Dispose()
         End Try
+        If failure IsNot Nothing Then Throw New Exception("answering " & String.Join(" | ", seen), failure)
         Return seen
     End Function
 
@@ -57,10 +66,16 @@ Public Class MainWindowTests
                    Dim boxes = fm.Controls.OfType(Of ComboBox)().Where(Function(c) c.GetType() Is GetType(ComboBox)).ToList()
                    If filterIndex >= 0 Then boxes.First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDownList).SelectedIndex = filterIndex
                    boxes.First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = name
-                   fm.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+                   Later(fm, Sub() fm.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick())
                    Return True
                End Function
     End Function
+
+    ''' <summary>Runs a user's action on a dialog from the dialog's own message loop, so that the
+    ''' boxes it opens are answered in turn.</summary>
+    Private Shared Sub Later(fm As Form, action As Action)
+        fm.BeginInvoke(New MethodInvoker(Sub() action()))
+    End Sub
 
     Private Shared Sub Click(handler As String, sender As Object)
         Harness.CallPrivate(Main, handler, sender, EventArgs.Empty)
@@ -122,6 +137,81 @@ Public Class MainWindowTests
         updateModifiedStatus(False, False)
         Return file
     End Function
+
+    ''' <summary>Presses the OK (or Print) button of a common dialog: page setup, print.</summary>
+    Private Shared Function OkAnswer(fm As Form) As Boolean
+        If fm.GetType().Name <> "DialogForm" Then Return False
+        Dim ok = AllControls(fm).OfType(Of Button)().First(Function(b) b.DialogResult = DialogResult.OK OrElse b.Text.Replace("&", "") = "OK" OrElse b.Text.Replace("&", "") = "Print")
+        Later(fm, Sub() ok.PerformClick())
+        Return True
+    End Function
+
+    Private Shared Function AllControls(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
+
+    ''' <summary>Takes the pages a print job renders: each page is drawn on a white bitmap the size
+    ''' of the page, in place of a printer.</summary>
+    Private Class PageRecorder
+        Inherits PrintController
+        Private ReadOnly mPages As List(Of Bitmap)
+        Private mGraphics As Graphics
+        Sub New(pages As List(Of Bitmap))
+            mPages = pages
+        End Sub
+        Public Overrides Sub OnStartPrint(document As PrintDocument, e As PrintEventArgs)
+        End Sub
+        Public Overrides Function OnStartPage(document As PrintDocument, e As PrintPageEventArgs) As Graphics
+            Dim page As New Bitmap(Math.Max(e.PageBounds.Width, 1), Math.Max(e.PageBounds.Height, 1))
+            mPages.Add(page)
+            mGraphics = Graphics.FromImage(page)
+            mGraphics.Clear(Color.White)
+            Return mGraphics
+        End Function
+        Public Overrides Sub OnEndPage(document As PrintDocument, e As PrintPageEventArgs)
+            mGraphics.Dispose()
+        End Sub
+        Public Overrides Sub OnEndPrint(document As PrintDocument, e As PrintEventArgs)
+        End Sub
+    End Class
+
+    Private Shared Function Inked(page As Bitmap) As Integer
+        Dim n = 0
+        For y = 0 To page.Height - 1 Step 2
+            For x = 0 To page.Width - 1 Step 2
+                If page.GetPixel(x, y).GetBrightness() < 0.5 Then n += 1
+            Next
+        Next
+        Return n
+    End Function
+
+    <Runtime.InteropServices.DllImport("libX11")>
+    Private Shared Function XOpenDisplay(name As IntPtr) As IntPtr
+    End Function
+    <Runtime.InteropServices.DllImport("libX11")>
+    Private Shared Function XDefaultRootWindow(display As IntPtr) As IntPtr
+    End Function
+    <Runtime.InteropServices.DllImport("libX11")>
+    Private Shared Function XInternAtom(display As IntPtr, name As String, onlyIfExists As Boolean) As IntPtr
+    End Function
+    <Runtime.InteropServices.DllImport("libX11")>
+    Private Shared Function XChangeProperty(display As IntPtr, w As IntPtr, prop As IntPtr, type As IntPtr, format As Integer, mode As Integer, ByRef data As IntPtr, count As Integer) As Integer
+    End Function
+    <Runtime.InteropServices.DllImport("libX11")>
+    Private Shared Function XFlush(display As IntPtr) As Integer
+    End Function
+
+    ''' <summary>Makes the form the active window as a window manager does (Xvfb runs none): the
+    ''' root window's active-window hint, which Mono reads for Form.ActiveForm.</summary>
+    Private Shared Sub MakeActive(fm As Form)
+        Dim d = XOpenDisplay(IntPtr.Zero)
+        XChangeProperty(d, XDefaultRootWindow(d), XInternAtom(d, "_NET_ACTIVE_WINDOW", False), XInternAtom(d, "WINDOW", False), 32, 0, fm.Handle, 1)
+        XFlush(d)
+        Dim waited = Stopwatch.StartNew()
+        Do While Form.ActiveForm IsNot fm AndAlso waited.ElapsedMilliseconds < 2000
+            Application.DoEvents()
+        Loop
+    End Sub
 
     Private Shared Function RegValue(key As String, name As String) As Object
         Return Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Telbenix\MultiflashPSE\Version 4.3\GUI\" & key).GetValue(name)
@@ -279,10 +369,10 @@ Public Class MainWindowTests
         Assert.True(FileModified)
         Dim boxes = Answering(Sub() Click("mnuFileClear_Click", Main.mnuFileClear), {DialogResult.Cancel})
         Assert.Contains("Current fluid has unsaved changes. Clear fluid definition?", boxes(0))
-        Assert.Equal(2, ncomp)
+        Assert.Contains("NUMBER OF COMPONENTS" & Space(7) & "2", Harness.Engine("show components;"))
         Answering(Sub() Click("mnuFileClear_Click", Main.mnuFileClear), {DialogResult.OK})
         Assert.Contains("Clear current problem setup", Harness.OutputText())
-        Assert.Contains("NUMBER OF COMPONENTS      0", Harness.Engine("show components;"))
+        Assert.Contains("NUMBER OF COMPONENTS" & Space(7) & "0", Harness.Engine("show components;"))
         Assert.Equal(0, ncomp)
         Assert.False(Main.fpsComposition.Visible)
         Assert.Equal("", Main.txtCondIn(0).Text)
@@ -332,7 +422,7 @@ Public Class MainWindowTests
                               If TypeOf fm Is Global.MFWin.frmExportCOPP Then
                                   Dim ex = DirectCast(fm, Global.MFWin.frmExportCOPP)
                                   ex.txtPPDesc.Text = "co package"
-                                  ex.cmdSave.PerformClick()
+                                  Later(ex, Sub() ex.cmdSave.PerformClick())
                                   Return True
                               End If
                               Return FileDialogAnswer(file)(fm)
@@ -354,9 +444,11 @@ Public Class MainWindowTests
                                   If Not TypeOf fm Is Global.MFWin.frmPVTSimImport Then Return FileDialogAnswer(chc)(fm)
                                   Dim import = DirectCast(fm, Global.MFWin.frmPVTSimImport)
                                   import.txtFile.Text = ""
-                                  import.cmdImport.PerformClick()
-                                  import.cmdOpenCHC.PerformClick()
-                                  import.cmdImport.PerformClick()
+                                  Later(import, Sub()
+                                                    import.cmdImport.PerformClick()
+                                                    import.cmdOpenCHC.PerformClick()
+                                                    import.cmdImport.PerformClick()
+                                                End Sub)
                                   Return True
                               End Function)
         Assert.Contains("Please provide filename.", boxes(0))
@@ -385,4 +477,232 @@ Public Class MainWindowTests
         Answering(Sub() Click("mnuFileSaveResults_Click", Main.mnuFileSaveResults), {DialogResult.Cancel}, FileDialogAnswer(none, 0))
         Assert.False(IO.File.Exists(none & ".out"))
     End Sub
+    ' ---- J8 print results, preview, page setup ----
+
+    <Fact>
+    Public Sub J8_PageSetupPreviewAndPrintOfResults()
+        DefineGas()
+        For i = 1 To 90
+            DispOut(Nothing, 0, "result row " & i)
+        Next
+        Dim sheet = Main.fpsOutput.ActiveSheet
+        Try
+            ' File > Page Setup: landscape
+            Answering(Sub() Click("mnuFilePageSetup_Click", Main.mnuFilePageSetup), {},
+                      Function(fm)
+                          If Not TypeOf fm Is Global.MFWin.frmPageSetup Then Return False
+                          Dim ps = DirectCast(fm, Global.MFWin.frmPageSetup)
+                          ps.optOrientation(1).Checked = True
+                          Later(ps, Sub() ps.CmdOk.PerformClick())
+                          Return True
+                      End Function)
+            Assert.Equal(FarPoint.Win.Spread.PrintOrientation.Landscape, sheet.PrintInfo.Orientation)
+            Assert.Equal(CInt(FarPoint.Win.Spread.PrintOrientation.Landscape), CInt(RegValue("PageSetup", "Orientation")))
+            ' output popup > Print Preview: the pages the preview shows
+            Dim pages As New List(Of Bitmap)
+            Dim caption = ""
+            Dim boxes = Answering(Sub() Main.mnuPopupItem_Click(Main.mnuPopupItem(14), EventArgs.Empty), {},
+                                  Function(fm)
+                                      If Not TypeOf fm Is PrintPreviewDialog Then Return False
+                                      Dim pv = DirectCast(fm, PrintPreviewDialog)
+                                      caption = pv.Text
+                                      Later(pv, Sub()
+                                                    pv.Document.PrintController = New PageRecorder(pages)
+                                                    pv.Document.Print()
+                                                    pv.Close()
+                                                End Sub)
+                                      Return True
+                                  End Function)
+            Assert.Empty(boxes)
+            Assert.Equal(Main.Text, caption)
+            Assert.True(pages.Count >= 2, pages.Count.ToString())
+            Assert.Equal(Main.fpsOutput.GetPrintPageCount(0), pages.Count)
+            Assert.True(pages(0).Width > pages(0).Height)
+            Assert.True(Inked(pages(0)) > Inked(pages.Last()))
+            Assert.True(Inked(pages.Last()) > 0)
+            ' File > Print Results: there is no printer here, and the program's own error path says so
+            boxes = Answering(Sub() Main.mnuFilePrintResults_Click(Main.mnuFilePrintResults, EventArgs.Empty), {}, AddressOf OkAnswer)
+            Assert.Contains("Please check the configuration.", String.Join("|", boxes))
+        Finally
+            sheet.PrintInfo.Orientation = FarPoint.Win.Spread.PrintOrientation.Portrait
+            Main.SavePageSetupSettings()
+        End Try
+    End Sub
+
+    ' ---- J9 print problem setup ----
+
+    <Fact>
+    Public Sub J9_PrintProblemSetupRendersTheProblemListing()
+        DefineGas()
+        Dim pages As New List(Of Bitmap)
+        Main.PrintDocument.PrintController = New PageRecorder(pages)
+        Try
+            Dim boxes = Answering(Sub() Click("mnuFilePrintProblem_Click", Main.mnuFilePrintProblem), {}, AddressOf OkAnswer)
+            Assert.Empty(boxes)
+        Finally
+            Main.PrintDocument.PrintController = New StandardPrintController()
+        End Try
+        Assert.Single(pages)
+        Dim small = Inked(pages(0))
+        Assert.True(small > 0)
+        ' a longer problem prints more text
+        Harness.Engine("components insert 3 ""PROPANE"";components insert 4 ""NBUTANE"";components insert 5 ""NPENTANE"";")
+        pages.Clear()
+        Main.PrintDocument.PrintController = New PageRecorder(pages)
+        Try
+            Answering(Sub() Click("mnuFilePrintProblem_Click", Main.mnuFilePrintProblem), {}, AddressOf OkAnswer)
+        Finally
+            Main.PrintDocument.PrintController = New StandardPrintController()
+        End Try
+        Assert.True(Inked(pages(0)) > small)
+    End Sub
+
+    ' ---- J10 exit ----
+
+    <Fact>
+    Public Sub J10_ExitAsksToSaveAndKeepsTheWindowPosition()
+        Dim file = ProblemFile("exitgas.mfl", "exit gas")
+        Harness.CallPrivate(Main, "LoadProblemFile", file, True, False)
+        TypeCondition(0, "320")
+        Assert.True(FileModified)
+        ' the save question that File > Exit asks first (the rest of the exit ends the process)
+        Dim status As Boolean
+        Dim boxes = Answering(Sub() Harness.CallPrivate(Main, "SaveConfiguration", status), {DialogResult.Yes})
+        Assert.Contains("Current fluid definition has been modified.", boxes(0))
+        Assert.Contains("320", IO.File.ReadAllText(file))
+        Assert.False(FileModified)
+        ' the window position saved at exit is where the next start puts the window
+        Main.WindowState = FormWindowState.Normal
+        Main.SetBounds(40, 30, 700, 520)
+        Harness.CallPrivate(Main, "SaveApplicationPosition")
+        Main.SetBounds(0, 0, 600, 400)
+        Harness.CallPrivate(Main, "SetWindowPosition")
+        Assert.Equal(New Rectangle(40, 30, 700, 520), Main.Bounds)
+        ' editing a CAPE-OPEN package (/CAPEOPEN): Cancel at the exit question keeps the program open
+        COEditMode = True
+        SaveProblemOnExit = True
+        FileFromCmdLine = file
+        Try
+            TypeCondition(0, "330")
+            boxes = Answering(Sub() Click("mnuFileExit_Click", Main.mnuFileExit), {DialogResult.Cancel})
+            Assert.Contains("Property Package", boxes(0))
+            Assert.True(Main.Visible)
+            Assert.DoesNotContain("330", IO.File.ReadAllText(file))
+        Finally
+            COEditMode = False
+            SaveProblemOnExit = False
+            FileFromCmdLine = vbNullString
+        End Try
+    End Sub
+
+    ' ---- J11 clipboard ----
+
+    <Fact>
+    Public Sub J11_CutCopyPasteAndSelectAllOnTextAndGrids()
+        DefineGas()
+        MakeActive(Main)
+        Dim boxes As New List(Of String)
+        ' Edit > Cut and Paste in the fluid title box
+        Main.txtFluidComments.Text = "north sea gas"
+        Main.ActiveControl = Main.txtFluidComments
+        Main.txtFluidComments.Select(6, 4)
+        boxes.AddRange(Answering(Sub() Click("mnuEditItem_Click", Main.mnuEditItem(0)), {}))
+        Assert.Equal("north gas", Main.txtFluidComments.Text)
+        Assert.Equal("sea ", Clipboard.GetText())
+        Main.txtFluidComments.Select(0, 0)
+        boxes.AddRange(Answering(Sub() Click("mnuEditItem_Click", Main.mnuEditItem(2)), {}))
+        Assert.Equal("seanorth gas", Main.txtFluidComments.Text)
+        ' composition grid popup: copy the methane amount, paste it on ethane; the pasted amount is checked and kept
+        Dim sheet = Main.fpsComposition.ActiveSheet
+        Main.cmdComposition.PerformClick()
+        Main.ActiveControl = Main.fpsComposition
+        sheet.ClearSelection()
+        sheet.SetActiveCell(0, 1)
+        sheet.AddSelection(0, 1, 1, 1)
+        boxes.AddRange(Answering(Sub() Main.mnuPopupItem_Click(Main.mnuPopupItem(4), EventArgs.Empty), {}))
+        Assert.Equal("0.9" & vbTab & vbCrLf, Clipboard.GetText())
+        sheet.ClearSelection()
+        sheet.SetActiveCell(1, 1)
+        sheet.AddSelection(1, 1, 1, 1)
+        boxes.AddRange(Answering(Sub() Main.mnuPopupItem_Click(Main.mnuPopupItem(5), EventArgs.Empty), {}))
+        Assert.Equal("0.9", sheet.GetText(1, 1))
+        Assert.Equal("0.9", CompAmount(2))
+        ' Select All and Copy on the output window
+        Main.ActiveControl = Main.fpsOutput
+        boxes.AddRange(Answering(Sub() Click("mnuEditItem_Click", Main.mnuEditItem(4)), {}))
+        boxes.AddRange(Answering(Sub() Click("mnuEditItem_Click", Main.mnuEditItem(1)), {}))
+        Assert.Contains(Split(Trim(MFBanner), vbCrLf)(0).Trim(), Clipboard.GetText())
+        Assert.Empty(boxes)
+    End Sub
+
+    ' ---- J12 conditions, title, composition ----
+
+    <Fact>
+    Public Sub J12_ConditionsTitleAndCompositionAreCheckedAndSent()
+        DefineFluid("METHANE", "ETHANE")
+        Assert.Empty(TypeCondition(0, "300"))
+        Assert.Empty(TypeCondition(1, "20"))
+        ' a temperature that is no number is refused
+        Dim boxes = TypeCondition(0, "warm")
+        Assert.Equal("Multiflash: Re-enter temperature", boxes.Single())
+        Assert.False(gCondValid(0))
+        Dim ok As Boolean
+        Answering(Sub() Main.CheckCond(ok), {})
+        Assert.False(ok)
+        Assert.Empty(TypeCondition(0, "310"))
+        ' a bad amount is refused and the last good one put back
+        Assert.Empty(TypeAmount(0, "0.8"))
+        boxes = TypeAmount(0, "lots")
+        Assert.Contains("Amount entered for METHANE is not valid.", boxes.Single())
+        Assert.Equal("0.8", Main.fpsComposition.ActiveSheet.GetText(0, 1))
+        Dim leave As New FarPoint.Win.Spread.LeaveCellEventArgs(0, 1, 1, 1)
+        Harness.CallPrivate(Main, "fpsComposition_LeaveCell", Main.fpsComposition, leave)
+        Assert.True(leave.Cancel)
+        Assert.Empty(TypeAmount(1, "0.2"))
+        ' the title goes with the next check; everything is read back from the engine
+        Main.txtFluidComments.Text = "dry gas"
+        Answering(Sub() Main.CheckCond(ok), {})
+        Assert.True(ok)
+        Main.txtCondIn(0).Text = ""
+        Main.UpdateInputDisplay()
+        Assert.Equal("310", Main.txtCondIn(0).Text)
+        Assert.Equal("20", Main.txtCondIn(1).Text)
+        Assert.Equal("K", Main.lblCondUnit(0).Text)
+        Assert.Equal("0.8", Main.fpsComposition.ActiveSheet.GetText(0, 1))
+        Assert.Equal("0.2", Main.fpsComposition.ActiveSheet.GetText(1, 1))
+        Assert.Equal("dry gas", Main.txtFluidComments.Text)
+    End Sub
+
+    ' ---- J52 sheet configuration ----
+
+    <Fact>
+    Public Sub J52_SheetConfigurationFromTheOutputPopup()
+        Harness.Start()
+        Dim sheet = Main.fpsOutput.ActiveSheet
+        Try
+            Answering(Sub() Main.mnuPopupItem_Click(Main.mnuPopupItem(0), EventArgs.Empty), {}, SheetAnswer(12))
+            Assert.True(12 = sheet.ColumnCount, "cols " & sheet.ColumnCount & " g " & gMaxCols)
+            Assert.True(sheet.RowHeaderVisible)
+            ' fewer columns are asked for first; No keeps them
+            Dim boxes = Answering(Sub() Main.mnuPopupItem_Click(Main.mnuPopupItem(0), EventArgs.Empty), {DialogResult.No}, SheetAnswer(5))
+            Assert.Contains("Data in deleted columns, if any, will be lost.", boxes.Single())
+            Assert.Equal(12, sheet.ColumnCount)
+        Finally
+            gMaxCols = 10
+            gShowRowHeaders = 0
+            Main.SaveMFMainSheetSettings()
+            Main.ApplyMFMainSheetSettings()
+        End Try
+    End Sub
+
+    Private Shared Function SheetAnswer(columns As Integer) As Func(Of Form, Boolean)
+        Return Function(fm)
+                   If Not TypeOf fm Is Global.MFWin.frmPreferencesSetup Then Return False
+                   Dim pf = DirectCast(fm, Global.MFWin.frmPreferencesSetup)
+                   pf.NudMaxCols.Value = columns
+                   pf.cbxDisRowHdr.Checked = True
+                   Later(pf, Sub() pf.cmdOK.PerformClick())
+                   Return True
+               End Function
+    End Function
 End Class

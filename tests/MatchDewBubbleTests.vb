@@ -15,14 +15,8 @@ Public Class MatchDewBubbleTests
 
     ''' <summary>Light ends and a C7+ fraction in K, bar and mol, entered as the program enters them,
     ''' with the RKSA gas/liquid/water phases that the Models form sends.</summary>
-    Private Shared Sub Tr(t As String)
-        IO.File.AppendAllText("/tmp/j44trace.txt", t & vbLf)
-    End Sub
-
     Private Shared Sub DefineFluid()
-        Tr("start")
         Harness.Start()
-        Tr("started")
         Harness.Engine("remove all;")
         For Each pu In {"temperature ""K""", "pressure ""bar""", "amounts ""mol"""}
             Harness.Engine("inputunit " & pu & ";")
@@ -33,7 +27,6 @@ Public Class MatchDewBubbleTests
         Harness.Engine("components insert  2 ""PROPANE"";")
         Harness.Engine("components insert  3 ""N-PENTANE"";")
         Harness.Engine("petrofracs insert ""C7+"" Normal data MW 110 SG 0.75 ;;")
-        Tr("comps")
         MFGetComps()
         MFGetCurrComps()
         MFGetInputConditions()
@@ -47,7 +40,6 @@ Public Class MatchDewBubbleTests
             Main.txtCondIn(c.i).Text = c.v
             Assert.Empty(Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "txtCondIn_Validating", Main.txtCondIn(c.i), New CancelEventArgs())))
         Next
-        Tr("conds done")
         Dim s As Integer
         For Each cmd In {"remove pds; remove models; remove bipsets;", "bipdata oilandgas infobips;", "bipset RKSABIP 1;",
                          "model Mrksa rksa psat lden * RKSABIP;", "remove pd;", "pd Gas gas Mrksa * * * * * * ;",
@@ -57,7 +49,6 @@ Public Class MatchDewBubbleTests
             Assert.True(s <= 0, cmd & " -> " & Left(MFOutputText, 300))
         Next
         MFGetPDsEx()
-        Tr("fluid done")
     End Sub
 
     ''' <summary>
@@ -68,10 +59,9 @@ Public Class MatchDewBubbleTests
     Private Shared Function ClickMatching(index As Short, fill As Action(Of Form), graph As Dictionary(Of String, Double(,))) As List(Of String)
         Dim item = Main.mnuToolsMatchingItem(index)
         Dim busy As New HashSet(Of Form)
-        Tr("click " & index)
-        Return Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "mnuToolsMatchingItem_Click", item, EventArgs.Empty),
+        Dim failure As Exception = Nothing
+        Dim boxes = Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "mnuToolsMatchingItem_Click", item, EventArgs.Empty),
                                    Function(fm)
-                                       IO.File.AppendAllText("/tmp/j44trace.txt", "form " & fm.GetType().Name & " " & fm.Text & " visible " & fm.Visible & " busy " & busy.Contains(fm) & vbLf)
                                        If busy.Contains(fm) Then Return False
                                        If TypeOf fm Is Global.MFWin.frmMatchGraph Then
                                            busy.Add(fm)
@@ -85,18 +75,25 @@ Public Class MatchDewBubbleTests
                                                graph(sr.Title) = v
                                            Next
                                            g.cmdClose_Click(g, EventArgs.Empty)
-                                           IO.File.AppendAllText("/tmp/j44trace.txt", "graph closed" & vbLf)
                                            Return True
                                        End If
                                        If TypeOf fm Is Global.MFWin.frmMatchDew OrElse TypeOf fm Is Global.MFWin.frmMatchBubble Then
+                                           ' Posted, so that the timer runs on and answers the dialogs that Match opens.
                                            busy.Add(fm)
-                                           fill(fm)
-                                           IO.File.AppendAllText("/tmp/j44trace.txt", "filled" & vbLf)
-                                           Harness.CallPrivate(fm, "cmdClose_Click", fm, EventArgs.Empty)
+                                           fm.BeginInvoke(New MethodInvoker(Sub()
+                                                                                Try
+                                                                                    fill(fm)
+                                                                                Catch ex As Exception
+                                                                                    failure = ex
+                                                                                End Try
+                                                                                Harness.CallPrivate(fm, "cmdClose_Click", fm, EventArgs.Empty)
+                                                                            End Sub))
                                            Return True
                                        End If
                                        Return False
                                    End Function)
+        If failure IsNot Nothing Then Throw failure
+        Return boxes
     End Function
 
     ''' <summary>Types the points into the grid (row 0 holds the units), as the cell's Change event.</summary>

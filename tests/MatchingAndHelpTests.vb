@@ -31,9 +31,7 @@ Public Class MatchingAndHelpTests
             Harness.Engine("outputunit " & pu & ";")
         Next
         MFGetUnits()
-        File.AppendAllText("/tmp/matchtrace.txt", "units" & vbLf)
         For i = 0 To comps.Length - 1
-            File.AppendAllText("/tmp/matchtrace.txt", comps(i) & vbLf)
             If comps(i).StartsWith("petrofracs") Then
                 Harness.Engine(comps(i))
             Else
@@ -44,15 +42,12 @@ Public Class MatchingAndHelpTests
         MFGetCurrComps()
         MFGetInputConditions()
         Main.UpdateCompDisplay(ncurrcomp)
-        File.AppendAllText("/tmp/matchtrace.txt", "display" & vbLf)
         For i = 0 To amounts.Length - 1
-            File.AppendAllText("/tmp/matchtrace.txt", amounts(i) & vbLf)
             Main.fpsComposition.ActiveSheet.SetText(i, 1, amounts(i))
             Harness.CallPrivate(Main, "fpsComposition_Change", Main.fpsComposition, New FarPoint.Win.Spread.ChangeEventArgs(i, 1))
             Assert.Equal(amounts(i), CompAmount(i + 1))
         Next
         For Each c In {New With {.i = 0S, .v = t}, New With {.i = 1S, .v = p}}
-            File.AppendAllText("/tmp/matchtrace.txt", c.v & vbLf)
             Main.txtCondIn(c.i).Text = c.v
             Assert.Empty(Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "txtCondIn_Validating", Main.txtCondIn(c.i), New CancelEventArgs())))
         Next
@@ -87,20 +82,17 @@ Public Class MatchingAndHelpTests
         Dim busy As New HashSet(Of Form)
         Return Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "mnuToolsMatchingItem_Click", item, EventArgs.Empty),
                                    Function(fm)
-                                       File.AppendAllText("/tmp/matchtrace.txt", "seen " & fm.Name & vbLf)
                                        If busy.Contains(fm) OrElse Not steps.ContainsKey(fm.GetType()) Then Return False
                                        busy.Add(fm)
-                                       File.AppendAllText("/tmp/matchtrace.txt", "form " & fm.Name & vbLf)
-                                       steps(fm.GetType())(fm)
+                                       ' Run outside the timer's tick, so that the dialogs the step opens are answered too.
+                                       fm.BeginInvoke(Sub() steps(fm.GetType())(fm))
                                        Return True
                                    End Function)
     End Function
 
     ''' <summary>Runs a form's private Click handler (as its button does), answering message boxes.</summary>
     Private Shared Sub Press(f As Form, handler As String)
-        File.AppendAllText("/tmp/matchtrace.txt", f.Name & "." & handler & vbLf)
         Harness.CallPrivate(f, handler, f, EventArgs.Empty)
-        File.AppendAllText("/tmp/matchtrace.txt", " done " & handler & vbLf)
     End Sub
 
     Private Shared Function Values(s As Steema.TeeChart.Styles.Series, x As Boolean) As Double()
@@ -129,9 +121,7 @@ Public Class MatchingAndHelpTests
 
     <Fact>
     Public Sub J45_MatchAsphaltene()
-        File.AppendAllText("/tmp/matchtrace.txt", "start" & vbLf)
         DefineAsphalteneOil()
-        File.AppendAllText("/tmp/matchtrace.txt", "defined" & vbLf)
         Dim before = Harness.OutputText()
         Dim shown As String = ""
         Dim boxes = ClickMatching(2, New Dictionary(Of Type, Action(Of Form)) From {
@@ -165,13 +155,158 @@ Public Class MatchingAndHelpTests
                                                            Press(f, "cmdClear_Click")
                                                            Press(f, "cmdClose_Click")
                                                        End Sub}})
-        Assert.Equal({"Multiflash: The value entered for the amount of heptane must be a number"}, boxes)
+        Assert.Equal({"MFWin: The value entered for the amount of heptane must be a number"}, boxes)
+    End Sub
+
+    ''' <summary>A live oil: light ends, n-decane and a heavy petroleum fraction, with the RKSA model set.</summary>
+    Private Shared Sub DefineOil()
+        DefineFluid({"METHANE", "PROPANE", "N-DECANE", "petrofracs insert ""C20"" Normal data MW 282 SG 0.86 ;;"},
+                    {"0.4", "0.1", "0.3", "0.2"}, "300", "50")
+        DefineModels()
+    End Sub
+
+    ''' <summary>What the result chart showed: its header, axis titles and series (title, X, Y).</summary>
+    Private Class ChartSeen
+        Public Header As String, XTitle As String, YTitle As String
+        Public Series As New List(Of Tuple(Of String, Double(), Double()))
+    End Class
+
+    Private Shared Function ReadChart(g As Global.MFWin.frmMatchGraph) As ChartSeen
+        Dim c = g.TChart1, r As New ChartSeen With {.Header = c.Header.Text, .XTitle = c.Axes.Bottom.Title.Caption, .YTitle = c.Axes.Left.Title.Caption}
+        For i = 0 To c.Series.Count - 1
+            r.Series.Add(Tuple.Create(c.Series(i).Title, Values(c.Series(i), True), Values(c.Series(i), False)))
+        Next
+        Return r
+    End Function
+
+    ''' <summary>The step for the result chart: read it, then Close.</summary>
+    Private Shared Function ChartStep(seen As ChartSeen) As Action(Of Form)
+        Return Sub(fm)
+                   Dim g = DirectCast(fm, Global.MFWin.frmMatchGraph)
+                   Dim r = ReadChart(g)
+                   seen.Header = r.Header : seen.XTitle = r.XTitle : seen.YTitle = r.YTitle
+                   seen.Series.AddRange(r.Series)
+                   Press(g, "cmdClose_Click")
+               End Sub
+    End Function
+
+    ''' <summary>The chart holds the unmatched and matched curves and the experimental points, and the
+    ''' matched curve lies nearer to the points than the unmatched one.</summary>
+    Private Shared Sub AssertFitted(seen As ChartSeen, matchedTitle As String, xs() As Double, ys() As Double)
+        Assert.Equal({"Unmatched", matchedTitle, "Experimental"}, seen.Series.Select(Function(x) x.Item1).ToArray())
+        Assert.Equal(xs, seen.Series(2).Item2)
+        Assert.Equal(ys, seen.Series(2).Item3)
+        Dim sse = Function(k As Integer) Enumerable.Range(0, ys.Length).Sum(Function(j) (seen.Series(k).Item3(j) - ys(j)) ^ 2)
+        Assert.Equal(xs, seen.Series(0).Item2)
+        Assert.Equal(xs, seen.Series(1).Item2)
+        Assert.True(sse(1) < sse(0), "matched " & String.Join(" ", seen.Series(1).Item3) & " unmatched " & String.Join(" ", seen.Series(0).Item3))
+    End Sub
+
+    <Fact>
+    Public Sub J49_MatchDensityVolume_WithChartButtons()
+        DefineOil()
+        Dim before = Harness.OutputText()
+        Dim seen As New ChartSeen, clipboardImage As Boolean
+        Dim running = Microsoft.Office.Interop.Excel.XlApplication.Running
+        Dim nXl = running.Count
+        Dim boxes = ClickMatching(6, New Dictionary(Of Type, Action(Of Form)) From {
+            {GetType(Global.MFWin.frmMatchDensityVolume), Sub(fm)
+                                                              Dim f = DirectCast(fm, Global.MFWin.frmMatchDensityVolume)
+                                                              Press(f, "cmdClear_Click")
+                                                              f.cboPhases.SelectedIndex = f.cboPhases.FindStringExact("LIQUID1")
+                                                              Dim sh = f.fpsData.ActiveSheet
+                                                              sh.SetText(1, 1, "300") : sh.SetText(1, 2, "50") : sh.SetText(1, 3, "6500")
+                                                              sh.SetText(2, 1, "330") : sh.SetText(2, 2, "50") : sh.SetText(2, 3, "6300")
+                                                              Press(f, "cmdMatch_Click")
+                                                              Press(f, "cmdClose_Click")
+                                                          End Sub},
+            {GetType(Global.MFWin.frmMatchGraph), Sub(fm)
+                                                      Dim g = DirectCast(fm, Global.MFWin.frmMatchGraph)
+                                                      Dim r = ReadChart(g)
+                                                      seen.Header = r.Header : seen.XTitle = r.XTitle : seen.YTitle = r.YTitle
+                                                      seen.Series.AddRange(r.Series)
+                                                      Clipboard.Clear()
+                                                      Press(g, "cmdCopy_Click")
+                                                      clipboardImage = Clipboard.ContainsImage()
+                                                      Press(g, "cmdPrint_Click")
+                                                      Press(g, "cmdWriteToExcel_Click")
+                                                      Press(g, "cmdClear_Click")
+                                                      seen.Header &= "|cleared:" & g.TChart1.Series.Count & g.cmdWriteToExcel.Enabled
+                                                      Press(g, "cmdClose_Click")
+                                                  End Sub}})
+        Assert.Equal({"Print Preview: No printers are installed."}, boxes)
+        Dim o = NewOutput(before)
+        Assert.Contains("match table volume LIQUID1", o)
+        Assert.Contains("liquid volume multiplier =", o)
+        Assert.Equal("Density/Volume Matching", seen.Header.Split("|"c)(0))
+        Assert.Equal("|cleared:0False", seen.Header.Substring(seen.Header.IndexOf("|"c)))
+        AssertFitted(seen, "P=50 bar", {300.0, 330.0}, {6500.0, 6300.0})
+        ' Copy puts a picture of the chart on the clipboard, Print finds no printer, Write to Excel
+        ' gives a new Excel the three series under their titles, Clear empties the chart.
+        Assert.True(clipboardImage)
+        Assert.Equal(nXl + 1, running.Count)
+        Dim sheet = running(nXl).Workbooks(0).Worksheets(1)
+        Assert.Equal("Unmatched", sheet.Cells(3, 1).Value)
+        Assert.Equal(seen.Series(0).Item3(1), CDbl(sheet.Cells(6, 2).Value))
+        Assert.Equal("Experimental", sheet.Cells(3, 5).Value)
+        Assert.Equal(330.0, CDbl(sheet.Cells(6, 5).Value))
+    End Sub
+
+    <Fact>
+    Public Sub J48_MatchViscosity()
+        DefineOil()
+        Dim before = Harness.OutputText()
+        Dim seen As New ChartSeen
+        Dim boxes = ClickMatching(5, New Dictionary(Of Type, Action(Of Form)) From {
+            {GetType(Global.MFWin.frmMatchViscosity), Sub(fm)
+                                                          Dim f = DirectCast(fm, Global.MFWin.frmMatchViscosity)
+                                                          Press(f, "cmdClear_Click")
+                                                          f.optViscOilTotal(1).Checked = True
+                                                          f.cboPhases.SelectedIndex = f.cboPhases.FindStringExact("LIQUID1")
+                                                          Dim sh = f.fpsData.ActiveSheet
+                                                          sh.SetText(0, 1, "300") : sh.SetText(0, 2, "50") : sh.SetText(0, 3, "0.0005")
+                                                          sh.SetText(1, 1, "300") : sh.SetText(1, 2, "100") : sh.SetText(1, 3, "0.0006")
+                                                          Press(f, "cmdMatch_Click")
+                                                          Press(f, "cmdClose_Click")
+                                                      End Sub},
+            {GetType(Global.MFWin.frmMatchGraph), ChartStep(seen)}})
+        Assert.Empty(boxes)
+        Dim o = NewOutput(before)
+        Assert.Contains("match table viscosity LIQUID1", o)
+        Assert.Contains("viscosity multiplier =", o)
+        Assert.Equal("Total fluid viscosity Matching", seen.Header)
+        AssertFitted(seen, "T=300 K", {50.0, 100.0}, {0.0005, 0.0006})
+    End Sub
+
+    <Fact>
+    Public Sub J46_MatchWax()
+        DefineFluid({"METHANE", "N-DECANE", "petrofracs insert ""NC20"" nparaffin data MW 282 SG 0.79 ;;", "petrofracs insert ""C30"" Normal data MW 420 SG 0.9 ;;"},
+                    {"0.3", "0.5", "0.1", "0.1"}, "300", "10")
+        DefineModels("model MwaxMrksa coutinho wilson Mrksa; pd Wax solidsolution MwaxMrksa;")
+        Dim before = Harness.OutputText()
+        Dim seen As New ChartSeen
+        Dim boxes = ClickMatching(3, New Dictionary(Of Type, Action(Of Form)) From {
+            {GetType(Global.MFWin.frmMatchWax), Sub(fm)
+                                                    Dim f = DirectCast(fm, Global.MFWin.frmMatchWax)
+                                                    Press(f, "cmdClear_Click")
+                                                    Dim sh = f.fpsData.ActiveSheet
+                                                    sh.SetText(1, 1, "270") : sh.SetText(1, 2, "10") : sh.SetText(1, 3, "6")
+                                                    sh.SetText(2, 1, "290") : sh.SetText(2, 2, "10") : sh.SetText(2, 3, "2")
+                                                    Press(f, "cmdMatch_Click")
+                                                    Press(f, "cmdClose_Click")
+                                                End Sub},
+            {GetType(Global.MFWin.frmMatchGraph), ChartStep(seen)}})
+        Assert.Empty(boxes)
+        Dim o = NewOutput(before)
+        Assert.Contains("match table waxpc liquid temperatures", o)
+        Assert.Contains("wax solubility multiplier =", o)
+        Assert.Equal("Wax Precipitation Matching", seen.Header)
+        AssertFitted(seen, "P=10 bar", {270.0, 290.0}, {6.0, 2.0})
     End Sub
 
     <Fact>
     Public Sub J47_MatchOtherPhases()
-        DefineFluid({"METHANE", "PROPANE", "N-DECANE"}, {"0.5", "0.2", "0.3"}, "300", "50")
-        DefineModels()
+        DefineOil()
         Dim before = Harness.OutputText()
         Dim boxes = ClickMatching(4, New Dictionary(Of Type, Action(Of Form)) From {
             {GetType(Global.MFWin.frmMatchOther), Sub(fm)
@@ -188,5 +323,123 @@ Public Class MatchingAndHelpTests
         Dim o = NewOutput(before)
         Assert.Contains("match table phasefraction GAS", o)
         Assert.Contains("Wilson K-value multiplier =", o)
+    End Sub
+
+    ' ---- Help ---------------------------------------------------------------------------------
+
+    ''' <summary>Clicks Help > item index, answering the forms it opens with answer.</summary>
+    Private Shared Function ClickHelp(index As Short, Optional answer As Func(Of Form, Boolean) = Nothing) As List(Of String)
+        Dim item = Main.mnuHelpSelection(index)
+        Return Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "mnuHelpSelection_Click", item, EventArgs.Empty), answer)
+    End Function
+
+    <Fact>
+    Public Sub J53_HelpTopicsErrorCodesAndF1()
+        Harness.Start()
+        Const PathsKey As String = "Software\Telbenix\MultiflashPSE\Version 4.3\GUI\Paths"
+        Dim dir = Path.Combine(Path.GetTempPath(), "mfhelp" & Process.GetCurrentProcess().Id)
+        Directory.CreateDirectory(dir)
+        Dim key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(PathsKey)
+        Dim oldLoc = key.GetValue("InstallLoc")
+        Try
+            ' No help file in the program folder, the install location or on the Path: the start-up
+            ' check fails (its message is "The Multiflash help file could not be found").
+            key.SetValue("InstallLoc", dir & "\")
+            Assert.False(CBool(Harness.CallPrivate(Main, "GetHelpFile")))
+            ' With the help file installed, the check finds it; F1 on the main window goes to the help
+            ' provider, which names it (Mono's help provider shows only help strings).
+            File.WriteAllText(Path.Combine(dir, "MFWin43.chm"), "")
+            Assert.True(CBool(Harness.CallPrivate(Main, "GetHelpFile")))
+            Assert.Equal(dir & "\MFWin43.chm", HelpFilePath)
+            Assert.Equal(dir & "\MFErr43.chm", HelpErrFilePath)
+            Assert.Equal(HelpFilePath, Main.HelpProvider1.HelpNamespace)
+            Assert.True(Main.HelpProvider1.GetShowHelp(Main))
+            ' Help > Help Topics and Help > Error Codes hand their file to Help.ShowHelp, which under Mono
+            ' tries a CHM viewer and reports that none is installed, naming the file.
+            Dim boxes = ClickHelp(1)
+            Assert.Single(boxes)
+            Assert.Contains("The help viewer could not load", boxes(0))
+            Assert.Contains("/MFWin43.chm""", boxes(0).Replace("\", "/"))
+            boxes = ClickHelp(2)
+            Assert.Single(boxes)
+            Assert.Contains("/MFErr43.chm""", boxes(0).Replace("\", "/"))
+        Finally
+            If oldLoc Is Nothing Then key.DeleteValue("InstallLoc", False) Else key.SetValue("InstallLoc", oldLoc)
+            key.Close()
+            Directory.Delete(dir, True)
+        End Try
+    End Sub
+
+    ''' <summary>Starts the update server stand-in (stubs/UpdateServer) on a free loopback port in a
+    ''' folder of its own, with the versions given, and points http_proxy at it.</summary>
+    Private Shared Function StartUpdateServer(dir As String, versions As String) As Process
+        Directory.CreateDirectory(dir)
+        Dim exe = Path.Combine(Path.GetDirectoryName(GetType(MatchingAndHelpTests).Assembly.Location), "UpdateServer.exe")
+        Assert.True(File.Exists(exe), "UpdateServer.exe is built beside the tests (project reference)")
+        File.Copy(exe, Path.Combine(dir, "UpdateServer.exe"), True)
+        File.WriteAllText(Path.Combine(dir, "latest.txt"), versions)
+        Dim l As New System.Net.Sockets.TcpListener(System.Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim port = DirectCast(l.LocalEndpoint, System.Net.IPEndPoint).Port
+        l.Stop()
+        Dim p = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(dir, "UpdateServer.exe") & """ " & port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim ready = p.StandardOutput.ReadLineAsync()
+        Assert.True(ready.Wait(20000), "update server did not start")
+        Assert.Equal("listening on port " & port, ready.Result)
+        Environment.SetEnvironmentVariable("http_proxy", "http://127.0.0.1:" & port & "/")
+        Return p
+    End Function
+
+    <Fact>
+    Public Sub J54_CheckForUpdates()
+        Harness.Start()
+        Dim dir = Path.Combine(Path.GetTempPath(), "mfupdates" & Process.GetCurrentProcess().Id)
+        Dim gui = MF_INT_VERS
+        Dim server = StartUpdateServer(dir, "4.3.3" & vbLf & gui & vbLf)
+        Dim sw = Stopwatch.StartNew()
+        Try
+            ' The engine (4.3.3) and this GUI are the latest versions.
+            Assert.Equal({"Multiflash: You are running the latest Multiflash version."}, ClickHelp(7))
+            File.WriteAllText("/tmp/j54-time.txt", sw.ElapsedMilliseconds & vbLf)
+            ' A newer engine on the server.
+            File.WriteAllText(Path.Combine(dir, "latest.txt"), "4.3.12" & vbLf & gui & vbLf)
+            Dim boxes = ClickHelp(7)
+            Assert.Single(boxes)
+            Assert.Contains("Version running is: 4.3.3 (GUI: " & gui & ")", boxes(0))
+            Assert.Contains("Latest version is: 4.3.12 (GUI: ", boxes(0))
+        Finally
+            server.Kill()
+            server.WaitForExit(10000)
+        End Try
+        File.AppendAllText("/tmp/j54-time.txt", sw.ElapsedMilliseconds & vbLf)
+        ' With the server gone the program says it cannot reach the web site.
+        Assert.Equal({"Multiflash: Unable to contact Telbenix's website."}, ClickHelp(7))
+        Directory.Delete(dir, True)
+    End Sub
+
+    <Fact>
+    Public Sub J55_AboutBox()
+        Harness.Start()
+        Dim seen As New Dictionary(Of String, String)
+        Dim boxes = ClickHelp(6, Function(fm)
+                                     Dim a = TryCast(fm, Global.MFWin.frmAboutBox)
+                                     If a Is Nothing Then Return False
+                                     For Each l In {a.lblVersion, a.lblMFIntVers, a.lblSerNo, a.lblLicensedTo, a.lblExpiry}
+                                         seen(l.Name) = l.Text
+                                     Next
+                                     seen("txtfile") = a.txtfile.Text
+                                     seen("noCalc") = a.lblNoCalc.Visible.ToString()
+                                     a.Cmd_OK_Click(a, EventArgs.Empty)
+                                     Return True
+                                 End Function)
+        Assert.Empty(boxes)
+        Assert.Equal("DLL version 4.3.3    stand-in engine", seen("lblVersion").TrimEnd())
+        Assert.Equal("Graphical User Interface: " & MF_INT_VERS, seen("lblMFIntVers"))
+        ' The stand-in grants no licence: no serial, no licensee and so no expiry line.
+        Assert.Equal("Serial No: 0/0", seen("lblSerNo"))
+        Assert.Equal("Licensed to:  for gPROMS configuration", seen("lblLicensedTo"))
+        Assert.Equal("", seen("lblExpiry"))
+        Assert.StartsWith(MFapp_path, seen("txtfile"))
+        Assert.Equal("False", seen("noCalc"))
     End Sub
 End Class

@@ -18,7 +18,7 @@ Public Class ModelAndDataTests
     ''' it) - again each time it shows anew; message boxes are closed and their texts returned.
     ''' The work runs from the dialog's own message loop, so that the boxes and dialogs it opens
     ''' are met by this timer in turn.</summary>
-    Private Function RunDialogs(start As Action, work As Action(Of Form)) As List(Of String)
+    Private Function RunDialogs(start As Action, work As Action(Of Form), Optional inTick As Func(Of Form, Boolean) = Nothing) As List(Of String)
         Dim seen As New List(Of String)
         Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)().Where(Function(fm) fm.Visible))
         Dim handled As New HashSet(Of Form)
@@ -33,6 +33,8 @@ Public Class ModelAndDataTests
                                            seen.Add(fm.Text & ": " & CStr(fm.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(fm)))
                                            fm.DialogResult = DialogResult.OK
                                            fm.Close()
+                                       ElseIf inTick IsNot Nothing AndAlso inTick(fm) Then
+                                           work(fm)
                                        Else
                                            fm.BeginInvoke(New MethodInvoker(Sub()
                                                                                 Try
@@ -53,10 +55,26 @@ Public Class ModelAndDataTests
         Finally
             t.Stop()
             t.Dispose()
+            ' After a failure, a dialog left disabled must not stop the next test from showing it.
+            For Each fm As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                If Not fm.Visible AndAlso Not fm.Enabled Then fm.Enabled = True
+            Next
         End Try
         If failures.Count > 0 Then Throw New Exception("In a dialog", failures(0))
         Return seen
     End Function
+
+    ''' <summary>Clicks a button as the user does, once its form takes input again (Mono enables the
+    ''' owner of a modal dialog a moment after the dialog has gone).</summary>
+    Private Sub Press(b As Button)
+        For i = 1 To 100
+            If b.CanSelect Then Exit For
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Next
+        Assert.True(b.CanSelect, b.Name & " cannot be clicked")
+        b.PerformClick()
+    End Sub
 
     ''' <summary>A menu item's Click handler, as the item raises it.</summary>
     Private Sub Menu(handler As String, item As Object)
@@ -71,7 +89,9 @@ Public Class ModelAndDataTests
         For i = 0 To names.Length - 1
             Harness.Engine("components insert " & Str(i + 1) & " """ & names(i) & """;")
         Next
+        MFGetComps()
         MFGetCurrComps()
+        MFGetInputConditions()
         Main.UpdateCompDisplay(ncurrcomp)
     End Sub
 
@@ -108,7 +128,7 @@ Public Class ModelAndDataTests
                           Sub(fm)
                               Dim f = DirectCast(fm, Global.MFWin.frmModels)
                               work(f)
-                              f.CmdClose.PerformClick()
+                              Press(f.CmdClose)
                           End Sub)
     End Sub
 
@@ -147,7 +167,7 @@ Public Class ModelAndDataTests
                            ChooseOnTab(f, t)
                            ' Pedersen viscosity on the first tab: the batch carries its model too.
                            If t = 1 Then f.EoSViscModels.SelectedIndex = 2
-                           f.cmdModel.PerformClick()
+                           Press(f.cmdModel)
                        End Sub, msgs)
             Assert.Single(msgs)
             Assert.EndsWith("model set successfully defined.", msgs(0))
@@ -166,16 +186,16 @@ Public Class ModelAndDataTests
                    Sub(f)
                        GrantTab(f, 1)
                        Tick(f.cbxPhases_EOS)
-                       f.cmdModel.PerformClick()
+                       Press(f.cmdModel)
                        Tick(f.cbxPhases_EOS, 0)
                        For i As Short = 0 To 13
                            f.optEOS(i).Checked = False
                        Next
-                       f.cmdModel.PerformClick()
+                       Press(f.cmdModel)
                        ' The combined solids tab leaves hydrates alone to the hydrates tab.
                        GrantTab(f, 8)
                        Tick(f.cbxPhases_HydWaxAsphaltene, 0, 1, 3, 4)
-                       f.cmdModel.PerformClick()
+                       Press(f.cmdModel)
                    End Sub, msgs)
         Assert.Equal({"Multiflash: At least one fluid phase must be selected.",
                       "Multiflash: An EOS model must be selected.",
@@ -194,7 +214,7 @@ Public Class ModelAndDataTests
                        Assert.True(f.cmdClearPreferences.Visible)
                        GrantTab(f, 1)
                        ChooseOnTab(f, 1)
-                       f.cmdModel.PerformClick()
+                       Press(f.cmdModel)
                    End Sub, msgs)
         Assert.Equal({"Multiflash: New model preference has been stored."}, msgs.ToArray())
         Using key = Registry.CurrentUser.OpenSubKey(ModelsKey)
@@ -208,7 +228,7 @@ Public Class ModelAndDataTests
         Assert.Contains("MRKSA", Harness.Engine("show models;"))
         Assert.Contains("LIQUID1", Harness.Engine("show pd;"))
 
-        OpenModels("mnuToolsPreferencesModels_Click", Sub(f) f.cmdClearPreferences.PerformClick(), msgs)
+        OpenModels("mnuToolsPreferencesModels_Click", Sub(f) Press(f.cmdClearPreferences), msgs)
         Assert.Equal({"Multiflash: Model preferences cleared."}, msgs.ToArray())
         Assert.Null(Registry.CurrentUser.OpenSubKey(ModelsKey))
         NewFluid("METHANE")
@@ -230,7 +250,7 @@ Public Class ModelAndDataTests
                 f.cbxTDProp(3).Checked = True
                 f.cbxTPProp(1).Checked = False
                 f.cbxDProp.Checked = True
-                f.cmdOK.PerformClick()
+                Press(f.cmdOK)
             End Sub)
         Assert.Empty(msgs)
         Assert.Equal("111", shown)
@@ -307,7 +327,7 @@ Public Class ModelAndDataTests
                         f.tbsPreferences.SelectedIndex = 2
                         Harness.CallPrivate(f, "cmdBrowse_Click", f.cmdBrowse(1), EventArgs.Empty)
                         chosen = f.txtCaseFiles.Text
-                        f.cmdOK.PerformClick()
+                        Press(f.cmdOK)
                     Else
                         ' The folder dialog: the user picks the new folder.
                         Dim dlg = DirectCast(GetType(Global.MFWin.MFWin).GetField("mBrowseDialog", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), FolderBrowserDialog)
@@ -343,9 +363,9 @@ Public Class ModelAndDataTests
                     Dim f = DirectCast(fm, Global.MFWin.frmPreferencesSetup)
                     f.cbxTDProp(4).Checked = True
                     f.txtCaseFiles.Text = Path.Combine(Harness.WorkDir, "no such folder")
-                    f.cmdOK.PerformClick()
+                    Press(f.cmdOK)
                     Assert.Equal(2, f.tbsPreferences.SelectedIndex)
-                    f.cmdCancel.PerformClick()
+                    Press(f.cmdCancel)
                 End Sub)
             Assert.Equal({"Multiflash: Problem File folder is not valid - please reenter."}, msgs.ToArray())
             Assert.NotEqual(1, RegValue("PropertyOutput", "Activity"))
@@ -365,48 +385,219 @@ Public Class ModelAndDataTests
 
     <Fact>
     Public Sub InhibitorAndSaltAreAddedFromTheCalculator()
-        File.AppendAllText("/tmp/mdl.log", "begin" & vbLf)
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() File.AppendAllText("/tmp/mdl.log", "EXIT " & Environment.StackTrace & vbLf)
-        AddHandler AppDomain.CurrentDomain.UnhandledException, Sub(o, e) File.AppendAllText("/tmp/mdl.log", "UNH " & e.ExceptionObject.ToString() & vbLf)
-        AddHandler Application.ThreadException, Sub(o, e) File.AppendAllText("/tmp/mdl.log", "THR " & e.Exception.ToString() & vbLf)
         WaterFluid()
-        File.AppendAllText("/tmp/mdl.log", "fluid" & vbLf)
         Dim inhibitorShown As String = Nothing, waterShown As String = Nothing, saltRows As Integer = -1
         Dim msgs = RunDialogs(Sub() Menu("mnuToolsInhibitorCalc_Click", Main.mnuToolsInhibitorCalc),
             Sub(fm)
-                File.AppendAllText("/tmp/mdl.log", "form " & fm.GetType().Name & vbLf)
                 If TypeOf fm Is Global.MFWin.frmInhibitorCalc Then
                     Dim f = DirectCast(fm, Global.MFWin.frmInhibitorCalc)
                     If f.tbsInhibitorCalc.SelectedIndex = 0 Then
                         ' Inhibitor: 20 mass % methanol in the water phase.
                         f.optBasis(1).Checked = True
                         f.txtInhibitorValue(1).Text = "20"
-                        File.AppendAllText("/tmp/mdl.log", "add1" & vbLf)
-                        f.cmdAdd.PerformClick()
-                        File.AppendAllText("/tmp/mdl.log", "added1" & vbLf)
+                        Press(f.cmdAdd)
                         ' Salt: total dissolved solids on the salinity tab.
                         f.tbsInhibitorCalc.SelectedIndex = 1
                         f.tbsSalinityCalc.SelectedIndex = 1
                         f.txtTDS.Text = "3.5"
-                        f.cmdAdd.PerformClick()
-                        f.cmdClose.PerformClick()
+                        Press(f.cmdAdd)
+                        Press(f.cmdClose)
                     End If
                 ElseIf TypeOf fm Is Global.MFWin.frmInhibitorOutput Then
                     Dim o = DirectCast(fm, Global.MFWin.frmInhibitorOutput)
-                    File.AppendAllText("/tmp/mdl.log", "o1" & vbLf)
                     inhibitorShown = o.lblNameList(0).Text & "=" & o.lblOutput(0).Text
                     waterShown = o.lblAmountWater.Text
-                    File.AppendAllText("/tmp/mdl.log", "o2 " & inhibitorShown & vbLf)
                     o.DialogResult = DialogResult.OK
-                    File.AppendAllText("/tmp/mdl.log", "o3" & vbLf)
                 ElseIf TypeOf fm Is Global.MFWin.frmSalinityOutput Then
                     Dim o = DirectCast(fm, Global.MFWin.frmSalinityOutput)
                     saltRows = o.fpSSaltOutput.ActiveSheet.RowCount
                     o.DialogResult = DialogResult.OK
                 End If
             End Sub)
-        File.WriteAllText("/tmp/mdl-inh.txt", String.Join(vbLf, msgs) & vbLf & inhibitorShown & vbLf & waterShown & vbLf & saltRows & vbLf & Harness.Engine("show components;") & Harness.Engine("show inhibitor;") & Harness.Engine("show salinity;") & Harness.OutputText())
         Assert.Empty(msgs)
+        Assert.Equal("METHANOL=0.014056033", Trim(inhibitorShown))
+        Assert.Contains("METHANOL", Harness.Engine("show components;"))
+        Assert.Contains("MASSFRACTIONS", Harness.Engine("show inhibitor;"))
+        Assert.True(saltRows > 0)
+        Assert.Contains("TDS", Harness.Engine("show salinity;"))
+    End Sub
+
+    ' ---------------------------------------------------------------- J26: frmPureCompData, frmCompData
+
+    ''' <summary>Types text into a grid cell as the user does: edit mode on, text, edit mode off.</summary>
+    Private Sub TypeCell(grid As FarPoint.Win.Spread.FpSpread, r As Integer, c As Integer, text As String)
+        Dim dgv = grid.Controls.OfType(Of DataGridView)().First()
+        grid.ActiveSheet.SetActiveCell(r, c)
+        dgv.CurrentCell = dgv(c, r)
+        Application.DoEvents()
+        Assert.True(dgv.BeginEdit(False))
+        dgv.EditingControl.Text = text
+        dgv.EndEdit()
+        Application.DoEvents()
+    End Sub
+
+    Private Function RowOf(sheet As FarPoint.Win.Spread.SheetView, name As String) As Integer
+        For r = 0 To sheet.RowCount - 1
+            If sheet.GetText(r, 0) = name Then Return r
+        Next
+        Return -1
+    End Function
+
+    ''' <summary>Tools > Pure Component Data; each Edit opens frmCompData, handed to the next of edits.</summary>
+    Private Function PureData(work As Action(Of Global.MFWin.frmPureCompData), ParamArray edits() As Action(Of Global.MFWin.frmCompData)) As List(Of String)
+        Dim queue As New Queue(Of Action(Of Global.MFWin.frmCompData))(edits)
+        Try
+            Return PureDataDialogs(work, queue)
+        Finally
+            ' A window left disabled by a failed run must not stop the next test from showing it.
+            MFWin.My.MyProject.Forms.frmPureCompData.Enabled = True
+        End Try
+    End Function
+
+    Private Function PureDataDialogs(work As Action(Of Global.MFWin.frmPureCompData), queue As Queue(Of Action(Of Global.MFWin.frmCompData))) As List(Of String)
+        Return RunDialogs(Sub() Menu("mnuToolsPureData_Click", Main.mnuToolsPureData),
+            Sub(fm)
+                If TypeOf fm Is Global.MFWin.frmCompData Then
+                    queue.Dequeue()(DirectCast(fm, Global.MFWin.frmCompData))
+
+                Else
+                    Dim f = DirectCast(fm, Global.MFWin.frmPureCompData)
+                    work(f)
+                    Press(f.cmdClose)
+                End If
+            End Sub, Function(fm) TypeOf fm Is Global.MFWin.frmCompData)
+    End Function
+
+    <Fact>
+    Public Sub PureComponentDataIsShownEditedAndRenamed()
+        NewFluid("METHANE", "WATER")
+        Dim before = Harness.OutputText()
+        Dim msgs = PureData(
+            Sub(f)
+                f.lstComponents.SelectedIndex = 0
+                f.lstProperties.SelectedIndex = 0
+                Press(f.cmdWriteToOutput)
+                Press(f.cmdEdit)
+                f.lstProperties.SelectedIndex = 2
+                Press(f.cmdEdit)
+                f.lstProperties.SelectedIndex = 15
+                Press(f.cmdEdit)
+                f.lstProperties.SelectedIndex = 16
+                Press(f.cmdEdit)
+                Press(f.cmdWriteToOutput)
+                f.lstProperties.SelectedIndex = 0
+                Press(f.cmdEdit)
+                ' The list shows the new name.
+                Assert.Equal("GAS1", f.lstComponents.Items(0))
+            End Sub,
+            Sub(d)
+                ' Constants: a new critical temperature.
+                Dim r = RowOf(d.fpsConstants.ActiveSheet, "TCRIT")
+                d.fpsConstants.ActiveSheet.SetText(r, 1, "191.5")
+                Press(d.cmdOK)
+            End Sub,
+            Sub(d)
+                ' Vapour pressure: equation 2 has three coefficients, then Tmin and Tmax.
+                Assert.Equal("PSAT", d.lblPropertyCode.Text)
+                d.txtEquationNo.Text = "2"
+                Assert.Equal(3, d.fpsCoefficients.ActiveSheet.RowCount)
+                For i = 0 To 2
+                    d.fpsCoefficients.ActiveSheet.SetText(i, 0, CStr(i + 1) & ".5")
+                Next
+                d.txtTmin.Text = "100"
+                d.txtTmax.Text = "190"
+                Press(d.cmdOK)
+            End Sub,
+            Sub(d)
+                TypeCell(d.fpsUnifac, 0, 0, "CH4")
+                TypeCell(d.fpsUnifac, 0, 1, "1")
+                Press(d.cmdOK)
+            End Sub,
+            Sub(d)
+                TypeCell(d.fpsSaftBF, 0, 0, "SEG1")
+                TypeCell(d.fpsSaftBF, 0, 1, "0.5")
+                Press(d.cmdOK)
+            End Sub,
+            Sub(d)
+                Assert.Equal("191.5", d.fpsConstants.ActiveSheet.GetText(RowOf(d.fpsConstants.ActiveSheet, "TCRIT"), 1))
+                d.txtComponentName.Text = "GAS1"
+                Press(d.cmdOK)
+            End Sub)
+        Assert.Empty(msgs)
+        Dim shown = NewOutput(before)
+        Assert.Contains("show components ""METHANE"" data ;", shown)
+        Assert.Contains("TCRIT", shown)
+        Assert.Contains("show components ""METHANE"" data SAFTBOND;", shown)
+        Assert.Contains("SEG1", shown)
+        Assert.Contains("GAS1", Harness.Engine("show components;"))
+        Assert.Contains("191.5", Harness.Engine("show components ""GAS1"" data TCRIT;"))
+        Dim psat = Split(Harness.Engine("show components ""GAS1"" data PSAT;"), vbCrLf)(1)
+        Assert.Equal({"PSAT", "2", "1.5", "2.5", "3.5", "100", "190"}, psat.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries))
+        Assert.Contains("CH4", Harness.Engine("show components ""GAS1"" data UNIFAC;"))
+    End Sub
+
+    <Fact>
+    Public Sub PureComponentEditorRejectsABadEquationAndAnEmptyName()
+        NewFluid("METHANE")
+        Dim msgs = PureData(
+            Sub(f)
+                f.lstProperties.SelectedIndex = 2
+                Press(f.cmdEdit)
+            End Sub,
+            Sub(d)
+                d.txtEquationNo.Text = "9"
+                Assert.Equal(0, d.fpsCoefficients.ActiveSheet.RowCount)
+                d.txtComponentName.Text = ""
+                Press(d.cmdOK)
+                Press(d.cmdCancel)
+            End Sub)
+        Assert.Equal({"Multiflash: Invalid equation number", "Multiflash: Component name is not specified."}, msgs.ToArray())
+        Assert.Contains("METHANE", Harness.Engine("show components;"))
+    End Sub
+
+    ' ---------------------------------------------------------------- J27: frmBIPData, frmBIPSets
+
+    <Fact>
+    Public Sub BipSetsAreListedWrittenAndEdited()
+        NewFluid("METHANE", "WATER")
+        ' The EOS model batch as the Models form sends it.
+        For Each c In {"bipdata oilandgas infobips;", "bipset RKSABIP 1;", "model Mrksa rksa psat lden * RKSABIP;"}
+            Harness.Engine(c)
+        Next
+        Dim before = Harness.OutputText()
+        Dim listed As String = Nothing
+        Dim msgs = RunDialogs(Sub() Menu("mnuToolsShowBIPs_Click", Main.mnuToolsShowBIPs),
+            Sub(fm)
+                If TypeOf fm Is Global.MFWin.frmBIPData Then
+                    Dim f = DirectCast(fm, Global.MFWin.frmBIPData)
+                    listed = String.Join(",", f.lstBIPsets.Items.Cast(Of Object)())
+                    ' Edit with no set chosen is refused.
+                    f.lstBIPsets.SelectedIndex = -1
+                    Press(f.cmdEdit)
+                    f.lstBIPsets.SelectedIndex = 0
+                    Press(f.cmdWriteToOutput)
+                    Press(f.cmdEdit)
+                    Press(f.cmdClose)
+                Else
+                    ' The editor: the METHANE-WATER value (component 1's linear row, component 2's column).
+                    Dim e = DirectCast(fm, Global.MFWin.frmBIPSets)
+                    TypeCell(e.fpsBIPSData, 1, 3, "0.05")
+                    Press(e.cmdOK)
+                End If
+            End Sub)
+        Assert.Equal({"Multiflash: You must select a BIP dataset first before you can display the BIP values."}, msgs.ToArray())
+        Assert.Equal("RKSABIP", listed)
+        Dim shown = NewOutput(before)
+        Assert.Contains("show bipset RKSABIP;", shown)
+        Assert.Contains("TEMPERATURE FUNCTION: EOS", shown)
+        Assert.Contains("bipset RKSABIP 1 linear eos none 1 2 * .05;", Harness.Engine("show problem;"))
+    End Sub
+
+    <Fact>
+    Public Sub BipSetsNeedASet()
+        NewFluid("METHANE", "WATER")
+        Dim msgs = RunDialogs(Sub() Menu("mnuToolsShowBIPs_Click", Main.mnuToolsShowBIPs), Sub(fm) fm.Hide())
+        Assert.Equal({"Multiflash: There are currently no BIP datasets to display."}, msgs.ToArray())
     End Sub
 
 End Class

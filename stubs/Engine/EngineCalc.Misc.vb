@@ -224,7 +224,7 @@ Partial Friend Module EngineCalc
 			If w = "INFO" Then
 			ElseIf Not Double.IsNaN(v) AndAlso cur <> "" Then
 				lists(cur).Add(v)
-			ElseIf w.StartsWith("TEMPERATURE") OrElse w.StartsWith("PRESSURE") OrElse w.EndsWith("S") AndAlso (w.Contains("FRACTION") OrElse w.Contains("VOLUME") OrElse w.Contains("DENSIT") OrElse w.Contains("VISCOSIT")) Then
+			ElseIf w = "VOLUME" OrElse w = "DENSITY" OrElse w.StartsWith("TEMPERATURE") OrElse w.StartsWith("PRESSURE") OrElse w.EndsWith("S") AndAlso (w.Contains("FRACTION") OrElse w.Contains("VOLUME") OrElse w.Contains("DENSIT") OrElse w.Contains("VISCOSIT")) Then
 				cur = If(w.StartsWith("TEMPERATURE"), "T", If(w.StartsWith("PRESSURE"), "P", "V"))
 				If cur = "V" Then basis = w
 				If Not lists.ContainsKey(cur) Then lists(cur) = New List(Of Double)
@@ -307,8 +307,13 @@ Partial Friend Module EngineCalc
 														 Next
 														 Return s
 													 End Function
-				' golden-section search on ln(parameter) in [-5, 5]
-				Dim a As Double = -5, b As Double = 5, gr As Double = (Math.Sqrt(5) - 1) / 2
+				' golden-section search on ln(parameter), in the step of a scan over [-5, 5] with the least sum
+				' (the sum may be flat where a phase vanishes)
+				Dim best As Double = -5
+				For lx As Double = -5 To 5 Step 0.25
+					If sse(lx) < sse(best) Then best = lx
+				Next
+				Dim a As Double = best - 0.25, b As Double = best + 0.25, gr As Double = (Math.Sqrt(5) - 1) / 2
 				Dim x1 As Double = b - gr * (b - a), x2 As Double = a + gr * (b - a)
 				Dim f1 As Double = sse(x1), f2 As Double = sse(x2)
 				For it As Integer = 1 To 80
@@ -325,15 +330,24 @@ Partial Friend Module EngineCalc
 		Dim after(n - 1) As Double
 		For j As Integer = 0 To n - 1 : after(j) = calc(j) : Next
 		Dim isobar As Boolean = ps.All(Function(x) Math.Abs(x - ps(0)) < 0.000001 * ps(0))
-		Dim row As Func(Of Integer, Double, String) = Function(j As Integer, v As Double) (j + 1).ToString().PadLeft(6) & " " & Num(lists("T")(j)).PadLeft(19) & "  " & Num(If(dew, v, lists("P")(j))).PadLeft(21) & "  " & Num(v, 8)
+		' rows: N, T cols 8-26, P cols 29-49 (29-47 for volume and viscosity), value from col 52 (50); wax: T 7-24, P 25-43, wax % from 45
+		Dim pw As Integer = If(kind = "VOLUME" OrElse kind = "VISCOSITY", 19, 21)
+		Dim row As Func(Of Integer, Double, String) = Function(j As Integer, v As Double) If(kind = "WAXPC", Space(6) & Num(lists("T")(j)).PadLeft(18) & Num(lists("P")(j)).PadLeft(19) & " " & Num(100 * v, 8),
+			(j + 1).ToString().PadLeft(6) & " " & Num(lists("T")(j)).PadLeft(19) & "  " & Num(If(dew, v, lists("P")(j))).PadLeft(pw) & "  " & Num(v, 8))
 		Dim sb As New System.Text.StringBuilder
 		sb.Append("PHASE: " & UCase(phase) & vbCrLf)
 		If soln <> "" Then sb.Append("SOLUTION: " & UCase(soln) & vbCrLf)
 		If basis <> "" Then sb.Append("BASIS: " & basis & vbCrLf)
-		If kind = "WAXPC" Then sb.Append("WAX/" & If(basis.StartsWith("MOLE"), "MOLE%", "MASS%") & vbCrLf & "RELATIVE TO: " & UCase(phase) & vbCrLf)
+		If kind = "WAXPC" Then sb.Append("RELATIVE TO: " & UCase(phase) & vbCrLf)
 		sb.Append("TYPE OF PLOT: " & If(isobar, "ISOBAR", "ISOTHERM") & vbCrLf)
 		sb.Append("EXPERIMENTAL VALUES: " & n & vbCrLf)
-		sb.Append("     N  T (" & InU("TEMPERATURE") & ")".PadRight(12) & "P (" & InU("PRESSURE") & ")" & vbCrLf)
+		' the line before the experimental rows: the wax basis for the wax form, the volume unit for the density/volume form
+		If kind = "WAXPC" Then
+			sb.Append("WAX/" & If(basis.StartsWith("MOLE"), "MOLE%", "MASS%") & vbCrLf)
+		Else
+			sb.Append("     N  T (" & InU("TEMPERATURE") & ")".PadRight(12) & "P (" & InU("PRESSURE") & ")" &
+				If(kind = "VOLUME", "  Volume(exp)/" & If(unit <> "" AndAlso FindUnit("DENSITY", unit) IsNot Nothing, unit, InU("DENSITY")), "") & vbCrLf)
+		End If
 		For j As Integer = 0 To n - 1 : sb.Append(row(j, ve(j)) & vbCrLf) : Next
 		sb.Append("CALCULATED VALUES: " & n & vbCrLf)
 		sb.Append("     N  T (" & InU("TEMPERATURE") & ")".PadRight(12) & "P (" & InU("PRESSURE") & ")" & vbCrLf)
@@ -347,7 +361,8 @@ Partial Friend Module EngineCalc
 
 	''' <summary>match table dewpoint|bubblepoint [info] temperatures …;pressures …;[gor v unit;]: the Wilson K-value
 	''' multiplier fitted by least squares in ln P (and ln GOR at standard conditions), golden section on its logarithm.
-	''' Listing: experimental rows T cols 7-22, P 24-39; calculated saturation curve rows flag cols 4-10, T 13-31, P 33-51.</summary>
+	''' Listing: experimental rows T cols 7-22, P 24-39; calculated saturation curve rows T cols 13-31, P 33-51 (cols 4-10 would
+	''' flag a critical point C, which the ideal-solution curve has not).</summary>
 	Private Function MatchSatTable(key As String, all As List(Of String), info As Boolean, stmt As String, reply As System.Text.StringBuilder) As Integer
 		Dim dew As Boolean = key.EndsWith("DEWPOINT")
 		Dim tl As New List(Of Double), pl As New List(Of Double)
@@ -401,8 +416,8 @@ Partial Friend Module EngineCalc
 													 KMult = Math.Exp(lx)
 													 Return sse()
 												 End Function
-			' golden-section search on ln(multiplier) in [-5, 5]
-			Dim a As Double = -5, b As Double = 5, gr As Double = (Math.Sqrt(5) - 1) / 2
+			' golden-section search on ln(multiplier) in [-20, 20]
+			Dim a As Double = -20, b As Double = 20, gr As Double = (Math.Sqrt(5) - 1) / 2
 			Dim x1 As Double = b - gr * (b - a), x2 As Double = a + gr * (b - a)
 			Dim f1 As Double = fit(x1), f2 As Double = fit(x2)
 			For it As Integer = 1 To 80
@@ -419,7 +434,10 @@ Partial Friend Module EngineCalc
 		Dim span As Double = Math.Max(tmax - tmin, 20)
 		Dim t0c As Double = Math.Max(tmin - span / 4, 1), dt As Double = (tmax + span / 4 - t0c) / 20
 		Dim tc As New List(Of Double)(ts)
-		For j As Integer = 0 To 20 : tc.Add(t0c + j * dt) : Next
+		For j As Integer = 0 To 20
+			Dim tj As Double = t0c + j * dt
+			If Not tc.Exists(Function(x) Math.Abs(x - tj) < 0.000001) Then tc.Add(tj)
+		Next
 		tc.Sort()
 		Dim sb As New System.Text.StringBuilder
 		sb.Append("EXPERIMENTAL VALUES: " & n & vbCrLf)
@@ -428,8 +446,9 @@ Partial Friend Module EngineCalc
 		Next
 		If Not Double.IsNaN(gor) Then sb.Append("GOR: " & Num(gor) & " " & gorUnit & vbCrLf)
 		sb.Append("CALCULATED VALUES: " & tc.Count & vbCrLf)
-		For Each t As Double In tc
-			sb.Append("   " & If(dew, "DEW", "BUBBLE").PadRight(7) & "  " & InOut("TEMPERATURE", t).PadLeft(19) & " " & InOut("PRESSURE", If(dew, PDewPt(m, t), PBubble(m, t))).PadLeft(19) & vbCrLf)
+		For k As Integer = 0 To tc.Count - 1
+			Dim t As Double = tc(k)
+			sb.Append((k + 1).ToString().PadLeft(6) & "      " & InOut("TEMPERATURE", t).PadLeft(19) & " " & InOut("PRESSURE", If(dew, PDewPt(m, t), PBubble(m, t))).PadLeft(19) & vbCrLf)
 		Next
 		If Not Double.IsNaN(gor) Then
 			Dim g As Double = gorCalc() / If(UCase(gorUnit).Contains("SCF"), 0.178107607, 1)

@@ -136,7 +136,7 @@ Partial Friend Module EngineCalc
 		Dim kw As New Dictionary(Of String, List(Of String))(StringComparer.OrdinalIgnoreCase)
 		Dim known As String() = {"MW", "SG", "APISG", "COMPONENTS", "AMOUNTS", "UNITS", "CUTLBUNITS", "CUTLBOUND", "CUTMW", "CUTSG", "GASAMOUNTS", "GASUNITS",
 			"NPLUS", "PLUSLBOUND", "NPNPLUS", "NPPLUSLBOUND", "STARTSPLIT", "NPSTARTSPLIT", "GORVALUE", "GORUNITS", "TOTAL", "TOTALUNITS", "INCLUDEWATER",
-			"WATERCUT", "WAX", "ESTIMATEWAX", "SARA", "ESTIMATESARA", "INFOANAL1", "INFOANAL2", "TOTAMOUNTS", "NFRACTIONS", "NSTOAMOUNTS", "D86"}
+			"WATERCUT", "WAX", "ESTIMATEWAX", "SARA", "ESTIMATESARA", "INFOANAL1", "INFOANAL2", "TOTAMOUNTS", "NFRACTIONS", "NSTOAMOUNTS", "D86", "NPUNITS"}
 		Dim cur As String = ""
 		For Each st As List(Of String) In all
 			For Each t As String In st
@@ -163,6 +163,9 @@ Partial Friend Module EngineCalc
 				names.Add(UCase(cl(i)))
 			End If
 		Next
+		If names.TrueForAll(Function(x) x = "*") Then Return RunDistillation(kw, reply)
+		' the n-paraffin input sends the total fluid amounts as TOTAMOUNTS
+		If Not kw.ContainsKey("AMOUNTS") AndAlso kw.ContainsKey("TOTAMOUNTS") Then kw("AMOUNTS") = kw("TOTAMOUNTS")
 		Dim amts As List(Of String) = If(kw.ContainsKey("AMOUNTS"), kw("AMOUNTS"), New List(Of String))
 		If amts.Count < names.Count Then Throw Fail(602, "PVTANALYSIS: " & names.Count & " components but " & amts.Count & " amounts")
 		Dim unit As String = If(kw.ContainsKey("UNITS") AndAlso kw("UNITS").Count > 0, kw("UNITS")(0), InU("AMOUNTS"))
@@ -183,7 +186,7 @@ Partial Friend Module EngineCalc
 			If c Is Nothing AndAlso sc >= 6 Then c = MakePseudo(nm, 14 * sc - 4, SoreideSG(14 * sc - 4, 0.29))
 			If c Is Nothing Then Throw Fail(210, "Component " & nm & " not found in databank")
 			comps.Add(c)
-			a_raw.Add(ParseNumber(amts(i)))
+			a_raw.Add(If(amts(i) = "*", 0, ParseNumber(amts(i)))) ' a cut without an amount ("*") holds none
 		Next
 		Dim aPlus As Double = ParseNumber(amts(names.Count - 1))
 		If a_raw.Exists(Function(x) Double.IsNaN(x) OrElse x < 0) OrElse Double.IsNaN(aPlus) OrElse aPlus <= 0 Then Throw Fail(605, "PVTANALYSIS: invalid amounts (the plus fraction amount must be positive)")
@@ -257,6 +260,61 @@ Partial Friend Module EngineCalc
 			c.Amount = zs(k)
 			Components.Add(c) : pseudos.Add(c)
 		Next
+		' n-paraffins: NSTOAMOUNTS (amount of n-paraffin in each SCN cut, same unit as the cut) or
+		' NFRACTIONS (n-paraffin fraction of each cut) split each cut into a normal part and an
+		' n-paraffin pseudo-component NCn (type n-paraffin); the plus fraction's share applies to
+		' each of its pseudo-components
+		Dim npKey As String = If(kw.ContainsKey("NSTOAMOUNTS"), "NSTOAMOUNTS", If(kw.ContainsKey("NFRACTIONS"), "NFRACTIONS", ""))
+		Dim npScn As New List(Of Integer), npAmt As New List(Of Double), npCalc As New List(Of Double)
+		If npKey <> "" Then
+			Dim nl As List(Of String) = kw(npKey)
+			For i As Integer = 0 To Math.Min(nl.Count, names.Count) - 1
+				Dim v As Double = ParseNumber(nl(i))
+				If Double.IsNaN(v) OrElse v <= 0 Then Continue For
+				Dim sc As Integer = ScnOf(names(i))
+				If sc < 6 Then Throw Fail(608, "PVTANALYSIS: n-paraffin data are allowed for SCN fractions only, not " & names(i))
+				Dim total As Double = If(i = names.Count - 1, aPlus, a_raw(i))
+				Dim frac As Double = If(npKey = "NFRACTIONS", v, v / total)
+				If frac > 1 Then Throw Fail(609, "PVTANALYSIS: the n-paraffin amount of " & names(i) & " exceeds its total amount")
+				npScn.Add(sc) : npAmt.Add(If(npKey = "NFRACTIONS", v * total, v))
+				Dim targets As New List(Of EngineComponent)
+				If i = names.Count - 1 Then targets.AddRange(pseudos) Else targets.Add(comps(i))
+				For Each c As EngineComponent In targets
+					Dim np As EngineComponent = MakePseudo("N" & c.Name.TrimEnd("+"c), c.MW, c.SG * 0.95, "N", 7)
+					np.Amount = c.Amount * frac
+					c.Amount -= np.Amount
+					Components.Insert(Components.IndexOf(c) + 1, np)
+					If i = names.Count - 1 Then npCalc.Add(np.Amount)
+				Next
+			Next
+		End If
+		' liquid and gas: GASAMOUNTS of the separator gas recombined with the liquid at the GOR
+		' (gas volume at 15.56 C and 1 atm per volume of liquid, liquid volume from the cut SGs)
+		Dim gasMol As Double = 0
+		If kw.ContainsKey("GASAMOUNTS") AndAlso kw("GASAMOUNTS").Count > 0 Then
+			Dim gor As Double = If(kw.ContainsKey("GORVALUE") AndAlso kw("GORVALUE").Count > 0, ParseNumber(kw("GORVALUE")(0)), Double.NaN)
+			If Double.IsNaN(gor) OrElse gor < 0 Then Throw Fail(611, "PVTANALYSIS: a GOR is needed to recombine the gas")
+			If kw.ContainsKey("GORUNITS") AndAlso kw("GORUNITS").Count > 0 AndAlso UCase(kw("GORUNITS")(0)).StartsWith("SCF") Then gor *= 0.178107607
+			Dim gunit As String = If(kw.ContainsKey("GASUNITS") AndAlso kw("GASUNITS").Count > 0, kw("GASUNITS")(0), unit)
+			Dim gu As EngineState.EngineUnit = FindUnit("AMOUNTS", gunit)
+			If gu Is Nothing Then Throw Fail(603, "PVTANALYSIS: unknown amount unit " & gunit)
+			Dim gl As List(Of String) = kw("GASAMOUNTS")
+			Dim vLiqM3 As Double = 0
+			For Each c As EngineComponent In Components : vLiqM3 += c.Amount * VLiq(c) : Next
+			Dim gmol As New List(Of Double)
+			For i As Integer = 0 To Math.Min(gl.Count, names.Count) - 1
+				Dim v As Double = ParseNumber(gl(i))
+				If Double.IsNaN(v) OrElse v <= 0 OrElse i >= comps.Count Then gmol.Add(0) : Continue For
+				gmol.Add(If(gu.Kind = "m", v * gu.Factor / comps(i).MW, v * gu.Factor))
+			Next
+			Dim gsum As Double = gmol.Sum()
+			If gsum <= 0 Then Throw Fail(612, "PVTANALYSIS: the gas analysis has no amounts")
+			gasMol = gor * vLiqM3 * P0 / (RGAS * 288.71)
+			For i As Integer = 0 To gmol.Count - 1
+				If gmol(i) > 0 Then comps(i).Amount += gasMol * gmol(i) / gsum
+			Next
+			reply.Append("Separator gas recombined at GOR " & Num(gor, 6) & " m3/m3: " & Num(gasMol, 6) & " mol gas with " & Num(vLiqM3 * 1000000.0, 6) & " cm3 liquid" & vbCrLf)
+		End If
 		Stored.Remove("PVTANALYSIS")
 		' listings
 		reply.Append(PVTMethod() & vbCrLf)
@@ -275,6 +333,10 @@ Partial Friend Module EngineCalc
 		sb.Append("NUMBER OF PSEUDOCOMPONENTS FOR PLUS FRACTION: " & npc & vbCrLf)
 		sb.Append("AMOUNTS OF TOTAL FLUID COMPONENTS: " & names.Count & vbCrLf)
 		For i As Integer = 0 To names.Count - 1 : sb.Append(amts(i) & vbCrLf) : Next
+		If npKey <> "" Then
+			sb.Append(If(npKey = "NSTOAMOUNTS", "AMOUNTS OF N-PARAFFIN IN STO: ", "FRACTIONS OF N-PARAFFIN COMPONENTS: ") & names.Count & vbCrLf)
+			For i As Integer = 0 To names.Count - 1 : sb.Append(If(i < kw(npKey).Count, kw(npKey)(i), "*") & vbCrLf) : Next
+		End If
 		Listings("PVTANALYSIS") = sb.ToString()
 		Dim pl As New System.Text.StringBuilder
 		Dim expScn As New List(Of Integer), expAmt As New List(Of Double)
@@ -289,6 +351,69 @@ Partial Friend Module EngineCalc
 		pl.Append("CARBON NUMBER OF CALCULATED SCN COMPONENTS STARTS AT: " & n0 & vbCrLf)
 		pl.Append("AMOUNTS OF CALCULATED SCN COMPONENTS: " & npc & vbCrLf)
 		pl.Append(String.Join(" ", zs.Select(Function(x) Num(x, 6)).ToArray()) & vbCrLf)
+		If npScn.Count > 0 Then
+			pl.Append("CARBON NUMBERS OF EXPERIMENTAL N-PARAFFIN COMPONENTS: " & npScn.Count & vbCrLf)
+			pl.Append(String.Join(" ", npScn.Select(Function(x) x.ToString()).ToArray()) & vbCrLf)
+			pl.Append("AMOUNTS OF EXPERIMENTAL N-PARAFFIN COMPONENTS:" & vbCrLf)
+			pl.Append(String.Join(" ", npAmt.Select(Function(x) Num(x, 6)).ToArray()) & vbCrLf)
+			If npCalc.Count > 0 Then
+				pl.Append("CARBON NUMBER OF CALCULATED N-PARAFFIN COMPONENTS STARTS: " & n0 & vbCrLf)
+				pl.Append("AMOUNTS OF CALCULATED N-PARAFFIN COMPONENTS: " & npCalc.Count & vbCrLf)
+				pl.Append(String.Join(" ", npCalc.Select(Function(x) Num(x, 6)).ToArray()) & vbCrLf)
+			End If
+		End If
+		Listings("PVTPLOT") = pl.ToString()
+		Return 0
+	End Function
+
+	''' <summary>PVTANALYSIS of a distillation (components all "*"): each cut becomes one pseudo-component
+	''' CUTn with Tb midway between its lower boundary and the next (the last cut 50 K above its
+	''' boundary), SG from CUTSG or Soreide (factor 0.29), MW from CUTMW or Riazi-Daubert (1980) from
+	''' Tb and SG; the amounts are liquid volumes (cm3 of each cut).</summary>
+	Private Function RunDistillation(kw As Dictionary(Of String, List(Of String)), reply As System.Text.StringBuilder) As Integer
+		Dim getList As Func(Of String, List(Of Double)) = Function(key As String) If(kw.ContainsKey(key), kw(key).Select(Function(x) If(x = "*", Double.NaN, ParseNumber(x))).ToList(), New List(Of Double))
+		Dim lbs As List(Of Double) = getList("CUTLBOUND"), amts As List(Of Double) = getList("AMOUNTS")
+		Dim mws As List(Of Double) = getList("CUTMW"), sgs As List(Of Double) = getList("CUTSG")
+		Dim lbUnit As String = If(kw.ContainsKey("CUTLBUNITS") AndAlso kw("CUTLBUNITS").Count > 0, kw("CUTLBUNITS")(0), "K")
+		Dim n As Integer = Math.Min(lbs.Count, amts.Count)
+		If n < 1 OrElse lbs.Take(n).Any(Function(x) Double.IsNaN(x)) Then Throw Fail(613, "PVTANALYSIS: each distillation cut needs a lower boundary and an amount")
+		Dim tb As New List(Of Double)
+		For i As Integer = 0 To n - 1
+			tb.Add(ToSI("TEMPERATURE", lbs(i), lbUnit))
+			If Double.IsNaN(tb(i)) Then Throw Fail(603, "PVTANALYSIS: unknown temperature unit " & lbUnit)
+			If i > 0 AndAlso tb(i) <= tb(i - 1) Then Throw Fail(614, "PVTANALYSIS: the lower boundaries of the cuts must increase")
+		Next
+		Components.Clear()
+		reply.Append("Stand-in engine: distillation cuts as pseudo-components: Tb midway between the cut boundaries, SG by Soreide (or given), MW by Riazi-Daubert from Tb and SG (or given); amounts are liquid volumes" & vbCrLf)
+		reply.Append("  COMPONENT        Tb (K)        MW          SG     AMOUNT (mol)" & vbCrLf)
+		Dim scn As New List(Of Double), vols As New List(Of Double)
+		For i As Integer = 0 To n - 1
+			Dim t As Double = If(i < n - 1, (tb(i) + tb(i + 1)) / 2, tb(i) + 50)
+			Dim sg As Double = If(i < sgs.Count AndAlso Not Double.IsNaN(sgs(i)), sgs(i), Double.NaN)
+			Dim mw As Double = If(i < mws.Count AndAlso Not Double.IsNaN(mws(i)), mws(i), Double.NaN)
+			If Double.IsNaN(sg) Then sg = SoreideSG(If(Double.IsNaN(mw), 0.00016607 * Math.Pow(t, 2.1962) * Math.Pow(0.75, -1.0164), mw), 0.29)
+			If Double.IsNaN(mw) Then mw = 0.00016607 * Math.Pow(t, 2.1962) * Math.Pow(sg, -1.0164)
+			Dim c As EngineComponent = MakePseudo("CUT" & (i + 1), mw, sg)
+			Dim v As Double = If(Double.IsNaN(amts(i)), 0, amts(i))
+			c.Amount = v * sg / mw
+			Components.Add(c)
+			scn.Add((mw + 4) / 14) : vols.Add(v)
+			reply.Append("  " & c.Name.PadRight(12) & Num(t, 6).PadLeft(10) & Num(mw, 6).PadLeft(10) & Num(sg, 5).PadLeft(12) & Num(c.Amount, 6).PadLeft(16) & vbCrLf)
+		Next
+		Stored.Remove("PVTANALYSIS")
+		Dim sb As New System.Text.StringBuilder
+		sb.Append("METHOD: INFOANAL2" & vbCrLf & "COMPONENTS IN FLUID: " & n & vbCrLf)
+		For i As Integer = 0 To n - 1 : sb.Append("""*""" & vbCrLf) : Next
+		sb.Append("SEPARATION: " & If(kw.ContainsKey("D86"), "D86", "GC/TBP") & vbCrLf)
+		Listings("PVTANALYSIS") = sb.ToString()
+		Dim pl As New System.Text.StringBuilder
+		pl.Append("CARBON NUMBER LOWER BOUNDARIES OF EXPERIMENTAL SCN COMPONENTS: " & n & vbCrLf)
+		pl.Append(String.Join(" ", scn.Select(Function(x) Num(Math.Floor(x), 4)).ToArray()) & vbCrLf)
+		pl.Append("AMOUNTS OF EXPERIMENTAL SCN COMPONENTS:" & vbCrLf)
+		pl.Append(String.Join(" ", vols.Select(Function(x) Num(x, 6)).ToArray()) & vbCrLf)
+		pl.Append("CARBON NUMBER OF CALCULATED SCN COMPONENTS STARTS AT: " & CInt(Math.Floor(scn(0))) & vbCrLf)
+		pl.Append("AMOUNTS OF CALCULATED SCN COMPONENTS: " & n & vbCrLf)
+		pl.Append(String.Join(" ", vols.Select(Function(x) Num(x, 6)).ToArray()) & vbCrLf)
 		Listings("PVTPLOT") = pl.ToString()
 		Return 0
 	End Function
@@ -337,6 +462,19 @@ Partial Friend Module EngineCalc
 		For j As Integer = gi + 1 To gi + 8
 			ga.Add(If(gi >= 0 AndAlso j < all.Count AndAlso (all(j) = "*" OrElse Not Double.IsNaN(ParseNumber(all(j)))), all(j), "*"))
 		Next
+		' a gas analysis (mol% of N2, H2S, CO2, C1, C2, C3, iC4, nC4) replaces the single gas component
+		Dim gasNames As String() = {"NITROGEN", "HYDROGEN SULFIDE", "CARBON DIOXIDE", "METHANE", "ETHANE", "PROPANE", "ISOBUTANE", "N-BUTANE"}
+		Dim gx As Double() = ga.Select(Function(x) If(x = "*", 0, Math.Max(0, ParseNumber(x)))).ToArray()
+		If gx.Sum() > 0 Then
+			Components.Remove(g)
+			For k As Integer = gasNames.Length - 1 To 0 Step -1
+				If gx(k) <= 0 Then Continue For
+				Dim gc As EngineComponent = FindDbComponent(gasNames(k))
+				gc.Amount = nGas * gx(k) / gx.Sum()
+				Components.Insert(0, gc)
+			Next
+			reply.Append("  gas analysis: " & String.Join(", ", Components.Take(Components.Count - 1).Select(Function(c) c.Name & " " & Num(c.Amount, 6)).ToArray()) & " mol" & vbCrLf)
+		End If
 		Dim sb As New System.Text.StringBuilder
 		sb.Append("STO SPECIFIC GRAVITY: " & Num(stoSG) & vbCrLf)
 		sb.Append("GAS GRAVITY: " & Num(gasG) & vbCrLf)

@@ -72,7 +72,10 @@ Friend Module EngineShow
 				If c Is Nothing OrElse Not SetComponents().Contains(c) Then Return Fail(r, 210, "Component not in the current stream type: " & arg)
 				Line(r, c.Name & " " & AmountText(c)) : Return 0
 			Case w = "CARN" OrElse w = "TYPE" OrElse w = "FORMULA" : Return ShowFind(w, If(arg, ""), r)
-			Case w = "NOCOEFFS" : Line(r, "NUMBER OF COEFFICIENTS: 0") : Return 0
+			Case w = "NOCOEFFS" ' equations 1 to 5: a polynomial in T of degree n, so n + 1 coefficients
+				Dim n As Integer
+				If tk.Count < 4 OrElse Not Integer.TryParse(tk(3), n) OrElse n < 1 OrElse n > 5 Then Return Fail(r, 161, "Invalid equation number " & If(tk.Count > 3, tk(3), ""))
+				Line(r, "NUMBER OF COEFFICIENTS: " & (n + 1)) : Return 0
 			Case w = "PUREDATA" : Line(r, "PURE FLUID DATA TYPE " & PureData) : Return 0
 			Case w = "CPUREDATA" : Line(r, "CONDENSED DATA TYPE  " & CPureData) : Return 0
 			Case w = "BIPDATA" : Line(r, "BINARY DATA TYPE: " & BipData) : Return 0
@@ -191,21 +194,50 @@ Friend Module EngineShow
 			Case "FORMULA" : Line(r, "FORMULA".PadRight(24) & c.Formula) : Return 0
 			Case "CARN", "CARNUMBER" : Line(r, "CARNUMBER".PadRight(24) & c.CAS) : Return 0
 		End Select
+		If TDepData.Contains(prop) Then Return ShowTDepData(c, prop, r)
 		For Each p As String() In ConstantProps(c)
-			If prop <> "" AndAlso prop <> p(0) Then Continue For
-			Dim vals As String() = p(1).Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
-			If vals.Length <= 1 Then
-				Line(r, p(0).PadRight(23) & " " & p(1).PadLeft(12) & " " & p(2))
-			Else ' equation number, coefficients, Tmin, Tmax in 12-wide columns
-				Line(r, p(0).PadRight(23) & String.Concat(vals.Select(Function(v) " " & v.PadLeft(12))))
-			End If
+			If prop <> "" AndAlso prop <> p(0) OrElse TDepData.Contains(p(0)) Then Continue For
+			Line(r, p(0).PadRight(23) & " " & p(1).PadLeft(12) & " " & p(2))
 		Next
 		If prop = "" Then
 			Line(r, "CARNUMBER".PadRight(24) & c.CAS)
 			Line(r, "FORMULA".PadRight(24) & c.Formula)
-		ElseIf Not ConstantProps(c).Exists(Function(p) p(0) = prop) Then
-			Line(r, prop.PadRight(23) & " " & "0".PadLeft(12)) ' no temperature-dependent equation stored
 		End If
+		Return 0
+	End Function
+
+	''' <summary>Temperature-dependent data, UNIFAC structures and SAFT bond fractions: the values
+	''' kept by `components amend ... data PROP ...`, listed in 12-wide fields from column 25.</summary>
+	Private ReadOnly TDepData As String() = {"CPIDEAL", "PSAT", "HVAP", "LDENS", "LVISC", "VVISC", "LTHCOND", "VTHCOND", "STENSION", "CPLIQUID", "SDENS", "CPSOLID", "VIRIALCOEFF", "DIELECTRIC", "UNIFAC", "SAFTBOND"}
+
+	Private Function ShowTDepData(c As EngineComponent, prop As String, r As StringBuilder) As Integer
+		Dim vals As New List(Of String)
+		If c.Data.ContainsKey(prop) Then vals.AddRange(c.Data(prop).Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries))
+		Dim rows As New List(Of List(Of String))
+		Select Case prop
+			Case "UNIFAC" ' subgroup and abundance, two pairs a line
+				For i As Integer = 0 To vals.Count - 1 Step 4
+					rows.Add(vals.Skip(i).Take(4).ToList())
+				Next
+			Case "SAFTBOND" ' segment k: its name on one line, its k fractions on the next
+				Dim i As Integer = 0, k As Integer = 1
+				While i < vals.Count
+					Line(r, If(k = 1, prop, "").PadRight(23) & " " & vals(i))
+					Line(r, Space(23) & String.Concat(vals.Skip(i + 1).Take(k).Select(Function(v) " " & v.PadLeft(12))))
+					i += k + 1 : k += 1
+				End While
+				If vals.Count > 0 Then Line(r, "") ' the reader looks one line past the last fractions
+				Return 0
+			Case Else ' equation number (0 = none), coefficients, Tmin, Tmax; four fields a line
+				If vals.Count = 0 Then vals.Add("0")
+				If prop = "CPIDEAL" Then vals.InsertRange(1, {"", ""})
+				For i As Integer = 0 To vals.Count - 1 Step 4
+					rows.Add(vals.Skip(i).Take(4).ToList())
+				Next
+		End Select
+		For j As Integer = 0 To rows.Count - 1
+			Line(r, If(j = 0, prop, "").PadRight(23) & String.Concat(rows(j).Select(Function(v) " " & v.PadLeft(12))))
+		Next
 		Return 0
 	End Function
 
@@ -251,7 +283,16 @@ Friend Module EngineShow
 		If b Is Nothing Then Return Fail(r, 276, "BIP set not defined: " & n)
 		Line(r, "BIP SET " & b.Name)
 		Line(r, "  I   J  ORDER       VALUES")
-		For Each v As String In b.Values
+		' every pair of the problem's components: the values entered, else 0 (no databank BIPs here)
+		Dim pairs As New List(Of String)
+		For i As Integer = 1 To Components.Count - 1
+			For j As Integer = i + 1 To Components.Count
+				Dim key As String = i & " " & j & " "
+				pairs.Add(If(b.Values.Find(Function(x) x.StartsWith(key)), key & "0"))
+			Next
+		Next
+		pairs.AddRange(b.Values.Where(Function(x) Not pairs.Contains(x)))
+		For Each v As String In pairs
 			Dim p As String() = v.Split(" "c)
 			Dim s As String = p(0).PadLeft(3) & " " & p(1).PadLeft(3) & "  1" & Space(13)
 			For k As Integer = 2 To Math.Min(4, p.Length - 1)

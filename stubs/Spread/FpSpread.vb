@@ -12,7 +12,8 @@ Imports System.Xml
 Namespace FarPoint.Win.Spread
 
     Public Class FpSpread
-        Inherits Control
+        ' A container, so that a form's ActiveControl is the spread and not the grid inside it.
+        Inherits ContainerControl
         Implements ISupportInitialize
 
         Private WithEvents mGrid As SpreadGrid
