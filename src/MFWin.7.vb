@@ -297,6 +297,10 @@ Partial Module MFWin
         Dim vMainForm As System.Windows.Forms.Form
 
         PForm.Hide()
+        ' Mono leaves the owner of a modal form disabled when the form is only hidden.
+        If PForm.Modal Then
+            If PForm.Owner IsNot Nothing Then PForm.Owner.Enabled = True Else My.Forms.frmMFWin.Enabled = True
+        End If
         ' A modal form returns focus to the main form, otherwise to its owner.
         If PForm.Modal = True Then
             vMainForm = My.Forms.frmMFWin
@@ -343,6 +347,8 @@ Partial Module MFWin
             response = request.GetResponse().GetResponseStream()
             reader = New StreamReader(response)
             line = reader.ReadToEnd()
+            ' Closing frees the connection; the third check of a session otherwise waits for one.
+            reader.Close()
         Catch ex As Exception
             MsgBox("Unable to contact Telbenix's website.", , MULTIFLASH)
             Return

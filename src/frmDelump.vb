@@ -477,9 +477,9 @@ Public Class frmDelump
         ' Set before Dispose, so CloseForm neither asks about nor reverts the delumped fluid.
         delumped_in_use = True
 
-        ' Closed first: under Mono, disposing a modal form does not end its ShowDialog.
-        Close()
-        Dispose()
+        ' Ends ShowDialog with OK; mnuDelump_Click then disposes the form (under Mono, disposing a
+        ' modal form does not end its ShowDialog).
+        DialogResult = DialogResult.OK
 
     End Sub
 

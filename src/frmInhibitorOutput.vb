@@ -161,7 +161,7 @@ Friend Class frmInhibitorOutput
 
         AmountUnitWater = 0
         'Set unit marks when the flash type is "Water and inhibitors"
-        If UnitAmount = "mole" Or UnitAmount = "kmol" Or UnitAmount = "lbmol" Then
+        If UnitAmount = "mol" Or UnitAmount = "mole" Or UnitAmount = "kmol" Or UnitAmount = "lbmol" Then
             'Molar unit for Water
             AmountUnitWater = 1
         ElseIf UnitAmount = "kg" Or UnitAmount = "lb" Or UnitAmount = "g" Then

@@ -591,7 +591,7 @@ CalcWaxOut:
 
         Call CheckComps(OK, 1)
         If Not OK Then Exit Sub
-        frmDelump.ShowDialog(Me)
+        If frmDelump.ShowDialog(Me) = DialogResult.OK Then frmDelump.Dispose()
     End Sub
 
     Private Sub mnuSelectPVTLab_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuSelectPVTLAB.Click

@@ -439,9 +439,6 @@ Partial Friend Class frmPVTLabFluidAnalysis
                     Dim selected_row, selected_col As Integer
                     MFCmdIn(frmDelump.OldFluid, selected_col, selected_row)
                     Me.Dispose()
-                    ' The close goes on (not cancelled): under Mono, disposing a modal form does
-                    ' not end its ShowDialog.
-                    Exit Sub
                 End If
             End If
             ' Cancelling this prompt returns before HideForm, so the form stays visible with its

@@ -202,7 +202,7 @@ Friend Class frmSalinityOutput
                 fpSSaltOutput.ActiveSheet.SetText(0, 0, temp)
                 fpSSaltOutput.ActiveSheet.SetText(1, 0, "Salt Component")
 
-                If UnitAmount = "mole" Or UnitAmount = "kmol" Or UnitAmount = "lbmol" Then
+                If UnitAmount = "mol" Or UnitAmount = "mole" Or UnitAmount = "kmol" Or UnitAmount = "lbmol" Then
                     temp = " Moles added per mole of water"
                     fpSSaltOutput.ActiveSheet.SetText(0, 1, temp)
                     temp = "Amount added ( " & UnitAmount & " )"
@@ -223,7 +223,7 @@ Friend Class frmSalinityOutput
                 temp = "Salts"
                 fpSSaltOutput.ActiveSheet.SetText(0, 0, temp)
 
-                If UnitAmount = "mole" Or UnitAmount = "kmol" Or UnitAmount = "lbmol" Then
+                If UnitAmount = "mol" Or UnitAmount = "mole" Or UnitAmount = "kmol" Or UnitAmount = "lbmol" Then
                     temp = " Moles added per mole of water"
                     fpSSaltOutput.ActiveSheet.SetText(0, 1, temp)
                     temp = "Amount added ( " & UnitAmount & " )"

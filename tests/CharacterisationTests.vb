@@ -130,10 +130,6 @@ Public Class CharacterisationTests
         Next
     End Sub
 
-    Friend Shared Sub Mark(s As String)
-        IO.File.AppendAllText("/tmp/char-mark.txt", s & vbLf)
-    End Sub
-
     <Fact>
     Public Sub J22_PVTLabSingleFluidWithSCNPlot()
         NewProblem()
@@ -245,7 +241,6 @@ Public Class CharacterisationTests
                                       status.Add(f.txtDelump.Text)
                                       msgs.AddRange(RunDialogs(Sub() f.cmdPVT.PerformClick(),
                                           Sub(g)
-                                              Mark("got " & g.GetType().Name)
                                               Dim p = DirectCast(g, Global.MFWin.frmPVTLabFluidAnalysis)
                                               For r = 0 To 295
                                                   If p.fpsComponents(1).ActiveSheet.GetText(r, 0) <> "" Then pvtRows.Add(p.fpsComponents(1).ActiveSheet.GetText(r, 0) & "=" & p.fpsComponents(1).ActiveSheet.GetText(r, 1))
@@ -253,12 +248,15 @@ Public Class CharacterisationTests
                                               pvtStart = p.txtStartComp.Text
                                               p.cbxDisplaySCN.Checked = False
                                               msgs.AddRange(Answering(Sub() p.cmdCharacterisation.PerformClick()))
-                                              Mark("rows " & String.Join(",", pvtRows) & String.Join("|", msgs))
                                               msgs.AddRange(Answering(Sub() p.cmdClose.PerformClick()))
-                                              Mark("closed " & p.Visible & p.IsDisposed)
                                           End Sub))
+        ' The delumped pseudo-components (MW 170 and 230) arrive as the C12 and C16 bins, after methane.
+        Assert.Equal("Delumped", status(2))
+        Assert.Equal({"METHANE=1", "C12=0.5", "C13=", "C14=", "C15=", "C16=0.5"}, pvtRows.Select(Function(x) x.Replace(" ", "")))
+        Assert.Contains("Characterisation successfully completed.", msgs)
+        Assert.Equal("METHANE", Composition().Keys.First())
+        Assert.Contains("C30+", Composition().Keys)
                                   End Sub)
-        IO.File.WriteAllText("/tmp/char-dump.txt", String.Join(vbLf, msgs) & vbLf & String.Join(vbLf, pvtRows) & vbLf & pvtStart & vbLf & String.Join(",", status) & vbLf & String.Join(",", Composition().Keys) & vbLf & Harness.OutputText())
     End Sub
     <Fact>
     Public Sub J22_PVTLabLiquidAndGasRecombinedAtGOR()
@@ -350,7 +348,6 @@ Public Class CharacterisationTests
                                              End Sub))
                                         f.cmdClose.PerformClick()
                                     End Sub)
-        IO.File.WriteAllText("/tmp/char-dump.txt", String.Join(vbLf, msgs) & vbLf & String.Join(vbLf, series) & vbLf & String.Join(",", Composition().Keys) & vbLf & Harness.OutputText())
         Assert.Equal("A numerical value is required.", msgs(0))
         Assert.Contains("PVT Analysis: Characterisation successfully completed.", msgs)
         ' Each SCN cut is split into a normal part and its n-paraffin NCn: 3 g of the 15 g of C7.
@@ -390,7 +387,6 @@ Public Class CharacterisationTests
                                              End Sub))
                                          f.cmdClose.PerformClick()
                                      End Sub)
-        IO.File.WriteAllText("/tmp/char-dump.txt", String.Join(vbLf, msgs) & vbLf & String.Join(vbLf, series) & vbLf & String.Join(",", Composition().Keys) & vbLf & Harness.OutputText())
         Assert.Contains("PVT Analysis: Characterisation successfully completed.", msgs)
         ' One pseudo-component per cut: 20, 25, 25 and the remaining 30 volume %.
         Dim comp = Composition()

@@ -90,7 +90,7 @@ Public Class MatchingAndHelpTests
                                    End Function)
     End Function
 
-    ''' <summary>Runs a form's private Click handler (as its button does), answering message boxes.</summary>
+    ''' <summary>Runs a form's private Click handler, as its button does.</summary>
     Private Shared Sub Press(f As Form, handler As String)
         Harness.CallPrivate(f, handler, f, EventArgs.Empty)
     End Sub
@@ -123,7 +123,6 @@ Public Class MatchingAndHelpTests
     Public Sub J45_MatchAsphaltene()
         DefineAsphalteneOil()
         Dim before = Harness.OutputText()
-        Dim shown As String = ""
         Dim boxes = ClickMatching(2, New Dictionary(Of Type, Action(Of Form)) From {
             {GetType(Global.MFWin.frmMatchAsphaltene), Sub(fm)
                                                            Dim f = DirectCast(fm, Global.MFWin.frmMatchAsphaltene)
@@ -139,7 +138,9 @@ Public Class MatchingAndHelpTests
         Dim o = NewOutput(before)
         Assert.Contains("match bubblepoint 1.0 temperature  350 pressure  120;", o)
         Assert.Contains("match asphaltene ade temperature  350 pressure  250;", o)
-        Assert.Contains("solubility multiplier =", o)
+        ' The bubble point is fitted to 120 bar, then the asphaltene onset to 250 bar.
+        Assert.InRange(Num(o, "after"), 119.9, 120.1)
+        Assert.NotEqual(1.0, Num(o, "solubility multiplier ="))
         ' The form shows the stored match when it opens again.
         Dim f2 = Forms.frmMatchAsphaltene
         Harness.CallPrivate(f2, "FormActivate_Routine")
@@ -206,18 +207,20 @@ Public Class MatchingAndHelpTests
     Public Sub J49_MatchDensityVolume_WithChartButtons()
         DefineOil()
         Dim before = Harness.OutputText()
-        Dim seen As New ChartSeen, clipboardImage As Boolean
+        Dim seen As New ChartSeen, clipboardImage As Boolean, legend As String = "", reloaded As String = ""
         Dim running = Microsoft.Office.Interop.Excel.XlApplication.Running
         Dim nXl = running.Count
         Dim boxes = ClickMatching(6, New Dictionary(Of Type, Action(Of Form)) From {
             {GetType(Global.MFWin.frmMatchDensityVolume), Sub(fm)
                                                               Dim f = DirectCast(fm, Global.MFWin.frmMatchDensityVolume)
                                                               Press(f, "cmdClear_Click")
+                                                              Press(f, "cmdMatch_Click")
                                                               f.cboPhases.SelectedIndex = f.cboPhases.FindStringExact("LIQUID1")
                                                               Dim sh = f.fpsData.ActiveSheet
                                                               sh.SetText(1, 1, "300") : sh.SetText(1, 2, "50") : sh.SetText(1, 3, "6500")
                                                               sh.SetText(2, 1, "330") : sh.SetText(2, 2, "50") : sh.SetText(2, 3, "6300")
                                                               Press(f, "cmdMatch_Click")
+                                                              reloaded = String.Join(" ", From r In {0, 1, 2} From c In {1, 2, 3} Select Trim(sh.GetText(r, c)))
                                                               Press(f, "cmdClose_Click")
                                                           End Sub},
             {GetType(Global.MFWin.frmMatchGraph), Sub(fm)
@@ -225,6 +228,9 @@ Public Class MatchingAndHelpTests
                                                       Dim r = ReadChart(g)
                                                       seen.Header = r.Header : seen.XTitle = r.XTitle : seen.YTitle = r.YTitle
                                                       seen.Series.AddRange(r.Series)
+                                                      ' Options: a new legend text for graph 1.
+                                                      Press(g, "cmdOptions_Click")
+                                                      legend = g.TChart1.Series(0).Title
                                                       Clipboard.Clear()
                                                       Press(g, "cmdCopy_Click")
                                                       clipboardImage = Clipboard.ContainsImage()
@@ -233,20 +239,31 @@ Public Class MatchingAndHelpTests
                                                       Press(g, "cmdClear_Click")
                                                       seen.Header &= "|cleared:" & g.TChart1.Series.Count & g.cmdWriteToExcel.Enabled
                                                       Press(g, "cmdClose_Click")
-                                                  End Sub}})
-        Assert.Equal({"Print Preview: No printers are installed."}, boxes)
+                                                  End Sub},
+            {GetType(Global.MFWin.frmPhEnvLegend), Sub(fm)
+                                                       Dim d = DirectCast(fm, Global.MFWin.frmPhEnvLegend)
+                                                       d.NUpDnGraphNo.Value = 1
+                                                       d.txtLegend.Text = "Lab density"
+                                                       Harness.CallPrivate(d, "cmdOK_Click", d, EventArgs.Empty)
+                                                   End Sub}})
+        ' Match on an empty grid is refused with the form's message.
+        Assert.Equal({"Multiflash: You must enter at least one data point.", "Print Preview: No printers are installed."}, boxes)
         Dim o = NewOutput(before)
         Assert.Contains("match table volume LIQUID1", o)
         Assert.Contains("liquid volume multiplier =", o)
         Assert.Equal("Density/Volume Matching", seen.Header.Split("|"c)(0))
         Assert.Equal("|cleared:0False", seen.Header.Substring(seen.Header.IndexOf("|"c)))
         AssertFitted(seen, "P=50 bar", {300.0, 330.0}, {6500.0, 6300.0})
-        ' Copy puts a picture of the chart on the clipboard, Print finds no printer, Write to Excel
-        ' gives a new Excel the three series under their titles, Clear empties the chart.
+        ' After the chart the form shows the points and the unit the engine stored.
+        Assert.Equal("K bar mol/m3 300 50 6500 330 50 6300", reloaded)
+        ' Options renames the first curve, Copy puts a picture of the chart on the clipboard, Print
+        ' finds no printer, Write to Excel gives a new Excel the three series under their titles,
+        ' Clear empties the chart.
+        Assert.Equal("Lab density", legend)
         Assert.True(clipboardImage)
         Assert.Equal(nXl + 1, running.Count)
         Dim sheet = running(nXl).Workbooks(0).Worksheets(1)
-        Assert.Equal("Unmatched", sheet.Cells(3, 1).Value)
+        Assert.Equal("Lab density", sheet.Cells(3, 1).Value)
         Assert.Equal(seen.Series(0).Item3(1), CDbl(sheet.Cells(6, 2).Value))
         Assert.Equal("Experimental", sheet.Cells(3, 5).Value)
         Assert.Equal(330.0, CDbl(sheet.Cells(6, 5).Value))
@@ -262,15 +279,18 @@ Public Class MatchingAndHelpTests
                                                           Dim f = DirectCast(fm, Global.MFWin.frmMatchViscosity)
                                                           Press(f, "cmdClear_Click")
                                                           f.optViscOilTotal(1).Checked = True
-                                                          f.cboPhases.SelectedIndex = f.cboPhases.FindStringExact("LIQUID1")
                                                           Dim sh = f.fpsData.ActiveSheet
                                                           sh.SetText(0, 1, "300") : sh.SetText(0, 2, "50") : sh.SetText(0, 3, "0.0005")
                                                           sh.SetText(1, 1, "300") : sh.SetText(1, 2, "100") : sh.SetText(1, 3, "0.0006")
+                                                          f.cboPhases.SelectedIndex = -1
+                                                          Press(f, "cmdMatch_Click")
+                                                          f.cboPhases.SelectedIndex = f.cboPhases.FindStringExact("LIQUID1")
                                                           Press(f, "cmdMatch_Click")
                                                           Press(f, "cmdClose_Click")
                                                       End Sub},
             {GetType(Global.MFWin.frmMatchGraph), ChartStep(seen)}})
-        Assert.Empty(boxes)
+        ' Without a phase chosen the form refuses to match.
+        Assert.Equal({"Multiflash: There are no fluid phases defined - cannot proceed with matching."}, boxes)
         Dim o = NewOutput(before)
         Assert.Contains("match table viscosity LIQUID1", o)
         Assert.Contains("viscosity multiplier =", o)
@@ -284,24 +304,30 @@ Public Class MatchingAndHelpTests
                     {"0.3", "0.5", "0.1", "0.1"}, "300", "10")
         DefineModels("model MwaxMrksa coutinho wilson Mrksa; pd Wax solidsolution MwaxMrksa;")
         Dim before = Harness.OutputText()
-        Dim seen As New ChartSeen
+        Dim seen As New ChartSeen, reloaded As String = ""
         Dim boxes = ClickMatching(3, New Dictionary(Of Type, Action(Of Form)) From {
             {GetType(Global.MFWin.frmMatchWax), Sub(fm)
                                                     Dim f = DirectCast(fm, Global.MFWin.frmMatchWax)
                                                     Press(f, "cmdClear_Click")
                                                     Dim sh = f.fpsData.ActiveSheet
-                                                    sh.SetText(1, 1, "270") : sh.SetText(1, 2, "10") : sh.SetText(1, 3, "6")
+                                                    sh.SetText(1, 1, "270") : sh.SetText(1, 2, "10")
+                                                    Press(f, "cmdMatch_Click")
+                                                    sh.SetText(1, 3, "6")
                                                     sh.SetText(2, 1, "290") : sh.SetText(2, 2, "10") : sh.SetText(2, 3, "2")
                                                     Press(f, "cmdMatch_Click")
+                                                    reloaded = String.Join(" ", From r In {1, 2} From c In {1, 2, 3} Select Trim(sh.GetText(r, c)))
                                                     Press(f, "cmdClose_Click")
                                                 End Sub},
             {GetType(Global.MFWin.frmMatchGraph), ChartStep(seen)}})
-        Assert.Empty(boxes)
+        ' A point without its wax amount is refused.
+        Assert.Equal({"Multiflash: Each data point must contain a value for temperature, pressure and wax %."}, boxes)
         Dim o = NewOutput(before)
         Assert.Contains("match table waxpc liquid temperatures", o)
         Assert.Contains("wax solubility multiplier =", o)
         Assert.Equal("Wax Precipitation Matching", seen.Header)
         AssertFitted(seen, "P=10 bar", {270.0, 290.0}, {6.0, 2.0})
+        ' After the chart the form shows the points the engine stored.
+        Assert.Equal("270 10 6 290 10 2", reloaded)
     End Sub
 
     <Fact>
@@ -314,15 +340,21 @@ Public Class MatchingAndHelpTests
                                                       Press(f, "cmdClear_Click")
                                                       f.cboPhases.SelectedIndex = f.cboPhases.FindStringExact("GAS")
                                                       Dim sh = f.fpsData.ActiveSheet
-                                                      sh.SetText(0, 1, "300") : sh.SetText(0, 2, "50") : sh.SetText(0, 3, "0.6")
+                                                      sh.SetText(0, 1, "300") : sh.SetText(0, 2, "50") : sh.SetText(0, 3, "-0.6")
+                                                      Press(f, "cmdMatch_Click")
+                                                      sh.SetText(0, 3, "0.6")
                                                       sh.SetText(1, 1, "320") : sh.SetText(1, 2, "50") : sh.SetText(1, 3, "0.65")
                                                       Press(f, "cmdMatch_Click")
                                                       Press(f, "cmdClose_Click")
                                                   End Sub}})
-        Assert.Empty(boxes)
+        ' A negative phase fraction is refused.
+        Assert.Equal({"Multiflash: Entry for phase fraction must be postive."}, boxes)
         Dim o = NewOutput(before)
         Assert.Contains("match table phasefraction GAS", o)
         Assert.Contains("Wilson K-value multiplier =", o)
+        ' The listing reports both points, measured and calculated after the fit.
+        Assert.Contains("EXPERIMENTAL VALUES: 2", o)
+        Assert.Contains("CALCULATED VALUES: 2", o)
     End Sub
 
     ' ---- Help ---------------------------------------------------------------------------------
@@ -396,12 +428,14 @@ Public Class MatchingAndHelpTests
         Dim dir = Path.Combine(Path.GetTempPath(), "mfupdates" & Process.GetCurrentProcess().Id)
         Dim gui = MF_INT_VERS
         Dim server = StartUpdateServer(dir, "4.3.3" & vbLf & gui & vbLf)
-        Dim sw = Stopwatch.StartNew()
         Try
             ' The engine (4.3.3) and this GUI are the latest versions.
             Assert.Equal({"Multiflash: You are running the latest Multiflash version."}, ClickHelp(7))
-            File.WriteAllText("/tmp/j54-time.txt", sw.ElapsedMilliseconds & vbLf)
-            ' A newer engine on the server.
+            ' A server that cannot answer (its data file lacks the versions: an HTTP error): the
+            ' program says it cannot reach the web site.
+            File.WriteAllText(Path.Combine(dir, "latest.txt"), "4.3.12" & vbLf)
+            Assert.Equal({"Multiflash: Unable to contact Telbenix's website."}, ClickHelp(7))
+            ' A newer engine on the server (the third request of the session gets a connection too).
             File.WriteAllText(Path.Combine(dir, "latest.txt"), "4.3.12" & vbLf & gui & vbLf)
             Dim boxes = ClickHelp(7)
             Assert.Single(boxes)
@@ -411,9 +445,6 @@ Public Class MatchingAndHelpTests
             server.Kill()
             server.WaitForExit(10000)
         End Try
-        File.AppendAllText("/tmp/j54-time.txt", sw.ElapsedMilliseconds & vbLf)
-        ' With the server gone the program says it cannot reach the web site.
-        Assert.Equal({"Multiflash: Unable to contact Telbenix's website."}, ClickHelp(7))
         Directory.Delete(dir, True)
     End Sub
 

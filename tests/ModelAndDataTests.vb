@@ -18,7 +18,7 @@ Public Class ModelAndDataTests
     ''' it) - again each time it shows anew; message boxes are closed and their texts returned.
     ''' The work runs from the dialog's own message loop, so that the boxes and dialogs it opens
     ''' are met by this timer in turn.</summary>
-    Private Function RunDialogs(start As Action, work As Action(Of Form), Optional inTick As Func(Of Form, Boolean) = Nothing) As List(Of String)
+    Private Function RunDialogs(start As Action, work As Action(Of Form)) As List(Of String)
         Dim seen As New List(Of String)
         Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)().Where(Function(fm) fm.Visible))
         Dim handled As New HashSet(Of Form)
@@ -33,8 +33,6 @@ Public Class ModelAndDataTests
                                            seen.Add(fm.Text & ": " & CStr(fm.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(fm)))
                                            fm.DialogResult = DialogResult.OK
                                            fm.Close()
-                                       ElseIf inTick IsNot Nothing AndAlso inTick(fm) Then
-                                           work(fm)
                                        Else
                                            fm.BeginInvoke(New MethodInvoker(Sub()
                                                                                 Try
@@ -205,10 +203,7 @@ Public Class ModelAndDataTests
 
     Private Const ModelsKey As String = "Software\Telbenix\MultiflashPSE\Version 4.3\GUI\Models"
 
-    <Fact>
-    Public Sub ModelPreferencesAreSavedAppliedAndCleared()
-        NewFluid("METHANE", "WATER")
-        Dim msgs As List(Of String) = Nothing
+    Private Sub SaveRksaPreference(ByRef msgs As List(Of String))
         OpenModels("mnuToolsPreferencesModels_Click",
                    Sub(f)
                        Assert.True(f.cmdClearPreferences.Visible)
@@ -216,23 +211,34 @@ Public Class ModelAndDataTests
                        ChooseOnTab(f, 1)
                        Press(f.cmdModel)
                    End Sub, msgs)
-        Assert.Equal({"Multiflash: New model preference has been stored."}, msgs.ToArray())
-        Using key = Registry.CurrentUser.OpenSubKey(ModelsKey)
-            Assert.Equal("CEOSTab", key.GetValue("TAB"))
-            Assert.Equal("RKS (Advanced)", key.GetValue("THERMO MODEL"))
-            Assert.Equal("1", key.GetValue("LIQUID1"))
-            Assert.Equal("0", key.GetValue("WATER"))
-        End Using
-        ' File > Clear applies the preferred model, as start-up does.
-        NewFluid("METHANE")
-        Assert.Contains("MRKSA", Harness.Engine("show models;"))
-        Assert.Contains("LIQUID1", Harness.Engine("show pd;"))
+    End Sub
 
-        OpenModels("mnuToolsPreferencesModels_Click", Sub(f) Press(f.cmdClearPreferences), msgs)
-        Assert.Equal({"Multiflash: Model preferences cleared."}, msgs.ToArray())
-        Assert.Null(Registry.CurrentUser.OpenSubKey(ModelsKey))
-        NewFluid("METHANE")
-        Assert.Contains("NO. OF MODELS        =     0", Harness.Engine("show models;"))
+    <Fact>
+    Public Sub ModelPreferencesAreSavedClearedAndApplied()
+        NewFluid("METHANE", "WATER")
+        Dim msgs As List(Of String) = Nothing
+        Try
+            SaveRksaPreference(msgs)
+            Assert.Equal({"Multiflash: New model preference has been stored."}, msgs.ToArray())
+            Using key = Registry.CurrentUser.OpenSubKey(ModelsKey)
+                Assert.Equal("CEOSTab", key.GetValue("TAB"))
+                Assert.Equal("RKS (Advanced)", key.GetValue("THERMO MODEL"))
+                Assert.Equal("1", key.GetValue("LIQUID1"))
+                Assert.Equal("0", key.GetValue("WATER"))
+            End Using
+            OpenModels("mnuToolsPreferencesModels_Click", Sub(f) Press(f.cmdClearPreferences), msgs)
+            Assert.Equal({"Multiflash: Model preferences cleared."}, msgs.ToArray())
+            Assert.Null(Registry.CurrentUser.OpenSubKey(ModelsKey))
+            NewFluid("METHANE")
+            Assert.Contains("NO. OF MODELS        =     0", Harness.Engine("show models;"))
+            ' Saved again, the preferred model is applied by File > Clear, as at start-up.
+            SaveRksaPreference(msgs)
+            NewFluid("METHANE")
+            Assert.Contains("MRKSA", Harness.Engine("show models;"))
+            Assert.Contains("LIQUID1", Harness.Engine("show pd;"))
+        Finally
+            Registry.CurrentUser.DeleteSubKey(ModelsKey, False)
+        End Try
     End Sub
 
     ' ---------------------------------------------------------------- J18: frmPropOut
@@ -378,7 +384,7 @@ Public Class ModelAndDataTests
 
     Private Sub WaterFluid()
         NewFluid("METHANE", "WATER")
-        Harness.Engine("inputunit amounts ""kmol"";")
+        Harness.Engine("inputunit amounts ""mol"";")
         Harness.Engine("amounts 1 0.9 2 0.1;")
         MFGetInputConditions()
     End Sub
@@ -465,7 +471,7 @@ Public Class ModelAndDataTests
                     work(f)
                     Press(f.cmdClose)
                 End If
-            End Sub, Function(fm) TypeOf fm Is Global.MFWin.frmCompData)
+            End Sub)
     End Function
 
     <Fact>

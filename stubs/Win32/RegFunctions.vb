@@ -81,11 +81,29 @@ Partial Module RegFunctions
 		End Try
 	End Function
 
+	' Mono's store keeps no order of values; the names, as first written, go in one more value of
+	' the key, which RegEnumValue follows and skips.
+	Private Const REG_ORDER_VALUE As String = "(value order)"
+
+	Private Function RegOrderedNames(ByVal aKey As RegistryKey) As List(Of String)
+		Dim lNames As New List(Of String)
+		Dim lAll() As String = aKey.GetValueNames()
+		Dim lOrder() As String = TryCast(aKey.GetValue(REG_ORDER_VALUE), String())
+		If lOrder IsNot Nothing Then lNames.AddRange(lOrder.Where(Function(n) lAll.Contains(n)))
+		lNames.AddRange(lAll.Where(Function(n) n <> REG_ORDER_VALUE AndAlso Not lNames.Contains(n)))
+		Return lNames
+	End Function
+
 	Private Function WriteRegValue(ByVal hKey As Integer, ByVal lpValueName As String, ByVal aValue As Object, ByVal aKind As RegistryValueKind) As Integer
 		Dim lKey As RegistryKey = RegKeyOfHandle(hKey)
 		If lKey Is Nothing Then Return ERROR_INVALID_HANDLE
 		Try
+			Dim lNames As List(Of String) = RegOrderedNames(lKey)
 			lKey.SetValue(RegValueName(lKey, lpValueName), aValue, aKind)
+			If Not lNames.Contains(RegValueName(lKey, lpValueName)) Then
+				lNames.Add(RegValueName(lKey, lpValueName))
+				lKey.SetValue(REG_ORDER_VALUE, lNames.ToArray(), RegistryValueKind.MultiString)
+			End If
 			Return ERROR_SUCCESS
 		Catch ex As Exception
 			Return RegErrorOf(ex)
@@ -149,7 +167,7 @@ Partial Module RegFunctions
 		If lKey Is Nothing Then Return ERROR_INVALID_HANDLE
 		Dim lNames() As String
 		Try
-			lNames = lKey.GetValueNames()
+			lNames = RegOrderedNames(lKey).ToArray()
 		Catch ex As Exception
 			Return RegErrorOf(ex)
 		End Try
