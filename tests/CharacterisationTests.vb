@@ -133,6 +133,7 @@ Public Class CharacterisationTests
     <Fact>
     Public Sub J22_PVTLabSingleFluidWithSCNPlot()
         NewProblem()
+        Dim plusMass As Double
         Dim series As New List(Of String)
         Dim msgs As New List(Of String)
         ClickToolbar("ID_SelPVTLab", Sub(fm)
@@ -154,6 +155,9 @@ Public Class CharacterisationTests
                                                  For i = 0 To chart.Series.Count - 1
                                                      series.Add(chart.Series(i).Title & ":" & chart.Series(i).Count)
                                                  Next
+                                                 For i = 0 To chart.Series(0).Count - 1
+                                                     plusMass += chart.Series(0).YValues.Value(i)
+                                                 Next
                                                  g.Close()
                                              End Sub))
                                          f.cmdClose.PerformClick()
@@ -169,6 +173,8 @@ Public Class CharacterisationTests
         Assert.Contains("Plus fraction C9: MW 180", Harness.OutputText())
         ' The SCN plot: the calculated distribution (15 points) and the experimental C7, C8, C9+.
         Assert.Contains("SCN Calculated:15", series)
+        ' The calculated distribution holds the 15 g of C9+ (the input was by mass).
+        Assert.Equal(15.0, plusMass, 3)
         Assert.True(series.Exists(Function(x) x.EndsWith(":3")), String.Join(",", series))
     End Sub
 
@@ -250,14 +256,17 @@ Public Class CharacterisationTests
                                               msgs.AddRange(Answering(Sub() p.cmdCharacterisation.PerformClick()))
                                               msgs.AddRange(Answering(Sub() p.cmdClose.PerformClick()))
                                           End Sub))
-        ' The delumped pseudo-components (MW 170 and 230) arrive as the C12 and C16 bins, after methane.
+                                  End Sub)
+        ' The delumped pseudo-components (MW 170 and 230) arrive as the C12 and C16 bins, after methane;
+        ' the characterisation of them replaces the fluid.
         Assert.Equal("Delumped", status(2))
         Assert.Equal({"METHANE=1", "C12=0.5", "C13=", "C14=", "C15=", "C16=0.5"}, pvtRows.Select(Function(x) x.Replace(" ", "")))
         Assert.Contains("Characterisation successfully completed.", msgs)
         Assert.Equal("METHANE", Composition().Keys.First())
         Assert.Contains("C30+", Composition().Keys)
-                                  End Sub)
+        Assert.Equal("C12", pvtStart)
     End Sub
+
     <Fact>
     Public Sub J22_PVTLabLiquidAndGasRecombinedAtGOR()
         NewProblem()
@@ -357,6 +366,7 @@ Public Class CharacterisationTests
         Assert.Contains("NC23", comp.Keys)
         Assert.True(series.Count >= 4, String.Join(",", series))
     End Sub
+
     <Fact>
     Public Sub J22_PVTLabDistillationCurve()
         NewProblem()

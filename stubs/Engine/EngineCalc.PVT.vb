@@ -3,8 +3,10 @@ Option Explicit On
 ' Stand-in for the property engine's petroleum-fraction and PVT characterisation commands
 ' (MFPSE43.dll): petrofracs (Riazi-Daubert Tb, Tc, Pc and Edmister acentric factor from MW and
 ' SG), PVTANALYSIS (plus fraction split into single-carbon-number pseudo-components with an
-' exponential mole distribution, MW = 14n - 4, Soreide SG fitted to the plus SG), BLACKOIL
-' (stock-tank oil and gas recombined at the GOR), delump and blend.
+' exponential mole distribution, MW = 14n - 4, Soreide SG fitted to the plus SG; n-paraffin parts
+' split off the SCN cuts; separator gas recombined at the GOR; distillation cuts as one
+' pseudo-component each), BLACKOIL (stock-tank oil and gas, or its analysis, recombined at the GOR),
+' delump and blend.
 
 Partial Friend Module EngineCalc
 
@@ -284,7 +286,7 @@ Partial Friend Module EngineCalc
 					np.Amount = c.Amount * frac
 					c.Amount -= np.Amount
 					Components.Insert(Components.IndexOf(c) + 1, np)
-					If i = names.Count - 1 Then npCalc.Add(np.Amount)
+					If i = names.Count - 1 Then npCalc.Add(If(massBasis, np.Amount * np.MW, np.Amount) / uu.Factor)
 				Next
 			Next
 		End If
@@ -341,16 +343,17 @@ Partial Friend Module EngineCalc
 		Dim pl As New System.Text.StringBuilder
 		Dim expScn As New List(Of Integer), expAmt As New List(Of Double)
 		For i As Integer = 0 To comps.Count - 1
-			If ScnOf(names(i)) >= 6 Then expScn.Add(ScnOf(names(i))) : expAmt.Add(a_mol(i))
+			If ScnOf(names(i)) >= 6 Then expScn.Add(ScnOf(names(i))) : expAmt.Add(a_raw(i))
 		Next
-		expScn.Add(n0) : expAmt.Add(nPlusMol)
+		' plotted amounts are in the input unit (mass or moles)
+		expScn.Add(n0) : expAmt.Add(aPlus)
 		pl.Append("CARBON NUMBER LOWER BOUNDARIES OF EXPERIMENTAL SCN COMPONENTS: " & expScn.Count & vbCrLf)
 		pl.Append(String.Join(" ", expScn.Select(Function(x) x.ToString()).ToArray()) & vbCrLf)
 		pl.Append("AMOUNTS OF EXPERIMENTAL SCN COMPONENTS:" & vbCrLf)
 		pl.Append(String.Join(" ", expAmt.Select(Function(x) Num(x, 6)).ToArray()) & vbCrLf)
 		pl.Append("CARBON NUMBER OF CALCULATED SCN COMPONENTS STARTS AT: " & n0 & vbCrLf)
 		pl.Append("AMOUNTS OF CALCULATED SCN COMPONENTS: " & npc & vbCrLf)
-		pl.Append(String.Join(" ", zs.Select(Function(x) Num(x, 6)).ToArray()) & vbCrLf)
+		pl.Append(String.Join(" ", zs.Select(Function(x, k) Num(If(massBasis, x * mws(k), x) / uu.Factor, 6)).ToArray()) & vbCrLf)
 		If npScn.Count > 0 Then
 			pl.Append("CARBON NUMBERS OF EXPERIMENTAL N-PARAFFIN COMPONENTS: " & npScn.Count & vbCrLf)
 			pl.Append(String.Join(" ", npScn.Select(Function(x) x.ToString()).ToArray()) & vbCrLf)
