@@ -297,10 +297,8 @@ Partial Module MFWin
         Dim vMainForm As System.Windows.Forms.Form
 
         PForm.Hide()
-        ' Mono leaves the owner of a modal form disabled when the form is only hidden.
-        If PForm.Modal Then
-            If PForm.Owner IsNot Nothing Then PForm.Owner.Enabled = True Else My.Forms.frmMFWin.Enabled = True
-        End If
+        ' Mono enables the forms a dialog disabled only when it closes, not when it hides (as here).
+        If PForm.Modal AndAlso PForm.Owner IsNot Nothing Then PForm.Owner.Enabled = True
         ' A modal form returns focus to the main form, otherwise to its owner.
         If PForm.Modal = True Then
             vMainForm = My.Forms.frmMFWin

@@ -324,6 +324,8 @@ Public Class ChartTests
                 ' Right-click PT flash at the tenth hydrate I point.
                 flashT = chart.Series(1).XValues.Value(10)
                 Dim x = chart.Series(1).CalcXPosValue(flashT), y = chart.Series(1).CalcYPosValue(chart.Series(1).YValues.Value(10))
+                ' The pointer goes there too, so a mouse move that a window opening under it raises agrees.
+                Cursor.Position = chart.PointToScreen(New Drawing.Point(x, y))
                 Harness.CallPrivate(s, "TChart1_MouseMove", chart, New MouseEventArgs(MouseButtons.None, 0, x, y, 0))
                 Harness.CallPrivate(s, "TChart1_OnMouseUp", chart, New MouseEventArgs(MouseButtons.Right, 1, x, y, 0))
                 inner.AddRange(Dialogs(Sub() s.mnuPTFlash.PerformClick()))

@@ -18,19 +18,59 @@ Public Class FluidDefinitionTests
     Private Function RunDialogs(start As Action, work As Action(Of Form)) As List(Of String)
         Dim busy As New HashSet(Of Form)
         Dim failure As Exception = Nothing
-        Dim msgs = Harness.WithDialogs(start, Function(fm)
+        Dim inner As New List(Of String)
+        Dim depth As Integer = 0
+        Dim run = Sub(fm As Form)
+                      busy.Add(fm)
+                      depth += 1
+                      Try
+                          work(fm)
+                      Catch ex As Exception
+                          If failure Is Nothing Then failure = ex
+                          fm.Close()
+                      End Try
+                      depth -= 1
+                  End Sub
+        ' Mono does not re-enter a timer's Tick, so message boxes opened while work runs (inside
+        ' the harness's Tick) are closed by a second timer, and nested dialogs go to a third.
+        Dim closer As New Timer With {.Interval = 50}
+        AddHandler closer.Tick, Sub()
+                                    If depth = 0 Then Return
+                                    For Each m As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                        If m.Visible AndAlso Not busy.Contains(m) AndAlso m.GetType().Name = "MessageBoxForm" Then
+                                            Dim fi = m.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                            inner.Add(m.Text & ": " & If(fi Is Nothing, "", CStr(fi.GetValue(m))))
+                                            busy.Add(m)
+                                            m.DialogResult = DialogResult.OK
+                                            m.Close()
+                                        End If
+                                    Next
+                                End Sub
+        Dim nested As New Timer With {.Interval = 60}
+        AddHandler nested.Tick, Sub()
+                                    If depth <> 1 Then Return
+                                    For Each m As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                        If m.Visible AndAlso Not busy.Contains(m) AndAlso m IsNot Main AndAlso m.GetType().Name <> "MessageBoxForm" Then run(m)
+                                    Next
+                                End Sub
+        closer.Start()
+        nested.Start()
+        Dim msgs As List(Of String)
+        Try
+            msgs = Harness.WithDialogs(start, Function(fm)
                                                   If busy.Contains(fm) Then Return False
-                                                  busy.Add(fm)
-                                                  Try
-                                                      work(fm)
-                                                  Catch ex As Exception
-                                                      If failure Is Nothing Then failure = ex
-                                                      fm.Close()
-                                                  End Try
+                                                  run(fm)
                                                   Return True
                                               End Function)
+        Finally
+            closer.Stop()
+            closer.Dispose()
+            nested.Stop()
+            nested.Dispose()
+        End Try
         If failure IsNot Nothing Then Throw New Exception("In " & failure.TargetSite.Name, failure)
         Assert.True(busy.Count > 0, "no dialog opened; messages: " & String.Join(" | ", msgs))
+        msgs.AddRange(inner)
         Return msgs
     End Function
 
@@ -176,5 +216,150 @@ Public Class FluidDefinitionTests
         Assert.Equal(110.0, ComponentData("PC7", "MW"))
         Assert.Equal(0.72, ComponentData("PC7", "SG"))
         Assert.Equal("METHANE,PC7", CompositionNames())
+    End Sub
+
+    <Fact>
+    Public Sub UseStartingValuesTogglesTheEngineSetting()
+        NewFluid("METHANE")
+        Dim before = Harness.OutputText().Length
+        Harness.CallPrivate(Main, "mnuSelectUseStart_Click", Main.mnuSelectUseStart, EventArgs.Empty)
+        Assert.True(Main.mnuSelectUseStart.Checked)
+        Assert.Contains("set startvalues;", Harness.OutputText().Substring(before))
+        Assert.StartsWith("STARTVALUES", Harness.Engine("show startvalues;"))
+        Harness.CallPrivate(Main, "mnuSelectUseStart_Click", Main.mnuSelectUseStart, EventArgs.Empty)
+        Assert.False(Main.mnuSelectUseStart.Checked)
+        Assert.Contains("set nostartvalues;", Harness.OutputText().Substring(before))
+        Assert.StartsWith("NOSTARTVALUES", Harness.Engine("show startvalues;"))
+    End Sub
+
+    <Fact>
+    Public Sub CommandLineSendsAnyCommandAndShowsTheReply()
+        NewFluid("METHANE")
+        Dim before = Harness.OutputText().Length
+        Harness.CallPrivate(Main, "mnuToolsCommand_Click", Main.mnuToolsCommand, EventArgs.Empty)
+        Dim f = MFWin.My.MyProject.Forms.frmCmdLine
+        Assert.True(f.Visible)
+        f.txtCmdLine.Text = "components insert 2 ""ETHANE"""
+        f.cmdSend.PerformClick()
+        ' A mistyped command: the engine's error block is shown in the output window.
+        f.txtCmdLine.Text = "flurble"
+        f.cmdSend.PerformClick()
+        f.cmdClose.PerformClick()
+        Assert.False(f.Visible)
+        Dim shown = Harness.OutputText().Substring(before)
+        Assert.Contains("Command line: components insert 2 ""ETHANE"";", shown)
+        Assert.Contains("Command line: flurble;", shown)
+        Assert.Contains("*** ERROR", shown)
+        Assert.Equal(2, ncomp)
+        Assert.Equal("ETHANE", CompName(2))
+    End Sub
+
+    <Fact>
+    Public Sub ShowListingsWriteTheEngineStateToTheOutputWindow()
+        NewFluid("METHANE", "WATER")
+        Harness.Engine("title ""Listing fluid"";")
+        Dim expected As New Dictionary(Of Short, String) From {
+            {1, "BINARY DATA TYPE"}, {5, "NO. OF MODELS"}, {6, "NO. OF PHASE DESCRIPTORS"},
+            {7, "Listing fluid"}, {8, "PURE FLUID DATA TYPE"}, {11, "NO. OF STREAM TYPES"}}
+        For Each kv In expected
+            Dim before = Harness.OutputText().Length
+            Dim msgs = Harness.WithDialogs(Sub() Main.mnuToolsShowItems_Click(Main.mnuToolsShowItems(kv.Key), EventArgs.Empty))
+            Assert.Empty(msgs)
+            Assert.Contains(kv.Value, Harness.OutputText().Substring(before))
+        Next
+        ' show Results before any calculation: whatever the engine says goes to the window or a box.
+        Dim beforeR = Harness.OutputText().Length
+        Dim rmsgs = Harness.WithDialogs(Sub() Main.mnuToolsShowItems_Click(Main.mnuToolsShowItems(10), EventArgs.Empty))
+        Assert.True(rmsgs.Count > 0 OrElse Harness.OutputText().Length > beforeR)
+    End Sub
+
+    <Fact>
+    Public Sub SessionUnitsAreChosenFromTheToolbarUnitsButton()
+        NewFluid("METHANE")
+        Dim caption As String = ""
+        Dim msgs = RunDialogs(Sub() Harness.CallPrivate(Main, "tbrToolbar_ItemClicked", Main.tbrToolbar,
+                                                         New ToolStripItemClickedEventArgs(Main.tbrToolbar.Items("UnitCh"))),
+            Sub(fm)
+                Dim f = DirectCast(fm, Global.MFWin.frmPreferencesSetup)
+                caption = f.Text
+                f.AllBritish.PerformClick()
+                f.cmdOK.PerformClick()
+            End Sub)
+        Assert.Empty(msgs)
+        Assert.Equal("degF", InUnit(2))
+        Assert.Equal("psi", InUnit(3))
+        Dim units = Split(Harness.Engine("show units;"), vbCrLf)
+        Assert.Equal("degF", Mid(units.First(Function(l) l.StartsWith("TEMPERATURE")), 26, 12).Trim())
+        Assert.Equal("psi", Mid(units.First(Function(l) l.StartsWith("PRESSURE")), 26, 12).Trim())
+        Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "mnuFileClear_Click", Main.mnuFileClear, EventArgs.Empty))
+    End Sub
+
+    <Fact>
+    Public Sub StreamTypesAreSelectedAndDeleted()
+        NewFluid("METHANE", "WATER")
+        ' Selecting with no stream type defined is refused.
+        Dim none = Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "mnuSelectStreamTypesItem_Click", Main.mnuSelectStreamTypesItem(1), EventArgs.Empty))
+        Assert.Equal({"Warning: No stream types currently defined."}, none.ToArray())
+        ' Two stream types, as frmDefStreamType sends them.
+        Assert.True(Harness.Engine("pd GAS gas * ;") IsNot Nothing)
+        Dim st As Integer
+        Harness.Engine("streamtype ""ST1"" pds GAS; ;", st)
+        Assert.Equal(0, st)
+        Harness.Engine("streamtype ""ST2"" pds GAS; components ""METHANE""; ;", st)
+        Assert.Equal(0, st)
+        Dim before = Harness.OutputText().Length
+        Dim msgs = RunDialogs(Sub() Harness.CallPrivate(Main, "mnuSelectStreamTypesItem_Click", Main.mnuSelectStreamTypesItem(1), EventArgs.Empty),
+            Sub(fm)
+                Dim f = DirectCast(fm, Global.MFWin.frmSelStreamType)
+                f.lstStreamTypes.SelectedItem = "ST2"
+                f.cmdSelectStreamType.PerformClick()
+                If f.Visible Then f.Close()
+            End Sub)
+        Assert.Contains("Active stream type: ST2", Harness.OutputText().Substring(before))
+        Assert.StartsWith("ST2", Harness.Engine("show setstreamtype;"))
+        msgs = RunDialogs(Sub() Harness.CallPrivate(Main, "mnuSelectStreamTypesItem_Click", Main.mnuSelectStreamTypesItem(2), EventArgs.Empty),
+            Sub(fm)
+                Dim f = DirectCast(fm, Global.MFWin.frmDelStreamType)
+                f.lstStreamTypes.SelectedItem = "ST1"
+                f.cmdDeleteStreamType.PerformClick()
+                If f.Visible Then f.cmdClose.PerformClick()
+                If f.Visible Then f.Close()
+            End Sub)
+        Dim types = Harness.Engine("show streamtypes;")
+        Assert.StartsWith("NO. OF STREAM TYPES        1", types)
+        Assert.DoesNotContain("ST1", types)
+    End Sub
+
+    <Fact>
+    Public Sub FreezeOutModelIsAddedForTheTickedComponent()
+        NewFluid()
+        Dim none = Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "mnuSelectFreezeout_Click", Main.mnuSelectFreezeout, EventArgs.Empty))
+        Assert.Equal({"Multiflash: A freeze out model cannot be loaded unless a component is already loaded"}, none.ToArray())
+        NewFluid("METHANE", "WATER")
+        Dim st As Integer
+        Harness.Engine("model MRKSA rksa psat lden *; pd GAS gas MRKSA; pd LIQUID1 liquid MRKSA;", st)
+        Assert.Equal(0, st)
+        Dim listed As String = ""
+        Dim msgs = RunDialogs(Sub() Harness.CallPrivate(Main, "mnuSelectFreezeout_Click", Main.mnuSelectFreezeout, EventArgs.Empty),
+            Sub(fm)
+                Dim f = DirectCast(fm, Global.MFWin.frmFreezeOut)
+                ' Without a fugacity model chosen the form refuses.
+                f.lstFugacityModel.SelectedIndex = -1
+                f.cmdAddSets.PerformClick()
+                listed = String.Join(",", f.lstFugacityModel.Items.Cast(Of Object)().Select(Function(o) o.ToString()))
+                f.lstFugacityModel.SelectedIndex = 0
+                Dim sheet = f.fpsComponents.ActiveSheet
+                For r = 0 To sheet.RowCount - 1
+                    If sheet.GetText(r, 1) = "WATER" Then sheet.SetValue(r, 0, True)
+                Next
+                f.cmdAddSets.PerformClick()
+                If f.Visible Then f.cmdClose.PerformClick()
+                If f.Visible Then f.Close()
+            End Sub)
+        Assert.Contains(msgs, Function(m) m.Contains("You have not selected a liquid fugacity model."))
+        Assert.Contains(msgs, Function(m) m.Contains("Freeze-out model defined for:"))
+        Assert.StartsWith("MRKSA", listed)
+        Assert.Contains("ICE", Harness.Engine("show pd;"))
+        Assert.Contains("ICE", Harness.Engine("show models;"))
     End Sub
 End Class

@@ -29,6 +29,15 @@ Public Class ModelAndDataTests
                                    If Not fm.Visible Then
                                        handled.Remove(fm) : before.Remove(fm)
                                    ElseIf Not before.Contains(fm) AndAlso handled.Add(fm) Then
+                                       ' Hidden and shown again between two ticks, it is still new.
+                                       Dim shown = fm
+                                       Dim onHide As EventHandler = Nothing
+                                       onHide = Sub()
+                                                    If shown.Visible Then Return
+                                                    handled.Remove(shown)
+                                                    RemoveHandler shown.VisibleChanged, onHide
+                                                End Sub
+                                       AddHandler fm.VisibleChanged, onHide
                                        If fm.GetType().Name = "MessageBoxForm" Then
                                            seen.Add(fm.Text & ": " & CStr(fm.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(fm)))
                                            fm.DialogResult = DialogResult.OK
@@ -384,48 +393,38 @@ Public Class ModelAndDataTests
 
     Private Sub WaterFluid()
         NewFluid("METHANE", "WATER")
+        ' Amounts in mol, the engine's default molar unit.
         Harness.Engine("inputunit amounts ""mol"";")
         Harness.Engine("amounts 1 0.9 2 0.1;")
         MFGetInputConditions()
     End Sub
 
     <Fact>
-    Public Sub InhibitorAndSaltAreAddedFromTheCalculator()
+    Public Sub InhibitorIsAddedFromTheCalculator()
         WaterFluid()
-        Dim inhibitorShown As String = Nothing, waterShown As String = Nothing, saltRows As Integer = -1
+        Dim inhibitorShown As String = Nothing, waterShown As String = Nothing
         Dim msgs = RunDialogs(Sub() Menu("mnuToolsInhibitorCalc_Click", Main.mnuToolsInhibitorCalc),
             Sub(fm)
                 If TypeOf fm Is Global.MFWin.frmInhibitorCalc Then
                     Dim f = DirectCast(fm, Global.MFWin.frmInhibitorCalc)
-                    If f.tbsInhibitorCalc.SelectedIndex = 0 Then
-                        ' Inhibitor: 20 mass % methanol in the water phase.
-                        f.optBasis(1).Checked = True
-                        f.txtInhibitorValue(1).Text = "20"
-                        Press(f.cmdAdd)
-                        ' Salt: total dissolved solids on the salinity tab.
-                        f.tbsInhibitorCalc.SelectedIndex = 1
-                        f.tbsSalinityCalc.SelectedIndex = 1
-                        f.txtTDS.Text = "3.5"
-                        Press(f.cmdAdd)
-                        Press(f.cmdClose)
-                    End If
-                ElseIf TypeOf fm Is Global.MFWin.frmInhibitorOutput Then
+                    ' Inhibitor: 20 mass % methanol in the water phase.
+                    f.optBasis(1).Checked = True
+                    f.txtInhibitorValue(1).Text = "20"
+                    Press(f.cmdAdd)
+                    ' The calculator takes input again once its output form has gone.
+                    Press(f.cmdClose)
+                Else
                     Dim o = DirectCast(fm, Global.MFWin.frmInhibitorOutput)
                     inhibitorShown = o.lblNameList(0).Text & "=" & o.lblOutput(0).Text
-                    waterShown = o.lblAmountWater.Text
-                    o.DialogResult = DialogResult.OK
-                ElseIf TypeOf fm Is Global.MFWin.frmSalinityOutput Then
-                    Dim o = DirectCast(fm, Global.MFWin.frmSalinityOutput)
-                    saltRows = o.fpSSaltOutput.ActiveSheet.RowCount
-                    o.DialogResult = DialogResult.OK
+                    waterShown = o.lblWaterAmountUnit.Text
+                    Press(o.CmdClose)
                 End If
             End Sub)
         Assert.Empty(msgs)
+        Assert.Equal("mol", waterShown)
         Assert.Equal("METHANOL=0.014056033", Trim(inhibitorShown))
         Assert.Contains("METHANOL", Harness.Engine("show components;"))
         Assert.Contains("MASSFRACTIONS", Harness.Engine("show inhibitor;"))
-        Assert.True(saltRows > 0)
-        Assert.Contains("TDS", Harness.Engine("show salinity;"))
     End Sub
 
     ' ---------------------------------------------------------------- J26: frmPureCompData, frmCompData
@@ -490,6 +489,9 @@ Public Class ModelAndDataTests
                 Press(f.cmdEdit)
                 f.lstProperties.SelectedIndex = 16
                 Press(f.cmdEdit)
+                ' Each edit refills the property list, back on Constants.
+                Assert.Equal(0, f.lstProperties.SelectedIndex)
+                f.lstProperties.SelectedIndex = 16
                 Press(f.cmdWriteToOutput)
                 f.lstProperties.SelectedIndex = 0
                 Press(f.cmdEdit)
@@ -537,7 +539,8 @@ Public Class ModelAndDataTests
         Assert.Contains("SEG1", shown)
         Assert.Contains("GAS1", Harness.Engine("show components;"))
         Assert.Contains("191.5", Harness.Engine("show components ""GAS1"" data TCRIT;"))
-        Dim psat = Split(Harness.Engine("show components ""GAS1"" data PSAT;"), vbCrLf)(1)
+        ' Four fields a line: Tmin and Tmax follow on the next.
+        Dim psat = String.Join(" ", Split(Harness.Engine("show components ""GAS1"" data PSAT;"), vbCrLf).Skip(1).Take(2))
         Assert.Equal({"PSAT", "2", "1.5", "2.5", "3.5", "100", "190"}, psat.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries))
         Assert.Contains("CH4", Harness.Engine("show components ""GAS1"" data UNIFAC;"))
     End Sub

@@ -12,8 +12,7 @@ Imports System.Xml
 Namespace FarPoint.Win.Spread
 
     Public Class FpSpread
-        ' A container, so that a form's ActiveControl is the spread and not the grid inside it.
-        Inherits ContainerControl
+        Inherits Control
         Implements ISupportInitialize
 
         Private WithEvents mGrid As SpreadGrid
