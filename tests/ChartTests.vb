@@ -297,7 +297,7 @@ Public Class ChartTests
         DefineModels(HydrateModels, WaxModels, AsphalteneModels)
         Dim titles As New List(Of String), counts As New List(Of Integer), inner As New List(Of String)
         Dim legend As String = "", clip, cleared As Boolean, xlCell As Object = Nothing, xlBefore = Microsoft.Office.Interop.Excel.XlApplication.Running.Count
-        Dim flashT As Double, before = Harness.OutputText()
+        Dim flashT, flashTol As Double, before = Harness.OutputText()
         ' The chart is modal: its buttons are pressed while it is open (nested dialogs answered there).
         Dim boxes = WithSolidsChart(
             Sub(s)
@@ -324,8 +324,8 @@ Public Class ChartTests
                 ' Right-click PT flash at the tenth hydrate I point.
                 flashT = chart.Series(1).XValues.Value(10)
                 Dim x = chart.Series(1).CalcXPosValue(flashT), y = chart.Series(1).CalcYPosValue(chart.Series(1).YValues.Value(10))
-                ' The pointer goes there too, so a mouse move that a window opening under it raises agrees.
-                Cursor.Position = chart.PointToScreen(New Drawing.Point(x, y))
+                ' The flash is at the pixel under the mouse: within two pixels of the point.
+                flashTol = 2 * (chart.Axes.Bottom.Maximum - chart.Axes.Bottom.Minimum) / Math.Abs(chart.Series(0).CalcXPosValue(chart.Axes.Bottom.Maximum) - chart.Series(0).CalcXPosValue(chart.Axes.Bottom.Minimum))
                 Harness.CallPrivate(s, "TChart1_MouseMove", chart, New MouseEventArgs(MouseButtons.None, 0, x, y, 0))
                 Harness.CallPrivate(s, "TChart1_OnMouseUp", chart, New MouseEventArgs(MouseButtons.Right, 1, x, y, 0))
                 inner.AddRange(Dialogs(Sub() s.mnuPTFlash.PerformClick()))
@@ -341,7 +341,7 @@ Public Class ChartTests
         Assert.Equal("Hydrate I (structure I)", legend)
         Assert.Equal("Hydrate I (structure I)", xlCell)
         Assert.Contains("Flash at fixed T and P:", NewOutput(before))
-        Assert.InRange(CDbl(Main.txtCondIn(0).Text), flashT - 1, flashT + 1)
+        Assert.InRange(CDbl(Main.txtCondIn(0).Text), flashT - flashTol, flashT + flashTol)
         Assert.True(cleared)
     End Sub
 
