@@ -50,7 +50,7 @@ Public Class FluidDefinitionTests
         AddHandler nested.Tick, Sub()
                                     If depth <> 1 Then Return
                                     For Each m As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                        If m.Visible AndAlso Not busy.Contains(m) AndAlso m IsNot Main AndAlso m.GetType().Name <> "MessageBoxForm" Then run(m)
+                                        If m.Visible AndAlso Not busy.Contains(m) AndAlso m IsNot Main AndAlso m.Modal AndAlso m.GetType().Name <> "MessageBoxForm" Then run(m)
                                     Next
                                 End Sub
         closer.Start()
@@ -188,31 +188,49 @@ Public Class FluidDefinitionTests
         NewFluid("METHANE")
         Dim before = Harness.OutputText()
         Dim listed As String = ""
+        Dim estimate As String = ""
+        Dim warned As String = ""
         Dim msgs = RunDialogs(Sub() Harness.CallPrivate(Main, "mnuSelectComp_Click", Main.mnuSelectComp, EventArgs.Empty),
             Sub(fm)
                 If TypeOf fm Is Global.MFWin.frmSelectComp Then
                     Dim f = DirectCast(fm, Global.MFWin.frmSelectComp)
                     f.cmdAddRemovePF.PerformClick()
+                    ' Mono's ShowDialog disabled every open form and re-enables them only on
+                    ' FormClosed, which never comes for frmPFInput (its close is cancelled and the
+                    ' form hidden, and it has no owner for HideForm to re-enable), so the disabled
+                    ' Close button would ignore PerformClick.
+                    f.Enabled = True
                     listed = String.Join(",", f.lstCompsSelected.Items.Cast(Of String)())
                     f.cmdClose.PerformClick()
                 Else
                     Dim p = DirectCast(fm, Global.MFWin.frmPFInput)
-                    ' A new fraction: name, MW and SG typed into the standard grid, then Calculate.
+                    ' A new fraction with MW and SG, and a second row with a non-numeric MW.
                     TypeCell(p.fpsStandardProp, 0, 0, "PC7")
                     TypeCell(p.fpsStandardProp, 0, 1, "96")
                     TypeCell(p.fpsStandardProp, 0, 2, "0.72")
+                    TypeCell(p.fpsStandardProp, 1, 0, "PC8")
+                    TypeCell(p.fpsStandardProp, 1, 1, "abc")
+                    Dim mark = Harness.OutputText().Length
                     p.cmdCalc.PerformClick()
+                    warned = Harness.OutputText().Substring(mark)
                     ' The grid now shows the engine's estimate, e.g. the critical temperature.
-                    Assert.NotEqual("", p.fpsStandardProp.ActiveSheet.GetText(0, 4))
-                    ' Amend its MW and leave with OK.
+                    estimate = p.fpsStandardProp.ActiveSheet.GetText(0, 4)
+                    ' The bad row is emptied (so dropped), PC7's MW amended, then OK.
+                    TypeCell(p.fpsStandardProp, 1, 1, "")
+                    TypeCell(p.fpsStandardProp, 1, 0, "")
                     TypeCell(p.fpsStandardProp, 0, 1, "110")
                     p.cmdOK.PerformClick()
                 End If
             End Sub)
-        Assert.Equal({"Information: Petroleum Fraction components successfully updated."}, msgs.ToArray())
+        Assert.Contains("MF has encountered some problems while updating the Petroleum Fraction components.", Assert.Single(msgs))
+        Assert.Contains("PC8 - Entry for Molecular Weight value must be numeric .", warned)
+        Assert.NotEqual("", estimate)
         Assert.Equal("METHANE,PC7", listed)
-        Assert.Contains("Result :  Petroleum Fraction components successfully updated.", Harness.OutputText().Substring(before.Length))
+        Dim shown = Harness.OutputText().Substring(before.Length)
+        Assert.Contains("Result :", shown)
+        Assert.Contains("Petroleum Fraction components successfully updated.", shown)
         Assert.Contains("  2P PC7", Harness.Engine("show components;"))
+        Assert.DoesNotContain("PC8", Harness.Engine("show components;"))
         Assert.Equal(110.0, ComponentData("PC7", "MW"))
         Assert.Equal(0.72, ComponentData("PC7", "SG"))
         Assert.Equal("METHANE,PC7", CompositionNames())

@@ -181,6 +181,12 @@ Friend Module EngineShow
 			If l.Exists(Function(x) x(0) = kv.Key) Then Continue For
 			l.Add(New String() {kv.Key, kv.Value, ""})
 		Next
+		' A petroleum fraction lists every property frmPFInput reads (blank when not entered).
+		If c.Definition.StartsWith("petrofracs") Then
+			For Each k As String In Split("VCRIT TMELT HMELT PARACHOR SMELT CPMELT MCRKS1 MCRKS2 MCRKS3 VSRKS1 VSRKS2 VSRKS3 OMARKS OMBRKS MCPR1 MCPR2 MCPR3 VSPR1 VSPR2 VSPR3 OMAPR OMBPR REFVISST REFVISPD REFVISTW REFVISLB VCLBC")
+				If Not l.Exists(Function(x) x(0) = k) Then l.Add(New String() {k, "", ""})
+			Next
+		End If
 		Return l
 	End Function
 
