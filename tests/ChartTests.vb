@@ -46,24 +46,6 @@ Public Class ChartTests
         Next
     End Sub
 
-    ''' <summary>The commands that the Models form sends for an RKSA equation of state with gas,
-    ''' liquid and water phases, plus the extra statements given.</summary>
-    Private Shared Sub DefineModels(ParamArray extra() As String)
-        Dim s As Integer
-        For Each cmd In {"remove pds; remove models; remove bipsets;", "bipdata oilandgas infobips;", "bipset RKSABIP 1;",
-                         "model Mrksa rksa psat lden * RKSABIP;", "remove pd;", "pd Gas gas Mrksa * * * * * * ;",
-                         "pd Liquid1 liquid Mrksa * * * * * * ;", "key Liquid1 not 007732-18-5;",
-                         "pd Water liquid Mrksa * * * * * * ;", "key Water 007732-18-5;"}.Concat(extra)
-            Harness.Engine(cmd, s)
-            Assert.True(s <= 0, cmd & " -> " & Left(MFOutputText, 300))
-        Next
-        MFGetPDsEx()
-    End Sub
-
-    Private Shared Function NewOutput(before As String) As String
-        Dim now = Harness.OutputText()
-        Return If(now.StartsWith(before), now.Substring(before.Length), now)
-    End Function
 
     ''' <summary>Clicks a toolbar button through the tool strip's ItemClicked handler.</summary>
     Private Shared Function ClickToolbar(name As String, Optional answer As Func(Of Form, Boolean) = Nothing) As List(Of String)

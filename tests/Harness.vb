@@ -120,6 +120,26 @@ Friend Module Harness
         Return sb.ToString()
     End Function
 
+    ''' <summary>The output window text that came after before.</summary>
+    Friend Function NewOutput(before As String) As String
+        Dim now = OutputText()
+        Return If(now.StartsWith(before), now.Substring(before.Length), now)
+    End Function
+
+    ''' <summary>The commands that the Models form sends for an RKSA equation of state with gas,
+    ''' liquid and water phases, plus the extra statements given.</summary>
+    Friend Sub DefineModels(ParamArray extra() As String)
+        Dim s As Integer
+        For Each cmd In {"remove pds; remove models; remove bipsets;", "bipdata oilandgas infobips;", "bipset RKSABIP 1;",
+                         "model Mrksa rksa psat lden * RKSABIP;", "remove pd;", "pd Gas gas Mrksa * * * * * * ;",
+                         "pd Liquid1 liquid Mrksa * * * * * * ;", "key Liquid1 not 007732-18-5;",
+                         "pd Water liquid Mrksa * * * * * * ;", "key Water 007732-18-5;"}.Concat(extra)
+            Harness.Engine(cmd, s)
+            Assert.True(s <= 0, cmd & " -> " & Left(MFOutputText, 300))
+        Next
+        MFGetPDsEx()
+    End Sub
+
     ''' <summary>
     ''' Runs action while every form that opens on top of the forms open now is handed to answer
     ''' (message boxes included); answer returns True once it has dealt with the form. Returns the

@@ -107,11 +107,6 @@ Public Class MatchDewBubbleTests
         Next
     End Sub
 
-    Private Shared Function NewOutput(before As String) As String
-        Dim now = Harness.OutputText()
-        Return If(now.StartsWith(before), now.Substring(before.Length), now)
-    End Function
-
     ''' <summary>The pressure of a series at temperature t (a point of the series).</summary>
     Private Shared Function PAt(v As Double(,), t As Double) As Double
         For i = 0 To v.GetLength(0) - 1
