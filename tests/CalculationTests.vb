@@ -336,7 +336,7 @@ Public Class CalculationTests
         Try
             Dim boxes As List(Of String) = Nothing
             Dim o = ClickToolbar("PTFlash", boxes)
-            Assert.Equal({"Multiflash: This copy of Multiflash does not carry out flash calculation."}, boxes)
+            Assert.Equal({MULTIFLASH & ": This copy of " & MULTIFLASH & " does not carry out flash calculation."}, boxes)
             Assert.DoesNotContain("Flash at fixed", o)
         Finally
             gWFECalc = True
@@ -363,7 +363,7 @@ Public Class CalculationTests
         DefineFluid({"METHANE", "PROPANE"}, {"0.5", "0.5"}, "300", "10")
         DefineModels("pd Gas erase;")
         o = ClickToolbar("TDew_Retro", boxes)
-        Assert.Equal({"Multiflash: A gas phase was not found." & vbCrLf & " Calculation not possible."}, boxes)
+        Assert.Equal({MULTIFLASH & ": A gas phase was not found." & vbCrLf & " Calculation not possible."}, boxes)
         Assert.DoesNotContain("Retrograde", o)
         ' J33: one phase descriptor is too few for a fixed phase fraction.
         Harness.Engine("pd Water erase;")
@@ -383,7 +383,7 @@ Public Class CalculationTests
             Activated(fix)
             fix.txtFPFrac.Text = "1.5"
             Dim o = ClickButton(fix.cmdDoFlash, boxes)
-            Assert.Equal({"Multiflash: Phase fraction must be between 0 and 1"}, boxes)
+            Assert.Equal({MULTIFLASH & ": Phase fraction must be between 0 and 1"}, boxes)
             Assert.DoesNotContain("Fixed Phase Fraction Flash", o)
         Finally
             fix.txtFPFrac.Text = "0"
@@ -395,7 +395,7 @@ Public Class CalculationTests
             tol.fps2ndSetComposition.ActiveSheet.SetText(2, 1, "1")
             tol.txtFPFrac.Text = "1.5"
             Dim o = ClickButton(tol.cmdCalculate, boxes)
-            Assert.Equal({"Multiflash: Phase fraction must be between 0 and 1"}, boxes)
+            Assert.Equal({MULTIFLASH & ": Phase fraction must be between 0 and 1"}, boxes)
             Assert.DoesNotContain("Tolerance Calculation:", o)
         Finally
             tol.txtFPFrac.Text = "0"
@@ -410,13 +410,13 @@ Public Class CalculationTests
         DefineFluid({"METHANE", "ETHANE"}, {"0.9", "0.1"}, "280", "50")
         DefineModels("model Mhyd2Mrksa hydrate II Mrksa; pd Hydrate2 hydrate Mhyd2Mrksa;")
         Dim o = ClickToolbar("HydP", boxes)
-        Assert.Equal({"Multiflash: Cannot search for hydrates because water is not present"}, boxes)
+        Assert.Equal({MULTIFLASH & ": Cannot search for hydrates because water is not present"}, boxes)
         Assert.DoesNotContain("Hydrate dissociation", o)
         ' J38: the Coutinho wax model needs n-paraffins.
         DefineFluid({"METHANE", "N-DECANE"}, {"0.5", "0.5"}, "300", "10")
         DefineModels("model MwaxMrksa coutinho wilson Mrksa; pd Wax solidsolution MwaxMrksa;")
         o = ClickToolbar("WAT", boxes)
-        Assert.Equal({"Multiflash: To use the Coutinho Wax model, some n-paraffin" & vbCrLf & "components must be present in the mixture."}, boxes)
+        Assert.Equal({MULTIFLASH & ": To use the Coutinho Wax model, some n-paraffin" & vbCrLf & "components must be present in the mixture."}, boxes)
         Assert.False(MFWin.My.MyProject.Forms.frmWaxATemp.Visible)
     End Sub
 End Class

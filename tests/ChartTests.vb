@@ -213,7 +213,7 @@ Public Class ChartTests
         ' A temperature-stepped curve needs its start temperature.
         env.optTempPress(1).Checked = True
         env.txtTempInit.Text = ""
-        Assert.Equal({"Multiflash: You must specify initial value for temperature"}, Press(env, "cmdPlot_Click"))
+        Assert.Equal({MULTIFLASH & ": You must specify initial value for temperature"}, Press(env, "cmdPlot_Click"))
         ' Plot: the gas fraction 0.5 curve, stepped up in pressure from 1 bar.
         env.optTempPress(0).Checked = True
         env.optUpDown(0).Checked = True
@@ -336,7 +336,7 @@ Public Class ChartTests
             Harness.Engine(cmd)
         Next
         MFGetPDsEx()
-        Assert.Equal({"Multiflash: A liquid phase has not been defined"}, ClickToolbar("PhEnvSolids"))
+        Assert.Equal({MULTIFLASH & ": A liquid phase has not been defined"}, ClickToolbar("PhEnvSolids"))
     End Sub
     ''' <summary>Runs a chart form's Click handler by name (frmAsphaltenePrecipitationCurve has a
     ''' second cmdClear_Click without parameters).</summary>
@@ -426,7 +426,7 @@ Public Class ChartTests
         CurveChartButtons(f, chart, "290", "3")
         ' n-Paraffins with a multisolid wax phase: the Coutinho model is asked for.
         DefineModels(WaxModels)
-        Assert.Equal({"Multiflash: n-Paraffins are present in the mixture. " & vbCrLf & "The Coutinho Wax model should be used."}, ClickToolbar("WPC"))
+        Assert.Equal({MULTIFLASH & ": n-Paraffins are present in the mixture. " & vbCrLf & "The Coutinho Wax model should be used."}, ClickToolbar("WPC"))
     End Sub
 
     <Fact>
@@ -454,7 +454,7 @@ Public Class ChartTests
             Harness.Engine(cmd)
         Next
         MFGetPDsEx()
-        Assert.Equal({"Multiflash: No gas or liquid phased defined - no calculated points."}, PressButton(f, "cmdCalcLiquidDrp_Click"))
+        Assert.Equal({MULTIFLASH & ": No gas or liquid phased defined - no calculated points."}, PressButton(f, "cmdCalcLiquidDrp_Click"))
         Assert.Equal(0, chart.Series.Count)
     End Sub
 
@@ -477,6 +477,6 @@ Public Class ChartTests
         ' An asphaltene phase but no asphaltene component.
         DefineFluid({"METHANE", "PROPANE", "N-DECANE"}, {"0.3", "0.1", "0.6"}, "350", "50")
         DefineModels(AsphalteneModels)
-        Assert.Equal({"Multiflash: Asphaltenes are not present in the mixture, calculations terminated."}, PressButton(f, "cmdCalcAsphalteneCurve_Click"))
+        Assert.Equal({MULTIFLASH & ": Asphaltenes are not present in the mixture, calculations terminated."}, PressButton(f, "cmdCalcAsphalteneCurve_Click"))
     End Sub
 End Class

@@ -161,7 +161,7 @@ Public Class FluidDefinitionTests
         Assert.Contains("You must enter a name to search for", msgs(0))
         Assert.Contains("Cannot find a compound with name 'UNOBTAINIUM' in the databank.", msgs(1))
         Assert.Contains("'METHANE' has already been entered in the component list.", msgs(2))
-        Assert.Contains("You must select a component in the Multiflash list.", msgs(3))
+        Assert.Contains("You must select a component in the " & MULTIFLASH & " list.", msgs(3))
         Assert.Equal("METHANE", CompositionNames())
     End Sub
 
@@ -352,7 +352,7 @@ Public Class FluidDefinitionTests
     Public Sub FreezeOutModelIsAddedForTheTickedComponent()
         NewFluid()
         Dim none = Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "mnuSelectFreezeout_Click", Main.mnuSelectFreezeout, EventArgs.Empty))
-        Assert.Equal({"Multiflash: A freeze out model cannot be loaded unless a component is already loaded"}, none.ToArray())
+        Assert.Equal({MULTIFLASH & ": A freeze out model cannot be loaded unless a component is already loaded"}, none.ToArray())
         NewFluid("METHANE", "WATER")
         Dim st As Integer
         Harness.Engine("model MRKSA rksa psat lden *; pd GAS gas MRKSA; pd LIQUID1 liquid MRKSA;", st)

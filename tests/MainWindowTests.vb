@@ -222,7 +222,7 @@ Public Class MainWindowTests
     End Sub
 
     Private Shared Function RegValue(key As String, name As String) As Object
-        Return Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Telbenix\MultiflashPSE\Version 4.3\GUI\" & key).GetValue(name)
+        Return Microsoft.Win32.Registry.CurrentUser.OpenSubKey(Global.MFWin.MFVBVER.gRegSubKey & key).GetValue(name)
     End Function
 
     ' ---- J1 start-up ----
@@ -301,7 +301,7 @@ Public Class MainWindowTests
             ' Yes writes the problem back to the host's file ...
             Dim status As Boolean
             Dim boxes = Answering(Sub() Harness.CallPrivate(Main, "SaveConfiguration", status), {DialogResult.Yes})
-            Assert.Contains("Do you want to save the Multiflash configuration?", boxes(0))
+            Assert.Contains("Do you want to save the " & MULTIFLASH & " configuration?", boxes(0))
             Assert.Contains("temperat", IO.File.ReadAllText(file).ToLower())
             Assert.Contains("310", IO.File.ReadAllText(file))
             ' ... No leaves the host a cancel marker.
@@ -357,7 +357,7 @@ Public Class MainWindowTests
         Dim missing = Path.Combine(Harness.WorkDir, "nosuch.mfl")
         Dim data As New DataObject(DataFormats.FileDrop, New String() {missing})
         Dim boxes = Answering(Sub() Harness.CallPrivate(Main, "fpsOutput_DragDrop", Main.fpsOutput, New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)), {DialogResult.OK})
-        Assert.Contains("Current Multiflash configuration has been modified.", boxes(0))
+        Assert.Contains("Current " & MULTIFLASH & " configuration has been modified.", boxes(0))
         Assert.Contains("The File """ & missing & """ does not exist", boxes(1))
         ' Cancel keeps the modified fluid
         Dim file = ProblemFile("other.mfl", "other")
@@ -385,7 +385,7 @@ Public Class MainWindowTests
         Assert.False(Main.fpsComposition.Visible)
         Assert.Equal("", Main.txtCondIn(0).Text)
         Assert.False(FileModified)
-        Assert.Equal("Multiflash 4.3 for gPROMS", Main.Text)
+        Assert.Equal(MULTIFLASH & " 4.3 for gPROMS", Main.Text)
     End Sub
 
     ' ---- J4 save ----
@@ -529,7 +529,7 @@ Public Class MainWindowTests
             Assert.True(Inked(pages.Last()) > 0)
             ' File > Print Results: there is no printer here, and the program's own error path says so
             boxes = Answering(Sub() Main.mnuFilePrintResults_Click(Main.mnuFilePrintResults, EventArgs.Empty), {}, AddressOf OkAnswer)
-            Assert.Contains("Multiflash: A run-time error (No printers are installed.) has occured. Please check the configuration.", boxes)
+            Assert.Contains(MULTIFLASH & ": A run-time error (No printers are installed.) has occured. Please check the configuration.", boxes)
         Finally
             sheet.PrintInfo.Orientation = FarPoint.Win.Spread.PrintOrientation.Portrait
             Main.SavePageSetupSettings()
@@ -624,7 +624,7 @@ Public Class MainWindowTests
         Assert.Empty(TypeCondition(1, "20"))
         ' a temperature that is no number is refused
         Dim boxes = TypeCondition(0, "warm")
-        Assert.Equal("Multiflash: Re-enter temperature", boxes.Single())
+        Assert.Equal(MULTIFLASH & ": Re-enter temperature", boxes.Single())
         Assert.False(gCondValid(0))
         Dim ok As Boolean
         Answering(Sub() Main.CheckCond(ok), {})

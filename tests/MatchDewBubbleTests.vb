@@ -177,7 +177,7 @@ Public Class MatchDewBubbleTests
                                          Harness.CallPrivate(f, "cmdClear_Click", f, EventArgs.Empty)
                                          Harness.CallPrivate(f, "cmdMatch_Click", f, EventArgs.Empty)
                                      End Sub, graph)
-        Assert.Equal({"Multiflash: Entry must be a number.", "Multiflash: You must enter at least one data point."}, boxes)
+        Assert.Equal({MULTIFLASH & ": Entry must be a number.", MULTIFLASH & ": You must enter at least one data point."}, boxes)
         Assert.Equal("", grid)
         ' Bubble point: a grid cell that is not a number stops Match before any command.
         Dim before = Harness.OutputText()
@@ -189,7 +189,7 @@ Public Class MatchDewBubbleTests
                                      Harness.CallPrivate(f, "cmdClear_Click", f, EventArgs.Empty)
                                      Harness.CallPrivate(f, "cmdMatch_Click", f, EventArgs.Empty)
                                  End Sub, graph)
-        Assert.Equal({"Multiflash: Entry must be a number.", "Multiflash: You must enter at least one data point."}, boxes)
+        Assert.Equal({MULTIFLASH & ": Entry must be a number.", MULTIFLASH & ": You must enter at least one data point."}, boxes)
         Assert.DoesNotContain("match table bubblepoint", NewOutput(before))
         Assert.Empty(graph)
     End Sub

@@ -229,7 +229,7 @@ Public Class MatchingAndHelpTests
                                                        Harness.CallPrivate(d, "cmdOK_Click", d, EventArgs.Empty)
                                                    End Sub}})
         ' Match on an empty grid is refused with the form's message.
-        Assert.Equal({"Multiflash: You must enter at least one data point.", "Print Preview: No printers are installed."}, boxes)
+        Assert.Equal({MULTIFLASH & ": You must enter at least one data point.", "Print Preview: No printers are installed."}, boxes)
         Dim o = NewOutput(before)
         Assert.Contains("match table volume LIQUID1", o)
         Assert.Contains("liquid volume multiplier =", o)
@@ -272,7 +272,7 @@ Public Class MatchingAndHelpTests
                                                       End Sub},
             {GetType(Global.MFWin.frmMatchGraph), ChartStep(seen)}})
         ' Without a phase chosen the form refuses to match.
-        Assert.Equal({"Multiflash: There are no fluid phases defined - cannot proceed with matching."}, boxes)
+        Assert.Equal({MULTIFLASH & ": There are no fluid phases defined - cannot proceed with matching."}, boxes)
         Dim o = NewOutput(before)
         Assert.Contains("match table viscosity LIQUID1", o)
         Assert.Contains("viscosity multiplier =", o)
@@ -302,7 +302,7 @@ Public Class MatchingAndHelpTests
                                                 End Sub},
             {GetType(Global.MFWin.frmMatchGraph), ChartStep(seen)}})
         ' A point without its wax amount is refused.
-        Assert.Equal({"Multiflash: Each data point must contain a value for temperature, pressure and wax %."}, boxes)
+        Assert.Equal({MULTIFLASH & ": Each data point must contain a value for temperature, pressure and wax %."}, boxes)
         Dim o = NewOutput(before)
         Assert.Contains("match table waxpc liquid temperatures", o)
         Assert.Contains("wax solubility multiplier =", o)
@@ -330,7 +330,7 @@ Public Class MatchingAndHelpTests
                                                       Press(f, "cmdClose_Click")
                                                   End Sub}})
         ' A negative phase fraction is refused.
-        Assert.Equal({"Multiflash: Entry for phase fraction must be postive."}, boxes)
+        Assert.Equal({MULTIFLASH & ": Entry for phase fraction must be postive."}, boxes)
         Dim o = NewOutput(before)
         Assert.Contains("match table phasefraction GAS", o)
         Assert.Contains("Wilson K-value multiplier =", o)
@@ -350,14 +350,14 @@ Public Class MatchingAndHelpTests
     <Fact>
     Public Sub J53_HelpTopicsErrorCodesAndF1()
         Harness.Start()
-        Const PathsKey As String = "Software\Telbenix\MultiflashPSE\Version 4.3\GUI\Paths"
+        Const PathsKey As String = Global.MFWin.MFVBVER.gRegSubKey & "Paths"
         Dim dir = Path.Combine(Path.GetTempPath(), "mfhelp" & Process.GetCurrentProcess().Id)
         Directory.CreateDirectory(dir)
         Dim key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(PathsKey)
         Dim oldLoc = key.GetValue("InstallLoc")
         Try
             ' No help file in the program folder, the install location or on the Path: the start-up
-            ' check fails (its message is "The Multiflash help file could not be found").
+            ' check fails (its message is "the program's help file could not be found").
             key.SetValue("InstallLoc", dir & "\")
             Assert.False(CBool(Harness.CallPrivate(Main, "GetHelpFile")))
             ' With the help file installed, the check finds it; F1 on the main window goes to the help
@@ -412,11 +412,11 @@ Public Class MatchingAndHelpTests
         Dim server = StartUpdateServer(dir, "4.3.3" & vbLf & gui & vbLf)
         Try
             ' The engine (4.3.3) and this GUI are the latest versions.
-            Assert.Equal({"Multiflash: You are running the latest Multiflash version."}, ClickHelp(7))
+            Assert.Equal({MULTIFLASH & ": You are running the latest " & MULTIFLASH & " version."}, ClickHelp(7))
             ' A server that cannot answer (its data file lacks the versions: an HTTP error): the
             ' program says it cannot reach the web site.
             File.WriteAllText(Path.Combine(dir, "latest.txt"), "4.3.12" & vbLf)
-            Assert.Equal({"Multiflash: Unable to contact Telbenix's website."}, ClickHelp(7))
+            Assert.StartsWith(MULTIFLASH & ": Unable to contact ", ClickHelp(7).Single())
             ' A newer engine on the server (the third request of the session gets a connection too).
             File.WriteAllText(Path.Combine(dir, "latest.txt"), "4.3.12" & vbLf & gui & vbLf)
             Dim boxes = ClickHelp(7)

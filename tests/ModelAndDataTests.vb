@@ -178,7 +178,7 @@ Public Class ModelAndDataTests
                        End Sub, msgs)
             Assert.Single(msgs)
             Assert.EndsWith("model set successfully defined.", msgs(0))
-            Dim name = Mid(msgs(0), Len("Multiflash: ") + 1, InStr(msgs(0), " model set") - Len("Multiflash: ") - 1)
+            Dim name = Mid(msgs(0), Len(MULTIFLASH & ": ") + 1, InStr(msgs(0), " model set") - Len(MULTIFLASH & ": ") - 1)
             Assert.Contains("Model set: " & name, NewOutput(before))
             Assert.Contains(expected(t), Harness.Engine("show models;") & Harness.Engine("show pd;"))
             If t = 1 Then Assert.Contains("MPDVISC", Harness.Engine("show models;"))
@@ -204,13 +204,13 @@ Public Class ModelAndDataTests
                        Tick(f.cbxPhases_HydWaxAsphaltene, 0, 1, 3, 4)
                        Press(f.cmdModel)
                    End Sub, msgs)
-        Assert.Equal({"Multiflash: At least one fluid phase must be selected.",
-                      "Multiflash: An EOS model must be selected.",
-                      "Multiflash: This tab is for defining combined Hydrate/Wax/Asphaltene model." & vbCr & "Please use Hydrates tab to define hydrates model."}, msgs.ToArray())
+        Assert.Equal({MULTIFLASH & ": At least one fluid phase must be selected.",
+                      MULTIFLASH & ": An EOS model must be selected.",
+                      MULTIFLASH & ": This tab is for defining combined Hydrate/Wax/Asphaltene model." & vbCr & "Please use Hydrates tab to define hydrates model."}, msgs.ToArray())
         Assert.Contains("NO. OF MODELS        =     0", Harness.Engine("show models;"))
     End Sub
 
-    Private Const ModelsKey As String = "Software\Telbenix\MultiflashPSE\Version 4.3\GUI\Models"
+    Private Const ModelsKey As String = Global.MFWin.MFVBVER.gRegSubKey & "Models"
 
     Private Sub SaveRksaPreference(ByRef msgs As List(Of String))
         OpenModels("mnuToolsPreferencesModels_Click",
@@ -228,7 +228,7 @@ Public Class ModelAndDataTests
         Dim msgs As List(Of String) = Nothing
         Try
             SaveRksaPreference(msgs)
-            Assert.Equal({"Multiflash: New model preference has been stored."}, msgs.ToArray())
+            Assert.Equal({MULTIFLASH & ": New model preference has been stored."}, msgs.ToArray())
             Using key = Registry.CurrentUser.OpenSubKey(ModelsKey)
                 Assert.Equal("CEOSTab", key.GetValue("TAB"))
                 Assert.Equal("RKS (Advanced)", key.GetValue("THERMO MODEL"))
@@ -236,7 +236,7 @@ Public Class ModelAndDataTests
                 Assert.Equal("0", key.GetValue("WATER"))
             End Using
             OpenModels("mnuToolsPreferencesModels_Click", Sub(f) Press(f.cmdClearPreferences), msgs)
-            Assert.Equal({"Multiflash: Model preferences cleared."}, msgs.ToArray())
+            Assert.Equal({MULTIFLASH & ": Model preferences cleared."}, msgs.ToArray())
             Assert.Null(Registry.CurrentUser.OpenSubKey(ModelsKey))
             NewFluid("METHANE")
             Assert.Contains("NO. OF MODELS        =     0", Harness.Engine("show models;"))
@@ -274,7 +274,7 @@ Public Class ModelAndDataTests
 
     ' ---------------------------------------------------------------- J51: frmPreferencesSetup
 
-    Private Const GuiKey As String = "Software\Telbenix\MultiflashPSE\Version 4.3\GUI\"
+    Private Const GuiKey As String = Global.MFWin.MFVBVER.gRegSubKey
 
     ''' <summary>The values under the GUI keys, to put back after a test that saves preferences.</summary>
     Private Function SaveKeys(ParamArray names() As String) As Dictionary(Of String, Dictionary(Of String, Object))
@@ -382,7 +382,7 @@ Public Class ModelAndDataTests
                     Assert.Equal(2, f.tbsPreferences.SelectedIndex)
                     Press(f.cmdCancel)
                 End Sub)
-            Assert.Equal({"Multiflash: Problem File folder is not valid - please reenter."}, msgs.ToArray())
+            Assert.Equal({MULTIFLASH & ": Problem File folder is not valid - please reenter."}, msgs.ToArray())
             Assert.NotEqual(1, RegValue("PropertyOutput", "Activity"))
         Finally
             RestoreKeys(saved)
@@ -560,7 +560,7 @@ Public Class ModelAndDataTests
                 Press(d.cmdOK)
                 Press(d.cmdCancel)
             End Sub)
-        Assert.Equal({"Multiflash: Invalid equation number", "Multiflash: Component name is not specified."}, msgs.ToArray())
+        Assert.Equal({MULTIFLASH & ": Invalid equation number", MULTIFLASH & ": Component name is not specified."}, msgs.ToArray())
         Assert.Contains("METHANE", Harness.Engine("show components;"))
     End Sub
 
@@ -594,7 +594,7 @@ Public Class ModelAndDataTests
                     Press(e.cmdOK)
                 End If
             End Sub)
-        Assert.Equal({"Multiflash: You must select a BIP dataset first before you can display the BIP values."}, msgs.ToArray())
+        Assert.Equal({MULTIFLASH & ": You must select a BIP dataset first before you can display the BIP values."}, msgs.ToArray())
         Assert.Equal("RKSABIP", listed)
         Dim shown = NewOutput(before)
         Assert.Contains("show bipset RKSABIP;", shown)
@@ -606,7 +606,7 @@ Public Class ModelAndDataTests
     Public Sub BipSetsNeedASet()
         NewFluid("METHANE", "WATER")
         Dim msgs = RunDialogs(Sub() Menu("mnuToolsShowBIPs_Click", Main.mnuToolsShowBIPs), Sub(fm) fm.Hide())
-        Assert.Equal({"Multiflash: There are currently no BIP datasets to display."}, msgs.ToArray())
+        Assert.Equal({MULTIFLASH & ": There are currently no BIP datasets to display."}, msgs.ToArray())
     End Sub
 
 End Class
