@@ -427,6 +427,49 @@ Public Class ModelAndDataTests
         Assert.Contains("MASSFRACTIONS", Harness.Engine("show inhibitor;"))
     End Sub
 
+    <Fact>
+    Public Sub SalinityIsAddedFromTheCalculator()
+        WaterFluid()
+        Harness.DefineModels()
+        Dim shown As String() = Nothing, ionsShown As String = Nothing
+        Dim msgs = RunDialogs(Sub() Menu("mnuToolsInhibitorCalc_Click", Main.mnuToolsInhibitorCalc),
+            Sub(fm)
+                If TypeOf fm Is Global.MFWin.frmInhibitorCalc Then
+                    Dim f = DirectCast(fm, Global.MFWin.frmInhibitorCalc)
+                    ' Ion analysis as a salt pseudo-component: every ion is sent, zeros included.
+                    f.tbsInhibitorCalc.SelectedIndex = 1
+                    f.tbsSalinityCalc.SelectedIndex = 0
+                    f._optIonsOutput_SC_pic1.Checked = True
+                    Dim ions = f.fpsIonAnalysis.ActiveSheet
+                    For r = 0 To ions.RowCount - 1 : ions.SetText(r, 1, "0") : Next
+                    ' A mistyped value is refused before anything is sent.
+                    ions.SetText(0, 1, "abc")
+                    Press(f.cmdAdd)
+                    ' Na+ 10000 and Cl- 15000 mg/l.
+                    ions.SetText(0, 1, "10000")
+                    ions.SetText(7, 1, "15000")
+                    Press(f.cmdAdd)
+                    ' The calculator reads the salinity back from the engine once the output has gone.
+                    ionsShown = ions.GetText(0, 1) & "/" & ions.GetText(7, 1)
+                    Press(f.cmdClose)
+                Else
+                    Dim o = DirectCast(fm, Global.MFWin.frmSalinityOutput)
+                    Dim grid = o.fpSSaltOutput.ActiveSheet
+                    shown = {grid.GetText(1, 0), grid.GetText(1, 1), grid.GetText(1, 2), o.lblAmountWater.Text}
+                    Press(o.CmdClose)
+                End If
+            End Sub)
+        Assert.Equal({MULTIFLASH & ": Please enter numeric value for Na+"}, msgs.ToArray())
+        ' 25000 mg of ions in a litre (1 kg) of solution, as the salt component (NaCl, 58.4428 g/mol),
+        ' with 0.1 mol of water.
+        Dim salt = 0.1 * 18.01528 * 25000 / 975000 / 58.4428
+        Assert.Equal("Salt Component", shown(0))
+        Assert.Equal(salt / 0.1, Double.Parse(shown(1), Globalization.CultureInfo.InvariantCulture), 8)
+        Assert.Equal(salt, Double.Parse(shown(2), Globalization.CultureInfo.InvariantCulture), 8)
+        Assert.Equal("0.1", shown(3))
+        Assert.Equal("10000/15000", ionsShown)
+    End Sub
+
     ' ---------------------------------------------------------------- J26: frmPureCompData, frmCompData
 
     ''' <summary>Types text into a grid cell as the user does: edit mode on, text, edit mode off.</summary>

@@ -517,92 +517,184 @@ Partial Friend Module EngineCalc
 		reply.Append("Stand-in engine: inhibitor amounts from the " & LCase(basis) & " fractions in the (water + inhibitor) phase: n = f/(1 - sum f) x water amount" & vbCrLf)
 		Stored("INHIBITOR") = JoinTokens(tokens) & ";"
 		Dim li As New System.Text.StringBuilder
-		li.Append("INHIBITOR INFO" & vbCrLf & basis & "FRACTIONS" & vbCrLf)
-		For k As Integer = 0 To names.Count - 1 : li.Append("""" & names(k).Name & """ " & Num(fr(k)) & vbCrLf) : Next
+		' the data on the basis line, as GetSaltsIonsInhibtAnalysis reads them back
+		li.Append("INHIBITOR INFO" & vbCrLf & basis & "FRACTIONS")
+		For k As Integer = 0 To names.Count - 1 : li.Append(" """ & names(k).Name & """ " & Num(fr(k))) : Next
+		li.Append(vbCrLf)
 		Listings("INHIBITOR") = li.ToString()
 		Return 0
 	End Function
 
 	' ---- salinity ------------------------------------------------------------------------------
+	' One method for every input: the data become the moles of each ion and the dissolved mass per
+	' kg of water. Ion concentrations and TDS are mg per litre of solution (SPGRAVITY = the
+	' solution's SG, 1 when not given); salt mass and mole fractions are of the solution; a salt
+	' splits into the databank ions its formula is made of (Na2SO4 = 2 Na+ + SO4--); TDS counts as
+	' NaCl. SALTCOMP adds the dissolved mass as the salt component. ELECNACL and ELECTROLYTE add
+	' ions on charge balance: ions the model or the fluid lacks count as Na+ or Cl- (ELECTROLYTE:
+	' divalent cations as Ca++) of the same charge, the anions are scaled to the cations' charge,
+	' and the salts are each cation's charge shared over the anions in proportion to theirs.
 	Private Function RunSalinity(tokens As List(Of String), reply As System.Text.StringBuilder) As Integer
 		If tokens.Count > 1 AndAlso UCase(tokens(1)) = "ERASE" Then
 			Stored.Remove("SALINITY") : Listings.Remove("SALINITY")
 			Return 0
 		End If
 		If tokens.Count < 3 Then Throw Fail(290, "Expected: salinity saltcomp|elecnacl|electrolyte data")
-		Dim model As String = UCase(tokens(1))
+		Dim model As String = UCase(tokens(1)), sel As String = UCase(tokens(2))
+		If Array.IndexOf({"SALTCOMP", "ELECNACL", "ELECTROLYTE"}, model) < 0 Then Throw Fail(290, "Unknown salinity model " & tokens(1))
+		If Array.IndexOf({"IONCONCENTRATIONS", "TDS", "SALTMOLALITIES", "SALTMOLEFRACTIONS", "SALTMASSFRACTIONS"}, sel) < 0 Then Throw Fail(290, "Unknown salinity data " & tokens(2))
 		Dim iw As Integer = WaterIndex()
 		If iw < 0 OrElse Double.IsNaN(Components(iw).Amount) OrElse Components(iw).Amount <= 0 Then Throw Fail(398, "No water is present in the mixture")
 		Dim w As EngineComponent = Components(iw)
 		Dim kgw As Double = w.Amount * w.MW / 1000
-		Dim sel As String = UCase(tokens(2))
-		Dim lines As New List(Of String)
+		' name value pairs after the selector (TDS is itself the first name)
+		Dim names As New List(Of String), vals As New List(Of Double)
 		Dim sg As Double = Double.NaN
-		Dim method As String
-		If sel = "TDS" Then
-			' total dissolved solids (mg per kg of solution) as the first salt component
-			Dim tds As Double = ParseNumber(tokens(3))
-			If Double.IsNaN(tds) OrElse tds < 0 OrElse tds >= 1000000.0 Then Throw Fail(13611, "Invalid TDS value")
-			Dim salt As EngineComponent = Components.Find(Function(c) c.DbType = 16 OrElse (model = "SALTCOMP" AndAlso c.TypeCode = "IO"))
-			If salt Is Nothing Then Throw Fail(495, "No salt component present in the mixture")
-			Dim kgs As Double = kgw * tds / (1000000.0 - tds)
-			salt.Amount = kgs * 1000 / salt.MW
-			lines.Add("TDS " & Num(tds))
-			For i As Integer = 4 To tokens.Count - 2
-				If UCase(tokens(i)) = "SPGRAVITY" Then sg = ParseNumber(tokens(i + 1))
-			Next
-			method = "salt amount = water mass x TDS/(1E6 - TDS) of component " & salt.Name
-		Else
-			' name value pairs: ion concentrations (mg/kg water), salt molalities (mol/kg), salt mole or mass fractions
-			If sel = "IONCONCENTRATIONS" OrElse sel.StartsWith("SALT") Then
+		For i As Integer = If(sel = "TDS", 2, 3) To tokens.Count - 1 Step 2
+			Dim v As Double = If(i + 1 < tokens.Count, ParseNumber(tokens(i + 1)), Double.NaN)
+			If Double.IsNaN(v) OrElse v < 0 Then Throw Fail(13611, "Invalid value " & If(i + 1 < tokens.Count, tokens(i + 1), "(none)") & " for " & tokens(i))
+			If UCase(tokens(i)) = "SPGRAVITY" Then
+				If v > 0 Then sg = v
 			Else
-				Throw Fail(290, "Unknown salinity data " & tokens(2))
+				names.Add(tokens(i)) : vals.Add(v)
 			End If
-			Dim newAmt As New Dictionary(Of EngineComponent, Double)
-			For i As Integer = 3 To tokens.Count - 2 Step 2
-				If UCase(tokens(i)) = "SPGRAVITY" Then sg = ParseNumber(tokens(i + 1)) : Continue For
-				Dim c As EngineComponent = FindIon(tokens(i))
-				If c Is Nothing AndAlso model = "ELECNACL" AndAlso sel = "IONCONCENTRATIONS" Then
-					' NaCl-equivalent model: ions without their own component count as the salt component
-					c = Components.Find(Function(x) x.DbType = 16)
-				End If
-				If c Is Nothing Then Throw Fail(495, "Salt or ion " & tokens(i) & " is not a component of the mixture")
-				Dim v As Double = ParseNumber(tokens(i + 1))
-				If Double.IsNaN(v) OrElse v < 0 Then Throw Fail(13611, "Invalid value " & tokens(i + 1) & " for " & tokens(i))
-				Dim na As Double
-				Select Case sel
-					Case "IONCONCENTRATIONS" : na = kgw * v / 1000 / c.MW ' mg per kg of water
-					Case "SALTMOLALITIES" : na = kgw * v
-					Case "SALTMOLEFRACTIONS" : na = w.Amount * v / Math.Max(1 - v, 0.000001)
-					Case Else : na = kgw * 1000 * v / Math.Max(1 - v, 0.000001) / c.MW
-				End Select
-				If newAmt.ContainsKey(c) Then newAmt(c) += na Else newAmt(c) = na
-				lines.Add(tokens(i) & " " & tokens(i + 1))
-			Next
-			For Each kv As KeyValuePair(Of EngineComponent, Double) In newAmt : kv.Key.Amount = kv.Value : Next
-			If lines.Count = 0 Then Throw Fail(13612, "No salinity values given")
-			method = "amounts from " & LCase(sel) & " relative to the water present"
-		End If
-		If Not Double.IsNaN(sg) AndAlso sel = "TDS" Then lines(0) &= " SPGRAVITY " & Num(sg)
-		reply.Append("Stand-in engine: salinity " & method & vbCrLf)
-		For Each c As EngineComponent In Components
-			If c.DbType = 16 OrElse c.TypeCode = "IO" Then reply.Append("  " & c.Name.PadRight(30) & Num(FromSI("AMOUNTS", If(Double.IsNaN(c.Amount), 0, c.Amount), OutU("AMOUNTS"), c.MW), 8) & " " & OutU("AMOUNTS") & vbCrLf)
 		Next
+		If names.Count = 0 Then Throw Fail(13612, "No salinity values given")
+		Dim rho As Double = If(Double.IsNaN(sg), 1, sg)
+		' the dissolved fraction of the solution: mass (mg/l, mass fractions) or moles (mole fractions)
+		Dim sum As Double = If(sel = "SALTMOLALITIES", 0, vals.Sum())
+		If sel = "IONCONCENTRATIONS" OrElse sel = "TDS" Then sum = sum / 1000000.0 / rho
+		If sum >= 1 Then Throw Fail(13612, "The dissolved salts make up all of the solution")
+		' moles of each databank ion and kg dissolved, per kg of water
+		Dim ions As New Dictionary(Of EngineComponent, Double)
+		Dim kgs As Double = 0
+		For k As Integer = 0 To names.Count - 1
+			Dim parts As List(Of KeyValuePair(Of EngineComponent, Integer))
+			If sel = "IONCONCENTRATIONS" Then
+				Dim ion As EngineComponent = DbIon(names(k))
+				If ion Is Nothing Then Throw Fail(13611, "Unknown ion " & names(k))
+				parts = New List(Of KeyValuePair(Of EngineComponent, Integer)) From {New KeyValuePair(Of EngineComponent, Integer)(ion, 1)}
+			Else
+				parts = SaltIons(If(sel = "TDS", "NaCl", names(k)))
+				If parts Is Nothing Then Throw Fail(13611, "Unknown salt " & names(k))
+			End If
+			Dim mw As Double = parts.Sum(Function(x) x.Value * x.Key.MW)
+			Dim mol As Double ' of the ion or salt, per kg of water
+			Select Case sel
+				Case "IONCONCENTRATIONS", "TDS" : mol = vals(k) / 1000000.0 / rho / (1 - sum) * 1000 / mw
+				Case "SALTMASSFRACTIONS" : mol = vals(k) / (1 - sum) * 1000 / mw
+				Case "SALTMOLEFRACTIONS" : mol = vals(k) / (1 - sum) * 1000 / w.MW
+				Case Else : mol = vals(k)
+			End Select
+			kgs += mol * mw / 1000
+			For Each x As KeyValuePair(Of EngineComponent, Integer) In parts
+				ions(x.Key) = If(ions.ContainsKey(x.Key), ions(x.Key), 0) + x.Value * mol
+			Next
+		Next
+		' the salts added: name, mol in the mixture, g/mol
+		Dim salts As New List(Of Tuple(Of String, Double, Double))
+		Dim method As String
+		If model = "SALTCOMP" Then
+			Dim salt As EngineComponent = Components.Find(Function(c) EngineCommands.TypeNumber(c) = 16)
+			If salt Is Nothing Then Throw Fail(495, "No salt component present in the mixture")
+			salt.Amount = kgs * kgw * 1000 / salt.MW
+			salts.Add(Tuple.Create("SALT COMPONENT", salt.Amount, salt.MW))
+			method = "the dissolved mass added as " & salt.Name
+		Else
+			Dim kinds As String() = If(model = "ELECTROLYTE", {"Na", "K", "Ca", "Cl", "Br"}, {"Na", "Cl"})
+			Dim fluid As New Dictionary(Of String, EngineComponent)
+			For Each k As String In kinds
+				Dim c As EngineComponent = Components.Find(Function(x) x.TypeCode = "IO" AndAlso String.Equals(x.Formula.TrimEnd("+"c, "-"c), k, StringComparison.OrdinalIgnoreCase))
+				If c IsNot Nothing Then fluid(k) = c
+			Next
+			If Not fluid.ContainsKey("Na") OrElse Not fluid.ContainsKey("Cl") Then Throw Fail(495, "No salt component present in the mixture (the ions Na+ and Cl- are needed)")
+			' charge equivalents per kg of water on the ions of the model that the fluid has
+			Dim eq As New Dictionary(Of String, Double)
+			For Each k As String In fluid.Keys : eq(k) = 0 : Next
+			For Each kv As KeyValuePair(Of EngineComponent, Double) In ions
+				Dim z As Integer = Charge(kv.Key)
+				Dim k As String = If(z = 2, "Ca", kv.Key.Formula.TrimEnd("+"c, "-"c))
+				If Not eq.ContainsKey(k) Then k = If(z > 0, "Na", "Cl")
+				eq(k) += Math.Abs(z) * kv.Value
+			Next
+			Dim anions As String() = {"Cl", "Br"}
+			Dim ePlus As Double = eq.Where(Function(x) Not anions.Contains(x.Key)).Sum(Function(x) x.Value)
+			Dim eMinus As Double = eq.Where(Function(x) anions.Contains(x.Key)).Sum(Function(x) x.Value)
+			If ePlus = 0 Then eq("Na") = eMinus : ePlus = eMinus
+			If eMinus = 0 Then eq("Cl") = ePlus : eMinus = ePlus
+			For Each a As String In anions
+				For Each c As String In {"Na", "K", "Ca"}
+					If Not eq.ContainsKey(a) OrElse Not eq.ContainsKey(c) Then Continue For
+					Dim nm As String = c & a & If(c = "Ca", "2", "")
+					Dim mol As Double = If(eMinus > 0, eq(c) * eq(a) / eMinus, 0) / If(c = "Ca", 2, 1) * kgw
+					salts.Add(Tuple.Create(nm, mol, SaltIons(nm).Sum(Function(x) x.Value * x.Key.MW)))
+				Next
+			Next
+			For Each kv As KeyValuePair(Of String, EngineComponent) In fluid
+				kv.Value.Amount = If(anions.Contains(kv.Key), If(eMinus > 0, eq(kv.Key) * ePlus / eMinus, 0), eq(kv.Key) / If(kv.Key = "Ca", 2, 1)) * kgw
+			Next
+			method = "ions on charge balance (other ions as Na+/Cl-" & If(model = "ELECTROLYTE", ", divalent cations as Ca++", "") & " of equal charge, anions scaled to the cations' charge), salts paired in proportion to charge"
+		End If
+		' the report in the layout frmSalinityOutput reads (upper-case labels, "=" where it looks)
+		Dim massUnit As Boolean = FindUnit("AMOUNTS", InU("AMOUNTS")) IsNot Nothing AndAlso FindUnit("AMOUNTS", InU("AMOUNTS")).Kind = "m"
+		Dim kgAdded As Double = 0
+		For Each s As Tuple(Of String, Double, Double) In salts
+			Dim nm As String = UCase(s.Item1)
+			' several salts: the names are padded to five characters before the " ="
+			Dim pad As String = If(model = "SALTCOMP", " =", Space(Math.Max(0, 5 - nm.Length)) & " =")
+			kgAdded += s.Item2 * s.Item3 / 1000
+			If massUnit Then
+				reply.Append("MASS OF " & nm & " ADDED PER UNIT MASS OF WATER" & pad & " " & Num(s.Item2 * s.Item3 / (w.Amount * w.MW)) & vbCrLf)
+			Else
+				reply.Append("MOLES OF " & nm & " ADDED PER MOLE OF WATER" & pad & " " & Num(s.Item2 / w.Amount) & vbCrLf)
+			End If
+			reply.Append("AMOUNT OF " & nm & " ADDED" & pad & " " & Num(FromSI("AMOUNTS", s.Item2, InU("AMOUNTS"), s.Item3)) & " " & InU("AMOUNTS") & vbCrLf)
+		Next
+		reply.Append("AMOUNT OF WATER PRESENT = " & Num(FromSI("AMOUNTS", w.Amount, InU("AMOUNTS"), w.MW)) & " " & InU("AMOUNTS") & vbCrLf)
+		reply.Append("TOTAL DISSOLVED SOLIDS = " & Num(1000000.0 * kgAdded / (kgw + kgAdded)) & " mg/kg of solution" & vbCrLf)
+		reply.Append("Stand-in engine: salinity from " & LCase(sel) & " as moles of ions and dissolved mass per kg of water, " & method & vbCrLf)
 		Stored("SALINITY") = JoinTokens(tokens) & ";"
-		Dim li As New System.Text.StringBuilder
-		li.Append("SALINITY INFO" & vbCrLf & model & vbCrLf)
-		If sel <> "TDS" Then li.Append(sel & vbCrLf)
-		For Each l As String In lines : li.Append(l & vbCrLf) : Next
-		Listings("SALINITY") = li.ToString()
+		' the listing GetSaltsIonsInhibtAnalysis reads back: the data on the selector's line, names quoted
+		Dim li As New System.Text.StringBuilder("SALINITY INFO" & vbCrLf & model & vbCrLf & If(sel = "TDS", "", sel & " "))
+		For k As Integer = 0 To names.Count - 1 : li.Append(If(k > 0, " ", "") & """" & If(sel = "TDS", "TDS", names(k)) & """ " & Num(vals(k))) : Next
+		If Not Double.IsNaN(sg) Then li.Append(" ""SPGRAVITY"" " & Num(sg))
+		Listings("SALINITY") = li.Append(vbCrLf).ToString()
 		Return 0
 	End Function
 
-	''' <summary>A component by name, synonym, formula, or by formula without its charge signs (Na for Na+).</summary>
-	Private Function FindIon(key As String) As EngineComponent
-		Dim c As EngineComponent = FindComponent(key)
-		If c IsNot Nothing Then Return c
-		For Each x As EngineComponent In Components
-			If x.Formula <> "" AndAlso String.Equals(x.Formula.TrimEnd("+"c, "-"c), Trim(key), StringComparison.OrdinalIgnoreCase) Then Return x
+	''' <summary>A databank ion by its formula without the charge signs (Na for Na+); Nothing if none.</summary>
+	Private Function DbIon(name As String) As EngineComponent
+		For Each c As EngineComponent In Databank()
+			If c.TypeCode = "IO" AndAlso String.Equals(c.Formula.TrimEnd("+"c, "-"c), Trim(name), StringComparison.OrdinalIgnoreCase) Then Return c
+		Next
+		Return Nothing
+	End Function
+
+	Private Function Charge(ion As EngineComponent) As Integer
+		Return ion.Formula.Count(Function(ch) ch = "+"c) - ion.Formula.Count(Function(ch) ch = "-"c)
+	End Function
+
+	''' <summary>The databank ions of a salt written as its formula (CaCl2, Na2SO4, NaHCO3), each with
+	''' its count; Nothing if the name is not a cation followed by an anion.</summary>
+	Private Function SaltIons(salt As String) As List(Of KeyValuePair(Of EngineComponent, Integer))
+		Dim s As String = Trim(salt)
+		For k As Integer = s.Length - 1 To 1 Step -1
+			Dim cat As EngineComponent = DbIon(s.Substring(0, k))
+			If cat Is Nothing OrElse Charge(cat) <= 0 Then Continue For
+			Dim rest As String = s.Substring(k)
+			Dim d As Integer = 0
+			While d < rest.Length AndAlso Char.IsDigit(rest(d)) : d += 1 : End While
+			Dim nCat As Integer = If(d > 0, CInt(rest.Substring(0, d)), 1)
+			rest = rest.Substring(d)
+			Dim e As Integer = rest.Length
+			Dim an As EngineComponent = DbIon(rest)
+			If an Is Nothing Then
+				While e > 0 AndAlso Char.IsDigit(rest(e - 1)) : e -= 1 : End While
+				If e > 0 AndAlso e < rest.Length Then an = DbIon(rest.Substring(0, e))
+			End If
+			If an Is Nothing OrElse Charge(an) >= 0 Then Continue For
+			Dim nAn As Integer = If(e < rest.Length, CInt(rest.Substring(e)), 1)
+			Return New List(Of KeyValuePair(Of EngineComponent, Integer)) From {New KeyValuePair(Of EngineComponent, Integer)(cat, nCat), New KeyValuePair(Of EngineComponent, Integer)(an, nAn)}
 		Next
 		Return Nothing
 	End Function

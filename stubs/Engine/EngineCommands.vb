@@ -351,7 +351,8 @@ Friend Module EngineCommands
 		If isErase Then
 			args.RemoveAt(args.Count - 1)
 			Dim found As Boolean = False
-			For Each a As String In args
+			' a name with spaces may come unquoted (frmInhibitorCalc: components SODIUM ION erase;)
+			For Each a As String In {String.Join(" ", args)}.Concat(args)
 				Dim ci As Integer = IndexOfComponent(a)
 				If ci >= 0 Then Components.RemoveAt(ci) : found = True : Exit For
 			Next
