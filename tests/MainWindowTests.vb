@@ -542,8 +542,9 @@ Public Class MainWindowTests
     Public Sub J9_PrintProblemSetupStopsAtThePageSetupWithoutAPrinter()
         DefineGas()
         ' File > Print Problem Setup: the page setup dialog comes first, and with no printer installed
-        ' it refuses, so the job ends there without a page (Mono also refuses the page settings that
-        ' the job's PrintPage handler reads, so no page can be rendered on this machine).
+        ' it refuses, so the job ends there without a page. Mono's page settings (paper size, which
+        ' PrintDocument.Print reads before the first page, and Landscape, which the job's PrintPage
+        ' handler reads) throw without a printer too, whatever print controller the document has.
         Dim boxes = Answering(Sub() Click("mnuFilePrintProblem_Click", Main.mnuFilePrintProblem), {}, AddressOf OkAnswer)
         Assert.Equal({"Error: No printers are installed."}, boxes)
         Assert.Equal(Cursors.Default, Main.Cursor)
@@ -612,6 +613,25 @@ Public Class MainWindowTests
         Main.txtFluidComments.Select(0, 0)
         boxes.AddRange(Answering(Sub() Click("mnuEditItem_Click", Main.mnuEditItem(2)), {}))
         Assert.Equal("seanorth gas", Main.txtFluidComments.Text)
+        Assert.Empty(boxes)
+    End Sub
+
+    <Fact>
+    Public Sub J11_SelectAllCopyAndPasteOnTheActiveGrid()
+        DefineGas()
+        MakeActive(Main)
+        ' The Composition button shows the grid and focuses it; Edit > Select All, then Copy.
+        Click("cmdComposition_Click", Main.cmdComposition)
+        Dim boxes = Answering(Sub() Click("mnuEditItem_Click", Main.mnuEditItem(4)), {})
+        boxes.AddRange(Answering(Sub() Click("mnuEditItem_Click", Main.mnuEditItem(1)), {}))
+        Assert.Equal("METHANE" & vbTab & "0.9" & vbTab & vbCrLf & "ETHANE" & vbTab & "0.1" & vbTab & vbCrLf, Clipboard.GetText())
+        ' The amounts (the names are locked) marked and copied, one changed, then pasted back.
+        Main.fpsComposition.ActiveSheet.ClearSelection()
+        Main.fpsComposition.ActiveSheet.AddSelection(0, 1, 2, 1)
+        boxes.AddRange(Answering(Sub() Click("mnuEditItem_Click", Main.mnuEditItem(1)), {}))
+        boxes.AddRange(TypeAmount(0, "0.5"))
+        boxes.AddRange(Answering(Sub() Click("mnuEditItem_Click", Main.mnuEditItem(2)), {}))
+        Assert.Equal("0.9", Main.fpsComposition.ActiveSheet.GetText(0, 1))
         Assert.Empty(boxes)
     End Sub
 

@@ -1,4 +1,4 @@
-' Stand-in for the FarPoint Spread grid control (FarPoint.Win.Spread.FpSpread): a Control hosting a
+' Stand-in for the FarPoint Spread grid control (FarPoint.Win.Spread.FpSpread): a ContainerControl hosting a
 ' DataGridView in virtual mode that shows the active sheet's cells, raises the spread's events from the
 ' grid's own (Change, LeaveCell, EditModeOn/Off, CellClick, ButtonClicked, ComboCloseUp, clipboard,
 ' scrolling, column widths), and prints or previews a sheet through System.Drawing.Printing.
@@ -12,7 +12,9 @@ Imports System.Xml
 Namespace FarPoint.Win.Spread
 
     Public Class FpSpread
-        Inherits Control
+        ' A container, so that while its inner grid has the focus the form's ActiveControl is the
+        ' spread itself, as callers check (TypeOf ActiveForm.ActiveControl Is FpSpread).
+        Inherits ContainerControl
         Implements ISupportInitialize
 
         Private WithEvents mGrid As SpreadGrid
