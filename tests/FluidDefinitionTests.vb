@@ -291,48 +291,110 @@ Public Class FluidDefinitionTests
         Assert.True(rmsgs.Count > 0 OrElse Harness.OutputText().Length > beforeR)
     End Sub
 
+    ''' <summary>A button's Click as the button raises it, whether or not its form is on screen.</summary>
+    Private Sub Click(form As Form, button As String)
+        Dim b = form.GetType().GetProperty(button, Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form)
+        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
+    End Sub
+
     <Fact>
-    Public Sub SessionUnitsAreChosenFromTheToolbarUnitsButton()
-        NewFluid("METHANE")
-        Dim caption As String = ""
-        Dim msgs = RunDialogs(Sub() Harness.CallPrivate(Main, "tbrToolbar_ItemClicked", Main.tbrToolbar,
-                                                         New ToolStripItemClickedEventArgs(Main.tbrToolbar.Items("UnitCh"))),
-            Sub(fm)
-                Dim f = DirectCast(fm, Global.MFWin.frmPreferencesSetup)
-                caption = f.Text
-                f.AllBritish.PerformClick()
-                f.cmdOK.PerformClick()
-            End Sub)
-        Assert.Empty(msgs)
-        Assert.Equal("degF", InUnit(2))
-        Assert.Equal("psi", InUnit(3))
-        Dim units = Split(Harness.Engine("show units;"), vbCrLf)
-        Assert.Equal("degF", Mid(units.First(Function(l) l.StartsWith("TEMPERATURE")), 26, 12).Trim())
-        Assert.Equal("psi", Mid(units.First(Function(l) l.StartsWith("PRESSURE")), 26, 12).Trim())
+    Public Sub SessionUnitsAreChosenFromEveryUnitsStart()
+        NewFluid("METHANE", "WATER")
+        Dim forms = MFWin.My.MyProject.Forms
+        ' Select > Units, the toolbar button, and the Units button of each form that has one; the
+        ' data editor and the experimental-points form are reached through the forms that open them
+        ' (the lists of the pure component form filled as its Load does).
+        Dim starts As New Dictionary(Of String, Action) From {
+            {"menu", Sub() Harness.CallPrivate(Main, "mnuSelectUnits_Click", Main.mnuSelectUnits, EventArgs.Empty)},
+            {"toolbar", Sub() Harness.CallPrivate(Main, "tbrToolbar_ItemClicked", Main.tbrToolbar, New ToolStripItemClickedEventArgs(Main.tbrToolbar.Items("UnitCh")))},
+            {"frmCompData", Sub()
+                                Harness.CallPrivate(forms.frmPureCompData, "FormActivate_Routine")
+                                Click(forms.frmPureCompData, "cmdEdit")
+                            End Sub},
+            {"frmAddExpGraphData", Sub() Click(forms.frmAsphaltenePrecipitationCurve, "cmdAddData")}}
+        For Each b In {"frmAsphaltenePrecipitationCurve.cmdAsphalteneUnits", "frmBlendFluids.cmdUnits", "frmLiqdropoutCurve.cmdLiquidDrpUnits",
+                       "frmMatchAsphaltene.cmdUnits", "frmMatchBubble.cmdUnits", "frmMatchDensityVolume.cmdUnits", "frmMatchDew.cmdUnits",
+                       "frmMatchOther.cmdUnits", "frmMatchViscosity.cmdUnits", "frmMatchWax.cmdUnits", "frmOLGA.CmdUnit", "frmPFInput.cmdUnits",
+                       "frmPhaseEnvelope.cmdUnits", "frmPipesim.CmdUnit", "frmSelectComp.CmdUnit", "frmTolCalc.cmdUnit",
+                       "frmWaxPrecipitationCurve.cmdWaxUnits", "frmInhibitorCalc.cmdUnits"}
+            Dim part = b.Split("."c)
+            starts.Add(part(0), Sub() Click(CType(CallByName(forms, part(0), CallType.Get), Form), part(1)))
+        Next
+        Dim british = True
+        For Each entry In starts
+            Dim unit = If(british, "degF", "degC")
+            Dim caption As String = ""
+            Dim msgs = RunDialogs(entry.Value,
+                Sub(fm)
+                    If TypeOf fm Is Global.MFWin.frmPreferencesSetup Then
+                        Dim f = DirectCast(fm, Global.MFWin.frmPreferencesSetup)
+                        caption = f.Text
+                        If british Then f.AllBritish.PerformClick() Else f.AllMetric.PerformClick()
+                        f.cmdOK.PerformClick()
+                    Else
+                        ' The data editor or experimental-points form: its own Units button, then its close button.
+                        Click(fm, If(TypeOf fm Is Global.MFWin.frmCompData, "CmdUnit", "cmdUnits"))
+                        ' The unit dialog has no owner: Mono leaves the form its ShowDialog disabled.
+                        fm.Enabled = True
+                        Click(fm, If(TypeOf fm Is Global.MFWin.frmCompData, "cmdCancel", "cmdClose"))
+                    End If
+                End Sub)
+            Assert.True(caption = "Unit Selection - For Current Session" AndAlso msgs.Count = 0, entry.Key & ": " & caption & " " & String.Join(" | ", msgs))
+            Assert.True(unit = InUnit(2) AndAlso unit = Main.lblCondUnit(0).Text, entry.Key & ": " & InUnit(2) & " " & Main.lblCondUnit(0).Text)
+            Dim units = Split(Harness.Engine("show units;"), vbCrLf)
+            Assert.Equal(unit, Mid(units.First(Function(l) l.StartsWith("TEMPERATURE")), 26, 12).Trim())
+            british = Not british
+        Next
         Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "mnuFileClear_Click", Main.mnuFileClear, EventArgs.Empty))
     End Sub
 
     <Fact>
-    Public Sub StreamTypesAreSelectedAndDeleted()
+    Public Sub StreamTypesAreDefinedSelectedAndDeleted()
         NewFluid("METHANE", "WATER")
         ' Selecting with no stream type defined is refused.
         Dim none = Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "mnuSelectStreamTypesItem_Click", Main.mnuSelectStreamTypesItem(1), EventArgs.Empty))
         Assert.Equal({"Warning: No stream types currently defined."}, none.ToArray())
-        ' Two stream types, as frmDefStreamType sends them.
-        Assert.True(Harness.Engine("pd GAS gas * ;") IsNot Nothing)
-        Dim st As Integer
-        Harness.Engine("streamtype ""ST1"" pds GAS; ;", st)
-        Assert.Equal(0, st)
-        Harness.Engine("streamtype ""ST2"" pds GAS; components ""METHANE""; ;", st)
-        Assert.Equal(0, st)
+        ' Define: an RKSA model set on the first tab of the models form (its licence granted as
+        ' InitialiseModels would), whose Define Model opens frmDefStreamType; there ST1 takes all
+        ' components and ST2 only the ticked METHANE.
+        Dim msgs = RunDialogs(Sub() Harness.CallPrivate(Main, "mnuSelectStreamTypesItem_Click", Main.mnuSelectStreamTypesItem(0), EventArgs.Empty),
+            Sub(fm)
+                If TypeOf fm Is Global.MFWin.frmModels Then
+                    Dim m = DirectCast(fm, Global.MFWin.frmModels)
+                    DirectCast(Harness.GetField(m, "mTabEnabled"), Boolean())(1) = True
+                    m.tbsModels.SelectedIndex = 0
+                    Harness.CallPrivate(m, "tbsModels_SelectedIndexChanged", m.tbsModels, EventArgs.Empty)
+                    m.optEOS(2).Checked = True
+                    m.cbxPhases_EOS(0).Checked = True
+                    m.cmdModel.PerformClick()
+                    m.CmdClose.PerformClick()
+                Else
+                    Dim d = DirectCast(fm, Global.MFWin.frmDefStreamType)
+                    d.txtStreamName.Text = "ST1"
+                    d.cmdDefineStreamType.PerformClick()
+                    d.txtStreamName.Text = "ST2"
+                    d.optStreamType(0).Checked = True
+                    d.fpsComponentsName.ActiveSheet.SetValue(0, 0, True)
+                    d.cmdDefineStreamType.PerformClick()
+                    d.cmdClose.PerformClick()
+                End If
+            End Sub)
+        Assert.Contains(msgs, Function(m) m.EndsWith("ST1 stream type successfully defined."))
+        Assert.Contains(msgs, Function(m) m.EndsWith("ST2 stream type successfully defined."))
+        Assert.StartsWith("NO. OF STREAM TYPES        2", Harness.Engine("show streamtypes;"))
+        Assert.StartsWith("INCLUDES ALL COMPONENTS", Harness.Engine("show streamtype ST1;"))
+        Assert.StartsWith("COMPONENTS:" & vbCrLf & "METHANE" & vbCrLf & "PHASE DESCRIPTORS:", Harness.Engine("show streamtype ST2;"))
+        Dim listed As String = ""
         Dim before = Harness.OutputText().Length
-        Dim msgs = RunDialogs(Sub() Harness.CallPrivate(Main, "mnuSelectStreamTypesItem_Click", Main.mnuSelectStreamTypesItem(1), EventArgs.Empty),
+        msgs = RunDialogs(Sub() Harness.CallPrivate(Main, "mnuSelectStreamTypesItem_Click", Main.mnuSelectStreamTypesItem(1), EventArgs.Empty),
             Sub(fm)
                 Dim f = DirectCast(fm, Global.MFWin.frmSelStreamType)
+                listed = String.Join(",", f.lstStreamTypes.Items.Cast(Of String)())
                 f.lstStreamTypes.SelectedItem = "ST2"
                 f.cmdSelectStreamType.PerformClick()
                 If f.Visible Then f.Close()
             End Sub)
+        Assert.Equal("ST1,ST2", listed)
         Assert.Contains("Active stream type: ST2", Harness.OutputText().Substring(before))
         Assert.StartsWith("ST2", Harness.Engine("show setstreamtype;"))
         msgs = RunDialogs(Sub() Harness.CallPrivate(Main, "mnuSelectStreamTypesItem_Click", Main.mnuSelectStreamTypesItem(2), EventArgs.Empty),

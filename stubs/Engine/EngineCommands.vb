@@ -610,7 +610,8 @@ Friend Module EngineCommands
 			ElseIf t = "&" Then
 				If cur IsNot Nothing AndAlso cur.Count > 0 AndAlso i + 1 < all.Count Then cur(cur.Count - 1)(1) = UCase(Trim(all(i + 1))) : i += 1
 			ElseIf cur IsNot Nothing AndAlso Trim(t) <> "" Then
-				Dim nm As String = UCase(Trim(t))
+				Dim nm As String = UCase(Trim(t)), al As String = ""
+				If nm.Contains("&") Then al = nm.Substring(nm.IndexOf("&"c) + 1) : nm = nm.Substring(0, nm.IndexOf("&"c))
 				If cur Is st.Comps Then
 					Dim c As EngineComponent = FindComponent(nm)
 					If c Is Nothing Then r.Append(ErrorBlock(210, "Component not in the problem: " & nm)) : Return 1
@@ -618,7 +619,7 @@ Friend Module EngineCommands
 				ElseIf Not PDs.Exists(Function(p) p.Name = nm) Then
 					r.Append(ErrorBlock(274, "Phase descriptor not defined: " & nm)) : Return 1
 				End If
-				cur.Add(New String() {nm, ""})
+				cur.Add(New String() {nm, al})
 			End If
 			i += 1
 		End While
