@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Imports System.Globalization
 Imports System.Reflection
 Imports MFWin.MFWin
@@ -9,91 +8,38 @@ Imports MFWin.MFWin
 ''' the program, checking the result in the output window.
 ''' </summary>
 Public Class CalculationTests
-    Private Shared ReadOnly Property Main As Global.MFWin.frmMFWin
-        Get
-            Return Harness.Main
-        End Get
-    End Property
-
     Private Shared ReadOnly Inv As CultureInfo = CultureInfo.InvariantCulture
 
-    ''' <summary>
-    ''' A fresh problem in K, bar, mol, mol/m3, J/mol, J/mol/K: components inserted as the Select
-    ''' Components form inserts them, amounts typed into the composition grid, temperature and
-    ''' pressure typed into the main window.
-    ''' </summary>
+    ''' <summary>Harness.DefineFluid in K, bar, mol, mol/m3, J/mol and J/mol/K, with the other four
+    ''' conditions emptied.</summary>
     Private Shared Sub DefineFluid(comps() As String, amounts() As String, t As String, p As String)
-        Harness.Start()
-        Harness.Engine("remove all;")
-        For Each pu In {"temperature ""K""", "pressure ""bar""", "amounts ""mol""", "density ""mol/m3""", "enthalpy ""J/mol""", "entropy ""J/mol/K"""}
-            Harness.Engine("inputunit " & pu & ";")
-            Harness.Engine("outputunit " & pu & ";")
-        Next
-        MFGetUnits()
-        For i = 0 To comps.Length - 1
-            Harness.Engine("components insert " & Str(i + 1) & " """ & comps(i) & """;")
-        Next
-        ShowComponents()
-        For i = 0 To amounts.Length - 1
-            SetAmount(i, amounts(i))
-        Next
-        For i As Short = 0 To 5
-            Assert.Empty(SetCondition(i, If(i = 0, t, If(i = 1, p, ""))))
+        Harness.DefineFluid(comps, amounts, t, p, "density ""mol/m3""", "enthalpy ""J/mol""", "entropy ""J/mol/K""")
+        For i As Short = 2 To 5
+            Assert.Empty(TypeCondition(i, ""))
         Next
     End Sub
 
-    ''' <summary>What closing the Select Components form does, then the main window's display.</summary>
-    Private Shared Sub ShowComponents()
-        MFGetComps()
-        MFGetCurrComps()
-        MFGetInputConditions()
-        Main.UpdateCompDisplay(ncurrcomp)
+    ''' <summary>Methane, propane and n-pentane at 300 K and 10 bar, with the RKSA model set.</summary>
+    Private Shared Sub DefineLightHydrocarbons()
+        DefineFluid({"METHANE", "PROPANE", "N-PENTANE"}, {"0.5", "0.3", "0.2"}, "300", "10")
+        DefineModels()
     End Sub
-
-    ''' <summary>Types an amount into row i of the composition grid (its Change handler).</summary>
-    Private Shared Sub SetAmount(i As Integer, amount As String)
-        Main.fpsComposition.ActiveSheet.SetText(i, 1, amount)
-        Harness.CallPrivate(Main, "fpsComposition_Change", Main.fpsComposition, New FarPoint.Win.Spread.ChangeEventArgs(i, 1))
-        Assert.Equal(amount, CompAmount(i + 1))
-    End Sub
-
-    ''' <summary>Types a condition into the main window's box and leaves it (its Validating handler).</summary>
-    Private Shared Function SetCondition(index As Short, value As String) As List(Of String)
-        Main.txtCondIn(index).Text = value
-        Return Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "txtCondIn_Validating", Main.txtCondIn(index), New CancelEventArgs()))
-    End Function
 
     Private Shared Sub SetCondition(index As Short, value As Double)
-        Assert.Empty(SetCondition(index, value.ToString("R", Inv)))
-    End Sub
-
-    ''' <summary>The batch that the Models form sends for an RKSA model set with gas, liquid and
-    ''' water phases, then the extra models and phase descriptors given.</summary>
-    Private Shared Sub DefineModels(Optional extra As String = "")
-        Dim s As Integer
-        For Each cmd In {"remove pds; remove models; remove bipsets;", "bipdata oilandgas infobips;", "bipset RKSABIP 1;",
-                         "model Mrksa rksa psat lden * RKSABIP;", "remove pd;", "pd Gas gas Mrksa * * * * * * ;",
-                         "pd Liquid1 liquid Mrksa * * * * * * ;", "key Liquid1 not 007732-18-5;",
-                         "pd Water liquid Mrksa * * * * * * ;", "key Water 007732-18-5;", extra}
-            If cmd = "" Then Continue For
-            Harness.Engine(cmd, s)
-            Assert.True(s <= 0, cmd & " -> " & Left(MFOutputText, 300))
-        Next
+        Assert.Empty(TypeCondition(index, value.ToString("R", Inv)))
     End Sub
 
     ''' <summary>Runs action (answering dialogs) and returns the output window text it added.</summary>
     Private Shared Function Run(action As Action, Optional ByRef boxes As List(Of String) = Nothing) As String
         Dim before = Harness.OutputText()
         boxes = Harness.WithDialogs(action)
-        Dim now = Harness.OutputText()
-        Return If(now.StartsWith(before), now.Substring(before.Length), now)
+        Return NewOutput(before)
     End Function
 
     ''' <summary>Clicks a toolbar button: the tool strip's ItemClicked handler (Mono's PerformClick
     ''' does not raise ItemClicked).</summary>
     Private Shared Function ClickToolbar(name As String, Optional ByRef boxes As List(Of String) = Nothing) As String
-        Dim item = Main.tbrToolbar.Items(name)
-        Return Run(Sub() Harness.CallPrivate(Main, "tbrToolbar_ItemClicked", Main.tbrToolbar, New ToolStripItemClickedEventArgs(item)), boxes)
+        Return Run(Sub() Harness.PressToolbarButton(name), boxes)
     End Function
 
     Private Shared Function ClickMenu(item As ToolStripItem, Optional ByRef boxes As List(Of String) = Nothing) As String
@@ -110,15 +56,6 @@ Public Class CalculationTests
         GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
     End Sub
 
-    ''' <summary>The number after label (up to the next space or line end).</summary>
-    Private Shared Function ValueAfter(text As String, label As String) As Double
-        Dim i = text.IndexOf(label)
-        Assert.True(i >= 0, "'" & label & "' not in: " & text)
-        Dim rest = text.Substring(i + label.Length).TrimStart()
-        Dim e = rest.IndexOfAny({" "c, vbCr(0), vbLf(0)})
-        Return Double.Parse(If(e < 0, rest, rest.Substring(0, e)), Inv)
-    End Function
-
     ''' <summary>The numbers of the phase-table row that starts with label (phase columns, overall last).</summary>
     Private Shared Function Row(text As String, label As String) As Double()
         Dim line = text.Split({vbLf}, StringSplitOptions.None).First(Function(l) l.TrimStart().StartsWith(label))
@@ -133,8 +70,7 @@ Public Class CalculationTests
 
     <Fact>
     Public Sub J31_StandardFlashes_ToolbarAndTwelveMenuItems()
-        DefineFluid({"METHANE", "PROPANE", "N-PENTANE"}, {"0.5", "0.3", "0.2"}, "300", "10")
-        DefineModels()
+        DefineLightHydrocarbons()
         Dim boxes As List(Of String) = Nothing
         Dim o = ClickToolbar("PTFlash", boxes)
         Assert.Empty(boxes)
@@ -161,8 +97,7 @@ Public Class CalculationTests
 
     <Fact>
     Public Sub J32_BubbleAndDewPoints_AndRetrogradeDew()
-        DefineFluid({"METHANE", "PROPANE", "N-PENTANE"}, {"0.5", "0.3", "0.2"}, "300", "10")
-        DefineModels()
+        DefineLightHydrocarbons()
         Dim o = ClickToolbar("TBub")
         Assert.Contains("Bubble point at fixed T:", o)
         Dim pBub = ValueAfter(o, "P (bar) =")
@@ -186,9 +121,8 @@ Public Class CalculationTests
 
     <Fact>
     Public Sub J33_FixedPhaseFractionFlash_AtPAndAtT()
-        DefineFluid({"METHANE", "PROPANE", "N-PENTANE"}, {"0.5", "0.3", "0.2"}, "300", "10")
-        DefineModels()
-        Dim fm = MFWin.My.MyProject.Forms.frmFixPhase
+        DefineLightHydrocarbons()
+        Dim fm = Forms.frmFixPhase
         Try
             ClickToolbar("FPFP")
             Assert.True(fm.Visible)
@@ -218,9 +152,8 @@ Public Class CalculationTests
 
     <Fact>
     Public Sub J34_ToleranceCalculation()
-        DefineFluid({"METHANE", "PROPANE", "N-PENTANE"}, {"0.5", "0.3", "0.2"}, "300", "10")
-        DefineModels()
-        Dim fm = MFWin.My.MyProject.Forms.frmTolCalc
+        DefineLightHydrocarbons()
+        Dim fm = Forms.frmTolCalc
         Try
             ClickMenu(Main.mnuCalcTolerance)
             Dim grid = fm.fps2ndSetComposition.ActiveSheet
@@ -267,7 +200,7 @@ Public Class CalculationTests
     <Fact>
     Public Sub J37_HydrateDissociation_TAtFixedP_AndPAtFixedT()
         DefineFluid({"METHANE", "ETHANE", "PROPANE", "WATER"}, {"0.7", "0.1", "0.05", "0.15"}, "280", "50")
-        DefineModels("model Mhyd1Mrksa hydrate I Mrksa; model Mhyd2Mrksa hydrate II Mrksa; pd Hydrate1 hydrate Mhyd1Mrksa; pd Hydrate2 hydrate Mhyd2Mrksa;")
+        DefineModels(HydrateModels)
         Dim boxes As List(Of String) = Nothing
         Dim o = ClickToolbar("HydP", boxes)
         Assert.Empty(boxes)
@@ -293,7 +226,7 @@ Public Class CalculationTests
         Harness.Engine("petrofracs insert ""C20"" Normal data MW 282 SG 0.86 ;;")
         ShowComponents()
         SetAmount(2, "0.1")
-        DefineModels("model MwaxMrksa gfp Mrksa; pd Wax multisolid MwaxMrksa;")
+        DefineModels(WaxModels)
         Dim boxes As List(Of String) = Nothing
         Dim o = ClickToolbar("WAT", boxes)
         Assert.Empty(boxes)
@@ -305,11 +238,11 @@ Public Class CalculationTests
         Assert.InRange(t2, t1 + 1, t1 + 100)
 
         ' Coutinho: n-paraffins and a solid-solution wax phase, through the WAT calculator.
-        Harness.Engine("petrofracs insert ""NC20"" nparaffin data MW 282 SG 0.79 ;;")
+        Harness.Engine(NC20)
         ShowComponents()
         SetAmount(3, "0.05")
-        DefineModels("model MwaxMrksa coutinho wilson Mrksa; pd Wax solidsolution MwaxMrksa;")
-        Dim fm = MFWin.My.MyProject.Forms.frmWaxATemp
+        DefineModels(CoutinhoModels)
+        Dim fm = Forms.frmWaxATemp
         Try
             ClickToolbar("WAT", boxes)
             Assert.Empty(boxes)
@@ -374,10 +307,9 @@ Public Class CalculationTests
 
     <Fact>
     Public Sub FixedFractionJobs_RejectAFractionAboveOne()
-        DefineFluid({"METHANE", "PROPANE", "N-PENTANE"}, {"0.5", "0.3", "0.2"}, "300", "10")
-        DefineModels()
+        DefineLightHydrocarbons()
         Dim boxes As List(Of String) = Nothing
-        Dim fix = MFWin.My.MyProject.Forms.frmFixPhase
+        Dim fix = Forms.frmFixPhase
         Try
             ClickToolbar("FPFT")
             Activated(fix)
@@ -389,7 +321,7 @@ Public Class CalculationTests
             fix.txtFPFrac.Text = "0"
             fix.cmdClose.PerformClick()
         End Try
-        Dim tol = MFWin.My.MyProject.Forms.frmTolCalc
+        Dim tol = Forms.frmTolCalc
         Try
             ClickMenu(Main.mnuCalcTolerance)
             tol.fps2ndSetComposition.ActiveSheet.SetText(2, 1, "1")
@@ -414,9 +346,9 @@ Public Class CalculationTests
         Assert.DoesNotContain("Hydrate dissociation", o)
         ' J38: the Coutinho wax model needs n-paraffins.
         DefineFluid({"METHANE", "N-DECANE"}, {"0.5", "0.5"}, "300", "10")
-        DefineModels("model MwaxMrksa coutinho wilson Mrksa; pd Wax solidsolution MwaxMrksa;")
+        DefineModels(CoutinhoModels)
         o = ClickToolbar("WAT", boxes)
         Assert.Equal({MULTIFLASH & ": To use the Coutinho Wax model, some n-paraffin" & vbCrLf & "components must be present in the mixture."}, boxes)
-        Assert.False(MFWin.My.MyProject.Forms.frmWaxATemp.Visible)
+        Assert.False(Forms.frmWaxATemp.Visible)
     End Sub
 End Class

@@ -1,6 +1,4 @@
-Imports System.ComponentModel
 Imports MFWin.MFWin
-Imports MFWin.MFVBVER
 
 ''' <summary>
 ''' Jobs J22-J25 (notes/jobs.md): PVT lab fluid analysis (with and without n-paraffins), fluid
@@ -8,37 +6,9 @@ Imports MFWin.MFVBVER
 ''' behind the licence, through the forms' own grids and buttons.
 ''' </summary>
 Public Class CharacterisationTests
-    Private Shared ReadOnly Property Main As Global.MFWin.frmMFWin
-        Get
-            Return Harness.Main
-        End Get
-    End Property
-
-    ''' <summary>A fresh problem with K, bar and mol units and the main window's conditions set.</summary>
-    Private Shared Sub NewProblem()
-        Harness.Start()
-        Harness.Engine("remove all;")
-        For Each pu In {"temperature ""K""", "pressure ""bar""", "amounts ""mol"""}
-            Harness.Engine("inputunit " & pu & ";")
-            Harness.Engine("outputunit " & pu & ";")
-        Next
-        MFGetUnits()
-        MFGetCurrComps()
-        MFGetInputConditions()
-        Main.UpdateCompDisplay(ncurrcomp)
-        SetCondition(0, "300")
-        SetCondition(1, "10")
-    End Sub
-
-    Private Shared Function SetCondition(index As Short, value As String) As List(Of String)
-        Main.txtCondIn(index).Text = value
-        Return Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "txtCondIn_Validating", Main.txtCondIn(index), New CancelEventArgs()))
-    End Function
-
     ''' <summary>Clicks a toolbar button through the tool strip's ItemClicked handler.</summary>
     Private Shared Function ClickToolbar(name As String, work As Action(Of Form)) As List(Of String)
-        Dim item = Main.tbrToolbar.Items(name)
-        Return RunDialogs(Sub() Harness.CallPrivate(Main, "tbrToolbar_ItemClicked", Main.tbrToolbar, New ToolStripItemClickedEventArgs(item)), work)
+        Return RunDialogs(Sub() Harness.PressToolbarButton(name), work)
     End Function
 
     ''' <summary>Runs start while each new form is handed once to work (which must close it).</summary>
@@ -52,45 +22,41 @@ Public Class CharacterisationTests
                                           End Function)
     End Function
 
-    ''' <summary>Types rows (name, amount ...) into a component grid, each cell through its Change handler.</summary>
-    Private Shared Sub TypeRows(f As Form, grid As Object, rows As String()())
+    ''' <summary>Types rows (name, amount ...) into a component grid (or the grid of handler), each cell
+    ''' through its Change handler.</summary>
+    Private Shared Sub TypeRows(f As Form, grid As Object, rows As String()(), Optional handler As String = "fpsComponents_Change")
         Dim sheet = grid.ActiveSheet
         For r = 0 To rows.Length - 1
             For c = 0 To rows(r).Length - 1
                 If rows(r)(c) Is Nothing Then Continue For
                 sheet.SetText(r, c, rows(r)(c))
-                Harness.CallPrivate(f, "fpsComponents_Change", grid, New FarPoint.Win.Spread.ChangeEventArgs(r, c))
+                Harness.CallPrivate(f, handler, grid, New FarPoint.Win.Spread.ChangeEventArgs(r, c))
             Next
         Next
     End Sub
 
-    ''' <summary>Runs action while this helper's own timer answers each new message box: Yes when its
-    ''' text contains yesText, else OK; returns their texts. (Used inside a dialog handler, where the
-    ''' harness's timer is busy.)</summary>
+    ''' <summary>Runs action while message boxes are answered Yes when their text contains yesText,
+    ''' else OK; returns their texts. (Used inside a dialog handler, where the outer timer is busy.)</summary>
     Private Shared Function Answering(action As Action, Optional yesText As String = Nothing) As List(Of String)
         Dim seen As New List(Of String)
-        Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
-        Dim t As New Timer With {.Interval = 30}
-        AddHandler t.Tick, Sub()
-                               For Each fm As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If before.Contains(fm) OrElse Not fm.Visible OrElse fm.GetType().Name <> "MessageBoxForm" Then Continue For
-                                   before.Add(fm)
-                                   Dim fi = fm.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                   Dim text = If(fi Is Nothing, "", CStr(fi.GetValue(fm)))
-                                   seen.Add(text)
-                                   fm.DialogResult = If(yesText IsNot Nothing AndAlso text.Contains(yesText), DialogResult.Yes, DialogResult.OK)
-                                   fm.Close()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            action()
-            Application.DoEvents()
-        Finally
-            t.Stop()
-            t.Dispose()
-        End Try
+        Harness.WithDialogs(action, reply:=Function(text)
+                                               seen.Add(text)
+                                               Return If(yesText IsNot Nothing AndAlso text.Contains(yesText), DialogResult.Yes, DialogResult.OK)
+                                           End Function)
         Return seen
+    End Function
+
+    ''' <summary>The work for the SCN plot: each series as title:count into series (and the chart to
+    ''' read, if given), then Close.</summary>
+    Private Shared Function ReadPlot(series As List(Of String), Optional read As Action(Of Steema.TeeChart.TChart) = Nothing) As Action(Of Form)
+        Return Sub(g)
+                   Dim chart = DirectCast(g, Global.MFWin.frmPVTGraph).TChart1
+                   For i = 0 To chart.Series.Count - 1
+                       series.Add(chart.Series(i).Title & ":" & chart.Series(i).Count)
+                   Next
+                   If read IsNot Nothing Then read(chart)
+                   g.Close()
+               End Sub
     End Function
 
     ''' <summary>Composition rows of the main window as NAME=amount.</summary>
@@ -112,27 +78,9 @@ Public Class CharacterisationTests
         Return file
     End Function
 
-    ''' <summary>A fluid typed into the main window: components as Select Components inserts them, amounts in mol.</summary>
-    Private Shared Sub DefineFluid(comps() As String, amounts() As String)
-        NewProblem()
-        For i = 0 To comps.Length - 1
-            If comps(i).StartsWith("petrofracs") Then
-                Harness.Engine(comps(i))
-            Else
-                Harness.Engine("components insert " & Str(i + 1) & " """ & comps(i) & """;")
-            End If
-        Next
-        MFGetCurrComps()
-        Main.UpdateCompDisplay(ncurrcomp)
-        For i = 0 To amounts.Length - 1
-            Main.fpsComposition.ActiveSheet.SetText(i, 1, amounts(i))
-            Harness.CallPrivate(Main, "fpsComposition_Change", Main.fpsComposition, New FarPoint.Win.Spread.ChangeEventArgs(i, 1))
-        Next
-    End Sub
-
     <Fact>
     Public Sub J22_PVTLabSingleFluidWithSCNPlot()
-        NewProblem()
+        Harness.DefineFluid({}, {}, "300", "10")
         Dim plusMass As Double
         Dim series As New List(Of String)
         Dim msgs As New List(Of String)
@@ -149,17 +97,7 @@ Public Class CharacterisationTests
                                          f.txtMW.Text = "heavy"
                                          msgs.AddRange(Answering(Sub() f.cmdCharacterisation.PerformClick()))
                                          f.txtMW.Text = "180"
-                                         msgs.AddRange(RunDialogs(Sub() f.cmdCharacterisation.PerformClick(),
-                                             Sub(g)
-                                                 Dim chart = DirectCast(g, Global.MFWin.frmPVTGraph).TChart1
-                                                 For i = 0 To chart.Series.Count - 1
-                                                     series.Add(chart.Series(i).Title & ":" & chart.Series(i).Count)
-                                                 Next
-                                                 For i = 0 To chart.Series(0).Count - 1
-                                                     plusMass += chart.Series(0).YValues.Value(i)
-                                                 Next
-                                                 g.Close()
-                                             End Sub))
+                                         msgs.AddRange(RunDialogs(Sub() f.cmdCharacterisation.PerformClick(), ReadPlot(series, Sub(chart) plusMass = Values(chart.Series(0), False).Sum())))
                                          f.cmdClose.PerformClick()
                                      End Sub)
         Assert.Equal({"Invalid entry for Molecular Weight.", "PVT Analysis: Characterisation successfully completed."}, msgs)
@@ -180,9 +118,9 @@ Public Class CharacterisationTests
 
     <Fact>
     Public Sub J24_BlendFluidsFromProblemFiles()
-        DefineFluid({"METHANE", "ETHANE"}, {"0.5", "0.5"})
+        Harness.DefineFluid({"METHANE", "ETHANE"}, {"0.5", "0.5"}, "300", "10")
         Dim a = SaveProblem("blendA.mfl")
-        DefineFluid({"METHANE", "PROPANE"}, {"1", "3"})
+        Harness.DefineFluid({"METHANE", "PROPANE"}, {"1", "3"}, "300", "10")
         Dim b = SaveProblem("blendB.mfl")
         Dim msgs As New List(Of String)
         ClickToolbar("ID_BlendFluids", Sub(fm)
@@ -210,7 +148,7 @@ Public Class CharacterisationTests
     <Fact>
     Public Sub J25_DelumpRevertAndPVTTool()
         ' A fluid with no pseudo-component cannot be delumped.
-        DefineFluid({"METHANE", "PROPANE"}, {"1", "1"})
+        Harness.DefineFluid({"METHANE", "PROPANE"}, {"1", "1"}, "300", "10")
         Dim msgs As New List(Of String)
         ClickToolbar("ID_Delump", Sub(fm)
                                       Dim f = DirectCast(fm, Global.MFWin.frmDelump)
@@ -219,7 +157,7 @@ Public Class CharacterisationTests
                                   End Sub)
         Assert.Equal({"Fluid cannot be delumped"}, msgs)
 
-        DefineFluid({"METHANE", "petrofracs insert ""PF1"" Normal data MW 200 SG 0.85 ;;"}, {"1", "1"})
+        Harness.DefineFluid({"METHANE", "petrofracs insert ""PF1"" Normal data MW 200 SG 0.85 ;;"}, {"1", "1"}, "300", "10")
         Dim grids As New List(Of String)
         Dim status As New List(Of String)
         msgs.Clear()
@@ -269,7 +207,7 @@ Public Class CharacterisationTests
 
     <Fact>
     Public Sub J22_PVTLabLiquidAndGasRecombinedAtGOR()
-        NewProblem()
+        Harness.DefineFluid({}, {}, "300", "10")
         Dim msgs As New List(Of String)
         ClickToolbar("ID_SelPVTLab", Sub(fm)
                                          Dim f = DirectCast(fm, Global.MFWin.frmPVTLabFluidAnalysis)
@@ -302,7 +240,7 @@ Public Class CharacterisationTests
 
     <Fact>
     Public Sub J22_PVTLabBlackOilWithGasAnalysis()
-        NewProblem()
+        Harness.DefineFluid({}, {}, "300", "10")
         Dim msgs As New List(Of String)
         ClickToolbar("ID_SelPVTLab", Sub(fm)
                                          Dim f = DirectCast(fm, Global.MFWin.frmPVTLabFluidAnalysis)
@@ -330,7 +268,7 @@ Public Class CharacterisationTests
 
     <Fact>
     Public Sub J23_PVTLabWithNParaffins()
-        NewProblem()
+        Harness.DefineFluid({}, {}, "300", "10")
         Dim msgs As New List(Of String)
         Dim series As New List(Of String)
         ClickToolbar("ID_SelPVTNP", Sub(fm)
@@ -347,14 +285,7 @@ Public Class CharacterisationTests
                                         f.optHeavSCN.Checked = True
                                         f.txtStartComp.Text = "C9"
                                         f.cbxDisplaySCN.Checked = True
-                                        msgs.AddRange(RunDialogs(Sub() f.cmdCharacterisation.PerformClick(),
-                                             Sub(g)
-                                                 Dim chart = DirectCast(g, Global.MFWin.frmPVTGraph).TChart1
-                                                 For i = 0 To chart.Series.Count - 1
-                                                     series.Add(chart.Series(i).Title & ":" & chart.Series(i).Count)
-                                                 Next
-                                                 g.Close()
-                                             End Sub))
+                                        msgs.AddRange(RunDialogs(Sub() f.cmdCharacterisation.PerformClick(), ReadPlot(series)))
                                         f.cmdClose.PerformClick()
                                     End Sub)
         Assert.Equal("A numerical value is required.", msgs(0))
@@ -369,7 +300,7 @@ Public Class CharacterisationTests
 
     <Fact>
     Public Sub J22_PVTLabDistillationCurve()
-        NewProblem()
+        Harness.DefineFluid({}, {}, "300", "10")
         Dim msgs As New List(Of String)
         Dim series As New List(Of String)
         ClickToolbar("ID_SelPVTLab", Sub(fm)
@@ -377,24 +308,11 @@ Public Class CharacterisationTests
                                          f.tbsPVTAnalysis.SelectedIndex = 3
                                          f.cboSeparatorLiquid(0).SelectedItem = "K"
                                          ' Columns: cumulative volume % distilled, lower boundary of the cut.
-                                         Dim sheet = f.fpsDistillationCurves.ActiveSheet
-                                         Dim rows = {New String() {"0", "310"}, New String() {"20", "370"}, New String() {"45", "420"}, New String() {"70", "470"}}
-                                         For r = 0 To rows.Length - 1
-                                             For c = 0 To 1
-                                                 sheet.SetText(r, c, rows(r)(c))
-                                                 Harness.CallPrivate(f, "fpsDistillationCurves_Change", f.fpsDistillationCurves, New FarPoint.Win.Spread.ChangeEventArgs(r, c))
-                                             Next
-                                         Next
+                                         TypeRows(f, f.fpsDistillationCurves, {New String() {"0", "310"}, New String() {"20", "370"}, New String() {"45", "420"}, New String() {"70", "470"}},
+                                                  "fpsDistillationCurves_Change")
                                          f.txtStartComp.Text = "C7"
                                          f.cbxDisplaySCN.Checked = True
-                                         msgs.AddRange(RunDialogs(Sub() f.cmdCharacterisation.PerformClick(),
-                                             Sub(g)
-                                                 Dim chart = DirectCast(g, Global.MFWin.frmPVTGraph).TChart1
-                                                 For i = 0 To chart.Series.Count - 1
-                                                     series.Add(chart.Series(i).Title & ":" & chart.Series(i).Count)
-                                                 Next
-                                                 g.Close()
-                                             End Sub))
+                                         msgs.AddRange(RunDialogs(Sub() f.cmdCharacterisation.PerformClick(), ReadPlot(series)))
                                          f.cmdClose.PerformClick()
                                      End Sub)
         Assert.Contains("PVT Analysis: Characterisation successfully completed.", msgs)

@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Imports MFWin.MFWin
 
 ''' <summary>
@@ -7,55 +6,14 @@ Imports MFWin.MFWin
 ''' that the test defines, with the chart form's buttons.
 ''' </summary>
 Public Class ChartTests
-    Private Shared ReadOnly Property Main As Global.MFWin.frmMFWin
-        Get
-            Return Harness.Main
-        End Get
-    End Property
-
-    Private Shared ReadOnly Property Forms As Global.MFWin.My.MyProject.MyForms
-        Get
-            Return Global.MFWin.My.MyProject.Forms
-        End Get
-    End Property
-
-    ''' <summary>A fresh problem in K, bar and mol: components as the Select Components form inserts
-    ''' them, amounts typed into the composition grid, conditions typed into the main window.</summary>
-    Private Shared Sub DefineFluid(comps() As String, amounts() As String, t As String, p As String)
-        Harness.Start()
-        Harness.Engine("remove all;")
-        For Each pu In {"temperature ""K""", "pressure ""bar""", "amounts ""mol"""}
-            Harness.Engine("inputunit " & pu & ";")
-            Harness.Engine("outputunit " & pu & ";")
-        Next
-        MFGetUnits()
-        For i = 0 To comps.Length - 1
-            Harness.Engine(If(comps(i).StartsWith("petrofracs"), comps(i), "components insert " & Str(i + 1) & " """ & comps(i) & """;"))
-        Next
-        MFGetComps()
-        MFGetCurrComps()
-        MFGetInputConditions()
-        Main.UpdateCompDisplay(ncurrcomp)
-        For i = 0 To amounts.Length - 1
-            Main.fpsComposition.ActiveSheet.SetText(i, 1, amounts(i))
-            Harness.CallPrivate(Main, "fpsComposition_Change", Main.fpsComposition, New FarPoint.Win.Spread.ChangeEventArgs(i, 1))
-        Next
-        For Each c In {New With {.i = 0S, .v = t}, New With {.i = 1S, .v = p}}
-            Main.txtCondIn(c.i).Text = c.v
-            Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "txtCondIn_Validating", Main.txtCondIn(c.i), New CancelEventArgs()))
-        Next
-    End Sub
-
-
     ''' <summary>Clicks a toolbar button through the tool strip's ItemClicked handler.</summary>
     Private Shared Function ClickToolbar(name As String, Optional answer As Func(Of Form, Boolean) = Nothing) As List(Of String)
-        Dim item = Main.tbrToolbar.Items(name)
-        Return Dialogs(Sub() Harness.CallPrivate(Main, "tbrToolbar_ItemClicked", Main.tbrToolbar, New ToolStripItemClickedEventArgs(item)), answer)
+        Return Dialogs(Sub() Harness.PressToolbarButton(name), answer)
     End Function
 
-    ''' <summary>Runs a form's private Click handler.</summary>
+    ''' <summary>Harness.Press, with the dialogs it opens met by Dialogs.</summary>
     Private Shared Function Press(f As Form, handler As String, Optional answer As Func(Of Form, Boolean) = Nothing) As List(Of String)
-        Return Dialogs(Sub() Harness.CallPrivate(f, handler, f, EventArgs.Empty), answer)
+        Return Dialogs(Sub() Harness.Press(f, handler), answer)
     End Function
 
     ''' <summary>Harness.WithDialogs, where a modal form that answer leaves alone is closed and
@@ -77,9 +35,21 @@ Public Class ChartTests
         Return seen
     End Function
 
-    Private Shared Function Values(s As Steema.TeeChart.Styles.Series, x As Boolean) As Double()
-        Dim v = If(x, s.XValues, s.YValues)
-        Return Enumerable.Range(0, s.Count).Select(Function(i) v.Value(i)).ToArray()
+    ''' <summary>Answers the Add Data dialog: the points (x, y) typed as the series "Lab points", then
+    ''' Save and Plot, and Close.</summary>
+    Private Shared Function AddDataAnswer(ParamArray points()() As String) As Func(Of Form, Boolean)
+        Return Function(fm)
+                   Dim d = TryCast(fm, Global.MFWin.frmAddExpGraphData)
+                   If d Is Nothing Then Return False
+                   d.txtSeriesTitle.Text = "Lab points"
+                   For i = 0 To points.Length - 1
+                       d.fpExpSeriesData.ActiveSheet.SetText(i + 1, 0, points(i)(0))
+                       d.fpExpSeriesData.ActiveSheet.SetText(i + 1, 1, points(i)(1))
+                   Next
+                   Harness.Press(d, "cmdSaveAndPlot_Click")
+                   Harness.Press(d, "cmdClose_Click")
+                   Return True
+               End Function
     End Function
 
     <Fact>
@@ -92,7 +62,7 @@ Public Class ChartTests
         Dim boxes = Press(env, "cmdAutoPlot_Click", Function(fm)
                                                         If TypeOf fm Is Global.MFWin.frmMessage Then
                                                             asked = DirectCast(fm, Global.MFWin.frmMessage).lblMessage.Text
-                                                            Harness.CallPrivate(fm, "cmdYes_Click", fm, EventArgs.Empty)
+                                                            Harness.Press(fm, "cmdYes_Click")
                                                             Return True
                                                         End If
                                                         Return False
@@ -135,18 +105,7 @@ Public Class ChartTests
         Assert.Equal(1, chart.Series.Count)
 
         ' Add Data: one experimental series typed into the dialog, saved and plotted.
-        Assert.Empty(Press(g, "cmdAddData_Click", Function(fm)
-                                                      Dim d = TryCast(fm, Global.MFWin.frmAddExpGraphData)
-                                                      If d Is Nothing Then Return False
-                                                      d.txtSeriesTitle.Text = "Lab points"
-                                                      d.fpExpSeriesData.ActiveSheet.SetText(1, 0, "250")
-                                                      d.fpExpSeriesData.ActiveSheet.SetText(1, 1, "5")
-                                                      d.fpExpSeriesData.ActiveSheet.SetText(2, 0, "280")
-                                                      d.fpExpSeriesData.ActiveSheet.SetText(2, 1, "12")
-                                                      Harness.CallPrivate(d, "cmdSaveAndPlot_Click", d, EventArgs.Empty)
-                                                      Harness.CallPrivate(d, "cmdClose_Click", d, EventArgs.Empty)
-                                                      Return True
-                                                  End Function))
+        Assert.Empty(Press(g, "cmdAddData_Click", AddDataAnswer({"250", "5"}, {"280", "12"})))
         Assert.Equal(2, chart.Series.Count)
         Assert.IsType(Of Steema.TeeChart.Styles.Points)(chart.Series(1))
         Assert.Equal("Lab points", chart.Series(1).Title)
@@ -154,14 +113,7 @@ Public Class ChartTests
         Assert.Equal({5.0, 12.0}, Values(chart.Series(1), False))
 
         ' Options: the legend text of graph 1.
-        Assert.Empty(Press(g, "cmdOptions_Click", Function(fm)
-                                                      Dim d = TryCast(fm, Global.MFWin.frmPhEnvLegend)
-                                                      If d Is Nothing Then Return False
-                                                      d.NUpDnGraphNo.Value = 1
-                                                      d.txtLegend.Text = "Dew and bubble"
-                                                      Harness.CallPrivate(d, "cmdOK_Click", d, EventArgs.Empty)
-                                                      Return True
-                                                  End Function))
+        Assert.Empty(Press(g, "cmdOptions_Click", LegendAnswer(1, "Dew and bubble")))
         Assert.Equal("Dew and bubble", chart.Series(0).Title)
 
         ' Copy puts a picture of the chart on the clipboard; Print finds no printer.
@@ -238,11 +190,8 @@ Public Class ChartTests
         Assert.Equal(1, chart.Series.Count)
         Assert.Equal(ys, Values(chart.Series(0), False))
     End Sub
-    Private Const HydrateModels As String = "model Mhyd1Mrksa hydrate I Mrksa; model Mhyd2Mrksa hydrate II Mrksa; pd Hydrate1 hydrate Mhyd1Mrksa; pd Hydrate2 hydrate Mhyd2Mrksa;"
-    Private Const WaxModels As String = "model MwaxMrksa gfp Mrksa; pd Wax multisolid MwaxMrksa;"
-    Private Const CoutinhoModels As String = "model MwaxMrksa coutinho wilson Mrksa; pd Wax solidsolution MwaxMrksa;"
+
     Private Const AsphalteneModels As String = "pd Asphaltene liquid Mrksa * * * * * * ; key Asphaltene asphaltene;"
-    Private Const NC20 As String = "petrofracs insert ""NC20"" nparaffin data MW 282 SG 0.79 ;;"
     Private Const ASPH As String = "petrofracs insert ""ASPH"" asphaltene data MW 800 SG 1.1 ;;"
 
     ''' <summary>Opens the modal solids envelope chart from its toolbar button; inside, runs the
@@ -266,7 +215,7 @@ Public Class ChartTests
                                                    failure = New Exception("The solids chart stayed disabled after its dialogs")
                                                    s.Enabled = True
                                                End If
-                                               Harness.CallPrivate(s, "cmdClose_Click", s, EventArgs.Empty)
+                                               Harness.Press(s, "cmdClose_Click")
                                                Return True
                                            End Function)
         If failure IsNot Nothing Then Throw New Exception("In the solids chart: " & failure.ToString())
@@ -291,14 +240,7 @@ Public Class ChartTests
                 inner.AddRange(Press(s, "cmdCopy_Click"))
                 clip = Clipboard.ContainsImage()
                 inner.AddRange(Press(s, "cmdPrint_Click"))
-                inner.AddRange(Press(s, "cmdOptions_Click", Function(fm)
-                                                                 Dim d = TryCast(fm, Global.MFWin.frmPhEnvLegend)
-                                                                 If d Is Nothing Then Return False
-                                                                 d.NUpDnGraphNo.Value = 2
-                                                                 d.txtLegend.Text = "Hydrate I (structure I)"
-                                                                 Harness.CallPrivate(d, "cmdOK_Click", d, EventArgs.Empty)
-                                                                 Return True
-                                                             End Function))
+                inner.AddRange(Press(s, "cmdOptions_Click", LegendAnswer(2, "Hydrate I (structure I)")))
                 legend = chart.Series(1).Title
                 inner.AddRange(Press(s, "cmdWriteToExcel_Click"))
                 Dim running = Microsoft.Office.Interop.Excel.XlApplication.Running
@@ -331,27 +273,25 @@ Public Class ChartTests
     Public Sub J36_SolidsEnvelopesNeedALiquidPhase()
         DefineFluid({"METHANE", "PROPANE", "WATER"}, {"0.7", "0.2", "0.1"}, "280", "50")
         ' Gas and water phases only, as the Models form sends them without a hydrocarbon liquid.
-        For Each cmd In {"remove pds; remove models; remove bipsets;", "model Mrksa rksa psat lden;", "pd Gas gas Mrksa * * * * * * ;",
-                         "pd Water liquid Mrksa * * * * * * ;", "key Water 007732-18-5;", HydrateModels}
-            Harness.Engine(cmd)
-        Next
-        MFGetPDsEx()
+        SendModels("remove pds; remove models; remove bipsets;", "model Mrksa rksa psat lden;", "pd Gas gas Mrksa * * * * * * ;",
+                   "pd Water liquid Mrksa * * * * * * ;", "key Water 007732-18-5;", HydrateModels)
         Assert.Equal({MULTIFLASH & ": A liquid phase has not been defined"}, ClickToolbar("PhEnvSolids"))
     End Sub
-    ''' <summary>Runs a chart form's Click handler by name (frmAsphaltenePrecipitationCurve has a
-    ''' second cmdClear_Click without parameters).</summary>
-    Private Shared Function PressButton(f As Form, handler As String, Optional answer As Func(Of Form, Boolean) = Nothing) As List(Of String)
-        Dim m = f.GetType().GetMethods(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).
-            First(Function(mi) mi.Name = handler AndAlso mi.GetParameters().Length = 2)
-        Return Dialogs(Sub() m.Invoke(f, {f, EventArgs.Empty}), answer)
-    End Function
+
+    ''' <summary>Opens a precipitation or dropout curve form from its toolbar button, its chart
+    ''' emptied first (Clear).</summary>
+    Private Shared Sub OpenCurveForm(f As Form, toolbarButton As String)
+        Press(f, "cmdClear_Click")
+        Assert.Empty(ClickToolbar(toolbarButton))
+        Assert.True(f.Visible)
+    End Sub
 
     ''' <summary>Runs a curve form's Calculate button. After Clear or a change of units the form's
     ''' first redraw only sets the axis units (a curve is added only while they are unchanged),
     ''' so Calculate is pressed again once if no curve came.</summary>
     Private Shared Function Calculate(f As Form, handler As String, chart As Steema.TeeChart.TChart) As List(Of String)
-        Dim boxes = PressButton(f, handler)
-        If chart.Series.Count = 0 AndAlso boxes.Count = 0 Then boxes = PressButton(f, handler)
+        Dim boxes = Press(f, handler)
+        If chart.Series.Count = 0 AndAlso boxes.Count = 0 Then boxes = Press(f, handler)
         Return boxes
     End Function
 
@@ -360,39 +300,23 @@ Public Class ChartTests
     Private Shared Sub CurveChartButtons(f As Form, chart As Steema.TeeChart.TChart, x1 As String, y1 As String)
         Dim first = chart.Series(0)
         ' Add Data: an experimental series typed into the dialog.
-        Assert.Empty(PressButton(f, "cmdAddData_Click", Function(fm)
-                                                            Dim d = TryCast(fm, Global.MFWin.frmAddExpGraphData)
-                                                            If d Is Nothing Then Return False
-                                                            d.txtSeriesTitle.Text = "Lab points"
-                                                            d.fpExpSeriesData.ActiveSheet.SetText(1, 0, x1)
-                                                            d.fpExpSeriesData.ActiveSheet.SetText(1, 1, y1)
-                                                            Harness.CallPrivate(d, "cmdSaveAndPlot_Click", d, EventArgs.Empty)
-                                                            Harness.CallPrivate(d, "cmdClose_Click", d, EventArgs.Empty)
-                                                            Return True
-                                                        End Function))
+        Assert.Empty(Press(f, "cmdAddData_Click", AddDataAnswer({x1, y1})))
         Assert.Equal(2, chart.Series.Count)
         Assert.IsType(Of Steema.TeeChart.Styles.Points)(chart.Series(1))
         Assert.Equal({CDbl(x1)}, Values(chart.Series(1), True))
         Assert.Equal({CDbl(y1)}, Values(chart.Series(1), False))
         ' Options: the legend of graph 1.
-        Assert.Empty(PressButton(f, "cmdOptions_Click", Function(fm)
-                                                            Dim d = TryCast(fm, Global.MFWin.frmPhEnvLegend)
-                                                            If d Is Nothing Then Return False
-                                                            d.NUpDnGraphNo.Value = 1
-                                                            d.txtLegend.Text = "Calculated"
-                                                            Harness.CallPrivate(d, "cmdOK_Click", d, EventArgs.Empty)
-                                                            Return True
-                                                        End Function))
+        Assert.Empty(Press(f, "cmdOptions_Click", LegendAnswer(1, "Calculated")))
         Assert.Equal("Calculated", chart.Series(0).Title)
         ' Copy and Print.
         Clipboard.Clear()
-        Assert.Empty(PressButton(f, "cmdCopy_Click"))
+        Assert.Empty(Press(f, "cmdCopy_Click"))
         Assert.True(Clipboard.ContainsImage())
-        Assert.Equal({"Print Preview: No printers are installed."}, PressButton(f, "cmdPrint_Click"))
+        Assert.Equal({"Print Preview: No printers are installed."}, Press(f, "cmdPrint_Click"))
         ' Write to Excel: both series with their titles and values.
         Dim running = Microsoft.Office.Interop.Excel.XlApplication.Running
         Dim n = running.Count
-        Assert.Empty(PressButton(f, "cmdWriteToExcel_Click"))
+        Assert.Empty(Press(f, "cmdWriteToExcel_Click"))
         Assert.Equal(n + 1, running.Count)
         Dim sheet = running(n).Workbooks(0).Worksheets(1)
         Assert.Equal("Calculated", sheet.Cells(3, 1).Value)
@@ -401,7 +325,7 @@ Public Class ChartTests
         Assert.Equal("Lab points", sheet.Cells(3, 3).Value)
         Assert.Equal(CDbl(y1), CDbl(sheet.Cells(5, 4).Value))
         ' Clear.
-        PressButton(f, "cmdClear_Click")
+        Press(f, "cmdClear_Click")
         Assert.Equal(0, chart.Series.Count)
     End Sub
 
@@ -410,9 +334,7 @@ Public Class ChartTests
         DefineFluid({"METHANE", "PROPANE", "N-DECANE", NC20}, {"0.3", "0.1", "0.4", "0.2"}, "300", "50")
         DefineModels(CoutinhoModels)
         Dim f = Forms.frmWaxPrecipitationCurve
-        PressButton(f, "cmdClear_Click")
-        Assert.Empty(ClickToolbar("WPC"))
-        Assert.True(f.Visible)
+        OpenCurveForm(f, "WPC")
         f.txtWaxPressure.Text = "50"
         Dim before = Harness.OutputText()
         Dim chart = f.TChart1
@@ -434,9 +356,7 @@ Public Class ChartTests
         DefineFluid({"METHANE", "PROPANE", "N-PENTANE"}, {"0.8", "0.12", "0.08"}, "300", "50")
         DefineModels()
         Dim f = Forms.frmLiqdropoutCurve
-        PressButton(f, "cmdClear_Click")
-        Assert.Empty(ClickToolbar("LDC"))
-        Assert.True(f.Visible)
+        OpenCurveForm(f, "LDC")
         f.txtLiquidDrpTemperature.Text = "280"
         Dim chart = f.TChart1
         Assert.Empty(Calculate(f, "cmdCalcLiquidDrp_Click", chart))
@@ -449,12 +369,9 @@ Public Class ChartTests
         Assert.True(ps.Last() > ps(0))
         CurveChartButtons(f, chart, "20", "10")
         ' Without a gas phase the engine computes no points.
-        For Each cmd In {"remove pds;", "pd Liquid1 liquid Mrksa * * * * * * ;", "key Liquid1 not 007732-18-5;",
-                         "pd Water liquid Mrksa * * * * * * ;", "key Water 007732-18-5;"}
-            Harness.Engine(cmd)
-        Next
-        MFGetPDsEx()
-        Assert.Equal({MULTIFLASH & ": No gas or liquid phased defined - no calculated points."}, PressButton(f, "cmdCalcLiquidDrp_Click"))
+        SendModels("remove pds;", "pd Liquid1 liquid Mrksa * * * * * * ;", "key Liquid1 not 007732-18-5;",
+                   "pd Water liquid Mrksa * * * * * * ;", "key Water 007732-18-5;")
+        Assert.Equal({MULTIFLASH & ": No gas or liquid phased defined - no calculated points."}, Press(f, "cmdCalcLiquidDrp_Click"))
         Assert.Equal(0, chart.Series.Count)
     End Sub
 
@@ -463,9 +380,7 @@ Public Class ChartTests
         DefineFluid({"METHANE", "PROPANE", "N-DECANE", ASPH}, {"0.3", "0.1", "0.55", "0.05"}, "350", "50")
         DefineModels(AsphalteneModels)
         Dim f = Forms.frmAsphaltenePrecipitationCurve
-        PressButton(f, "cmdClear_Click")
-        Assert.Empty(ClickToolbar("ASPHPC"))
-        Assert.True(f.Visible)
+        OpenCurveForm(f, "ASPHPC")
         f.txtAsphalteneTemperature.Text = "350"
         Dim chart = f.TChart1
         Assert.Empty(Calculate(f, "cmdCalcAsphalteneCurve_Click", chart))
@@ -477,6 +392,6 @@ Public Class ChartTests
         ' An asphaltene phase but no asphaltene component.
         DefineFluid({"METHANE", "PROPANE", "N-DECANE"}, {"0.3", "0.1", "0.6"}, "350", "50")
         DefineModels(AsphalteneModels)
-        Assert.Equal({MULTIFLASH & ": Asphaltenes are not present in the mixture, calculations terminated."}, PressButton(f, "cmdCalcAsphalteneCurve_Click"))
+        Assert.Equal({MULTIFLASH & ": Asphaltenes are not present in the mixture, calculations terminated."}, Press(f, "cmdCalcAsphalteneCurve_Click"))
     End Sub
 End Class

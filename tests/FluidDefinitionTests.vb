@@ -6,13 +6,6 @@ Imports MFWin.MFWin
 ''' Tools > Show listings, each run from its menu item or toolbar button behind the licence.
 ''' </summary>
 Public Class FluidDefinitionTests
-
-    Private ReadOnly Property Main As Global.MFWin.frmMFWin
-        Get
-            Return Harness.Main
-        End Get
-    End Property
-
     ''' <summary>Runs start while each new form is handed once to work (which must close it);
     ''' message boxes are closed by the harness and their texts returned.</summary>
     Private Function RunDialogs(start As Action, work As Action(Of Form)) As List(Of String)
@@ -74,16 +67,6 @@ Public Class FluidDefinitionTests
         Return msgs
     End Function
 
-    ''' <summary>File > Clear, then the given components (engine commands as the dialog sends them).</summary>
-    Private Sub NewFluid(ParamArray names() As String)
-        Harness.Start()
-        Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "mnuFileClear_Click", Main.mnuFileClear, EventArgs.Empty))
-        For i = 0 To names.Length - 1
-            Harness.Engine("components insert " & Str(i + 1) & " """ & names(i) & """;")
-        Next
-        Main.UpdateInputDisplay()
-    End Sub
-
     Private Function CompositionNames() As String
         Dim sheet = Main.fpsComposition.ActiveSheet
         Dim names As New List(Of String)
@@ -97,8 +80,7 @@ Public Class FluidDefinitionTests
     Public Sub SelectComponentsSearchesByEachKindAndEditsTheList()
         NewFluid()
         Dim shown As New List(Of String)
-        Dim msgs = RunDialogs(Sub() Harness.CallPrivate(Main, "tbrToolbar_ItemClicked", Main.tbrToolbar,
-                                                         New ToolStripItemClickedEventArgs(Main.tbrToolbar.Items("ID_SelComp"))),
+        Dim msgs = RunDialogs(Sub() Harness.PressToolbarButton("ID_SelComp"),
             Sub(fm)
                 Dim f = DirectCast(fm, Global.MFWin.frmSelectComp)
                 ' Name search (the default option): Add looks the name up and appends it.
@@ -144,7 +126,7 @@ Public Class FluidDefinitionTests
     <Fact>
     Public Sub SelectComponentsReportsUnknownAndRepeatedNames()
         NewFluid("METHANE")
-        Dim msgs = RunDialogs(Sub() Harness.CallPrivate(Main, "mnuSelectComp_Click", Main.mnuSelectComp, EventArgs.Empty),
+        Dim msgs = RunDialogs(Sub() Harness.Click("mnuSelectComp_Click", Main.mnuSelectComp),
             Sub(fm)
                 Dim f = DirectCast(fm, Global.MFWin.frmSelectComp)
                 f.txtEnterName.Text = ""
@@ -165,18 +147,6 @@ Public Class FluidDefinitionTests
         Assert.Equal("METHANE", CompositionNames())
     End Sub
 
-    ''' <summary>Types text into a grid cell as the user does: edit mode on, text, edit mode off.</summary>
-    Private Sub TypeCell(grid As FarPoint.Win.Spread.FpSpread, r As Integer, c As Integer, text As String)
-        Dim dgv = grid.Controls.OfType(Of DataGridView)().First()
-        grid.ActiveSheet.SetActiveCell(r, c)
-        dgv.CurrentCell = dgv(c, r)
-        Application.DoEvents()
-        Assert.True(dgv.BeginEdit(False))
-        dgv.EditingControl.Text = text
-        dgv.EndEdit()
-        Application.DoEvents()
-    End Sub
-
     Private Function ComponentData(name As String, prop As String) As Double
         Dim reply = Harness.Engine("show components """ & name & """ data;")
         Dim line = Split(reply, vbCrLf).First(Function(l) l.StartsWith(prop & " "))
@@ -190,7 +160,7 @@ Public Class FluidDefinitionTests
         Dim listed As String = ""
         Dim estimate As String = ""
         Dim warned As String = ""
-        Dim msgs = RunDialogs(Sub() Harness.CallPrivate(Main, "mnuSelectComp_Click", Main.mnuSelectComp, EventArgs.Empty),
+        Dim msgs = RunDialogs(Sub() Harness.Click("mnuSelectComp_Click", Main.mnuSelectComp),
             Sub(fm)
                 If TypeOf fm Is Global.MFWin.frmSelectComp Then
                     Dim f = DirectCast(fm, Global.MFWin.frmSelectComp)
@@ -240,11 +210,11 @@ Public Class FluidDefinitionTests
     Public Sub UseStartingValuesTogglesTheEngineSetting()
         NewFluid("METHANE")
         Dim before = Harness.OutputText().Length
-        Harness.CallPrivate(Main, "mnuSelectUseStart_Click", Main.mnuSelectUseStart, EventArgs.Empty)
+        Harness.Click("mnuSelectUseStart_Click", Main.mnuSelectUseStart)
         Assert.True(Main.mnuSelectUseStart.Checked)
         Assert.Contains("set startvalues;", Harness.OutputText().Substring(before))
         Assert.StartsWith("STARTVALUES", Harness.Engine("show startvalues;"))
-        Harness.CallPrivate(Main, "mnuSelectUseStart_Click", Main.mnuSelectUseStart, EventArgs.Empty)
+        Harness.Click("mnuSelectUseStart_Click", Main.mnuSelectUseStart)
         Assert.False(Main.mnuSelectUseStart.Checked)
         Assert.Contains("set nostartvalues;", Harness.OutputText().Substring(before))
         Assert.StartsWith("NOSTARTVALUES", Harness.Engine("show startvalues;"))
@@ -254,8 +224,8 @@ Public Class FluidDefinitionTests
     Public Sub CommandLineSendsAnyCommandAndShowsTheReply()
         NewFluid("METHANE")
         Dim before = Harness.OutputText().Length
-        Harness.CallPrivate(Main, "mnuToolsCommand_Click", Main.mnuToolsCommand, EventArgs.Empty)
-        Dim f = MFWin.My.MyProject.Forms.frmCmdLine
+        Harness.Click("mnuToolsCommand_Click", Main.mnuToolsCommand)
+        Dim f = Forms.frmCmdLine
         Assert.True(f.Visible)
         f.txtCmdLine.Text = "components insert 2 ""ETHANE"""
         f.cmdSend.PerformClick()
@@ -300,25 +270,24 @@ Public Class FluidDefinitionTests
     <Fact>
     Public Sub SessionUnitsAreChosenFromEveryUnitsStart()
         NewFluid("METHANE", "WATER")
-        Dim forms = MFWin.My.MyProject.Forms
         ' Select > Units, the toolbar button, and the Units button of each form that has one; the
         ' data editor and the experimental-points form are reached through the forms that open them
         ' (the lists of the pure component form filled as its Load does).
         Dim starts As New Dictionary(Of String, Action) From {
-            {"menu", Sub() Harness.CallPrivate(Main, "mnuSelectUnits_Click", Main.mnuSelectUnits, EventArgs.Empty)},
-            {"toolbar", Sub() Harness.CallPrivate(Main, "tbrToolbar_ItemClicked", Main.tbrToolbar, New ToolStripItemClickedEventArgs(Main.tbrToolbar.Items("UnitCh")))},
+            {"menu", Sub() Harness.Click("mnuSelectUnits_Click", Main.mnuSelectUnits)},
+            {"toolbar", Sub() Harness.PressToolbarButton("UnitCh")},
             {"frmCompData", Sub()
-                                Harness.CallPrivate(forms.frmPureCompData, "FormActivate_Routine")
-                                Click(forms.frmPureCompData, "cmdEdit")
+                                Harness.CallPrivate(Forms.frmPureCompData, "FormActivate_Routine")
+                                Click(Forms.frmPureCompData, "cmdEdit")
                             End Sub},
-            {"frmAddExpGraphData", Sub() Click(forms.frmAsphaltenePrecipitationCurve, "cmdAddData")}}
+            {"frmAddExpGraphData", Sub() Click(Forms.frmAsphaltenePrecipitationCurve, "cmdAddData")}}
         For Each b In {"frmAsphaltenePrecipitationCurve.cmdAsphalteneUnits", "frmBlendFluids.cmdUnits", "frmLiqdropoutCurve.cmdLiquidDrpUnits",
                        "frmMatchAsphaltene.cmdUnits", "frmMatchBubble.cmdUnits", "frmMatchDensityVolume.cmdUnits", "frmMatchDew.cmdUnits",
                        "frmMatchOther.cmdUnits", "frmMatchViscosity.cmdUnits", "frmMatchWax.cmdUnits", "frmOLGA.CmdUnit", "frmPFInput.cmdUnits",
                        "frmPhaseEnvelope.cmdUnits", "frmPipesim.CmdUnit", "frmSelectComp.CmdUnit", "frmTolCalc.cmdUnit",
                        "frmWaxPrecipitationCurve.cmdWaxUnits", "frmInhibitorCalc.cmdUnits"}
             Dim part = b.Split("."c)
-            starts.Add(part(0), Sub() Click(CType(CallByName(forms, part(0), CallType.Get), Form), part(1)))
+            starts.Add(part(0), Sub() Click(CType(CallByName(Forms, part(0), CallType.Get), Form), part(1)))
         Next
         Dim british = True
         For Each entry In starts
@@ -345,19 +314,19 @@ Public Class FluidDefinitionTests
             Assert.Equal(unit, Mid(units.First(Function(l) l.StartsWith("TEMPERATURE")), 26, 12).Trim())
             british = Not british
         Next
-        Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "mnuFileClear_Click", Main.mnuFileClear, EventArgs.Empty))
+        Harness.WithDialogs(Sub() Harness.Click("mnuFileClear_Click", Main.mnuFileClear))
     End Sub
 
     <Fact>
     Public Sub StreamTypesAreDefinedSelectedAndDeleted()
         NewFluid("METHANE", "WATER")
         ' Selecting with no stream type defined is refused.
-        Dim none = Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "mnuSelectStreamTypesItem_Click", Main.mnuSelectStreamTypesItem(1), EventArgs.Empty))
+        Dim none = Harness.WithDialogs(Sub() Harness.Click("mnuSelectStreamTypesItem_Click", Main.mnuSelectStreamTypesItem(1)))
         Assert.Equal({"Warning: No stream types currently defined."}, none.ToArray())
         ' Define: an RKSA model set on the first tab of the models form (its licence granted as
         ' InitialiseModels would), whose Define Model opens frmDefStreamType; there ST1 takes all
         ' components and ST2 only the ticked METHANE.
-        Dim msgs = RunDialogs(Sub() Harness.CallPrivate(Main, "mnuSelectStreamTypesItem_Click", Main.mnuSelectStreamTypesItem(0), EventArgs.Empty),
+        Dim msgs = RunDialogs(Sub() Harness.Click("mnuSelectStreamTypesItem_Click", Main.mnuSelectStreamTypesItem(0)),
             Sub(fm)
                 If TypeOf fm Is Global.MFWin.frmModels Then
                     Dim m = DirectCast(fm, Global.MFWin.frmModels)
@@ -386,7 +355,7 @@ Public Class FluidDefinitionTests
         Assert.StartsWith("COMPONENTS:" & vbCrLf & "METHANE" & vbCrLf & "PHASE DESCRIPTORS:", Harness.Engine("show streamtype ST2;"))
         Dim listed As String = ""
         Dim before = Harness.OutputText().Length
-        msgs = RunDialogs(Sub() Harness.CallPrivate(Main, "mnuSelectStreamTypesItem_Click", Main.mnuSelectStreamTypesItem(1), EventArgs.Empty),
+        msgs = RunDialogs(Sub() Harness.Click("mnuSelectStreamTypesItem_Click", Main.mnuSelectStreamTypesItem(1)),
             Sub(fm)
                 Dim f = DirectCast(fm, Global.MFWin.frmSelStreamType)
                 listed = String.Join(",", f.lstStreamTypes.Items.Cast(Of String)())
@@ -397,7 +366,7 @@ Public Class FluidDefinitionTests
         Assert.Equal("ST1,ST2", listed)
         Assert.Contains("Active stream type: ST2", Harness.OutputText().Substring(before))
         Assert.StartsWith("ST2", Harness.Engine("show setstreamtype;"))
-        msgs = RunDialogs(Sub() Harness.CallPrivate(Main, "mnuSelectStreamTypesItem_Click", Main.mnuSelectStreamTypesItem(2), EventArgs.Empty),
+        msgs = RunDialogs(Sub() Harness.Click("mnuSelectStreamTypesItem_Click", Main.mnuSelectStreamTypesItem(2)),
             Sub(fm)
                 Dim f = DirectCast(fm, Global.MFWin.frmDelStreamType)
                 f.lstStreamTypes.SelectedItem = "ST1"
@@ -413,14 +382,14 @@ Public Class FluidDefinitionTests
     <Fact>
     Public Sub FreezeOutModelIsAddedForTheTickedComponent()
         NewFluid()
-        Dim none = Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "mnuSelectFreezeout_Click", Main.mnuSelectFreezeout, EventArgs.Empty))
+        Dim none = Harness.WithDialogs(Sub() Harness.Click("mnuSelectFreezeout_Click", Main.mnuSelectFreezeout))
         Assert.Equal({MULTIFLASH & ": A freeze out model cannot be loaded unless a component is already loaded"}, none.ToArray())
         NewFluid("METHANE", "WATER")
         Dim st As Integer
         Harness.Engine("model MRKSA rksa psat lden *; pd GAS gas MRKSA; pd LIQUID1 liquid MRKSA;", st)
         Assert.Equal(0, st)
         Dim listed As String = ""
-        Dim msgs = RunDialogs(Sub() Harness.CallPrivate(Main, "mnuSelectFreezeout_Click", Main.mnuSelectFreezeout, EventArgs.Empty),
+        Dim msgs = RunDialogs(Sub() Harness.Click("mnuSelectFreezeout_Click", Main.mnuSelectFreezeout),
             Sub(fm)
                 Dim f = DirectCast(fm, Global.MFWin.frmFreezeOut)
                 ' Without a fugacity model chosen the form refuses.

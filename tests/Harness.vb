@@ -14,15 +14,40 @@ Friend Module Harness
     Private started As Boolean
     Friend ReadOnly Property Main As Global.MFWin.frmMFWin
         Get
-            Return MFWin.My.MyProject.Forms.frmMFWin
+            Return Forms.frmMFWin
         End Get
     End Property
 
+    Friend ReadOnly Property Forms As Global.MFWin.My.MyProject.MyForms
+        Get
+            Return Global.MFWin.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>Runs the method of that name that takes as many arguments as given (a form can have a
+    ''' second handler of the same name without parameters).</summary>
     Friend Function CallPrivate(target As Object, name As String, ParamArray args() As Object) As Object
         Dim t As Type = If(TypeOf target Is Type, DirectCast(target, Type), target.GetType())
-        Dim m = t.GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static)
+        Dim m = t.GetMethods(BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static).
+            First(Function(mi) mi.Name = name AndAlso mi.GetParameters().Length = args.Length)
         Return m.Invoke(If(TypeOf target Is Type, Nothing, target), args)
     End Function
+
+    ''' <summary>Runs the main window's Click handler as its menu item or button (sender) raises it.</summary>
+    Friend Sub Click(handler As String, sender As Object)
+        CallPrivate(Main, handler, sender, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Runs a form's private Click handler, as its button does.</summary>
+    Friend Sub Press(f As Form, handler As String)
+        CallPrivate(f, handler, f, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Clicks a toolbar button through the tool strip's ItemClicked handler (Mono's
+    ''' PerformClick does not raise ItemClicked).</summary>
+    Friend Sub PressToolbarButton(name As String)
+        CallPrivate(Main, "tbrToolbar_ItemClicked", Main.tbrToolbar, New ToolStripItemClickedEventArgs(Main.tbrToolbar.Items(name)))
+    End Sub
 
     Friend Sub SetField(target As Object, name As String, value As Object)
         target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(target, value)
@@ -95,7 +120,7 @@ Friend Module Harness
         AYNUMV(gUnDefinedValue)
         gUnDefinedValue = -gUnDefinedValue
         SetField(f, "mMFRes_Dir", MFFile_dir)
-        MFWin.My.MyProject.Forms.frmModels.InitialiseModelsPreferences()
+        Forms.frmModels.InitialiseModelsPreferences()
         updateModifiedStatus(False, False)
         Application.DoEvents()
     End Sub
@@ -126,15 +151,135 @@ Friend Module Harness
         Return If(now.StartsWith(before), now.Substring(before.Length), now)
     End Function
 
+    ''' <summary>A fresh problem in K, bar and mol, and in the further units given ("quantity ""unit""").</summary>
+    Friend Sub NewProblem(ParamArray units() As String)
+        Start()
+        Engine("remove all;")
+        For Each pu In {"temperature ""K""", "pressure ""bar""", "amounts ""mol"""}.Concat(units)
+            Engine("inputunit " & pu & ";")
+            Engine("outputunit " & pu & ";")
+        Next
+        MFGetUnits()
+    End Sub
+
+    ''' <summary>Components as the Select Components form inserts them (petroleum fractions as the PF
+    ''' form sends them).</summary>
+    Friend Sub InsertComponents(ParamArray comps() As String)
+        For i = 0 To comps.Length - 1
+            Engine(If(comps(i).StartsWith("petrofracs"), comps(i), "components insert " & Str(i + 1) & " """ & comps(i) & """;"))
+        Next
+    End Sub
+
+    ''' <summary>What closing the Select Components form does, then the main window's display.</summary>
+    Friend Sub ShowComponents()
+        MFGetComps()
+        MFGetCurrComps()
+        MFGetInputConditions()
+        Main.UpdateCompDisplay(ncurrcomp)
+    End Sub
+
+    ''' <summary>File > Clear, then the given components as the Select Components form inserts and shows them.</summary>
+    Friend Sub NewFluid(ParamArray names() As String)
+        Start()
+        WithDialogs(Sub() Click("mnuFileClear_Click", Main.mnuFileClear))
+        InsertComponents(names)
+        ShowComponents()
+    End Sub
+
+    ''' <summary>A fresh problem in K, bar and mol (and the further units given): the components inserted
+    ''' and shown, amounts typed into the composition grid, temperature and pressure typed into the
+    ''' main window.</summary>
+    Friend Sub DefineFluid(comps() As String, amounts() As String, t As String, p As String, ParamArray units() As String)
+        NewProblem(units)
+        InsertComponents(comps)
+        ShowComponents()
+        For i = 0 To amounts.Length - 1
+            SetAmount(i, amounts(i))
+        Next
+        Assert.Empty(TypeCondition(0, t))
+        Assert.Empty(TypeCondition(1, p))
+    End Sub
+
+    ''' <summary>Types an amount into a row of the composition grid (its Change handler); returns the
+    ''' message boxes seen.</summary>
+    Friend Function TypeAmount(row As Integer, value As String) As List(Of String)
+        Main.fpsComposition.ActiveSheet.SetText(row, 1, value)
+        Return WithDialogs(Sub() CallPrivate(Main, "fpsComposition_Change", Main.fpsComposition, New FarPoint.Win.Spread.ChangeEventArgs(row, 1)))
+    End Function
+
+    ''' <summary>Types an amount that the program takes as it is.</summary>
+    Friend Sub SetAmount(row As Integer, value As String)
+        Assert.Empty(TypeAmount(row, value))
+        Assert.Equal(value, CompAmount(row + 1))
+    End Sub
+
+    ''' <summary>Types a condition into the main window's box and leaves it (its Validating handler);
+    ''' returns the message boxes seen.</summary>
+    Friend Function TypeCondition(index As Short, value As String) As List(Of String)
+        Main.txtCondIn(index).Text = value
+        Return WithDialogs(Sub() CallPrivate(Main, "txtCondIn_Validating", Main.txtCondIn(index), New System.ComponentModel.CancelEventArgs()))
+    End Function
+
+    ''' <summary>The number after label (up to the next space or line end).</summary>
+    Friend Function ValueAfter(text As String, label As String) As Double
+        Dim i = text.IndexOf(label)
+        Assert.True(i >= 0, "'" & label & "' not in: " & text)
+        Dim rest = text.Substring(i + label.Length).TrimStart()
+        Dim e = rest.IndexOfAny({" "c, vbCr(0), vbLf(0)})
+        Return Double.Parse(If(e < 0, rest, rest.Substring(0, e)), Globalization.CultureInfo.InvariantCulture)
+    End Function
+
+    ''' <summary>The X (or Y) values of a chart series.</summary>
+    Friend Function Values(s As Steema.TeeChart.Styles.Series, x As Boolean) As Double()
+        Dim v = If(x, s.XValues, s.YValues)
+        Return Enumerable.Range(0, s.Count).Select(Function(i) v.Value(i)).ToArray()
+    End Function
+
+    ''' <summary>Answers a chart's Options dialog: the legend text of graph number graph, then OK.</summary>
+    Friend Function LegendAnswer(graph As Integer, legend As String) As Func(Of Form, Boolean)
+        Return Function(fm)
+                   Dim d = TryCast(fm, Global.MFWin.frmPhEnvLegend)
+                   If d Is Nothing Then Return False
+                   d.NUpDnGraphNo.Value = graph
+                   d.txtLegend.Text = legend
+                   Press(d, "cmdOK_Click")
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>Types text into a grid cell as the user does: edit mode on, text, edit mode off.</summary>
+    Friend Sub TypeCell(grid As FarPoint.Win.Spread.FpSpread, r As Integer, c As Integer, text As String)
+        Dim dgv = grid.Controls.OfType(Of DataGridView)().First()
+        grid.ActiveSheet.SetActiveCell(r, c)
+        dgv.CurrentCell = dgv(c, r)
+        Application.DoEvents()
+        Assert.True(dgv.BeginEdit(False))
+        dgv.EditingControl.Text = text
+        dgv.EndEdit()
+        Application.DoEvents()
+    End Sub
+
+    ' Model sets and a petroleum fraction as the Models and PF forms send them.
+    Friend Const HydrateModels As String = "model Mhyd1Mrksa hydrate I Mrksa; model Mhyd2Mrksa hydrate II Mrksa; pd Hydrate1 hydrate Mhyd1Mrksa; pd Hydrate2 hydrate Mhyd2Mrksa;"
+    Friend Const WaxModels As String = "model MwaxMrksa gfp Mrksa; pd Wax multisolid MwaxMrksa;"
+    Friend Const CoutinhoModels As String = "model MwaxMrksa coutinho wilson Mrksa; pd Wax solidsolution MwaxMrksa;"
+    Friend Const NC20 As String = "petrofracs insert ""NC20"" nparaffin data MW 282 SG 0.79 ;;"
+
     ''' <summary>The commands that the Models form sends for an RKSA equation of state with gas,
     ''' liquid and water phases, plus the extra statements given.</summary>
     Friend Sub DefineModels(ParamArray extra() As String)
+        SendModels({"remove pds; remove models; remove bipsets;", "bipdata oilandgas infobips;", "bipset RKSABIP 1;",
+                    "model Mrksa rksa psat lden * RKSABIP;", "remove pd;", "pd Gas gas Mrksa * * * * * * ;",
+                    "pd Liquid1 liquid Mrksa * * * * * * ;", "key Liquid1 not 007732-18-5;",
+                    "pd Water liquid Mrksa * * * * * * ;", "key Water 007732-18-5;"}.Concat(extra).ToArray())
+    End Sub
+
+    ''' <summary>Sends model and phase descriptor commands, each accepted by the engine, then reads
+    ''' the phase descriptors back as the Models form does.</summary>
+    Friend Sub SendModels(ParamArray cmds() As String)
         Dim s As Integer
-        For Each cmd In {"remove pds; remove models; remove bipsets;", "bipdata oilandgas infobips;", "bipset RKSABIP 1;",
-                         "model Mrksa rksa psat lden * RKSABIP;", "remove pd;", "pd Gas gas Mrksa * * * * * * ;",
-                         "pd Liquid1 liquid Mrksa * * * * * * ;", "key Liquid1 not 007732-18-5;",
-                         "pd Water liquid Mrksa * * * * * * ;", "key Water 007732-18-5;"}.Concat(extra)
-            Harness.Engine(cmd, s)
+        For Each cmd In cmds
+            Engine(cmd, s)
             Assert.True(s <= 0, cmd & " -> " & Left(MFOutputText, 300))
         Next
         MFGetPDsEx()
@@ -142,24 +287,32 @@ Friend Module Harness
 
     ''' <summary>
     ''' Runs action while every form that opens on top of the forms open now is handed to answer
-    ''' (message boxes included); answer returns True once it has dealt with the form. Returns the
-    ''' captions and texts of the message boxes seen.
+    ''' (message boxes included); answer returns True once it has dealt with the form. Message boxes
+    ''' get reply(their text), OK without reply. Returns the captions and texts of the message boxes
+    ''' seen; a failure in answer is thrown once action has ended.
     ''' </summary>
-    Friend Function WithDialogs(action As Action, Optional answer As Func(Of Form, Boolean) = Nothing) As List(Of String)
+    Friend Function WithDialogs(action As Action, Optional answer As Func(Of Form, Boolean) = Nothing, Optional reply As Func(Of String, DialogResult) = Nothing) As List(Of String)
         Dim seen As New List(Of String)
         Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
         Dim done As New HashSet(Of Form)
+        Dim failure As Exception = Nothing
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                For Each fm As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                    If before.Contains(fm) OrElse done.Contains(fm) OrElse Not fm.Visible Then Continue For
                                    If fm.GetType().Name = "MessageBoxForm" Then
-                                       seen.Add(fm.Text & ": " & MessageText(fm))
+                                       Dim text = MessageText(fm)
+                                       seen.Add(fm.Text & ": " & text)
                                        done.Add(fm)
-                                       fm.DialogResult = DialogResult.OK
+                                       fm.DialogResult = If(reply Is Nothing, DialogResult.OK, reply(text))
                                        fm.Close()
-                                   ElseIf answer IsNot Nothing AndAlso answer(fm) Then
-                                       done.Add(fm)
+                                   ElseIf answer IsNot Nothing Then
+                                       Try
+                                           If answer(fm) Then done.Add(fm)
+                                       Catch ex As Exception
+                                           done.Add(fm)
+                                           failure = ex
+                                       End Try
                                    End If
                                Next
                            End Sub
@@ -171,6 +324,7 @@ Friend Module Harness
             t.Stop()
             t.Dispose()
         End Try
+        If failure IsNot Nothing Then Throw New Exception("answering " & String.Join(" | ", seen), failure)
         Return seen
     End Function
 

@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Imports System.Drawing
 Imports System.Drawing.Printing
 Imports System.Reflection
@@ -10,50 +9,10 @@ Imports MFWin.MFWin
 ''' handler on a fluid that the test defines.
 ''' </summary>
 Public Class MainWindowTests
-    Private Shared ReadOnly Property Main As Global.MFWin.frmMFWin
-        Get
-            Return Harness.Main
-        End Get
-    End Property
-
-    ''' <summary>
-    ''' Runs action while message boxes get the replies in turn (OK once they run out) and every other
-    ''' new form is handed to answer; returns the captions and texts of the boxes.
-    ''' </summary>
+    ''' <summary>Harness.WithDialogs where message boxes get the replies in turn (OK once they run out).</summary>
     Private Shared Function Answering(action As Action, replies() As DialogResult, Optional answer As Func(Of Form, Boolean) = Nothing) As List(Of String)
-        Dim seen As New List(Of String)
         Dim pending As New Queue(Of DialogResult)(replies)
-        Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
-        Dim done As New HashSet(Of Form)
-        Dim failure As Exception = Nothing
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each fm As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If before.Contains(fm) OrElse done.Contains(fm) OrElse Not fm.Visible Then Continue For
-                                   If fm.GetType().Name = "MessageBoxForm" Then
-                                       Dim fi = fm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                       seen.Add(fm.Text & ": " & CStr(fi.GetValue(fm)))
-                                       done.Add(fm)
-                                       fm.DialogResult = If(pending.Count > 0, pending.Dequeue(), DialogResult.OK)
-                                   ElseIf answer IsNot Nothing Then
-                                       Try
-                                           If answer(fm) Then done.Add(fm)
-                                       Catch ex As Exception
-                                           done.Add(fm)
-                                           failure = ex
-                                       End Try
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            action()
-            Application.DoEvents()
-        Finally
-            t.Stop()
-            t.Dispose()
-        End Try
-        If failure IsNot Nothing Then Throw New Exception("answering " & String.Join(" | ", seen), failure)
+        Dim seen = Harness.WithDialogs(action, answer, Function(text) If(pending.Count > 0, pending.Dequeue(), DialogResult.OK))
         ' Mono leaves the owner of a modal dialog that only hides itself disabled (frmExportCOPP,
         ' the sheet configuration); the later tests need the main window as a user finds it.
         Main.Enabled = True
@@ -79,38 +38,16 @@ Public Class MainWindowTests
         fm.BeginInvoke(New MethodInvoker(Sub() action()))
     End Sub
 
-    Private Shared Sub Click(handler As String, sender As Object)
-        Harness.CallPrivate(Main, handler, sender, EventArgs.Empty)
-    End Sub
-
     ''' <summary>A fresh problem in K, bar and mol with the components inserted as the Select
     ''' Components form inserts them, shown on the main window.</summary>
     Private Shared Sub DefineFluid(ParamArray comps() As String)
-        Harness.Start()
+        Harness.NewProblem()
         updateModifiedStatus(False, False)
-        Harness.Engine("remove all;")
-        For Each pu In {"temperature ""K""", "pressure ""bar""", "amounts ""mol"""}
-            Harness.Engine("inputunit " & pu & ";")
-            Harness.Engine("outputunit " & pu & ";")
-        Next
-        MFGetUnits()
-        For i = 0 To comps.Length - 1
-            Harness.Engine("components insert " & Str(i + 1) & " """ & comps(i) & """;")
-        Next
+        Harness.InsertComponents(comps)
         Main.UpdateInputDisplayStr()
+        ' Mono can leave the main window disabled after an earlier test's dialog; a user finds it enabled.
+        Main.Enabled = True
     End Sub
-
-    ''' <summary>Types an amount into the composition grid (its Change handler).</summary>
-    Private Shared Function TypeAmount(row As Integer, value As String) As List(Of String)
-        Main.fpsComposition.ActiveSheet.SetText(row, 1, value)
-        Return Answering(Sub() Harness.CallPrivate(Main, "fpsComposition_Change", Main.fpsComposition, New FarPoint.Win.Spread.ChangeEventArgs(row, 1)), {})
-    End Function
-
-    ''' <summary>Types a condition into its box and leaves it (its Validating handler).</summary>
-    Private Shared Function TypeCondition(index As Short, value As String) As List(Of String)
-        Main.txtCondIn(index).Text = value
-        Return Answering(Sub() Harness.CallPrivate(Main, "txtCondIn_Validating", Main.txtCondIn(index), New CancelEventArgs()), {})
-    End Function
 
     ''' <summary>A gas with amounts and conditions typed into the main window.</summary>
     Private Shared Sub DefineGas()
@@ -134,11 +71,16 @@ Public Class MainWindowTests
         Dim s As Integer
         Harness.Engine("write """ & file & """ problem ;", s)
         Assert.Equal(0, s)
+        EmptyProblem()
+        Return file
+    End Function
+
+    ''' <summary>An empty, unmodified problem on the main window.</summary>
+    Private Shared Sub EmptyProblem()
         Harness.Engine("remove all;")
         Main.UpdateInputDisplay()
         updateModifiedStatus(False, False)
-        Return file
-    End Function
+    End Sub
 
     ''' <summary>Presses the OK (or Print) button of a common dialog: page setup, print.</summary>
     Private Shared Function OkAnswer(fm As Form) As Boolean
@@ -329,22 +271,15 @@ Public Class MainWindowTests
         Assert.EndsWith("loadme.mfl", Main.Text)
         Assert.Equal("&1 " & file, Main.mnuRecentlyUsedFile(0).Text)
         ' toolbar Open
-        Harness.Engine("remove all;")
-        Main.UpdateInputDisplay()
-        updateModifiedStatus(False, False)
-        Dim item = Main.tbrToolbar.Items("ID_OPEN")
-        Answering(Sub() Harness.CallPrivate(Main, "tbrToolbar_ItemClicked", Main.tbrToolbar, New ToolStripItemClickedEventArgs(item)), {}, FileDialogAnswer(file))
+        EmptyProblem()
+        Answering(Sub() Harness.PressToolbarButton("ID_OPEN"), {}, FileDialogAnswer(file))
         Assert.Equal("load me", Main.txtFluidComments.Text)
         ' recent-files entry 1
-        Harness.Engine("remove all;")
-        Main.UpdateInputDisplay()
-        updateModifiedStatus(False, False)
+        EmptyProblem()
         Click("mnuRecentlyUsedFile_Click", Main.mnuRecentlyUsedFile(0))
         Assert.Equal("load me", Main.txtFluidComments.Text)
         ' a file dropped on the output window
-        Harness.Engine("remove all;")
-        Main.UpdateInputDisplay()
-        updateModifiedStatus(False, False)
+        EmptyProblem()
         Dim data As New DataObject(DataFormats.FileDrop, New String() {file})
         Harness.CallPrivate(Main, "fpsOutput_DragDrop", Main.fpsOutput, New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
         Assert.Equal("load me", Main.txtFluidComments.Text)
@@ -404,8 +339,7 @@ Public Class MainWindowTests
         Assert.False(FileModified)
         ' a plain save of the named file (toolbar Save) keeps the old file as .mfb
         TypeCondition(0, "350")
-        Dim item = Main.tbrToolbar.Items("ID_SAVE")
-        Answering(Sub() Harness.CallPrivate(Main, "tbrToolbar_ItemClicked", Main.tbrToolbar, New ToolStripItemClickedEventArgs(item)), {})
+        Answering(Sub() Harness.PressToolbarButton("ID_SAVE"), {})
         Dim backup = Path.Combine(Harness.WorkDir, "savedgas.mfb")
         Assert.True(IO.File.Exists(backup))
         Assert.DoesNotContain("350", IO.File.ReadAllText(backup))

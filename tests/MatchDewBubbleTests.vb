@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Imports MFWin.MFWin
 
 ''' <summary>
@@ -7,48 +6,12 @@ Imports MFWin.MFWin
 ''' as match table commands, and the result reaches the output window and the match graph.
 ''' </summary>
 Public Class MatchDewBubbleTests
-    Private Shared ReadOnly Property Main As Global.MFWin.frmMFWin
-        Get
-            Return Harness.Main
-        End Get
-    End Property
-
     ''' <summary>Light ends and a C7+ fraction in K, bar and mol, entered as the program enters them,
     ''' with the RKSA gas/liquid/water phases that the Models form sends.</summary>
     Private Shared Sub DefineFluid()
-        Harness.Start()
-        Harness.Engine("remove all;")
-        For Each pu In {"temperature ""K""", "pressure ""bar""", "amounts ""mol"""}
-            Harness.Engine("inputunit " & pu & ";")
-            Harness.Engine("outputunit " & pu & ";")
-        Next
-        MFGetUnits()
-        Harness.Engine("components insert  1 ""METHANE"";")
-        Harness.Engine("components insert  2 ""PROPANE"";")
-        Harness.Engine("components insert  3 ""N-PENTANE"";")
-        Harness.Engine("petrofracs insert ""C7+"" Normal data MW 110 SG 0.75 ;;")
-        MFGetComps()
-        MFGetCurrComps()
-        MFGetInputConditions()
-        Main.UpdateCompDisplay(ncurrcomp)
-        Dim amounts = {"0.78", "0.12", "0.05", "0.05"}
-        For i = 0 To amounts.Length - 1
-            Main.fpsComposition.ActiveSheet.SetText(i, 1, amounts(i))
-            Harness.CallPrivate(Main, "fpsComposition_Change", Main.fpsComposition, New FarPoint.Win.Spread.ChangeEventArgs(i, 1))
-        Next
-        For Each c In {New With {.i = 0S, .v = "300"}, New With {.i = 1S, .v = "50"}}
-            Main.txtCondIn(c.i).Text = c.v
-            Assert.Empty(Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "txtCondIn_Validating", Main.txtCondIn(c.i), New CancelEventArgs())))
-        Next
-        Dim s As Integer
-        For Each cmd In {"remove pds; remove models; remove bipsets;", "bipdata oilandgas infobips;", "bipset RKSABIP 1;",
-                         "model Mrksa rksa psat lden * RKSABIP;", "remove pd;", "pd Gas gas Mrksa * * * * * * ;",
-                         "pd Liquid1 liquid Mrksa * * * * * * ;", "key Liquid1 not 007732-18-5;",
-                         "pd Water liquid Mrksa * * * * * * ;", "key Water 007732-18-5;"}
-            Harness.Engine(cmd, s)
-            Assert.True(s <= 0, cmd & " -> " & Left(MFOutputText, 300))
-        Next
-        MFGetPDsEx()
+        Harness.DefineFluid({"METHANE", "PROPANE", "N-PENTANE", "petrofracs insert ""C7+"" Normal data MW 110 SG 0.75 ;;"},
+                            {"0.78", "0.12", "0.05", "0.05"}, "300", "50")
+        Harness.DefineModels()
     End Sub
 
     ''' <summary>
@@ -60,7 +23,7 @@ Public Class MatchDewBubbleTests
         Dim item = Main.mnuToolsMatchingItem(index)
         Dim busy As New HashSet(Of Form)
         Dim failure As Exception = Nothing
-        Dim boxes = Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "mnuToolsMatchingItem_Click", item, EventArgs.Empty),
+        Dim boxes = Harness.WithDialogs(Sub() Harness.Click("mnuToolsMatchingItem_Click", item),
                                    Function(fm)
                                        If busy.Contains(fm) Then Return False
                                        If TypeOf fm Is Global.MFWin.frmMatchGraph Then
@@ -86,7 +49,7 @@ Public Class MatchDewBubbleTests
                                                                                 Catch ex As Exception
                                                                                     failure = ex
                                                                                 End Try
-                                                                                Harness.CallPrivate(fm, "cmdClose_Click", fm, EventArgs.Empty)
+                                                                                Harness.Press(fm, "cmdClose_Click")
                                                                             End Sub))
                                            Return True
                                        End If
@@ -121,9 +84,9 @@ Public Class MatchDewBubbleTests
         Dim before = Harness.OutputText()
         Dim graph As New Dictionary(Of String, Double(,))
         Dim boxes = ClickMatching(0, Sub(f)
-                                         Harness.CallPrivate(f, "cmdClear_Click", f, EventArgs.Empty)
+                                         Harness.Press(f, "cmdClear_Click")
                                          TypeCells(f, {"250", "60"}, {"270", "90"})
-                                         Harness.CallPrivate(f, "cmdMatch_Click", f, EventArgs.Empty)
+                                         Harness.Press(f, "cmdMatch_Click")
                                      End Sub, graph)
         Assert.Empty(boxes)
         Dim o = NewOutput(before)
@@ -146,11 +109,11 @@ Public Class MatchDewBubbleTests
         Dim reloaded As String = ""
         Dim boxes = ClickMatching(1, Sub(f)
                                          Dim b = DirectCast(f, Global.MFWin.frmMatchBubble)
-                                         Harness.CallPrivate(f, "cmdClear_Click", f, EventArgs.Empty)
+                                         Harness.Press(f, "cmdClear_Click")
                                          TypeCells(f, {"320", "150"})
                                          b.txtGOR.Text = "2000"
                                          b.cboGORUnits.Text = "scf/stb"
-                                         Harness.CallPrivate(f, "cmdMatch_Click", f, EventArgs.Empty)
+                                         Harness.Press(f, "cmdMatch_Click")
                                          ' After the graph the form reloads the stored table from the engine.
                                          reloaded = b.fpsData.ActiveSheet.GetText(1, 1) & " " & b.fpsData.ActiveSheet.GetText(1, 2) & " " & b.txtGOR.Text & " " & b.cboGORUnits.Text
                                      End Sub, graph)
@@ -171,23 +134,23 @@ Public Class MatchDewBubbleTests
         ' A typed entry that is not a number is refused and cleared; Match with nothing entered is refused.
         Dim grid As String = Nothing
         Dim boxes = ClickMatching(0, Sub(f)
-                                         Harness.CallPrivate(f, "cmdClear_Click", f, EventArgs.Empty)
+                                         Harness.Press(f, "cmdClear_Click")
                                          TypeCells(f, {"abc", "60"})
                                          grid = DirectCast(f, Global.MFWin.frmMatchDew).fpsData.ActiveSheet.GetText(1, 1)
-                                         Harness.CallPrivate(f, "cmdClear_Click", f, EventArgs.Empty)
-                                         Harness.CallPrivate(f, "cmdMatch_Click", f, EventArgs.Empty)
+                                         Harness.Press(f, "cmdClear_Click")
+                                         Harness.Press(f, "cmdMatch_Click")
                                      End Sub, graph)
         Assert.Equal({MULTIFLASH & ": Entry must be a number.", MULTIFLASH & ": You must enter at least one data point."}, boxes)
         Assert.Equal("", grid)
         ' Bubble point: a grid cell that is not a number stops Match before any command.
         Dim before = Harness.OutputText()
         boxes = ClickMatching(1, Sub(f)
-                                     Harness.CallPrivate(f, "cmdClear_Click", f, EventArgs.Empty)
+                                     Harness.Press(f, "cmdClear_Click")
                                      DirectCast(f, Global.MFWin.frmMatchBubble).fpsData.ActiveSheet.SetText(1, 1, "3OO")
                                      DirectCast(f, Global.MFWin.frmMatchBubble).fpsData.ActiveSheet.SetText(1, 2, "100")
-                                     Harness.CallPrivate(f, "cmdMatch_Click", f, EventArgs.Empty)
-                                     Harness.CallPrivate(f, "cmdClear_Click", f, EventArgs.Empty)
-                                     Harness.CallPrivate(f, "cmdMatch_Click", f, EventArgs.Empty)
+                                     Harness.Press(f, "cmdMatch_Click")
+                                     Harness.Press(f, "cmdClear_Click")
+                                     Harness.Press(f, "cmdMatch_Click")
                                  End Sub, graph)
         Assert.Equal({MULTIFLASH & ": Entry must be a number.", MULTIFLASH & ": You must enter at least one data point."}, boxes)
         Assert.DoesNotContain("match table bubblepoint", NewOutput(before))

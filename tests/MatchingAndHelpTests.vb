@@ -1,5 +1,3 @@
-Imports System.ComponentModel
-Imports System.Globalization
 Imports MFWin.MFWin
 
 ''' <summary>
@@ -8,51 +6,10 @@ Imports MFWin.MFWin
 ''' that the test defines through the program.
 ''' </summary>
 Public Class MatchingAndHelpTests
-    Private Shared ReadOnly Property Main As Global.MFWin.frmMFWin
-        Get
-            Return Harness.Main
-        End Get
-    End Property
-
-    Private Shared ReadOnly Property Forms As Global.MFWin.My.MyProject.MyForms
-        Get
-            Return Global.MFWin.My.MyProject.Forms
-        End Get
-    End Property
-
-    ''' <summary>A fresh problem in K, bar and mol: components as the Select Components form inserts
-    ''' them (petroleum fractions as the PF form sends them), amounts typed into the composition
-    ''' grid, temperature and pressure typed into the main window.</summary>
+    ''' <summary>Harness.DefineFluid with densities in mol/m3 and viscosities in Pa s.</summary>
     Private Shared Sub DefineFluid(comps() As String, amounts() As String, t As String, p As String)
-        Harness.Start()
-        Harness.Engine("remove all;")
-        For Each pu In {"temperature ""K""", "pressure ""bar""", "amounts ""mol""", "density ""mol/m3""", "viscosity ""Pa s"""}
-            Harness.Engine("inputunit " & pu & ";")
-            Harness.Engine("outputunit " & pu & ";")
-        Next
-        MFGetUnits()
-        For i = 0 To comps.Length - 1
-            If comps(i).StartsWith("petrofracs") Then
-                Harness.Engine(comps(i))
-            Else
-                Harness.Engine("components insert " & Str(i + 1) & " """ & comps(i) & """;")
-            End If
-        Next
-        MFGetComps()
-        MFGetCurrComps()
-        MFGetInputConditions()
-        Main.UpdateCompDisplay(ncurrcomp)
-        For i = 0 To amounts.Length - 1
-            Main.fpsComposition.ActiveSheet.SetText(i, 1, amounts(i))
-            Harness.CallPrivate(Main, "fpsComposition_Change", Main.fpsComposition, New FarPoint.Win.Spread.ChangeEventArgs(i, 1))
-            Assert.Equal(amounts(i), CompAmount(i + 1))
-        Next
-        For Each c In {New With {.i = 0S, .v = t}, New With {.i = 1S, .v = p}}
-            Main.txtCondIn(c.i).Text = c.v
-            Assert.Empty(Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "txtCondIn_Validating", Main.txtCondIn(c.i), New CancelEventArgs())))
-        Next
+        Harness.DefineFluid(comps, amounts, t, p, "density ""mol/m3""", "viscosity ""Pa s""")
     End Sub
-
 
     ''' <summary>
     ''' Clicks Tools > Matching > item index; each form that opens is handed to the step for its
@@ -62,7 +19,7 @@ Public Class MatchingAndHelpTests
     Private Shared Function ClickMatching(index As Short, steps As Dictionary(Of Type, Action(Of Form))) As List(Of String)
         Dim item = Main.mnuToolsMatchingItem(index)
         Dim busy As New HashSet(Of Form)
-        Return Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "mnuToolsMatchingItem_Click", item, EventArgs.Empty),
+        Return Harness.WithDialogs(Sub() Harness.Click("mnuToolsMatchingItem_Click", item),
                                    Function(fm)
                                        If busy.Contains(fm) OrElse Not steps.ContainsKey(fm.GetType()) Then Return False
                                        busy.Add(fm)
@@ -70,27 +27,6 @@ Public Class MatchingAndHelpTests
                                        fm.BeginInvoke(Sub() steps(fm.GetType())(fm))
                                        Return True
                                    End Function)
-    End Function
-
-    ''' <summary>Runs a form's private Click handler, as its button does.</summary>
-    Private Shared Sub Press(f As Form, handler As String)
-        Harness.CallPrivate(f, handler, f, EventArgs.Empty)
-    End Sub
-
-    Private Shared Function Values(s As Steema.TeeChart.Styles.Series, x As Boolean) As Double()
-        Dim v = If(x, s.XValues, s.YValues)
-        Return Enumerable.Range(0, s.Count).Select(Function(i) v.Value(i)).ToArray()
-    End Function
-
-    Private Shared Function Num(text As String, after As String) As Double
-        Dim p = text.IndexOf(after)
-        Assert.True(p >= 0, "no '" & after & "' in: " & text)
-        Dim rest = text.Substring(p + after.Length).TrimStart()
-        Dim e = 0
-        While e < rest.Length AndAlso ("0123456789.-+Ee".IndexOf(rest(e)) >= 0)
-            e += 1
-        End While
-        Return Double.Parse(rest.Substring(0, e), CultureInfo.InvariantCulture)
     End Function
 
     ''' <summary>A dead oil with light ends, a heavy fraction and an asphaltene fraction.</summary>
@@ -121,8 +57,8 @@ Public Class MatchingAndHelpTests
         Assert.Contains("match bubblepoint 1.0 temperature  350 pressure  120;", o)
         Assert.Contains("match asphaltene ade temperature  350 pressure  250;", o)
         ' The bubble point is fitted to 120 bar, then the asphaltene onset to 250 bar.
-        Assert.InRange(Num(o, "after"), 119.9, 120.1)
-        Assert.NotEqual(1.0, Num(o, "solubility multiplier ="))
+        Assert.InRange(ValueAfter(o, "after"), 119.9, 120.1)
+        Assert.NotEqual(1.0, ValueAfter(o, "solubility multiplier ="))
         ' The form shows the stored match when it opens again.
         Dim f2 = Forms.frmMatchAsphaltene
         Harness.CallPrivate(f2, "FormActivate_Routine")
@@ -222,12 +158,7 @@ Public Class MatchingAndHelpTests
                                                       seen.Header &= "|cleared:" & g.TChart1.Series.Count & g.cmdWriteToExcel.Enabled
                                                       Press(g, "cmdClose_Click")
                                                   End Sub},
-            {GetType(Global.MFWin.frmPhEnvLegend), Sub(fm)
-                                                       Dim d = DirectCast(fm, Global.MFWin.frmPhEnvLegend)
-                                                       d.NUpDnGraphNo.Value = 1
-                                                       d.txtLegend.Text = "Lab density"
-                                                       Harness.CallPrivate(d, "cmdOK_Click", d, EventArgs.Empty)
-                                                   End Sub}})
+            {GetType(Global.MFWin.frmPhEnvLegend), Sub(fm) LegendAnswer(1, "Lab density")(fm)}})
         ' Match on an empty grid is refused with the form's message.
         Assert.Equal({MULTIFLASH & ": You must enter at least one data point.", "Print Preview: No printers are installed."}, boxes)
         Dim o = NewOutput(before)
@@ -282,9 +213,9 @@ Public Class MatchingAndHelpTests
 
     <Fact>
     Public Sub J46_MatchWax()
-        DefineFluid({"METHANE", "N-DECANE", "petrofracs insert ""NC20"" nparaffin data MW 282 SG 0.79 ;;", "petrofracs insert ""C30"" Normal data MW 420 SG 0.9 ;;"},
+        DefineFluid({"METHANE", "N-DECANE", NC20, "petrofracs insert ""C30"" Normal data MW 420 SG 0.9 ;;"},
                     {"0.3", "0.5", "0.1", "0.1"}, "300", "10")
-        DefineModels("model MwaxMrksa coutinho wilson Mrksa; pd Wax solidsolution MwaxMrksa;")
+        DefineModels(CoutinhoModels)
         Dim before = Harness.OutputText()
         Dim seen As New ChartSeen, reloaded As String = ""
         Dim boxes = ClickMatching(3, New Dictionary(Of Type, Action(Of Form)) From {
@@ -344,7 +275,7 @@ Public Class MatchingAndHelpTests
     ''' <summary>Clicks Help > item index, answering the forms it opens with answer.</summary>
     Private Shared Function ClickHelp(index As Short, Optional answer As Func(Of Form, Boolean) = Nothing) As List(Of String)
         Dim item = Main.mnuHelpSelection(index)
-        Return Harness.WithDialogs(Sub() Harness.CallPrivate(Main, "mnuHelpSelection_Click", item, EventArgs.Empty), answer)
+        Return Harness.WithDialogs(Sub() Harness.Click("mnuHelpSelection_Click", item), answer)
     End Function
 
     <Fact>

@@ -7,13 +7,6 @@ Imports Microsoft.Win32
 ''' each run from its menu item behind the licence.
 ''' </summary>
 Public Class ModelAndDataTests
-
-    Private ReadOnly Property Main As Global.MFWin.frmMFWin
-        Get
-            Return Harness.Main
-        End Get
-    End Property
-
     ''' <summary>Runs start while each form that shows is handed to work (which must close or hide
     ''' it) - again each time it shows anew; message boxes are closed and their texts returned.
     ''' The work runs from the dialog's own message loop, so that the boxes and dialogs it opens
@@ -83,29 +76,6 @@ Public Class ModelAndDataTests
         b.PerformClick()
     End Sub
 
-    ''' <summary>A menu item's Click handler, as the item raises it.</summary>
-    Private Sub Menu(handler As String, item As Object)
-        Dim m = GetType(Global.MFWin.frmMFWin).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(Object), GetType(EventArgs)}, Nothing)
-        m.Invoke(Main, {item, EventArgs.Empty})
-    End Sub
-
-    ''' <summary>File > Clear, then the given components (engine commands as the dialog sends them).</summary>
-    Private Sub NewFluid(ParamArray names() As String)
-        Harness.Start()
-        Harness.WithDialogs(Sub() Menu("mnuFileClear_Click", Main.mnuFileClear))
-        For i = 0 To names.Length - 1
-            Harness.Engine("components insert " & Str(i + 1) & " """ & names(i) & """;")
-        Next
-        MFGetComps()
-        MFGetCurrComps()
-        MFGetInputConditions()
-        Main.UpdateCompDisplay(ncurrcomp)
-    End Sub
-
-    Private Function NewOutput(before As String) As String
-        Return Harness.OutputText().Substring(before.Length)
-    End Function
-
     ' ---------------------------------------------------------------- J16, J17: frmModels
 
     ''' <summary>
@@ -131,7 +101,7 @@ Public Class ModelAndDataTests
 
     Private Sub OpenModels(menuHandler As String, work As Action(Of Global.MFWin.frmModels), ByRef msgs As List(Of String))
         Dim item As Object = If(menuHandler = "mnuSelectModel_Click", CObj(Main.mnuSelectModel), CObj(Main.mnuToolsPreferencesModels))
-        msgs = RunDialogs(Sub() Menu(menuHandler, item),
+        msgs = RunDialogs(Sub() Harness.Click(menuHandler, item),
                           Sub(fm)
                               Dim f = DirectCast(fm, Global.MFWin.frmModels)
                               work(f)
@@ -256,7 +226,7 @@ Public Class ModelAndDataTests
     Public Sub PropertyOutputLevelIsSetFromTheDialog()
         NewFluid("METHANE")
         Dim shown As String = Nothing
-        Dim msgs = RunDialogs(Sub() Menu("mnuSelectPropOut_Click", Main.mnuSelectPropOut),
+        Dim msgs = RunDialogs(Sub() Harness.Click("mnuSelectPropOut_Click", Main.mnuSelectPropOut),
             Sub(fm)
                 Dim f = DirectCast(fm, Global.MFWin.frmPropOut)
                 ' Ticking level 2 ticks the lower levels too (CheckOptions).
@@ -325,7 +295,7 @@ Public Class ModelAndDataTests
         Dim chosen As String = Nothing
         Directory.CreateDirectory(folder)
         Try
-            Dim msgs = RunDialogs(Sub() Menu("mnuToolsPreferencesUnits_Click", Main.mnuToolsPreferencesUnits),
+            Dim msgs = RunDialogs(Sub() Harness.Click("mnuToolsPreferencesUnits_Click", Main.mnuToolsPreferencesUnits),
                 Sub(fm)
                     If TypeOf fm Is Global.MFWin.frmPreferencesSetup Then
                         Dim f = DirectCast(fm, Global.MFWin.frmPreferencesSetup)
@@ -373,7 +343,7 @@ Public Class ModelAndDataTests
         NewFluid("METHANE")
         Dim saved = SaveKeys("Units", "MainWindow", "PropertyOutput", "Paths")
         Try
-            Dim msgs = RunDialogs(Sub() Menu("mnuToolsPreferencesUnits_Click", Main.mnuToolsPreferencesUnits),
+            Dim msgs = RunDialogs(Sub() Harness.Click("mnuToolsPreferencesUnits_Click", Main.mnuToolsPreferencesUnits),
                 Sub(fm)
                     Dim f = DirectCast(fm, Global.MFWin.frmPreferencesSetup)
                     f.cbxTDProp(4).Checked = True
@@ -403,7 +373,7 @@ Public Class ModelAndDataTests
     Public Sub InhibitorIsAddedFromTheCalculator()
         WaterFluid()
         Dim inhibitorShown As String = Nothing, waterShown As String = Nothing
-        Dim msgs = RunDialogs(Sub() Menu("mnuToolsInhibitorCalc_Click", Main.mnuToolsInhibitorCalc),
+        Dim msgs = RunDialogs(Sub() Harness.Click("mnuToolsInhibitorCalc_Click", Main.mnuToolsInhibitorCalc),
             Sub(fm)
                 If TypeOf fm Is Global.MFWin.frmInhibitorCalc Then
                     Dim f = DirectCast(fm, Global.MFWin.frmInhibitorCalc)
@@ -432,7 +402,7 @@ Public Class ModelAndDataTests
         WaterFluid()
         Harness.DefineModels()
         Dim shown As String() = Nothing, ionsShown As String = Nothing
-        Dim msgs = RunDialogs(Sub() Menu("mnuToolsInhibitorCalc_Click", Main.mnuToolsInhibitorCalc),
+        Dim msgs = RunDialogs(Sub() Harness.Click("mnuToolsInhibitorCalc_Click", Main.mnuToolsInhibitorCalc),
             Sub(fm)
                 If TypeOf fm Is Global.MFWin.frmInhibitorCalc Then
                     Dim f = DirectCast(fm, Global.MFWin.frmInhibitorCalc)
@@ -472,18 +442,6 @@ Public Class ModelAndDataTests
 
     ' ---------------------------------------------------------------- J26: frmPureCompData, frmCompData
 
-    ''' <summary>Types text into a grid cell as the user does: edit mode on, text, edit mode off.</summary>
-    Private Sub TypeCell(grid As FarPoint.Win.Spread.FpSpread, r As Integer, c As Integer, text As String)
-        Dim dgv = grid.Controls.OfType(Of DataGridView)().First()
-        grid.ActiveSheet.SetActiveCell(r, c)
-        dgv.CurrentCell = dgv(c, r)
-        Application.DoEvents()
-        Assert.True(dgv.BeginEdit(False))
-        dgv.EditingControl.Text = text
-        dgv.EndEdit()
-        Application.DoEvents()
-    End Sub
-
     Private Function RowOf(sheet As FarPoint.Win.Spread.SheetView, name As String) As Integer
         For r = 0 To sheet.RowCount - 1
             If sheet.GetText(r, 0) = name Then Return r
@@ -498,12 +456,12 @@ Public Class ModelAndDataTests
             Return PureDataDialogs(work, queue)
         Finally
             ' A window left disabled by a failed run must not stop the next test from showing it.
-            MFWin.My.MyProject.Forms.frmPureCompData.Enabled = True
+            Forms.frmPureCompData.Enabled = True
         End Try
     End Function
 
     Private Function PureDataDialogs(work As Action(Of Global.MFWin.frmPureCompData), queue As Queue(Of Action(Of Global.MFWin.frmCompData))) As List(Of String)
-        Return RunDialogs(Sub() Menu("mnuToolsPureData_Click", Main.mnuToolsPureData),
+        Return RunDialogs(Sub() Harness.Click("mnuToolsPureData_Click", Main.mnuToolsPureData),
             Sub(fm)
                 If TypeOf fm Is Global.MFWin.frmCompData Then
                     queue.Dequeue()(DirectCast(fm, Global.MFWin.frmCompData))
@@ -618,7 +576,7 @@ Public Class ModelAndDataTests
         Next
         Dim before = Harness.OutputText()
         Dim listed As String = Nothing
-        Dim msgs = RunDialogs(Sub() Menu("mnuToolsShowBIPs_Click", Main.mnuToolsShowBIPs),
+        Dim msgs = RunDialogs(Sub() Harness.Click("mnuToolsShowBIPs_Click", Main.mnuToolsShowBIPs),
             Sub(fm)
                 If TypeOf fm Is Global.MFWin.frmBIPData Then
                     Dim f = DirectCast(fm, Global.MFWin.frmBIPData)
@@ -648,7 +606,7 @@ Public Class ModelAndDataTests
     <Fact>
     Public Sub BipSetsNeedASet()
         NewFluid("METHANE", "WATER")
-        Dim msgs = RunDialogs(Sub() Menu("mnuToolsShowBIPs_Click", Main.mnuToolsShowBIPs), Sub(fm) fm.Hide())
+        Dim msgs = RunDialogs(Sub() Harness.Click("mnuToolsShowBIPs_Click", Main.mnuToolsShowBIPs), Sub(fm) fm.Hide())
         Assert.Equal({MULTIFLASH & ": There are currently no BIP datasets to display."}, msgs.ToArray())
     End Sub
 
