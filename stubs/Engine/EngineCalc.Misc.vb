@@ -313,18 +313,9 @@ Partial Friend Module EngineCalc
 				For lx As Double = -5 To 5 Step 0.25
 					If sse(lx) < sse(best) Then best = lx
 				Next
-				Dim a As Double = best - 0.25, b As Double = best + 0.25, gr As Double = (Math.Sqrt(5) - 1) / 2
-				Dim x1 As Double = b - gr * (b - a), x2 As Double = a + gr * (b - a)
-				Dim f1 As Double = sse(x1), f2 As Double = sse(x2)
-				For it As Integer = 1 To 80
-					If f1 < f2 Then
-						b = x2 : x2 = x1 : f2 = f1 : x1 = b - gr * (b - a) : f1 = sse(x1)
-					Else
-						a = x1 : x1 = x2 : f1 = f2 : x2 = a + gr * (b - a) : f2 = sse(x2)
-					End If
-				Next
-				setP(Math.Exp((a + b) / 2))
-				param &= " = " & Num(Math.Exp((a + b) / 2), 6)
+				Dim lnP As Double = GoldenMin(sse, best - 0.25, best + 0.25)
+				setP(Math.Exp(lnP))
+				param &= " = " & Num(Math.Exp(lnP), 6)
 			End If
 		End If
 		Dim after(n - 1) As Double
@@ -417,17 +408,7 @@ Partial Friend Module EngineCalc
 													 Return sse()
 												 End Function
 			' golden-section search on ln(multiplier) in [-20, 20]
-			Dim a As Double = -20, b As Double = 20, gr As Double = (Math.Sqrt(5) - 1) / 2
-			Dim x1 As Double = b - gr * (b - a), x2 As Double = a + gr * (b - a)
-			Dim f1 As Double = fit(x1), f2 As Double = fit(x2)
-			For it As Integer = 1 To 80
-				If f1 < f2 Then
-					b = x2 : x2 = x1 : f2 = f1 : x1 = b - gr * (b - a) : f1 = fit(x1)
-				Else
-					a = x1 : x1 = x2 : f1 = f2 : x2 = a + gr * (b - a) : f2 = fit(x2)
-				End If
-			Next
-			KMult = Math.Exp((a + b) / 2)
+			KMult = Math.Exp(GoldenMin(fit, -20, 20))
 		End If
 		' calculated curve: 21 points over the experimental temperatures and a quarter of their span beyond, and the experimental temperatures
 		Dim tmin As Double = If(n > 0, ts.Min(), 273.15), tmax As Double = If(n > 0, ts.Max(), 473.15)

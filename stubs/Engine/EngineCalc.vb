@@ -434,6 +434,21 @@ Friend Module EngineCalc
 		Return Double.NaN
 	End Function
 
+	''' <summary>Minimum of f on [a, b] by 80 steps of golden-section search; the middle of the last bracket.</summary>
+	Private Function GoldenMin(f As Func(Of Double, Double), a As Double, b As Double) As Double
+		Dim gr As Double = (Math.Sqrt(5) - 1) / 2
+		Dim x1 As Double = b - gr * (b - a), x2 As Double = a + gr * (b - a)
+		Dim f1 As Double = f(x1), f2 As Double = f(x2)
+		For it As Integer = 1 To 80
+			If f1 < f2 Then
+				b = x2 : x2 = x1 : f2 = f1 : x1 = b - gr * (b - a) : f1 = f(x1)
+			Else
+				a = x1 : x1 = x2 : f1 = f2 : x2 = a + gr * (b - a) : f2 = f(x2)
+			End If
+		Next
+		Return (a + b) / 2
+	End Function
+
 	''' <summary>Root of f on [lo, hi] by bisection (f continuous); NaN if no sign change.</summary>
 	Private Function Bisect(f As Func(Of Double, Double), lo As Double, hi As Double, Optional iters As Integer = 100) As Double
 		Dim flo As Double = f(lo), fhi As Double = f(hi)
