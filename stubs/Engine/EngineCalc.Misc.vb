@@ -473,7 +473,8 @@ Partial Friend Module EngineCalc
 		Next
 		Dim fsum As Double = fr.Sum()
 		If fsum >= 1 Then Throw Fail(13612, "The inhibitor fractions add up to 1 or more")
-		Dim massUnit As Boolean = FindUnit("AMOUNTS", InU("AMOUNTS")) IsNot Nothing AndAlso FindUnit("AMOUNTS", InU("AMOUNTS")).Kind = "m"
+		Dim amountUnit = FindUnit("AMOUNTS", InU("AMOUNTS"))
+		Dim massUnit As Boolean = amountUnit IsNot Nothing AndAlso amountUnit.Kind = "m"
 		Dim sb As New System.Text.StringBuilder
 		For k As Integer = 0 To names.Count - 1
 			Dim c As EngineComponent = names(k)
@@ -617,7 +618,8 @@ Partial Friend Module EngineCalc
 			method = "ions on charge balance (other ions as Na+/Cl-" & If(model = "ELECTROLYTE", ", divalent cations as Ca++", "") & " of equal charge, anions scaled to the cations' charge), salts paired in proportion to charge"
 		End If
 		' the report in the layout frmSalinityOutput reads (upper-case labels, "=" where it looks)
-		Dim massUnit As Boolean = FindUnit("AMOUNTS", InU("AMOUNTS")) IsNot Nothing AndAlso FindUnit("AMOUNTS", InU("AMOUNTS")).Kind = "m"
+		Dim amountUnit = FindUnit("AMOUNTS", InU("AMOUNTS"))
+		Dim massUnit As Boolean = amountUnit IsNot Nothing AndAlso amountUnit.Kind = "m"
 		Dim kgAdded As Double = 0
 		For Each s As Tuple(Of String, Double, Double) In salts
 			Dim nm As String = UCase(s.Item1)
