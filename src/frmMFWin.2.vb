@@ -218,6 +218,7 @@ Partial Friend Class frmMFWin
             Call SaveConfiguration(status)
             If status = True Then
                 QuitCancel = True
+                IsMFClosing = False
                 eventArgs.Cancel = QuitCancel
                 Return
             End If

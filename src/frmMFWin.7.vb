@@ -723,7 +723,9 @@ CalcWaxOut:
     End Sub
     Protected Overrides Sub WndProc(ByRef MsgVal As Message)
         ' &H112 is WM_SYSCOMMAND. The flag records a close request from the system menu or the
-        ' close box. The message is still passed on, so the close goes ahead.
+        ' close box, and &H10 (WM_CLOSE) one from the program's own Close. The message is still
+        ' passed on, so the close goes ahead.
+        If MsgVal.Msg = &H10 Then IsMFClosing = True
         If MsgVal.Msg = &H112 Then  'Windows Message (Form is about to close)
             'Trap the close of the spread child form
             If MsgVal.WParam.ToInt32() = SC_CLOSE Then  'SC_CLOSE

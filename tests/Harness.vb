@@ -11,7 +11,7 @@ Imports MFWin.MFVBVER
 ''' the modal dialogs and message boxes that a job opens.
 ''' </summary>
 Friend Module Harness
-    Private started As Boolean
+    Private started As Form
     Friend ReadOnly Property Main As Global.MFWin.frmMFWin
         Get
             Return Forms.frmMFWin
@@ -65,8 +65,12 @@ Friend Module Harness
     End Property
 
     Friend Sub Start()
-        If started Then Return
-        started = True
+        If started IsNot Nothing AndAlso Not started.IsDisposed Then Return
+        ' Once a test has closed the main window, the program starts again with all its forms new.
+        For Each fi In Forms.GetType().GetFields()
+            DirectCast(fi.GetValue(Forms), Form)?.Dispose()
+        Next
+        started = Main
         Dim work = Path.Combine(Path.GetTempPath(), "mfwintests" & Process.GetCurrentProcess().Id)
         Directory.CreateDirectory(work)
         Environment.SetEnvironmentVariable("MFPSE43USR", work)

@@ -492,12 +492,12 @@ Public Class MainWindowTests
     ' ---- J10 exit ----
 
     <Fact>
-    Public Sub J10_ExitAsksToSaveAndKeepsTheWindowPosition()
+    Public Sub J10_ExitAsksToSaveKeepsTheWindowPositionAndClosesTheWindow()
         Dim file = ProblemFile("exitgas.mfl", "exit gas")
         Harness.CallPrivate(Main, "LoadProblemFile", file, True, False)
         TypeCondition(0, "320")
         Assert.True(FileModified)
-        ' the save question that File > Exit asks first (the rest of the exit ends the process)
+        ' the save question that File > Exit asks first (Yes goes on to the exit's End)
         Dim status As Boolean
         Dim boxes = Answering(Sub() Harness.CallPrivate(Main, "SaveConfiguration", status), {DialogResult.Yes})
         Assert.Contains("Current fluid definition has been modified.", boxes(0))
@@ -510,6 +510,10 @@ Public Class MainWindowTests
         Main.SetBounds(0, 0, 600, 400)
         Harness.CallPrivate(Main, "SetWindowPosition")
         Assert.Equal(New Rectangle(40, 30, 700, 520), Main.Bounds)
+        ' File > Exit is clicked with the program's own error handler in place, as Load installs it.
+        Dim fm = Main
+        Dim onError = DirectCast([Delegate].CreateDelegate(GetType(Threading.ThreadExceptionEventHandler), fm, "THREADERRORHANDLER"), Threading.ThreadExceptionEventHandler)
+        AddHandler Application.ThreadException, onError
         ' editing a CAPE-OPEN package (/CAPEOPEN): Cancel at the exit question keeps the program open
         COEditMode = True
         SaveProblemOnExit = True
@@ -517,16 +521,26 @@ Public Class MainWindowTests
         Try
             TypeCondition(0, "330")
             boxes = Answering(Sub() Click("mnuFileExit_Click", Main.mnuFileExit), {DialogResult.Cancel})
-            Assert.Contains("Property Package", boxes(0))
+            Assert.Contains("Property Package", boxes.Single())
             Assert.True(Main.Visible)
             Assert.DoesNotContain("330", IO.File.ReadAllText(file))
+            Assert.Equal(MULTIFLASH & ": Re-enter temperature", TypeCondition(0, "warm").Single())
+            ' The exit's clean-up ends the process (End): it comes off, as the harness takes off Load,
+            ' and File > Exit closes the window without the crash box.
+            For Each e In {"FormClosing", "FormClosed"}
+                Dim ev = GetType(Form).GetEvent(e)
+                ev.RemoveEventHandler(fm, [Delegate].CreateDelegate(ev.EventHandlerType, fm, "frmMFWin_" & e))
+            Next
+            Assert.Empty(Answering(Sub() Click("mnuFileExit_Click", fm.mnuFileExit), {}))
+            Assert.True(fm.IsDisposed)
         Finally
+            RemoveHandler Application.ThreadException, onError
             COEditMode = False
             SaveProblemOnExit = False
             FileFromCmdLine = vbNullString
             ' Mono's Form.Close marks the form closed even when the close is cancelled, and then no
             ' longer reports it as the active form (Edit menu); the later tests need it open.
-            GetType(Form).GetField("closed", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Main, False)
+            GetType(Form).GetField("closed", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(fm, False)
         End Try
     End Sub
 
