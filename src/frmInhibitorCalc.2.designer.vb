@@ -1233,7 +1233,7 @@ Partial Friend Class frmInhibitorCalc
         'frmInhibitorCalc
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.SystemColors.Control
         Me.CancelButton = Me.cmdClose
         Me.ClientSize = New System.Drawing.Size(472, 540)

@@ -56,11 +56,11 @@ Friend Class frmMatchBubble
 
 		Cancel = (pRowNo <> 0)
 		If pRowNo = -1 Then
-			MsgBox("Entry for temperature must be postive.", MsgBoxStyle.Exclamation, "Multiflash")
+			MsgBox("Entry for temperature must be postive.", MsgBoxStyle.Exclamation, MULTIFLASH)
 		ElseIf pRowNo = -2 Then
-			MsgBox("Entry for pressure must be postive.", MsgBoxStyle.Exclamation, "Multiflash")
+			MsgBox("Entry for pressure must be postive.", MsgBoxStyle.Exclamation, MULTIFLASH)
 		ElseIf pRowNo > 0 Then
-			MsgBox("Entry must be a number.", MsgBoxStyle.Exclamation, "Multiflash")
+			MsgBox("Entry must be a number.", MsgBoxStyle.Exclamation, MULTIFLASH)
 		End If
 		If Cancel Then fpsData.Focus()
 	End Sub
@@ -141,11 +141,11 @@ Friend Class frmMatchBubble
 		TValue = Trim(txtGOR.Text)
 		If Len(TValue) <> 0 Then
 			If Not IsNumeric(TValue) Then
-				MsgBox("The value for the GOR must be a number.", MsgBoxStyle.Exclamation, "Multiflash")
+				MsgBox("The value for the GOR must be a number.", MsgBoxStyle.Exclamation, MULTIFLASH)
 				txtGOR.Focus()
 				Exit Sub
 			ElseIf MF_CDbl(TValue) <= 0 Then
-				MsgBox("The value for the GOR must be positive.", MsgBoxStyle.Exclamation, "Multiflash")
+				MsgBox("The value for the GOR must be positive.", MsgBoxStyle.Exclamation, MULTIFLASH)
 				txtGOR.Focus()
 				Exit Sub
 			End If
@@ -153,12 +153,12 @@ Friend Class frmMatchBubble
 		End If
 
 		If GoodCell > 0 Then
-			MsgBox("Each data point must contain a value for temperature and pressure.", MsgBoxStyle.Exclamation, "Multiflash")
+			MsgBox("Each data point must contain a value for temperature and pressure.", MsgBoxStyle.Exclamation, MULTIFLASH)
 			fpsData.ActiveSheet.SetActiveCell(GoodCell, 1)
 			fpsData.Focus()
 			Exit Sub
 		ElseIf CountInputCells = 0 And GORString = "" Then
-			MsgBox("You must enter at least one data point.", MsgBoxStyle.Exclamation, "Multiflash")
+			MsgBox("You must enter at least one data point.", MsgBoxStyle.Exclamation, MULTIFLASH)
 			fpsData.ActiveSheet.SetActiveCell(1, 1)
 			fpsData.Focus()
 			Exit Sub
@@ -170,7 +170,7 @@ Friend Class frmMatchBubble
 		MFCheckComponentBeforeMatch(iRow, nCompList, CompListName, CompListAmt, CompListAllow, RetCode, FractionsFound)
 		If Not FractionsFound Then
 			Msg = "Petroleum fractions are missing, " & vbCrLf & "bubble point matching terminated."
-			MsgBox(Msg, MsgBoxStyle.Exclamation, "Multiflash")
+			MsgBox(Msg, MsgBoxStyle.Exclamation, MULTIFLASH)
 			Exit Sub
 		End If
 		If RetCode Then
@@ -189,7 +189,7 @@ Friend Class frmMatchBubble
 			Else
 				Msg = "The Components: " & Msg & " are ignored in the matching."
 			End If
-			MsgBox(Msg, MsgBoxStyle.Exclamation, "Multiflash")
+			MsgBox(Msg, MsgBoxStyle.Exclamation, MULTIFLASH)
 		End If
 
 		' The info command stores the points; the match command below sends the same clauses again.
@@ -222,7 +222,7 @@ Friend Class frmMatchBubble
 					frmMatchGraph.Dispose()
 					FormActivate_Routine()
 				Else
-					MsgBox("MF output does not contain calculated bubble points to be plotted.", MsgBoxStyle.Exclamation, "Multiflash")
+					MsgBox("MF output does not contain calculated bubble points to be plotted.", MsgBoxStyle.Exclamation, MULTIFLASH)
 				End If
 			End If
 		End If
@@ -275,7 +275,7 @@ Friend Class frmMatchBubble
 	Private Sub frmMatchBubble_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 		If Not ClearOptionSelected Then
 			If hasModifications Then
-				If MsgBox("Match was operation not performed. The entered values will not be saved. Proceed?", MsgBoxStyle.OkCancel, "Multiflash") = MsgBoxResult.Cancel Then
+				If MsgBox("Match was operation not performed. The entered values will not be saved. Proceed?", MsgBoxStyle.OkCancel, MULTIFLASH) = MsgBoxResult.Cancel Then
 					e.Cancel = True
 					Exit Sub
 				End If
@@ -369,7 +369,7 @@ Friend Class frmMatchBubble
 		' frmMatchGraph reads.
 		If nrows > 0 And Not UnitButtonPressed Then
 			If nrows > MAXPOINTS Then
-				MsgBox("MF output contains more Experimental Values than the rows available in the grid which is " & MAXPOINTS & ".", MsgBoxStyle.Exclamation, "Multiflash")
+				MsgBox("MF output contains more Experimental Values than the rows available in the grid which is " & MAXPOINTS & ".", MsgBoxStyle.Exclamation, MULTIFLASH)
 				Exit Sub
 			End If
 			startPos = InStr(MFOutput, "EXPERIMENTAL VALUES:")
@@ -445,7 +445,7 @@ Friend Class frmMatchBubble
 		If TempBuff = vbNullString Then Exit Sub
 
 		If Not IsNumeric(TempBuff) Then
-			MsgBox("Entry must be a number.", MsgBoxStyle.Exclamation, "Multiflash")
+			MsgBox("Entry must be a number.", MsgBoxStyle.Exclamation, MULTIFLASH)
 			fpsData.ActiveSheet.SetText(pRow, pColumn, "")
 			fpsData.ActiveSheet.SetActiveCell(pRow, pColumn)
 			mLeaveCell = True
@@ -464,9 +464,9 @@ Friend Class frmMatchBubble
 			Else
 				mLeaveCell = True
 				If RowNumber = -1 Then
-					MsgBox("Entry for temperature must be postive.", MsgBoxStyle.Exclamation, "Multiflash")
+					MsgBox("Entry for temperature must be postive.", MsgBoxStyle.Exclamation, MULTIFLASH)
 				Else
-					MsgBox("Entry for pressure must be postive.", MsgBoxStyle.Exclamation, "Multiflash")
+					MsgBox("Entry for pressure must be postive.", MsgBoxStyle.Exclamation, MULTIFLASH)
 				End If
 				fpsData.ActiveSheet.SetActiveCell(pRow, pColumn)
 				fpsData.Focus()

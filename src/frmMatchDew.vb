@@ -56,11 +56,11 @@ Friend Class frmMatchDew
 
 		Cancel = (pRowNo <> 0)
 		If pRowNo = -1 Then
-			MsgBox("Entry for temperature must be postive.", MsgBoxStyle.Exclamation, "Multiflash")
+			MsgBox("Entry for temperature must be postive.", MsgBoxStyle.Exclamation, MULTIFLASH)
 		ElseIf pRowNo = -2 Then
-			MsgBox("Entry for pressure must be postive.", MsgBoxStyle.Exclamation, "Multiflash")
+			MsgBox("Entry for pressure must be postive.", MsgBoxStyle.Exclamation, MULTIFLASH)
 		ElseIf pRowNo > 0 Then
-			MsgBox("Entry must be a number.", MsgBoxStyle.Exclamation, "Multiflash")
+			MsgBox("Entry must be a number.", MsgBoxStyle.Exclamation, MULTIFLASH)
 		End If
 		If Cancel Then fpsData.Focus()
 	End Sub
@@ -136,12 +136,12 @@ Friend Class frmMatchDew
 		PString = PString & ";"
 
 		If GoodCell > 0 Then
-			MsgBox("Each data point must contain a value for temperature and pressure.", MsgBoxStyle.Exclamation, "Multiflash")
+			MsgBox("Each data point must contain a value for temperature and pressure.", MsgBoxStyle.Exclamation, MULTIFLASH)
 			fpsData.ActiveSheet.SetActiveCell(GoodCell, 1)
 			fpsData.Focus()
 			Exit Sub
 		ElseIf CountInputCells = 0 Then
-			MsgBox("You must enter at least one data point.", MsgBoxStyle.Exclamation, "Multiflash")
+			MsgBox("You must enter at least one data point.", MsgBoxStyle.Exclamation, MULTIFLASH)
 			fpsData.ActiveSheet.SetActiveCell(1, 1)
 			fpsData.Focus()
 			Exit Sub
@@ -153,7 +153,7 @@ Friend Class frmMatchDew
 		MFCheckComponentBeforeMatch(iRow, nCompList, CompListName, CompListAmt, CompListAllow, RetCode, FractionsFound)
 		If Not FractionsFound Then
 			Msg = "Petroleum fractions are missing, " & vbCrLf & "dew point matching terminated."
-			MsgBox(Msg, MsgBoxStyle.Exclamation, "Multiflash")
+			MsgBox(Msg, MsgBoxStyle.Exclamation, MULTIFLASH)
 			Exit Sub
 		End If
 		If RetCode Then
@@ -172,7 +172,7 @@ Friend Class frmMatchDew
 			Else
 				Msg = "The Components: " & Msg & " are ignored in the matching."
 			End If
-			MsgBox(Msg, MsgBoxStyle.Exclamation, "Multiflash")
+			MsgBox(Msg, MsgBoxStyle.Exclamation, MULTIFLASH)
 		End If
 
 		' The info command stores the points; the match command below sends the same clauses again.
@@ -205,7 +205,7 @@ Friend Class frmMatchDew
 					frmMatchGraph.Dispose()
 					FormActivate_Routine()
 				Else
-					MsgBox("MF output does not contain calculated dew points to be plotted.", MsgBoxStyle.Exclamation, "Multiflash")
+					MsgBox("MF output does not contain calculated dew points to be plotted.", MsgBoxStyle.Exclamation, MULTIFLASH)
 				End If
 			End If
 		End If
@@ -258,7 +258,7 @@ Friend Class frmMatchDew
 	Private Sub frmMatchDew_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 		If Not ClearOptionSelected Then
 			If hasModifications Then
-				If MsgBox("Match was operation not performed. The entered values will not be saved. Proceed?", MsgBoxStyle.OkCancel, "Multiflash") = MsgBoxResult.Cancel Then
+				If MsgBox("Match was operation not performed. The entered values will not be saved. Proceed?", MsgBoxStyle.OkCancel, MULTIFLASH) = MsgBoxResult.Cancel Then
 					e.Cancel = True
 					Exit Sub
 				End If
@@ -340,7 +340,7 @@ Friend Class frmMatchDew
 		' frmMatchGraph reads.
 		If nrows > 0 And Not UnitButtonPressed Then
 			If nrows > MAXPOINTS Then
-				MsgBox("MF output contains more Experimental Values than the rows available in the grid which is " & MAXPOINTS & ".", MsgBoxStyle.Exclamation, "Multiflash")
+				MsgBox("MF output contains more Experimental Values than the rows available in the grid which is " & MAXPOINTS & ".", MsgBoxStyle.Exclamation, MULTIFLASH)
 				Exit Sub
 			End If
 			MFOutput = Mid(MFOutput, endPos + 2)
@@ -413,7 +413,7 @@ Friend Class frmMatchDew
 		If TempBuff = vbNullString Then Exit Sub
 
 		If Not IsNumeric(TempBuff) Then
-			MsgBox("Entry must be a number.", MsgBoxStyle.Exclamation, "Multiflash")
+			MsgBox("Entry must be a number.", MsgBoxStyle.Exclamation, MULTIFLASH)
 			fpsData.ActiveSheet.SetText(pRow, pColumn, "")
 			fpsData.ActiveSheet.SetActiveCell(pRow, pColumn)
 			mLeaveCell = True
@@ -432,9 +432,9 @@ Friend Class frmMatchDew
 			Else
 				mLeaveCell = True
 				If RowNumber = -1 Then
-					MsgBox("Entry for temperature must be postive.", MsgBoxStyle.Exclamation, "Multiflash")
+					MsgBox("Entry for temperature must be postive.", MsgBoxStyle.Exclamation, MULTIFLASH)
 				Else
-					MsgBox("Entry for pressure must be postive.", MsgBoxStyle.Exclamation, "Multiflash")
+					MsgBox("Entry for pressure must be postive.", MsgBoxStyle.Exclamation, MULTIFLASH)
 				End If
 				fpsData.ActiveSheet.SetActiveCell(pRow, pColumn)
 				fpsData.Focus()

@@ -80,7 +80,7 @@ Friend Module Harness
         Environment.SetEnvironmentVariable("MFPSE43APP", app)
         ' Every run starts from a fresh install's settings: the program keeps them in the registry,
         ' which Mono stores per user.
-        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(Left(gRegSubKey, InStr(10, gRegSubKey, "\") - 1), False)
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(gRegSubKey, False)
         Dim f = Main
         Dim load = [Delegate].CreateDelegate(GetType(EventHandler), f, "frmMFWin_Load")
         GetType(Form).GetEvent("Load").RemoveEventHandler(f, load)

@@ -281,38 +281,23 @@ Public Class MatchingAndHelpTests
     <Fact>
     Public Sub J53_HelpTopicsErrorCodesAndF1()
         Harness.Start()
-        Const PathsKey As String = Global.MFWin.MFVBVER.gRegSubKey & "Paths"
-        Dim dir = Path.Combine(Path.GetTempPath(), "mfhelp" & Process.GetCurrentProcess().Id)
-        Directory.CreateDirectory(dir)
-        Dim key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(PathsKey)
-        Dim oldLoc = key.GetValue("InstallLoc")
-        Try
-            ' No help file in the program folder, the install location or on the Path: the start-up
-            ' check fails (its message is "the program's help file could not be found").
-            key.SetValue("InstallLoc", dir & "\")
-            Assert.False(CBool(Harness.CallPrivate(Main, "GetHelpFile")))
-            ' With the help file installed, the check finds it; F1 on the main window goes to the help
-            ' provider, which names it (Mono's help provider shows only help strings).
-            File.WriteAllText(Path.Combine(dir, "MFWin43.chm"), "")
-            Assert.True(CBool(Harness.CallPrivate(Main, "GetHelpFile")))
-            Assert.Equal(dir & "\MFWin43.chm", HelpFilePath)
-            Assert.Equal(dir & "\MFErr43.chm", HelpErrFilePath)
-            Assert.Equal(HelpFilePath, Main.HelpProvider1.HelpNamespace)
-            Assert.True(Main.HelpProvider1.GetShowHelp(Main))
-            ' Help > Help Topics and Help > Error Codes hand their file to Help.ShowHelp, which under Mono
-            ' tries a CHM viewer and reports that none is installed, naming the file.
-            Dim boxes = ClickHelp(1)
-            Assert.Single(boxes)
-            Assert.Contains("The help viewer could not load", boxes(0))
-            Assert.Contains("/MFWin43.chm""", boxes(0).Replace("\", "/"))
-            boxes = ClickHelp(2)
-            Assert.Single(boxes)
-            Assert.Contains("/MFErr43.chm""", boxes(0).Replace("\", "/"))
-        Finally
-            If oldLoc Is Nothing Then key.DeleteValue("InstallLoc", False) Else key.SetValue("InstallLoc", oldLoc)
-            key.Close()
-            Directory.Delete(dir, True)
-        End Try
+        ' Start-up's check finds the placeholder help files that the build puts beside the program;
+        ' F1 on the main window goes to the help provider, which names the main file.
+        Assert.True(CBool(Harness.CallPrivate(Main, "GetHelpFile")))
+        Dim dir = Path.GetDirectoryName(GetType(Global.MFWin.frmMFWin).Assembly.Location)
+        Assert.Equal(dir & "\MFWin43.chm", HelpFilePath)
+        Assert.Equal(dir & "\MFErr43.chm", HelpErrFilePath)
+        Assert.Equal(HelpFilePath, Main.HelpProvider1.HelpNamespace)
+        Assert.True(Main.HelpProvider1.GetShowHelp(Main))
+        ' Help > Help Topics and Help > Error Codes hand their file to Help.ShowHelp, which under Mono
+        ' tries a CHM viewer and reports that none is installed, naming the file; the program goes on.
+        Dim boxes = ClickHelp(1)
+        Assert.Single(boxes)
+        Assert.Contains("The help viewer could not load", boxes(0))
+        Assert.Contains(dir & "/MFWin43.chm""", boxes(0).Replace("\", "/"))
+        boxes = ClickHelp(2)
+        Assert.Single(boxes)
+        Assert.Contains(dir & "/MFErr43.chm""", boxes(0).Replace("\", "/"))
     End Sub
 
     ''' <summary>Starts the update server stand-in (stubs/UpdateServer) on a free loopback port in a

@@ -377,6 +377,10 @@ Public Class ModelAndDataTests
             Sub(fm)
                 If TypeOf fm Is Global.MFWin.frmInhibitorCalc Then
                     Dim f = DirectCast(fm, Global.MFWin.frmInhibitorCalc)
+                    ' The buttons, placed in fixed pixels by Load, lie inside the fixed-size window.
+                    For Each b In {f.cmdAdd, f.cmdClear, f.cmdUnits, f.cmdClose}
+                        Assert.True(f.ClientRectangle.Contains(b.Bounds), b.Name & " " & b.Bounds.ToString() & " outside " & f.ClientSize.ToString())
+                    Next
                     ' Inhibitor: 20 mass % methanol in the water phase.
                     f.optBasis(1).Checked = True
                     f.txtInhibitorValue(1).Text = "20"
