@@ -89,9 +89,9 @@ Public Class CharacterisationTests
                                          f.tbsPVTAnalysis.SelectedIndex = 0
                                          TypeRows(f, f.fpsComponents(1), {
                                              New String() {"METHANE", "40"}, New String() {"PROPANE", "20"},
-                                             New String() {"C7", "15"}, New String() {"C8", "10"}, New String() {"C9", "15"}})
+                                             New String() {"C7", "15"}, New String() {"C8", "10"}, New String() {"C10", "15"}})
                                          f.optHeavSCN.Checked = True
-                                         f.txtStartComp.Text = "C9"
+                                         f.txtStartComp.Text = "C10"
                                          f.cbxDisplaySCN.Checked = True
                                          ' A molecular weight that is not a number is refused before anything is sent.
                                          f.txtMW.Text = "heavy"
@@ -101,17 +101,18 @@ Public Class CharacterisationTests
                                          f.cmdClose.PerformClick()
                                      End Sub)
         Assert.Equal({"Invalid entry for Molecular Weight.", "PVT Analysis: Characterisation successfully completed."}, msgs)
-        ' The plus fraction C9 (MW 180) is split into SCN pseudo-components C9 ... C23+.
+        ' After a gap in carbon numbers (no C9), the plus fraction C10 (MW 180) is split into SCN
+        ' pseudo-components C10 ... C24+.
         Dim comp = Composition()
-        Assert.Equal({"METHANE", "PROPANE", "C7", "C8", "C9"}, comp.Keys.Take(5))
-        Assert.Contains("C23+", comp.Keys)
+        Assert.Equal({"METHANE", "PROPANE", "C7", "C8", "C10"}, comp.Keys.Take(5))
+        Assert.Contains("C24+", comp.Keys)
         Assert.Equal(19, comp.Count)
         ' 40 g of methane is 40/16.04 mol.
         Assert.InRange(comp("METHANE"), 2.49, 2.5)
-        Assert.Contains("Plus fraction C9: MW 180", Harness.OutputText())
-        ' The SCN plot: the calculated distribution (15 points) and the experimental C7, C8, C9+.
+        Assert.Contains("Plus fraction C10: MW 180", Harness.OutputText())
+        ' The SCN plot: the calculated distribution (15 points) and the experimental C7, C8, C10+.
         Assert.Contains("SCN Calculated:15", series)
-        ' The calculated distribution holds the 15 g of C9+ (the input was by mass).
+        ' The calculated distribution holds the 15 g of C10+ (the input was by mass).
         Assert.Equal(15.0, plusMass, 3)
         Assert.True(series.Exists(Function(x) x.EndsWith(":3")), String.Join(",", series))
     End Sub

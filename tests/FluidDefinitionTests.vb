@@ -244,7 +244,8 @@ Public Class FluidDefinitionTests
 
     <Fact>
     Public Sub ShowListingsWriteTheEngineStateToTheOutputWindow()
-        NewFluid("METHANE", "WATER")
+        Harness.DefineFluid({"METHANE", "WATER"}, {"1", "1"}, "300", "10")
+        Harness.DefineModels()
         Harness.Engine("title ""Listing fluid"";")
         Dim expected As New Dictionary(Of Short, String) From {
             {1, "BINARY DATA TYPE"}, {5, "NO. OF MODELS"}, {6, "NO. OF PHASE DESCRIPTORS"},
@@ -255,10 +256,13 @@ Public Class FluidDefinitionTests
             Assert.Empty(msgs)
             Assert.Contains(kv.Value, Harness.OutputText().Substring(before))
         Next
-        ' show Results before any calculation: whatever the engine says goes to the window or a box.
+        ' Show > Results lists the results of the last calculation: a PT flash's phase fractions.
+        Dim beforeF = Harness.OutputText().Length
+        Assert.Empty(Harness.WithDialogs(Sub() Harness.PressToolbarButton("PTFlash")))
+        Dim fractions = Harness.OutputText().Substring(beforeF).Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries).First(Function(l) l.StartsWith("Phase fraction"))
         Dim beforeR = Harness.OutputText().Length
-        Dim rmsgs = Harness.WithDialogs(Sub() Main.mnuToolsShowItems_Click(Main.mnuToolsShowItems(10), EventArgs.Empty))
-        Assert.True(rmsgs.Count > 0 OrElse Harness.OutputText().Length > beforeR)
+        Assert.Empty(Harness.WithDialogs(Sub() Main.mnuToolsShowItems_Click(Main.mnuToolsShowItems(10), EventArgs.Empty)))
+        Assert.Contains(fractions, Harness.OutputText().Substring(beforeR))
     End Sub
 
     ''' <summary>A button's Click as the button raises it, whether or not its form is on screen.</summary>

@@ -575,7 +575,7 @@ Public Class ModelAndDataTests
             Harness.Engine(c)
         Next
         Dim before = Harness.OutputText()
-        Dim listed As String = Nothing
+        Dim listed As String = Nothing, reopened As String = Nothing
         Dim msgs = RunDialogs(Sub() Harness.Click("mnuToolsShowBIPs_Click", Main.mnuToolsShowBIPs),
             Sub(fm)
                 If TypeOf fm Is Global.MFWin.frmBIPData Then
@@ -587,20 +587,29 @@ Public Class ModelAndDataTests
                     f.lstBIPsets.SelectedIndex = 0
                     Press(f.cmdWriteToOutput)
                     Press(f.cmdEdit)
+                    Press(f.cmdEdit)
                     Press(f.cmdClose)
-                Else
-                    ' The editor: the METHANE-WATER value (component 1's linear row, component 2's column).
+                ElseIf reopened Is Nothing Then
+                    ' The editor: the METHANE-WATER values (component 1's constant and linear rows, component 2's column).
                     Dim e = DirectCast(fm, Global.MFWin.frmBIPSets)
+                    TypeCell(e.fpsBIPSData, 0, 3, "0.02")
                     TypeCell(e.fpsBIPSData, 1, 3, "0.05")
+                    reopened = ""
                     Press(e.cmdOK)
+                Else
+                    ' Reopened: each value in its own row.
+                    Dim e = DirectCast(fm, Global.MFWin.frmBIPSets)
+                    reopened = e.fpsBIPSData.ActiveSheet.GetText(0, 3) & "," & e.fpsBIPSData.ActiveSheet.GetText(1, 3)
+                    Press(e.cmdCancel)
                 End If
             End Sub)
         Assert.Equal({MULTIFLASH & ": You must select a BIP dataset first before you can display the BIP values."}, msgs.ToArray())
         Assert.Equal("RKSABIP", listed)
+        Assert.Equal(".02,.05", reopened)
         Dim shown = NewOutput(before)
         Assert.Contains("show bipset RKSABIP;", shown)
         Assert.Contains("TEMPERATURE FUNCTION: EOS", shown)
-        Assert.Contains("bipset RKSABIP 1 linear eos none 1 2 * .05;", Harness.Engine("show problem;"))
+        Assert.Contains("bipset RKSABIP 1 linear eos none 1 2 .02 .05;", Harness.Engine("show problem;"))
     End Sub
 
     <Fact>

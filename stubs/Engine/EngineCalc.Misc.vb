@@ -107,7 +107,7 @@ Partial Friend Module EngineCalc
 		If i < w.Length AndAlso w(i) = "INFO" Then i += 1
 		If i < w.Length Then
 			Dim x As String = w(i)
-			For Each k As String In New String() {"VOLUME", "VISCOSITY", "PHASEFRACTION", "WAXPC", "BUBBLEPOINT", "DEWPOINT", "ASPHALTENE", "GOR"}
+			For Each k As String In New String() {"VOLUME", "VISCOSITY", "PHASEFRACTION", "WAXPC", "BUBBLEPOINT", "DEWPOINT", "ASPHALTENE"}
 				If x.Length >= 3 AndAlso k.StartsWith(x.Substring(0, 3)) Then x = k
 			Next
 			r &= " " & x
@@ -129,7 +129,7 @@ Partial Friend Module EngineCalc
 		If UCase(all(all.Count - 1)) = "ERASE" Then
 			Listings.Remove(key) : Stored.Remove(key)
 			Select Case key
-				Case "MATCH BUBBLEPOINT", "MATCH DEWPOINT", "MATCH TABLE PHASEFRACTION", "MATCH TABLE DEWPOINT", "MATCH TABLE BUBBLEPOINT" : KMult = 1
+				Case "MATCH BUBBLEPOINT", "MATCH TABLE PHASEFRACTION", "MATCH TABLE DEWPOINT", "MATCH TABLE BUBBLEPOINT" : KMult = 1
 				Case "MATCH ASPHALTENE" : AsphMult = 1
 				Case "MATCH TABLE VOLUME" : VolMult = 1
 				Case "MATCH TABLE VISCOSITY" : ViscMult = 1
@@ -149,23 +149,21 @@ Partial Friend Module EngineCalc
 												Return "*"
 											End Function
 		Select Case key
-			Case "MATCH BUBBLEPOINT", "MATCH DEWPOINT", "MATCH GOR"
-				Dim dew As Boolean = key = "MATCH DEWPOINT"
+			Case "MATCH BUBBLEPOINT"
 				Dim t As Double = InSI("TEMPERATURE", kv("TEMPERATURE")), p As Double = InSI("PRESSURE", kv("PRESSURE"))
 				Dim sb As New System.Text.StringBuilder
-				sb.Append("MATCH: " & If(dew, "DEWPOINT", "BUBBLEPOINT") & vbCrLf)
+				sb.Append("MATCH: BUBBLEPOINT" & vbCrLf)
 				sb.Append("TEMPERATURE: " & If(Double.IsNaN(t), "", InOut("TEMPERATURE", t)) & vbCrLf)
 				sb.Append("PRESSURE: " & If(Double.IsNaN(p), "", InOut("PRESSURE", p)) & vbCrLf)
-				Listings("MATCH BUBBLEPOINT") = sb.ToString()
-				If dew Then Listings("MATCH DEWPOINT") = sb.ToString()
+				Listings(key) = sb.ToString()
 				Stored(key) = stmt
 				If info OrElse Double.IsNaN(t) OrElse Double.IsNaN(p) Then Return 0
 				Dim m As CalcMix = GetMix()
-				Dim before As Double = If(dew, PDewPt(m, t), PBubble(m, t))
+				Dim before As Double = PBubble(m, t)
 				' least squares in ln P over one point: the K multiplier scales both pressures
 				KMult = KMult * p / before
-				Dim after As Double = If(dew, PDewPt(m, t), PBubble(m, t))
-				reply.Append("Stand-in engine: match of the " & If(dew, "dew", "bubble") & " point by one parameter, a multiplier on all Wilson K-values (least squares in ln P)" & vbCrLf)
+				Dim after As Double = PBubble(m, t)
+				reply.Append("Stand-in engine: match of the bubble point by one parameter, a multiplier on all Wilson K-values (least squares in ln P)" & vbCrLf)
 				reply.Append("  K multiplier = " & Num(KMult, 6) & vbCrLf)
 				reply.Append("  T (" & OutU("TEMPERATURE") & ") " & OutV("TEMPERATURE", t) & "   P experimental (" & OutU("PRESSURE") & ") " & OutV("PRESSURE", p) &
 					"   calculated before " & OutV("PRESSURE", before) & "   after " & OutV("PRESSURE", after) & vbCrLf)
@@ -240,8 +238,6 @@ Partial Friend Module EngineCalc
 		For Each k As String In New String() {"T", "P", "V"}
 			If Not lists.ContainsKey(k) Then lists(k) = New List(Of Double)
 		Next
-		Dim dew As Boolean = kind = "DEWPOINT"
-		If dew Then lists("V") = New List(Of Double)(lists("P"))
 		Dim n As Integer = Math.Min(lists("T").Count, Math.Min(lists("P").Count, lists("V").Count))
 		If n = 0 Then Throw Fail(271, "match table " & LCase(kind) & ": no complete experimental points (temperatures, pressures and values)")
 		Dim ts(n - 1), ps(n - 1), ve(n - 1) As Double
@@ -271,8 +267,6 @@ Partial Friend Module EngineCalc
 						Return FromSI("VISCOSITY", mu, u)
 					Case "PHASEFRACTION"
 						Return If(vapour OrElse pd Is Nothing, r.Beta, 1 - r.Beta)
-					Case "DEWPOINT"
-						Return FromSI("PRESSURE", PDewPt(m, ts(j)), InU("PRESSURE"))
 					Case "WAXPC"
 						If f.Count = 0 Then Return 0
 						Dim a, b, c As Double
@@ -291,7 +285,7 @@ Partial Friend Module EngineCalc
 					param = "liquid volume multiplier"
 				Case "VISCOSITY" : setP = Sub(x) ViscMult = x
 					param = "viscosity multiplier"
-				Case "PHASEFRACTION", "DEWPOINT" : setP = Sub(x) KMult = x
+				Case "PHASEFRACTION" : setP = Sub(x) KMult = x
 					param = "Wilson K-value multiplier"
 				Case "WAXPC" : setP = Sub(x) WaxMult = x
 					param = "wax solubility multiplier"
@@ -324,7 +318,7 @@ Partial Friend Module EngineCalc
 		' rows: N, T cols 8-26, P cols 29-49 (29-47 for volume and viscosity), value from col 52 (50); wax: T 7-24, P 25-43, wax % from 45
 		Dim pw As Integer = If(kind = "VOLUME" OrElse kind = "VISCOSITY", 19, 21)
 		Dim row As Func(Of Integer, Double, String) = Function(j As Integer, v As Double) If(kind = "WAXPC", Space(6) & Num(lists("T")(j)).PadLeft(18) & Num(lists("P")(j)).PadLeft(19) & " " & Num(100 * v, 8),
-			(j + 1).ToString().PadLeft(6) & " " & Num(lists("T")(j)).PadLeft(19) & "  " & Num(If(dew, v, lists("P")(j))).PadLeft(pw) & "  " & Num(v, 8))
+			(j + 1).ToString().PadLeft(6) & " " & Num(lists("T")(j)).PadLeft(19) & "  " & Num(lists("P")(j)).PadLeft(pw) & "  " & Num(v, 8))
 		Dim sb As New System.Text.StringBuilder
 		sb.Append("PHASE: " & UCase(phase) & vbCrLf)
 		If soln <> "" Then sb.Append("SOLUTION: " & UCase(soln) & vbCrLf)

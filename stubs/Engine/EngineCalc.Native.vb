@@ -8,15 +8,7 @@ Imports System.Runtime.CompilerServices
 Partial Module MFVBVER
 
 	Private Const PVTSF_ERROR As Integer = 9101
-	Private Const PVTSF_TEXT As String = "The stand-in engine cannot convert this file: its format belongs to another product"
-
-	Private Sub CalcPutD(ByRef target As Double, value As Double)
-		target = value
-	End Sub
-
-	Private Sub CalcPutI(ByRef target As Integer, value As Integer)
-		target = value
-	End Sub
+	Private Const PVTSF_TEXT As String = "The stand-in engine cannot convert CHC files (another product's format)"
 
 	Private Function CalcTemperatureK(Tin As Double) As Double
 		If Tin = 0 AndAlso EngineCalc.InU("TEMPERATURE") = "K" Then Return Double.NaN
@@ -32,8 +24,8 @@ Partial Module MFVBVER
 		If OKL = 0 Then
 			Dim n As Integer = Math.Min(ps.Count, 50)
 			For i As Integer = 0 To n - 1
-				CalcPutD(Unsafe.Add(Pres, i + 1), ps(i))
-				CalcPutD(Unsafe.Add(Liqamt, i + 1), ls(i))
+				PutD(Unsafe.Add(Pres, i + 1), ps(i))
+				PutD(Unsafe.Add(Liqamt, i + 1), ls(i))
 			Next
 			Npts = n
 		End If
@@ -49,9 +41,9 @@ Partial Module MFVBVER
 		If OKL = 0 Then
 			Dim n As Integer = Math.Min(ps.Count, 51)
 			For i As Integer = 0 To n - 1
-				CalcPutD(Unsafe.Add(Pres, i), ps(i))
-				CalcPutD(Unsafe.Add(Liqamt, i), ws(i))
-				CalcPutI(Unsafe.Add(Ipoints, i), 0)
+				PutD(Unsafe.Add(Pres, i), ps(i))
+				PutD(Unsafe.Add(Liqamt, i), ws(i))
+				PutI(Unsafe.Add(Ipoints, i), 0)
 			Next
 			Npts = n - 1
 		End If
@@ -70,14 +62,14 @@ Partial Module MFVBVER
 		For j As Integer = 0 To 6
 			Dim n As Integer = Math.Min(ts(j).Count, 70)
 			For i As Integer = 0 To n - 1
-				CalcPutD(Unsafe.Add(TEMP, j * 70 + i), ts(j)(i))
-				CalcPutD(Unsafe.Add(PRESS, j * 70 + i), ps(j)(i))
-				CalcPutI(Unsafe.Add(ISTATUS, j * 70 + i), fl(j)(i))
+				PutD(Unsafe.Add(TEMP, j * 70 + i), ts(j)(i))
+				PutD(Unsafe.Add(PRESS, j * 70 + i), ps(j)(i))
+				PutI(Unsafe.Add(ISTATUS, j * 70 + i), fl(j)(i))
 			Next
-			CalcPutI(Unsafe.Add(NPTS, j), n)
+			PutI(Unsafe.Add(NPTS, j), n)
 		Next
 		For i As Integer = 0 To 19
-			CalcPutI(Unsafe.Add(OKL, i), okArr(i))
+			PutI(Unsafe.Add(OKL, i), okArr(i))
 		Next
 		EngineState.LastReply = If(msg = "", "", "Stand-in engine: " & msg & vbCrLf)
 	End Sub

@@ -68,8 +68,13 @@ Partial Friend Module EngineCalc
 		End If
 		c.Definition = FractionDefinition(c)
 		reply.Append("Stand-in engine: petroleum fraction " & c.Name & " from MW and SG: Tb, Tc, Pc by Riazi-Daubert, acentric factor by Edmister" & vbCrLf)
-		reply.Append("  MW " & Num(c.MW, 6) & "  SG " & Num(c.SG, 5) & "  Tb " & Num(c.Tb, 6) & " K  Tc " & Num(c.Tc, 6) & " K  Pc " & Num(c.Pc, 6) & " Pa  w " & Num(c.Omega, 4) & vbCrLf)
+		reply.Append("  " & FractionData(c) & vbCrLf)
 		Return 0
+	End Function
+
+	''' <summary>A petroleum fraction's characterisation data (petrofracs reply, show chardata).</summary>
+	Private Function FractionData(c As EngineComponent) As String
+		Return "MW " & Num(c.MW, 6) & "  SG " & Num(c.SG, 5) & "  Tb " & Num(c.Tb, 6) & " K  Tc " & Num(c.Tc, 6) & " K  Pc " & Num(c.Pc, 6) & " Pa  w " & Num(c.Omega, 4)
 	End Function
 
 	Private Sub SetFractionProp(c As EngineComponent, w As String, v As String)
@@ -131,28 +136,9 @@ Partial Friend Module EngineCalc
 	End Function
 
 	Private Function RunPVTAnalysis(tokens As List(Of String), subs As List(Of List(Of String)), reply As System.Text.StringBuilder) As Integer
-		Dim all As New List(Of List(Of String))
-		all.Add(tokens.GetRange(1, tokens.Count - 1))
-		If subs IsNot Nothing Then all.AddRange(subs)
-		' keyword -> values (keywords may appear anywhere in the statements)
-		Dim kw As New Dictionary(Of String, List(Of String))(StringComparer.OrdinalIgnoreCase)
-		Dim known As String() = {"MW", "SG", "APISG", "COMPONENTS", "AMOUNTS", "UNITS", "CUTLBUNITS", "CUTLBOUND", "CUTMW", "CUTSG", "GASAMOUNTS", "GASUNITS",
-			"NPLUS", "PLUSLBOUND", "NPNPLUS", "NPPLUSLBOUND", "STARTSPLIT", "NPSTARTSPLIT", "GORVALUE", "GORUNITS", "TOTAL", "TOTALUNITS", "INCLUDEWATER",
-			"WATERCUT", "WAX", "ESTIMATEWAX", "SARA", "ESTIMATESARA", "INFOANAL1", "INFOANAL2", "TOTAMOUNTS", "NFRACTIONS", "NSTOAMOUNTS", "D86", "NPUNITS"}
-		Dim cur As String = ""
-		For Each st As List(Of String) In all
-			For Each t As String In st
-				Dim w As String = UCase(t)
-				If Array.IndexOf(known, w) >= 0 Then
-					cur = w
-					If Not kw.ContainsKey(cur) Then kw(cur) = New List(Of String)
-				ElseIf cur <> "" Then
-					kw(cur).Add(t)
-				End If
-			Next
-		Next
+		Dim kw As Dictionary(Of String, List(Of String)) = InputKeywords(tokens, subs)
 		If Not kw.ContainsKey("COMPONENTS") OrElse kw("COMPONENTS").Count = 0 Then Throw Fail(601, "PVTANALYSIS: no components given")
-		' expand "A" ... "C7" & "C20" ranges
+		' expand "A" ... "C7" & "C20" ranges ("C10" & "C10" is C10 alone)
 		Dim names As New List(Of String)
 		Dim cl As List(Of String) = kw("COMPONENTS")
 		For i As Integer = 0 To cl.Count - 1
@@ -161,13 +147,18 @@ Partial Friend Module EngineCalc
 				If a > 0 AndAlso b > a Then
 					For n As Integer = a + 1 To b - 1 : names.Add("C" & n) : Next
 				End If
-			ElseIf cl(i) <> "&" Then
+			ElseIf cl(i) <> "&" AndAlso Not (i > 0 AndAlso cl(i - 1) = "&" AndAlso UCase(cl(i)) = names.LastOrDefault()) Then
 				names.Add(UCase(cl(i)))
 			End If
 		Next
-		If names.TrueForAll(Function(x) x = "*") Then Return RunDistillation(kw, reply)
 		' the n-paraffin input sends the total fluid amounts as TOTAMOUNTS
 		If Not kw.ContainsKey("AMOUNTS") AndAlso kw.ContainsKey("TOTAMOUNTS") Then kw("AMOUNTS") = kw("TOTAMOUNTS")
+		Dim listing As String = PVTListing(kw, names)
+		If UCase(tokens.ElementAtOrDefault(1)) = "INPUT" Then Return KeepInput(listing, tokens, subs)
+		If names.TrueForAll(Function(x) x = "*") Then
+			RunDistillation(kw, reply)
+			Return KeepInput(listing, tokens, subs)
+		End If
 		Dim amts As List(Of String) = If(kw.ContainsKey("AMOUNTS"), kw("AMOUNTS"), New List(Of String))
 		If amts.Count < names.Count Then Throw Fail(602, "PVTANALYSIS: " & names.Count & " components but " & amts.Count & " amounts")
 		Dim unit As String = If(kw.ContainsKey("UNITS") AndAlso kw("UNITS").Count > 0, kw("UNITS")(0), InU("AMOUNTS"))
@@ -317,29 +308,12 @@ Partial Friend Module EngineCalc
 			Next
 			reply.Append("Separator gas recombined at GOR " & Num(gor, 6) & " m3/m3: " & Num(gasMol, 6) & " mol gas with " & Num(vLiqM3 * 1000000.0, 6) & " cm3 liquid" & vbCrLf)
 		End If
-		Stored.Remove("PVTANALYSIS")
-		' listings
 		reply.Append(PVTMethod() & vbCrLf)
 		reply.Append("Plus fraction " & plusName & ": MW " & Num(mwPlus, 6) & If(Double.IsNaN(sgPlus), "", "  SG " & Num(sgPlus, 5)) & "  q = " & Num(q, 5) & "  Soreide factor " & Num(cf, 5) & vbCrLf)
 		reply.Append("  COMPONENT               AMOUNT (mol)          MW          SG" & vbCrLf)
 		For Each c As EngineComponent In Components
 			reply.Append("  " & c.Name.PadRight(20) & Num(c.Amount, 6).PadLeft(14) & Num(c.MW, 6).PadLeft(12) & Num(c.SG, 5).PadLeft(12) & vbCrLf)
 		Next
-		Dim sb As New System.Text.StringBuilder
-		sb.Append("METHOD: " & If(kw.ContainsKey("INFOANAL1"), "INFOANAL1", "INFOANAL2") & vbCrLf)
-		sb.Append("MOLECULAR WEIGHT: FRACTION " & Num(mwPlus, 8) & vbCrLf)
-		If Not Double.IsNaN(sgPlus) Then sb.Append("SPECIFIC GRAVITY: FRACTION " & Num(sgPlus, 8) & vbCrLf)
-		sb.Append("COMPONENTS IN FLUID: " & names.Count & vbCrLf)
-		For Each nm As String In names : sb.Append("""" & nm & """" & vbCrLf) : Next
-		sb.Append("UNITS FOR AMOUNTS: " & unit & vbCrLf)
-		sb.Append("NUMBER OF PSEUDOCOMPONENTS FOR PLUS FRACTION: " & npc & vbCrLf)
-		sb.Append("AMOUNTS OF TOTAL FLUID COMPONENTS: " & names.Count & vbCrLf)
-		For i As Integer = 0 To names.Count - 1 : sb.Append(amts(i) & vbCrLf) : Next
-		If npKey <> "" Then
-			sb.Append(If(npKey = "NSTOAMOUNTS", "AMOUNTS OF N-PARAFFIN IN STO: ", "FRACTIONS OF N-PARAFFIN COMPONENTS: ") & names.Count & vbCrLf)
-			For i As Integer = 0 To names.Count - 1 : sb.Append(If(i < kw(npKey).Count, kw(npKey)(i), "*") & vbCrLf) : Next
-		End If
-		Listings("PVTANALYSIS") = sb.ToString()
 		Dim pl As New System.Text.StringBuilder
 		Dim expScn As New List(Of Integer), expAmt As New List(Of Double)
 		For i As Integer = 0 To comps.Count - 1
@@ -366,7 +340,7 @@ Partial Friend Module EngineCalc
 			End If
 		End If
 		Listings("PVTPLOT") = pl.ToString()
-		Return 0
+		Return KeepInput(listing, tokens, subs)
 	End Function
 
 	''' <summary>PVTANALYSIS of a distillation (components all "*"): each cut becomes one pseudo-component
@@ -403,12 +377,6 @@ Partial Friend Module EngineCalc
 			scn.Add((mw + 4) / 14) : vols.Add(v)
 			reply.Append("  " & c.Name.PadRight(12) & Num(t, 6).PadLeft(10) & Num(mw, 6).PadLeft(10) & Num(sg, 5).PadLeft(12) & Num(c.Amount, 6).PadLeft(16) & vbCrLf)
 		Next
-		Stored.Remove("PVTANALYSIS")
-		Dim sb As New System.Text.StringBuilder
-		sb.Append("METHOD: INFOANAL2" & vbCrLf & "COMPONENTS IN FLUID: " & n & vbCrLf)
-		For i As Integer = 0 To n - 1 : sb.Append("""*""" & vbCrLf) : Next
-		sb.Append("SEPARATION: " & If(kw.ContainsKey("D86"), "D86", "GC/TBP") & vbCrLf)
-		Listings("PVTANALYSIS") = sb.ToString()
 		Dim pl As New System.Text.StringBuilder
 		pl.Append("CARBON NUMBER LOWER BOUNDARIES OF EXPERIMENTAL SCN COMPONENTS: " & n & vbCrLf)
 		pl.Append(String.Join(" ", scn.Select(Function(x) Num(Math.Floor(x), 4)).ToArray()) & vbCrLf)
@@ -433,6 +401,13 @@ Partial Friend Module EngineCalc
 												 Next
 												 Return Double.NaN
 											 End Function
+		Dim kw As Dictionary(Of String, List(Of String)) = InputKeywords(tokens, subs)
+		Dim ga As List(Of String) = If(kw.ContainsKey("GASANALYSIS"), kw("GASANALYSIS"), New List(Of String))
+		ga = Enumerable.Range(0, 8).Select(Function(j) If(j < ga.Count AndAlso (ga(j) = "*" OrElse Not Double.IsNaN(ParseNumber(ga(j)))), ga(j), "*")).ToList()
+		Dim listing As String = "STO SPECIFIC GRAVITY: " & KwText(kw, "SG") & vbCrLf & "GAS GRAVITY: " & KwText(kw, "GASGRAVITY") & vbCrLf &
+			"SOLUTION GOR: " & KwText(kw, "GORVALUE") & " " & KwText(kw, "GORUNITS") & vbCrLf & "GAS ANALYSIS: " & String.Join(" ", ga) & vbCrLf &
+			"WATSON K-FACTOR: " & KwText(kw, "WATSONKFACTOR") & vbCrLf & CharListing(kw)
+		If UCase(tokens.ElementAtOrDefault(1)) = "INPUT" Then Return KeepInput(listing, tokens, subs)
 		Dim stoSG As Double = val("STOSG"), gasG As Double = val("GASG"), gor As Double = val("GOR")
 		If Double.IsNaN(stoSG) Then stoSG = val("SG")
 		If Double.IsNaN(gasG) Then gasG = val("GASGRAV")
@@ -460,11 +435,6 @@ Partial Friend Module EngineCalc
 		Dim o As EngineComponent = MakePseudo("STO", mwO, stoSG)
 		o.Amount = nOil
 		Components.Add(o)
-		Dim ga As New List(Of String)
-		Dim gi As Integer = all.FindIndex(Function(x) UCase(x) = "GASANALYSIS")
-		For j As Integer = gi + 1 To gi + 8
-			ga.Add(If(gi >= 0 AndAlso j < all.Count AndAlso (all(j) = "*" OrElse Not Double.IsNaN(ParseNumber(all(j)))), all(j), "*"))
-		Next
 		' a gas analysis (mol% of N2, H2S, CO2, C1, C2, C3, iC4, nC4) replaces the single gas component
 		Dim gasNames As String() = {"NITROGEN", "HYDROGEN SULFIDE", "CARBON DIOXIDE", "METHANE", "ETHANE", "PROPANE", "ISOBUTANE", "N-BUTANE"}
 		Dim gx As Double() = ga.Select(Function(x) If(x = "*", 0, Math.Max(0, ParseNumber(x)))).ToArray()
@@ -478,14 +448,98 @@ Partial Friend Module EngineCalc
 			Next
 			reply.Append("  gas analysis: " & String.Join(", ", Components.Take(Components.Count - 1).Select(Function(c) c.Name & " " & Num(c.Amount, 6)).ToArray()) & " mol" & vbCrLf)
 		End If
-		Dim sb As New System.Text.StringBuilder
-		sb.Append("STO SPECIFIC GRAVITY: " & Num(stoSG) & vbCrLf)
-		sb.Append("GAS GRAVITY: " & Num(gasG) & vbCrLf)
-		sb.Append("SOLUTION GOR: " & Num(gor) & " " & If(scf, "scf/stb", "m3/m3") & vbCrLf)
-		sb.Append("GAS ANALYSIS: " & String.Join(" ", ga.ToArray()) & vbCrLf)
-		Listings("BLACKOIL") = sb.ToString()
 		reply.Append("Stand-in engine: black oil recombined per m3 of stock-tank oil: oil MW by Cragoe 6084/(API-5.9), gas as one component of MW 28.97 gamma (Standing Tc, Pc)" & vbCrLf)
 		reply.Append("  GAS " & Num(nGas, 6) & " mol (MW " & Num(mwG, 5) & ")   STO " & Num(nOil, 6) & " mol (MW " & Num(mwO, 5) & ")" & vbCrLf)
+		Return KeepInput(listing, tokens, subs)
+	End Function
+
+	' ---- the characterisation inputs kept for show pvtanalysis / show blackoil and show problem ----
+	Private ReadOnly CharKeywords As String() = {"MW", "SG", "APISG", "COMPONENTS", "AMOUNTS", "UNITS", "CUTLBUNITS", "CUTLBOUND", "CUTMW", "CUTSG", "GASAMOUNTS", "GASUNITS",
+		"NPLUS", "PLUSLBOUND", "NPNPLUS", "NPPLUSLBOUND", "STARTSPLIT", "NPSTARTSPLIT", "GORVALUE", "GORUNITS", "TOTAL", "TOTALUNITS", "INCLUDEWATER",
+		"WATERCUT", "WAX", "ESTIMATEWAX", "SARA", "ESTIMATESARA", "INFOANAL1", "INFOANAL2", "TOTAMOUNTS", "NFRACTIONS", "NSTOAMOUNTS", "D86", "NPUNITS",
+		"GASANALYSIS", "GASGRAVITY", "WATSONKFACTOR"}
+
+	''' <summary>Keyword -> the values that follow it, over the statement and its sub-statements (keywords may appear anywhere).</summary>
+	Private Function InputKeywords(tokens As List(Of String), subs As List(Of List(Of String))) As Dictionary(Of String, List(Of String))
+		Dim all As New List(Of List(Of String)) From {tokens.GetRange(1, tokens.Count - 1)}
+		If subs IsNot Nothing Then all.AddRange(subs)
+		Dim kw As New Dictionary(Of String, List(Of String))(StringComparer.OrdinalIgnoreCase)
+		Dim cur As String = ""
+		For Each st As List(Of String) In all
+			For Each t As String In st
+				Dim w As String = UCase(t)
+				If Array.IndexOf(CharKeywords, w) >= 0 Then
+					cur = w
+					If Not kw.ContainsKey(cur) Then kw(cur) = New List(Of String)
+				ElseIf cur <> "" Then
+					kw(cur).Add(t)
+				End If
+			Next
+		Next
+		Return kw
+	End Function
+
+	Private Function KwText(kw As Dictionary(Of String, List(Of String)), key As String) As String
+		Return If(kw.ContainsKey(key), String.Join(" ", kw(key)), "")
+	End Function
+
+	''' <summary>show pvtanalysis: the input in the layout the PVT forms read back (PVTLab.2.vb).</summary>
+	Private Function PVTListing(kw As Dictionary(Of String, List(Of String)), names As List(Of String)) As String
+		Dim sb As New System.Text.StringBuilder("METHOD: " & If(kw.ContainsKey("INFOANAL1"), "INFOANAL1", "INFOANAL2") & vbCrLf)
+		For Each k As String() In {New String() {"MW", "MOLECULAR WEIGHT: "}, New String() {"SG", "SPECIFIC GRAVITY: "}}
+			If kw.ContainsKey(k(0)) AndAlso kw(k(0)).Count > 1 Then sb.Append(k(1) & UCase(kw(k(0))(0)) & " " & kw(k(0))(1) & If(k(0) = "SG" AndAlso kw.ContainsKey("APISG"), " APISG", "") & vbCrLf)
+		Next
+		sb.Append("COMPONENTS IN FLUID: " & names.Count & vbCrLf)
+		For Each nm As String In names : sb.Append("""" & nm & """" & vbCrLf) : Next
+		Dim lists As String(,) = {{"AMOUNTS", "AMOUNTS OF TOTAL FLUID COMPONENTS:", "UNITS", "UNITS FOR TOTAL FLUID AMOUNTS: "},
+			{"NSTOAMOUNTS", "AMOUNTS OF N-PARAFFIN IN STO:", "NPUNITS", "UNITS FOR N-PARAFFIN AMOUNTS IN STO: "},
+			{"NFRACTIONS", "FRACTIONS OF N-PARAFFIN COMPONENTS:", "NPUNITS", "UNITS FOR N-PARAFFIN FRACTIONS: "},
+			{"GASAMOUNTS", "AMOUNTS OF GAS COMPONENTS:", "GASUNITS", "UNITS FOR GAS AMOUNTS: "}}
+		For i As Integer = 0 To lists.GetLength(0) - 1
+			If Not kw.ContainsKey(lists(i, 0)) Then Continue For
+			sb.Append(lists(i, 1) & " " & kw(lists(i, 0)).Count & vbCrLf & KwText(kw, lists(i, 0)) & vbCrLf)
+			sb.Append(lists(i, 3) & KwText(kw, lists(i, 2)) & vbCrLf)
+		Next
+		If kw.ContainsKey("GORVALUE") Then sb.Append("GOR: " & KwText(kw, "GORVALUE") & " " & KwText(kw, "GORUNITS") & vbCrLf)
+		sb.Append(CharListing(kw))
+		If Not kw.ContainsKey("CUTLBOUND") Then Return sb.ToString()
+		sb.Append("SEPARATION: " & If(kw.ContainsKey("D86"), "D86", "GC/TBP") & vbCrLf & "UNITS FOR LOWER BOUNDS OF CUTS: " & KwText(kw, "CUTLBUNITS") & vbCrLf)
+		For Each k As String() In {New String() {"CUTLBOUND", "LOWER BOUNDS OF CUTS: "}, New String() {"CUTMW", "MOLECULAR WEIGHTS OF CUTS: "}, New String() {"CUTSG", "SPECIFIC GRAVITIES OF CUTS: "}}
+			If kw.ContainsKey(k(0)) Then sb.Append(k(1) & kw(k(0)).Count & vbCrLf & KwText(kw, k(0)) & vbCrLf)
+		Next
+		Return sb.ToString()
+	End Function
+
+	''' <summary>The lines that show pvtanalysis and show blackoil share: split, pseudo-components (each
+	''' count followed by the lower bounds given, "*" for none), SARA, water, recombined total, wax.</summary>
+	Private Function CharListing(kw As Dictionary(Of String, List(Of String))) As String
+		Dim sb As New System.Text.StringBuilder
+		If kw.ContainsKey("STARTSPLIT") Then sb.Append("START PSEUDOCOMPONENTS AT SCN: " & KwText(kw, "STARTSPLIT") & vbCrLf)
+		If kw.ContainsKey("NPSTARTSPLIT") Then sb.Append("START N-PARAFFIN PSEUDOCOMPONENTS AT SCN: " & KwText(kw, "NPSTARTSPLIT") & vbCrLf)
+		For Each k As String() In {New String() {"NPLUS", "PLUSLBOUND", "NUMBER OF PSEUDOCOMPONENTS FOR PLUS FRACTION: "}, New String() {"NPNPLUS", "NPPLUSLBOUND", "NUMBER OF N-PARAFFIN PSEUDOCOMPONENTS FOR PLUS FRACTION: "}}
+			If Not kw.ContainsKey(k(0)) OrElse kw(k(0)).Count = 0 Then Continue For
+			Dim lb As List(Of String) = If(kw.ContainsKey(k(1)), kw(k(1)), New List(Of String))
+			sb.Append(k(2) & kw(k(0))(0) & vbCrLf & String.Join(" ", Enumerable.Range(0, CInt(ParseNumber(kw(k(0))(0)))).Select(Function(j) If(j < lb.Count, lb(j), "*"))) & vbCrLf)
+		Next
+		If kw.ContainsKey("SARA") Then sb.Append("SARA ANALYSIS: " & KwText(kw, "SARA") & vbCrLf)
+		If kw.ContainsKey("ESTIMATESARA") Then sb.Append("SARA ANALYSIS ESTIMATION: ESTIMATE" & vbCrLf)
+		If kw.ContainsKey("WATERCUT") OrElse kw.ContainsKey("INCLUDEWATER") Then sb.Append("WATERCUT: " & If(kw.ContainsKey("WATERCUT"), KwText(kw, "WATERCUT"), "INCLUDEWATER") & vbCrLf)
+		If kw.ContainsKey("TOTAL") Then sb.Append("TOTAL AMOUNT OF RECOMBINED FLUID: " & KwText(kw, "TOTAL") & " " & KwText(kw, "TOTALUNITS") & vbCrLf)
+		If kw.ContainsKey("WAX") Then sb.Append("TOTAL WAX CONTENT (UOP): " & KwText(kw, "WAX") & vbCrLf)
+		If kw.ContainsKey("ESTIMATEWAX") Then sb.Append("TOTAL WAX CONTENT ESTIMATION: ESTIMATE" & vbCrLf)
+		Return sb.ToString()
+	End Function
+
+	''' <summary>Keeps a characterisation input: its listing for show pvtanalysis / show blackoil and, for
+	''' show problem, the statement marked INPUT, which a problem file replays as this listing only.</summary>
+	Private Function KeepInput(listing As String, tokens As List(Of String), subs As List(Of List(Of String))) As Integer
+		Dim key As String = If(Pre(U(tokens(0)), "BLACKOIL", 5), "BLACKOIL", "PVTANALYSIS")
+		Listings(key) = listing
+		Dim stmt As String = key & " INPUT " & JoinTokens(tokens.Skip(If(UCase(tokens.ElementAtOrDefault(1)) = "INPUT", 2, 1)).ToList())
+		If subs IsNot Nothing Then
+			For Each st As List(Of String) In subs : stmt &= ";" & JoinTokens(st) : Next
+		End If
+		Stored(key) = stmt & ";;"
 		Return 0
 	End Function
 

@@ -94,7 +94,7 @@ Friend Module EngineCalc
 			Dim w2 As String = U(tokens(1))
 			If w = "SET" AndAlso Pre(w2, "PHENV", 5) Then Return True
 			If Pre(w, "SHOW", 4) Then
-				For Each k As String In New String() {"TOLAMOUNTS", "WAXAT", "PVTANALYSIS", "BLACKOIL", "PVTPLOT", "CHARDATA", "MATCH", "SALINITY", "INHIBITOR", "FIXEDPHASE"}
+				For Each k As String In New String() {"TOLAMOUNTS", "WAXAT", "PVTANALYSIS", "BLACKOIL", "PVTPLOT", "CHARDATA", "MATCH", "SALINITY", "INHIBITOR", "FIXEDPHASE", "RESULTS"}
 					If w2 = k OrElse (w2.Length >= 5 AndAlso k.StartsWith(w2)) Then Return True
 				Next
 			End If
@@ -135,6 +135,11 @@ Friend Module EngineCalc
 		reply.Append(ErrorBlock(100, "Command not recognised: " & tokens(0)))
 		Return 1
 	End Function
+
+	''' <summary>Keeps the reply of a calculation that succeeded (not a show or a petroleum fraction's definition) for show results.</summary>
+	Friend Sub KeepResults(tokens As List(Of String), status As Integer, text As String)
+		If status <= 0 AndAlso text <> "" AndAlso Not Pre(U(tokens(0)), "SHOW", 4) AndAlso Not Pre(U(tokens(0)), "PETROFRACS", 5) Then Listings("RESULTS") = text
+	End Sub
 
 	Friend Sub Reset()
 		FixedPD = "" : FixedFrac = 0 : FixedBasis = "MOLEFRACTION" : FixedSoln = "NORMAL" : FixedNucleation = False
@@ -749,7 +754,7 @@ Friend Module EngineCalc
 			Return 0
 		End If
 		Dim key As String = ""
-		For Each k As String In New String() {"PVTANALYSIS", "BLACKOIL", "PVTPLOT", "CHARDATA", "SALINITY", "INHIBITOR"}
+		For Each k As String In New String() {"PVTANALYSIS", "BLACKOIL", "PVTPLOT", "CHARDATA", "SALINITY", "INHIBITOR", "RESULTS"}
 			If w2 = k OrElse k.StartsWith(w2) Then key = k
 		Next
 		If Pre(w2, "MATCH", 5) Then
@@ -759,10 +764,14 @@ Friend Module EngineCalc
 			Next
 			key = MatchKey(key)
 		End If
-		If key = "CHARDATA" AndAlso Stored.ContainsKey("CHARDATA") Then
-			reply.Append(Stored("CHARDATA").TrimEnd(";"c).ToUpper() & vbCrLf)
+		If key = "CHARDATA" Then
+			If Stored.ContainsKey("CHARDATA") Then reply.Append(Stored("CHARDATA").TrimEnd(";"c).ToUpper() & vbCrLf)
+			For Each c As EngineComponent In Components.Where(Function(x) x.Definition.StartsWith("petrofracs"))
+				reply.Append(c.Name & ": " & FractionData(c) & vbCrLf)
+			Next
 			Return 0
 		End If
+		If key = "RESULTS" AndAlso Not Listings.ContainsKey(key) Then reply.Append("No calculation has been done" & vbCrLf)
 		If Listings.ContainsKey(key) Then reply.Append(Listings(key))
 		Return 0
 	End Function

@@ -99,7 +99,9 @@ Friend Module EngineCommands
 			Dim s As Integer
 			Try
 				If EngineCalc.IsCalc(tk) Then
+					Dim start As Integer = reply.Length
 					s = EngineCalc.Run(tk, subs, reply)
+					EngineCalc.KeepResults(tk, s, reply.ToString(start, reply.Length - start))
 				Else
 					s = Command(tk, subs, reply)
 				End If

@@ -153,17 +153,6 @@ Partial Module MFVBVER
 		ConvertUnit("VISCOSITY", iuk, ouk, 1, Visc, Ierror)
 	End Sub
 
-	Sub UNUK(ByRef iuk As String, ByVal lStr As Integer, ByRef ouk As String, ByVal p3 As Integer, ByRef D As Double, ByRef Ierror As Integer)
-		' Declared, never called: converts within whichever property knows both units.
-		For Each k As String In EngineState.PropKeys
-			If EngineState.FindUnit(k, ArgText(iuk)) IsNot Nothing AndAlso EngineState.FindUnit(k, ArgText(ouk)) IsNot Nothing Then
-				ConvertUnit(k, iuk, ouk, 0, D, Ierror)
-				Return
-			End If
-		Next
-		Ierror = 1
-	End Sub
-
 	Sub UNHK(ByRef iuk As String, ByVal lStr As Integer, ByRef ouk As String, ByVal p3 As Integer, ByRef avmw As Double, ByRef D As Double, ByRef Ierror As Integer)
 		ConvertUnit("ENTHALPY", iuk, ouk, avmw, D, Ierror)
 	End Sub
@@ -190,11 +179,6 @@ Partial Module MFVBVER
 	Sub UNT0(ByRef uk As String, ByVal lStr As Integer, ByRef D As Double)
 		Dim u As EngineState.EngineUnit = EngineState.FindUnit("TEMPERATURE", ArgText(uk))
 		D = If(u Is Nothing, 0.001, 0.001 / u.Factor)
-	End Sub
-
-	Sub WZRTK0(ByRef X As Double, ByRef L As Integer, ByRef M As Integer, ByRef Remove_zero As Integer, ByRef Text As String, ByVal lStr As Integer, ByRef ios As Integer)
-		Text = EngineState.FormatNumber(X, L)
-		ios = 0
 	End Sub
 
 	Sub WZRTK1(ByRef x As Double, ByRef L As Integer, ByRef Text As String, ByVal lStr As Integer, ByRef ios As Integer)

@@ -100,7 +100,6 @@ Friend Module EngineShow
 					Return 0
 				End If
 				Return ShowBipSet(UCase(arg), r)
-			Case w = "RESULTS" : Line(r, "No calculation results are kept by the stand-in engine") : Return 0
 			Case w = "STREAMTYPES" OrElse w = "STS"
 				Line(r, "NO. OF STREAM TYPES" & StreamTypes.Count.ToString().PadLeft(9))
 				For i As Integer = 0 To StreamTypes.Count - 1 : Line(r, (i + 1).ToString().PadLeft(3) & " " & StreamTypes(i).Name) : Next
@@ -289,24 +288,32 @@ Friend Module EngineShow
 		If b Is Nothing Then Return Fail(r, 276, "BIP set not defined: " & n)
 		Line(r, "BIP SET " & b.Name)
 		Line(r, "  I   J  ORDER       VALUES")
-		' every pair of the problem's components: the values entered, else 0 (no databank BIPs here)
+		' every pair of the problem's components: the values entered, else 0 (no databank BIPs here);
+		' an entry holds the terms i-j, then j-i (multiplicity 2), then the third set (3), each from
+		' order 0 (constant) up: one line a pair and order, "*" (not entered) blank
+		Dim mult As Integer = If(b.Args.Count > 0 AndAlso ParseNumber(b.Args(0)) >= 1, CInt(ParseNumber(b.Args(0))), 1)
 		Dim pairs As New List(Of String)
 		For i As Integer = 1 To Components.Count - 1
 			For j As Integer = i + 1 To Components.Count
 				Dim key As String = i & " " & j & " "
-				pairs.Add(If(b.Values.Find(Function(x) x.StartsWith(key)), key & "0"))
+				pairs.Add(If(b.Values.Find(Function(x) x.StartsWith(key)), key & String.Join(" ", Enumerable.Repeat("0", mult))))
 			Next
 		Next
 		pairs.AddRange(b.Values.Where(Function(x) Not pairs.Contains(x)))
 		For Each v As String In pairs
 			Dim p As String() = v.Split(" "c)
-			Dim s As String = p(0).PadLeft(3) & " " & p(1).PadLeft(3) & "  1" & Space(13)
-			For k As Integer = 2 To Math.Min(4, p.Length - 1)
-				s &= If(p(k) = "*", "-1.E+35", p(k)).PadLeft(12) & "  "
+			Dim terms As Integer = Math.Max(1, (p.Length - 2) \ mult)
+			For o As Integer = 0 To terms - 1
+				Dim s As String = p(0).PadLeft(3) & " " & p(1).PadLeft(3) & "  " & o & Space(13)
+				For k As Integer = 0 To mult - 1
+					Dim x As String = If(2 + k * terms + o < p.Length, p(2 + k * terms + o), "*")
+					s &= If(k > 0, "  ", "") & If(x = "*", "", x).PadLeft(12)
+				Next
+				Line(r, s)
 			Next
-			Line(r, s.TrimEnd())
 		Next
-		Dim func As String = "EOS", unit As String = "none"
+		Dim func As String = If(Models.Exists(Function(m) {"WILSON", "NRTL", "UNIQUAC", "REGULAR"}.Contains(m.Type) AndAlso m.Args.Exists(Function(a) UCase(a) = b.Name)), "ACTIVITY", "EOS")
+		Dim unit As String = If(func = "ACTIVITY", "J/mol", "none")
 		For Each a As String In b.Args
 			If BipKindWord(a) Then func = UCase(a)
 			If {"j/mol", "cal/mol", "k", "none", "aspen"}.Contains(LCase(a)) Then unit = If(LCase(a) = "j/mol", "J/mol", If(LCase(a) = "k", "K", LCase(a)))

@@ -41,8 +41,8 @@ Namespace Microsoft.Office.Interop.Excel
         xlUnderlineStyleNone = -4142
     End Enum
 
-    ''' <summary>The running program. Each one made stays listed in Running until it quits, as a
-    ''' host program stays open with the workbooks written to it.</summary>
+    ''' <summary>The program that CreateObject makes. Running lists those made and not yet quit:
+    ''' the program never reads it; the tests find through it what the program wrote.</summary>
     <ProgId("Excel.Application")>
     Public Class XlApplication
         Public Shared ReadOnly Running As New List(Of XlApplication)

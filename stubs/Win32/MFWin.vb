@@ -25,8 +25,6 @@ Partial Module MFWin
 		Select Case nIndex
 			Case SM_CXBORDER
 				Return SystemInformation.BorderSize.Width
-			Case SM_CYVSCROLL
-				Return SystemInformation.VerticalScrollBarArrowHeight
 		End Select
 		Return 0
 	End Function

@@ -38,7 +38,7 @@ Partial Class frmMFWin
 		Return hwnd
 	End Function
 
-	' By command: Minimize and Maximize remove their title-bar boxes; Close removes the title-bar
+	' By command: Minimize removes its title-bar box; Close removes the title-bar
 	' buttons (Windows Forms has no separate close box). Returns 0 for anything else.
 	Private Function DeleteMenu(ByVal hMenu As Integer, ByVal nPosition As Integer, ByVal wFlags As Integer) As Integer
 		Dim lForm As Form = FormOfHandle(hMenu)
@@ -46,9 +46,7 @@ Partial Class frmMFWin
 		Select Case nPosition
 			Case SC_MINIMIZE
 				lForm.MinimizeBox = False
-			Case &HF030 ' SC_MAXIMIZE
-				lForm.MaximizeBox = False
-			Case &HF060 ' SC_CLOSE
+			Case SC_CLOSE
 				lForm.ControlBox = False
 			Case Else
 				Return 0
