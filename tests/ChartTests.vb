@@ -116,11 +116,12 @@ Public Class ChartTests
         Assert.Empty(Press(g, "cmdOptions_Click", LegendAnswer(1, "Dew and bubble")))
         Assert.Equal("Dew and bubble", chart.Series(0).Title)
 
-        ' Copy puts a picture of the chart on the clipboard; Print finds no printer.
+        ' Copy puts a picture of the chart on the clipboard; Print previews it, and the preview's Print
+        ' puts that picture on a page.
         Clipboard.Clear()
         Press(g, "cmdCopy_Click")
         Assert.True(Clipboard.ContainsImage())
-        Assert.Equal({"Print Preview: No printers are installed."}, Press(g, "cmdPrint_Click"))
+        Assert.Matches("image +" & chart.Width & " +" & chart.Height & " ", Harness.Printed(Sub() Assert.Empty(Press(g, "cmdPrint_Click", AddressOf PrintFromPreview))))
 
         ' Write to Excel: a new Excel holds both series under their titles.
         Dim running = Microsoft.Office.Interop.Excel.XlApplication.Running
@@ -239,7 +240,7 @@ Public Class ChartTests
                 Clipboard.Clear()
                 inner.AddRange(Press(s, "cmdCopy_Click"))
                 clip = Clipboard.ContainsImage()
-                inner.AddRange(Press(s, "cmdPrint_Click"))
+                inner.AddRange(Press(s, "cmdPrint_Click", AddressOf PrintFromPreview))
                 inner.AddRange(Press(s, "cmdOptions_Click", LegendAnswer(2, "Hydrate I (structure I)")))
                 legend = chart.Series(1).Title
                 inner.AddRange(Press(s, "cmdWriteToExcel_Click"))
@@ -260,7 +261,7 @@ Public Class ChartTests
         Assert.Equal({"VLE", "Hydrate I", "Hydrate II", "Water dew point", "Ice", "Wax", "Asphaltene"}, titles)
         Assert.All(counts, Sub(c) Assert.True(c > 5))
         Assert.Empty(boxes)
-        Assert.Equal({"Print Preview: No printers are installed."}, inner)
+        Assert.Empty(inner)
         Assert.True(clip)
         Assert.Equal("Hydrate I (structure I)", legend)
         Assert.Equal("Hydrate I (structure I)", xlCell)
@@ -286,9 +287,9 @@ Public Class ChartTests
         Assert.True(f.Visible)
     End Sub
 
-    ''' <summary>Runs a curve form's Calculate button. After Clear or a change of units the form's
-    ''' first redraw only sets the axis units (a curve is added only while they are unchanged),
-    ''' so Calculate is pressed again once if no curve came.</summary>
+    ''' <summary>Runs a curve form's Calculate button, and again if no curve came: the program is left
+    ''' as it is, and after the chart's Clear (or a change of units) its first Calculate redraws with
+    ''' the emptied axis captions and adds no curve.</summary>
     Private Shared Function Calculate(f As Form, handler As String, chart As Steema.TeeChart.TChart) As List(Of String)
         Dim boxes = Press(f, handler)
         If chart.Series.Count = 0 AndAlso boxes.Count = 0 Then boxes = Press(f, handler)
@@ -308,11 +309,11 @@ Public Class ChartTests
         ' Options: the legend of graph 1.
         Assert.Empty(Press(f, "cmdOptions_Click", LegendAnswer(1, "Calculated")))
         Assert.Equal("Calculated", chart.Series(0).Title)
-        ' Copy and Print.
+        ' Copy, and Print (a preview, printed from).
         Clipboard.Clear()
         Assert.Empty(Press(f, "cmdCopy_Click"))
         Assert.True(Clipboard.ContainsImage())
-        Assert.Equal({"Print Preview: No printers are installed."}, Press(f, "cmdPrint_Click"))
+        Assert.Empty(Press(f, "cmdPrint_Click", AddressOf PrintFromPreview))
         ' Write to Excel: both series with their titles and values.
         Dim running = Microsoft.Office.Interop.Excel.XlApplication.Running
         Dim n = running.Count

@@ -328,6 +328,41 @@ Friend Module Harness
         Return seen
     End Function
 
+    ''' <summary>Answers a print preview as a user who prints from it: its Print button (Mono's
+    ''' preview has it on a tool bar), then Close.</summary>
+    Friend Function PrintFromPreview(fm As Form) As Boolean
+        Dim pv = TryCast(fm, PrintPreviewDialog)
+        If pv Is Nothing Then Return False
+        Dim bar = pv.Controls.OfType(Of ToolBar)().First()
+        GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(bar, {New ToolBarButtonClickEventArgs(bar.Buttons(0))})
+        pv.Close()
+        Return True
+    End Function
+
+    ''' <summary>Runs action and returns the text (pdftotext) and the list of images (pdfimages) of the
+    ''' PDF files its print jobs wrote, once the printer's queue is empty (a bounded wait). The PDF
+    ''' printer that .ci/run sets up as the default writes them into /var/spool/cups-pdf/(user).</summary>
+    Friend Function Printed(action As Action) As String
+        Dim folder = "/var/spool/cups-pdf/" & Environment.UserName
+        Dim before = If(Directory.Exists(folder), Directory.GetFiles(folder), {})
+        action()
+        Dim made As String() = {}
+        For i = 1 To 300
+            Threading.Thread.Sleep(100)
+            If Directory.Exists(folder) Then made = Directory.GetFiles(folder).Except(before).ToArray()
+            If made.Length > 0 AndAlso Run("lpstat", "-o") = "" Then Exit For
+        Next
+        Return String.Join(vbLf, made.Select(Function(f) Run("pdftotext", "-layout " & f & " -") & Run("pdfimages", "-list " & f)))
+    End Function
+
+    Private Function Run(program As String, args As String) As String
+        Using p = Process.Start(New ProcessStartInfo(program, args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim text = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return text
+        End Using
+    End Function
+
     Private Function MessageText(fm As Form) As String
         Dim fi = fm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
         Return If(fi Is Nothing, "", CStr(fi.GetValue(fm)))

@@ -1,5 +1,4 @@
 Imports System.Drawing
-Imports System.Drawing.Printing
 Imports System.Reflection
 Imports MFWin.MFWin
 
@@ -92,43 +91,6 @@ Public Class MainWindowTests
 
     Private Shared Function AllControls(c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
-    End Function
-
-    ''' <summary>
-    ''' Prints a document as PrintDocument.Print does, onto white letter-size bitmaps: Mono's Print
-    ''' stops with "No printers are installed" before the first page when there is no printer, so the
-    ''' document's own BeginPrint and PrintPage handlers are run here in its place.
-    ''' </summary>
-    Private Shared Function RenderPages(doc As PrintDocument, Optional landscape As Boolean = False) As List(Of Bitmap)
-        Dim pages As New List(Of Bitmap)
-        Dim flags = BindingFlags.NonPublic Or BindingFlags.Instance
-        Dim t = GetType(PrintDocument)
-        t.GetMethod("OnBeginPrint", flags).Invoke(doc, {New PrintEventArgs()})
-        Dim settings As New PageSettings With {.Landscape = landscape}
-        Dim bounds = If(landscape, New Rectangle(0, 0, 1100, 850), New Rectangle(0, 0, 850, 1100))
-        Dim more = True
-        Do While more AndAlso pages.Count < 50
-            Dim page As New Bitmap(bounds.Width, bounds.Height)
-            Using g = Graphics.FromImage(page)
-                g.Clear(Color.White)
-                Dim e As New PrintPageEventArgs(g, Rectangle.Inflate(bounds, -100, -100), bounds, settings)
-                t.GetMethod("OnPrintPage", flags).Invoke(doc, {e})
-                more = e.HasMorePages
-            End Using
-            pages.Add(page)
-        Loop
-        t.GetMethod("OnEndPrint", flags).Invoke(doc, {New PrintEventArgs()})
-        Return pages
-    End Function
-
-    Private Shared Function Inked(page As Bitmap) As Integer
-        Dim n = 0
-        For y = 0 To page.Height - 1 Step 2
-            For x = 0 To page.Width - 1 Step 2
-                If page.GetPixel(x, y).GetBrightness() < 0.5 Then n += 1
-            Next
-        Next
-        Return n
     End Function
 
     <Runtime.InteropServices.DllImport("libX11")>
@@ -440,30 +402,20 @@ Public Class MainWindowTests
                       End Function)
             Assert.Equal(FarPoint.Win.Spread.PrintOrientation.Landscape, sheet.PrintInfo.Orientation)
             Assert.Equal(CInt(FarPoint.Win.Spread.PrintOrientation.Landscape), CInt(RegValue("PageSetup", "Orientation")))
-            ' output popup > Print Preview: the preview opens with the program's caption; the pages it
-            ' would show are those its document renders (Mono itself has no printer to lay them out for)
-            Dim pages As New List(Of Bitmap)
+            ' output popup > Print Preview, with the program's caption; its Print puts the rows on pages
             Dim caption = ""
-            Dim boxes = Answering(Sub() Main.mnuPopupItem_Click(Main.mnuPopupItem(14), EventArgs.Empty), {},
-                                  Function(fm)
-                                      If Not TypeOf fm Is PrintPreviewDialog Then Return False
-                                      Dim pv = DirectCast(fm, PrintPreviewDialog)
-                                      caption = pv.Text
-                                      Later(pv, Sub()
-                                                    pages = RenderPages(pv.Document, True)
-                                                    pv.Close()
-                                                End Sub)
-                                      Return True
-                                  End Function)
-            Assert.Equal({"Error: No printers are installed."}, boxes)
+            Dim printed = Harness.Printed(Sub() Assert.Empty(Answering(Sub() Main.mnuPopupItem_Click(Main.mnuPopupItem(14), EventArgs.Empty), {},
+                                                                       Function(fm)
+                                                                           caption = fm.Text
+                                                                           Return PrintFromPreview(fm)
+                                                                       End Function)))
             Assert.Equal(Main.Text, caption)
-            Assert.True(pages.Count >= 2, pages.Count.ToString())
-            Assert.Equal(Main.fpsOutput.GetPrintPageCount(0), pages.Count)
-            Assert.True(Inked(pages(0)) > Inked(pages.Last()))
-            Assert.True(Inked(pages.Last()) > 0)
-            ' File > Print Results: there is no printer here, and the program's own error path says so
-            boxes = Answering(Sub() Main.mnuFilePrintResults_Click(Main.mnuFilePrintResults, EventArgs.Empty), {}, AddressOf OkAnswer)
-            Assert.Contains(MULTIFLASH & ": A run-time error (No printers are installed.) has occured. Please check the configuration.", boxes)
+            Assert.Contains("result row 1" & vbLf, printed)
+            Assert.Contains("result row 90", printed)
+            ' toolbar Print (File > Print Results): the print dialog, then the rows on pages
+            printed = Harness.Printed(Sub() Assert.Empty(Answering(Sub() PressToolbarButton("ID_PRINT"), {}, AddressOf OkAnswer)))
+            Assert.Contains("result row 1" & vbLf, printed)
+            Assert.Contains("result row 90", printed)
         Finally
             sheet.PrintInfo.Orientation = FarPoint.Win.Spread.PrintOrientation.Portrait
             Main.SavePageSetupSettings()
@@ -473,20 +425,14 @@ Public Class MainWindowTests
     ' ---- J9 print problem setup ----
 
     <Fact>
-    Public Sub J9_PrintProblemSetupStopsAtThePageSetupWithoutAPrinter()
+    Public Sub J9_PrintProblemSetup()
         DefineGas()
-        ' File > Print Problem Setup: the page setup dialog comes first, and with no printer installed
-        ' it refuses, so the job ends there without a page. Mono's page settings (paper size, which
-        ' PrintDocument.Print reads before the first page, and Landscape, which the job's PrintPage
-        ' handler reads) throw without a printer too, whatever print controller the document has.
-        Dim boxes = Answering(Sub() Click("mnuFilePrintProblem_Click", Main.mnuFilePrintProblem), {}, AddressOf OkAnswer)
-        Assert.Equal({"Error: No printers are installed."}, boxes)
+        ' File > Print Problem Setup: the page setup dialog (OK), then the problem listing on pages
+        Dim printed = Harness.Printed(Sub() Assert.Empty(Answering(Sub() Click("mnuFilePrintProblem_Click", Main.mnuFilePrintProblem), {}, AddressOf OkAnswer)))
         Assert.Equal(Cursors.Default, Main.Cursor)
-        ' the problem listing it would print is there
-        Dim s, w As Integer
-        MFCmdIn("show  problem;", s, w)
-        Assert.Equal(0, s)
-        Assert.Contains("METHANE", GetNewMFOutput(True, True))
+        For Each line In {"components ""METHANE"";", "components ""ETHANE"";", "amounts 1 0.9 2 0.1;", "temperature 300;", "pressure 20;"}
+            Assert.Contains(line, printed)
+        Next
     End Sub
 
     ' ---- J10 exit ----

@@ -158,9 +158,10 @@ Public Class MatchingAndHelpTests
                                                       seen.Header &= "|cleared:" & g.TChart1.Series.Count & g.cmdWriteToExcel.Enabled
                                                       Press(g, "cmdClose_Click")
                                                   End Sub},
-            {GetType(Global.MFWin.frmPhEnvLegend), Sub(fm) LegendAnswer(1, "Lab density")(fm)}})
+            {GetType(Global.MFWin.frmPhEnvLegend), Sub(fm) LegendAnswer(1, "Lab density")(fm)},
+            {GetType(PrintPreviewDialog), Sub(fm) PrintFromPreview(fm)}})
         ' Match on an empty grid is refused with the form's message.
-        Assert.Equal({MULTIFLASH & ": You must enter at least one data point.", "Print Preview: No printers are installed."}, boxes)
+        Assert.Equal({MULTIFLASH & ": You must enter at least one data point."}, boxes)
         Dim o = NewOutput(before)
         Assert.Contains("match table volume LIQUID1", o)
         Assert.Contains("liquid volume multiplier =", o)
@@ -170,7 +171,7 @@ Public Class MatchingAndHelpTests
         ' After the chart the form shows the points and the unit the engine stored.
         Assert.Equal("K bar mol/m3 300 50 6500 330 50 6300", reloaded)
         ' Options renames the first curve, Copy puts a picture of the chart on the clipboard, Print
-        ' finds no printer, Write to Excel gives a new Excel the three series under their titles,
+        ' previews it (printed from), Write to Excel gives a new Excel the three series under their titles,
         ' Clear empties the chart.
         Assert.Equal("Lab density", legend)
         Assert.True(clipboardImage)

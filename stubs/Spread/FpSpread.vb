@@ -920,7 +920,8 @@ Namespace FarPoint.Win.Spread
             Dim x0 As Single = pArea.Left, y0 As Single = pArea.Top
             If pi.Centering = Centering.Horizontal OrElse pi.Centering = Centering.Both Then x0 += Math.Max((pArea.Width - w) / 2, 0)
             If pi.Centering = Centering.Vertical OrElse pi.Centering = Centering.Both Then y0 += Math.Max((pArea.Height - h) / 2, 0)
-            Dim fmt As New StringFormat(StringFormatFlags.NoWrap) With {.LineAlignment = StringAlignment.Center, .Trimming = StringTrimming.None}
+            ' NoClip: Mono's printer Graphics has empty clip bounds, so text clipped to its cell is lost on paper.
+            Dim fmt As New StringFormat(StringFormatFlags.NoWrap Or StringFormatFlags.NoClip) With {.LineAlignment = StringAlignment.Center, .Trimming = StringTrimming.None}
             Dim grid As Boolean = s.HorizontalGridLine.Type <> GridLineType.None OrElse s.VerticalGridLine.Type <> GridLineType.None
             Dim y As Single = y0
             If headH > 0 Then
@@ -960,7 +961,7 @@ Namespace FarPoint.Win.Spread
         End Sub
 
         Private Shared Function ScaledFont(ByVal f As Font, ByVal z As Single) As Font
-            Return New Font(f.FontFamily, Math.Max(f.SizeInPoints * z * 96.0F / 100.0F, 1.0F), f.Style, GraphicsUnit.Point)
+            Return New Font(f.FontFamily, Math.Max(f.SizeInPoints * z * 96.0F / 72.0F, 1.0F), f.Style, GraphicsUnit.Point)
         End Function
 
         Private Function PageBounds(ByVal s As SheetView) As Rectangle
@@ -968,7 +969,7 @@ Namespace FarPoint.Win.Spread
             Dim b As Rectangle
             Try
                 Using doc As New PrintDocument
-                    b = doc.DefaultPageSettings.Bounds
+                    b = New Rectangle(0, 0, doc.DefaultPageSettings.PaperSize.Width, doc.DefaultPageSettings.PaperSize.Height)
                     If s.PrintInfo.Orientation <> PrintOrientation.Auto AndAlso doc.DefaultPageSettings.Landscape <> landscape Then b = New Rectangle(0, 0, b.Height, b.Width)
                 End Using
             Catch ex As Exception
@@ -1001,7 +1002,11 @@ Namespace FarPoint.Win.Spread
                                                index = 0
                                            End Sub
                 AddHandler doc.PrintPage, Sub(sender As Object, e As PrintPageEventArgs)
-                                              Dim area As RectangleF = PrintArea(s, e.PageBounds)
+                                              ' Mono places printed text as if page units were points: the page is drawn
+                                              ' in points, scaled to hundredths of an inch (fonts made larger to match).
+                                              e.Graphics.PageUnit = GraphicsUnit.Point
+                                              e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+                                              Dim area As RectangleF = PrintArea(s, PageBounds(s))
                                               If pages Is Nothing Then pages = Paginate(s, area, False)
                                               If index < pages.Count Then DrawPage(s, pages(index), e.Graphics, area)
                                               index += 1
@@ -1009,6 +1014,11 @@ Namespace FarPoint.Win.Spread
                                           End Sub
                 If pi.Preview Then
                     mPreview = New PrintPreviewDialog With {.Document = doc}
+                    ' Mono's preview only writes "do print here" for its Print button (tag 0) and leaves its
+                    ' preview controller on the document: the button prints through the standard one.
+                    For Each tb As ToolBar In mPreview.Controls.OfType(Of ToolBar)()
+                        AddHandler tb.ButtonClick, Sub(sender As Object, e As ToolBarButtonClickEventArgs) If Equals(e.Button.Tag, 0) Then doc.PrintController = New StandardPrintController : doc.Print()
+                    Next
                     Try
                         RaiseEvent PrintPreviewShowing(Me, New PrintPreviewShowingEventArgs)
                         mPreview.ShowDialog(FindForm())

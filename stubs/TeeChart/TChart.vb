@@ -1,7 +1,7 @@
 ' Stand-in for the TeeChart chart control (Steema.TeeChart): TChart keeps its series, axes, legend,
 ' header, walls and panel and draws them with System.Drawing; it copies an image of itself to the
-' clipboard and shows a print preview of itself. Editor and ChartController only hold their
-' properties. Only the members that the program calls.
+' clipboard and shows a print preview of itself that prints it. Editor and ChartController only
+' hold their properties. Only the members that the program calls.
 Imports System.ComponentModel
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Printing
@@ -377,6 +377,11 @@ Namespace Steema.TeeChart
                 doc.DefaultPageSettings.Landscape = Landscape
                 AddHandler doc.PrintPage, AddressOf PrintPage
                 dlg.Document = doc
+                ' Mono's preview only writes "do print here" for its Print button (tag 0) and leaves its
+                ' preview controller on the document: the button prints through the standard one.
+                For Each tb As ToolBar In dlg.Controls.OfType(Of ToolBar)()
+                    AddHandler tb.ButtonClick, Sub(sender As Object, e As ToolBarButtonClickEventArgs) If Equals(e.Button.Tag, 0) Then doc.PrintController = New StandardPrintController : doc.Print()
+                Next
                 dlg.ShowDialog(mChart.FindForm())
             End Using
         End Sub
