@@ -295,10 +295,17 @@ Partial Module MFWin
     Public Sub HideForm(ByRef PForm As System.Windows.Forms.Form)
 
         Dim vMainForm As System.Windows.Forms.Form
+        ' Mono enables the forms that a dialog's ShowDialog disabled (its list, which Windows does
+        ' not have) only when the dialog closes, not when it hides (as here).
+        Dim vDisabled As System.Reflection.FieldInfo = GetType(System.Windows.Forms.Form).GetField("disabled_by_showdialog", System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance)
 
         PForm.Hide()
-        ' Mono enables the forms a dialog disabled only when it closes, not when it hides (as here).
-        If PForm.Modal AndAlso PForm.Owner IsNot Nothing Then PForm.Owner.Enabled = True
+        If Not vDisabled Is Nothing Then
+            For Each vForm As System.Windows.Forms.Form In vDisabled.GetValue(PForm)
+                vForm.Enabled = True
+            Next
+            vDisabled.GetValue(PForm).Clear()
+        End If
         ' A modal form returns focus to the main form, otherwise to its owner.
         If PForm.Modal = True Then
             vMainForm = My.Forms.frmMFWin

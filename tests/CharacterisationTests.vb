@@ -11,17 +11,6 @@ Public Class CharacterisationTests
         Return RunDialogs(Sub() Harness.PressToolbarButton(name), work)
     End Function
 
-    ''' <summary>Runs start while each new form is handed once to work (which must close it).</summary>
-    Private Shared Function RunDialogs(start As Action, work As Action(Of Form)) As List(Of String)
-        Dim busy As New HashSet(Of Form)
-        Return Harness.WithDialogs(start, Function(fm)
-                                              If busy.Contains(fm) Then Return False
-                                              busy.Add(fm)
-                                              work(fm)
-                                              Return True
-                                          End Function)
-    End Function
-
     ''' <summary>Types rows (name, amount ...) into a component grid (or the grid of handler), each cell
     ''' through its Change handler.</summary>
     Private Shared Sub TypeRows(f As Form, grid As Object, rows As String()(), Optional handler As String = "fpsComponents_Change")
@@ -50,6 +39,7 @@ Public Class CharacterisationTests
     ''' read, if given), then Close.</summary>
     Private Shared Function ReadPlot(series As List(Of String), Optional read As Action(Of Steema.TeeChart.TChart) = Nothing) As Action(Of Form)
         Return Sub(g)
+                   Assert.True(Mapped(g), "the plot is not on the display")
                    Dim chart = DirectCast(g, Global.MFWin.frmPVTGraph).TChart1
                    For i = 0 To chart.Series.Count - 1
                        series.Add(chart.Series(i).Title & ":" & chart.Series(i).Count)
@@ -100,6 +90,7 @@ Public Class CharacterisationTests
                                          msgs.AddRange(RunDialogs(Sub() f.cmdCharacterisation.PerformClick(), ReadPlot(series, Sub(chart) plusMass = Values(chart.Series(0), False).Sum())))
                                          f.cmdClose.PerformClick()
                                      End Sub)
+        Assert.True(Main.Enabled)
         Assert.Equal({"Invalid entry for Molecular Weight.", "PVT Analysis: Characterisation successfully completed."}, msgs)
         ' The plus fraction C9 (MW 180) is split into SCN pseudo-components C9 ... C23+.
         Dim comp = Composition()

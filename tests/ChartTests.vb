@@ -210,11 +210,8 @@ Public Class ChartTests
                                                Catch ex As Exception
                                                    failure = ex
                                                End Try
-                                               ' A chart left disabled by a dialog could not be closed.
-                                               If Not s.Enabled Then
-                                                   failure = New Exception("The solids chart stayed disabled after its dialogs")
-                                                   s.Enabled = True
-                                               End If
+                                               ' The chart takes input again after its dialogs.
+                                               If Not s.Enabled Then failure = New Exception("The solids chart stayed disabled after its dialogs")
                                                Harness.Press(s, "cmdClose_Click")
                                                Return True
                                            End Function)

@@ -6,67 +6,6 @@ Imports MFWin.MFWin
 ''' Tools > Show listings, each run from its menu item or toolbar button behind the licence.
 ''' </summary>
 Public Class FluidDefinitionTests
-    ''' <summary>Runs start while each new form is handed once to work (which must close it);
-    ''' message boxes are closed by the harness and their texts returned.</summary>
-    Private Function RunDialogs(start As Action, work As Action(Of Form)) As List(Of String)
-        Dim busy As New HashSet(Of Form)
-        Dim failure As Exception = Nothing
-        Dim inner As New List(Of String)
-        Dim depth As Integer = 0
-        Dim run = Sub(fm As Form)
-                      busy.Add(fm)
-                      depth += 1
-                      Try
-                          work(fm)
-                      Catch ex As Exception
-                          If failure Is Nothing Then failure = ex
-                          fm.Close()
-                      End Try
-                      depth -= 1
-                  End Sub
-        ' Mono does not re-enter a timer's Tick, so message boxes opened while work runs (inside
-        ' the harness's Tick) are closed by a second timer, and nested dialogs go to a third.
-        Dim closer As New Timer With {.Interval = 50}
-        AddHandler closer.Tick, Sub()
-                                    If depth = 0 Then Return
-                                    For Each m As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                        If m.Visible AndAlso Not busy.Contains(m) AndAlso m.GetType().Name = "MessageBoxForm" Then
-                                            Dim fi = m.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                            inner.Add(m.Text & ": " & If(fi Is Nothing, "", CStr(fi.GetValue(m))))
-                                            busy.Add(m)
-                                            m.DialogResult = DialogResult.OK
-                                            m.Close()
-                                        End If
-                                    Next
-                                End Sub
-        Dim nested As New Timer With {.Interval = 60}
-        AddHandler nested.Tick, Sub()
-                                    If depth <> 1 Then Return
-                                    For Each m As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                        If m.Visible AndAlso Not busy.Contains(m) AndAlso m IsNot Main AndAlso m.Modal AndAlso m.GetType().Name <> "MessageBoxForm" Then run(m)
-                                    Next
-                                End Sub
-        closer.Start()
-        nested.Start()
-        Dim msgs As List(Of String)
-        Try
-            msgs = Harness.WithDialogs(start, Function(fm)
-                                                  If busy.Contains(fm) Then Return False
-                                                  run(fm)
-                                                  Return True
-                                              End Function)
-        Finally
-            closer.Stop()
-            closer.Dispose()
-            nested.Stop()
-            nested.Dispose()
-        End Try
-        If failure IsNot Nothing Then Throw New Exception("In " & failure.TargetSite.Name, failure)
-        Assert.True(busy.Count > 0, "no dialog opened; messages: " & String.Join(" | ", msgs))
-        msgs.AddRange(inner)
-        Return msgs
-    End Function
-
     Private Function CompositionNames() As String
         Dim sheet = Main.fpsComposition.ActiveSheet
         Dim names As New List(Of String)
@@ -165,11 +104,8 @@ Public Class FluidDefinitionTests
                 If TypeOf fm Is Global.MFWin.frmSelectComp Then
                     Dim f = DirectCast(fm, Global.MFWin.frmSelectComp)
                     f.cmdAddRemovePF.PerformClick()
-                    ' Mono's ShowDialog disabled every open form and re-enables them only on
-                    ' FormClosed, which never comes for frmPFInput (its close is cancelled and the
-                    ' form hidden, and it has no owner for HideForm to re-enable), so the disabled
-                    ' Close button would ignore PerformClick.
-                    f.Enabled = True
+                    ' The fractions form hid itself: Select Components takes input again.
+                    Assert.True(f.Enabled)
                     listed = String.Join(",", f.lstCompsSelected.Items.Cast(Of String)())
                     f.cmdClose.PerformClick()
                 Else
@@ -303,8 +239,6 @@ Public Class FluidDefinitionTests
                     Else
                         ' The data editor or experimental-points form: its own Units button, then its close button.
                         Click(fm, If(TypeOf fm Is Global.MFWin.frmCompData, "CmdUnit", "cmdUnits"))
-                        ' The unit dialog has no owner: Mono leaves the form its ShowDialog disabled.
-                        fm.Enabled = True
                         Click(fm, If(TypeOf fm Is Global.MFWin.frmCompData, "cmdCancel", "cmdClose"))
                     End If
                 End Sub)

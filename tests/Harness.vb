@@ -286,46 +286,73 @@ Friend Module Harness
     End Sub
 
     ''' <summary>
-    ''' Runs action while every form that opens on top of the forms open now is handed to answer
-    ''' (message boxes included); answer returns True once it has dealt with the form. Message boxes
-    ''' get reply(their text), OK without reply. Returns the captions and texts of the message boxes
-    ''' seen; a failure in answer is thrown once action has ended.
+    ''' Runs action while every form that shows on top of the forms shown now is handed to answer
+    ''' (message boxes included) - again each time it shows anew; answer returns True once it has
+    ''' dealt with the form. A form is handed over once its window is on the display, and answer
+    ''' runs from the form's own message loop, so that the boxes and dialogs it opens are met in
+    ''' turn (by the innermost WithDialogs running). Message boxes get reply(their text), OK without
+    ''' reply. Returns the captions and texts of the message boxes seen; a failure in answer ends
+    ''' the form as the program does (HideForm) and is thrown once action has ended.
     ''' </summary>
     Friend Function WithDialogs(action As Action, Optional answer As Func(Of Form, Boolean) = Nothing, Optional reply As Func(Of String, DialogResult) = Nothing) As List(Of String)
         Dim seen As New List(Of String)
-        Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
-        Dim done As New HashSet(Of Form)
+        ' Mono gives a dialog a new window each time it shows it.
+        Dim before As New HashSet(Of IntPtr)(Application.OpenForms.Cast(Of Form)().Where(Function(fm) fm.Visible).Select(Function(fm) fm.Handle))
+        Dim done As New HashSet(Of IntPtr)
         Dim failure As Exception = Nothing
+        Dim level = answering + 1
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
+                               If answering <> level Then Return
                                For Each fm As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If before.Contains(fm) OrElse done.Contains(fm) OrElse Not fm.Visible Then Continue For
+                                   If Not fm.Visible OrElse before.Contains(fm.Handle) OrElse Not Mapped(fm) OrElse Not done.Add(fm.Handle) Then Continue For
                                    If fm.GetType().Name = "MessageBoxForm" Then
                                        Dim text = MessageText(fm)
                                        seen.Add(fm.Text & ": " & text)
-                                       done.Add(fm)
                                        fm.DialogResult = If(reply Is Nothing, DialogResult.OK, reply(text))
                                        fm.Close()
                                    ElseIf answer IsNot Nothing Then
-                                       Try
-                                           If answer(fm) Then done.Add(fm)
-                                       Catch ex As Exception
-                                           done.Add(fm)
-                                           failure = ex
-                                       End Try
+                                       Dim shown = fm, window = fm.Handle
+                                       fm.BeginInvoke(New MethodInvoker(Sub()
+                                                                            Try
+                                                                                If Not answer(shown) Then done.Remove(window)
+                                                                            Catch ex As Exception
+                                                                                failure = ex
+                                                                                HideForm(shown)
+                                                                            End Try
+                                                                        End Sub))
                                    End If
                                Next
                            End Sub
+        answering = level
         t.Start()
         Try
             action()
             Application.DoEvents()
         Finally
+            answering = level - 1
             t.Stop()
             t.Dispose()
         End Try
         If failure IsNot Nothing Then Throw New Exception("answering " & String.Join(" | ", seen), failure)
         Return seen
+    End Function
+
+    Private answering As Integer
+
+    ''' <summary>WithDialogs where each form is handed to work, which must close or hide it.</summary>
+    Friend Function RunDialogs(start As Action, work As Action(Of Form)) As List(Of String)
+        Return WithDialogs(start, Function(fm)
+                                      work(fm)
+                                      Return True
+                                  End Function)
+    End Function
+
+    ''' <summary>Whether the form's window is on the display: Mono raises Load (and runs what
+    ''' Load's DoEvents dispatches) before it maps the window.</summary>
+    Friend Function Mapped(fm As Form) As Boolean
+        Dim hwnd = GetType(Form).Assembly.GetType("System.Windows.Forms.Hwnd")
+        Return CBool(GetField(hwnd.GetMethod("ObjectFromHandle").Invoke(Nothing, {fm.Handle}), "mapped"))
     End Function
 
     Private Function MessageText(fm As Form) As String

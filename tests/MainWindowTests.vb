@@ -12,11 +12,7 @@ Public Class MainWindowTests
     ''' <summary>Harness.WithDialogs where message boxes get the replies in turn (OK once they run out).</summary>
     Private Shared Function Answering(action As Action, replies() As DialogResult, Optional answer As Func(Of Form, Boolean) = Nothing) As List(Of String)
         Dim pending As New Queue(Of DialogResult)(replies)
-        Dim seen = Harness.WithDialogs(action, answer, Function(text) If(pending.Count > 0, pending.Dequeue(), DialogResult.OK))
-        ' Mono leaves the owner of a modal dialog that only hides itself disabled (frmExportCOPP,
-        ' the sheet configuration); the later tests need the main window as a user finds it.
-        Main.Enabled = True
-        Return seen
+        Return Harness.WithDialogs(action, answer, Function(text) If(pending.Count > 0, pending.Dequeue(), DialogResult.OK))
     End Function
 
     ''' <summary>Answers a file dialog (a modal form under Mono) as a user does: picks the file type,
@@ -45,8 +41,6 @@ Public Class MainWindowTests
         updateModifiedStatus(False, False)
         Harness.InsertComponents(comps)
         Main.UpdateInputDisplayStr()
-        ' Mono can leave the main window disabled after an earlier test's dialog; a user finds it enabled.
-        Main.Enabled = True
     End Sub
 
     ''' <summary>A gas with amounts and conditions typed into the main window.</summary>
@@ -372,6 +366,7 @@ Public Class MainWindowTests
         Assert.True(IO.File.Exists(file))
         Assert.Contains("co package", IO.File.ReadAllText(file))
         Assert.Contains("Saved problem as a CAPE-OPEN package in: copack.mfl", Harness.OutputText())
+        Assert.True(Main.Enabled)
     End Sub
 
     ' ---- J6 import PVTsim ----
@@ -616,7 +611,7 @@ Public Class MainWindowTests
         Try
             Answering(Sub() Main.mnuPopupItem_Click(Main.mnuPopupItem(0), EventArgs.Empty), {}, SheetAnswer(12))
             Assert.True(12 = sheet.ColumnCount, "cols " & sheet.ColumnCount & " g " & gMaxCols)
-            Assert.True(sheet.RowHeaderVisible)
+            Assert.True(sheet.RowHeaderVisible AndAlso Main.Enabled)
             ' fewer columns are asked for first; No keeps them
             Dim boxes = Answering(Sub() Main.mnuPopupItem_Click(Main.mnuPopupItem(0), EventArgs.Empty), {DialogResult.No}, SheetAnswer(5))
             Assert.Contains("Data in deleted columns, if any, will be lost.", boxes.Single())

@@ -7,63 +7,6 @@ Imports Microsoft.Win32
 ''' each run from its menu item behind the licence.
 ''' </summary>
 Public Class ModelAndDataTests
-    ''' <summary>Runs start while each form that shows is handed to work (which must close or hide
-    ''' it) - again each time it shows anew; message boxes are closed and their texts returned.
-    ''' The work runs from the dialog's own message loop, so that the boxes and dialogs it opens
-    ''' are met by this timer in turn.</summary>
-    Private Function RunDialogs(start As Action, work As Action(Of Form)) As List(Of String)
-        Dim seen As New List(Of String)
-        Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)().Where(Function(fm) fm.Visible))
-        Dim handled As New HashSet(Of Form)
-        Dim failures As New List(Of Exception)
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each fm As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If Not fm.Visible Then
-                                       handled.Remove(fm) : before.Remove(fm)
-                                   ElseIf Not before.Contains(fm) AndAlso handled.Add(fm) Then
-                                       ' Hidden and shown again between two ticks, it is still new.
-                                       Dim shown = fm
-                                       Dim onHide As EventHandler = Nothing
-                                       onHide = Sub()
-                                                    If shown.Visible Then Return
-                                                    handled.Remove(shown)
-                                                    RemoveHandler shown.VisibleChanged, onHide
-                                                End Sub
-                                       AddHandler fm.VisibleChanged, onHide
-                                       If fm.GetType().Name = "MessageBoxForm" Then
-                                           seen.Add(fm.Text & ": " & CStr(fm.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(fm)))
-                                           fm.DialogResult = DialogResult.OK
-                                           fm.Close()
-                                       Else
-                                           fm.BeginInvoke(New MethodInvoker(Sub()
-                                                                                Try
-                                                                                    work(fm)
-                                                                                Catch ex As Exception
-                                                                                    failures.Add(ex)
-                                                                                    fm.Hide()
-                                                                                End Try
-                                                                            End Sub))
-                                       End If
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            start()
-            Application.DoEvents()
-        Finally
-            t.Stop()
-            t.Dispose()
-            ' After a failure, a dialog left disabled must not stop the next test from showing it.
-            For Each fm As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                If Not fm.Visible AndAlso Not fm.Enabled Then fm.Enabled = True
-            Next
-        End Try
-        If failures.Count > 0 Then Throw New Exception("In a dialog", failures(0))
-        Return seen
-    End Function
-
     ''' <summary>Clicks a button as the user does, once its form takes input again (Mono enables the
     ''' owner of a modal dialog a moment after the dialog has gone).</summary>
     Private Sub Press(b As Button)
@@ -452,15 +395,6 @@ Public Class ModelAndDataTests
     ''' <summary>Tools > Pure Component Data; each Edit opens frmCompData, handed to the next of edits.</summary>
     Private Function PureData(work As Action(Of Global.MFWin.frmPureCompData), ParamArray edits() As Action(Of Global.MFWin.frmCompData)) As List(Of String)
         Dim queue As New Queue(Of Action(Of Global.MFWin.frmCompData))(edits)
-        Try
-            Return PureDataDialogs(work, queue)
-        Finally
-            ' A window left disabled by a failed run must not stop the next test from showing it.
-            Forms.frmPureCompData.Enabled = True
-        End Try
-    End Function
-
-    Private Function PureDataDialogs(work As Action(Of Global.MFWin.frmPureCompData), queue As Queue(Of Action(Of Global.MFWin.frmCompData))) As List(Of String)
         Return RunDialogs(Sub() Harness.Click("mnuToolsPureData_Click", Main.mnuToolsPureData),
             Sub(fm)
                 If TypeOf fm Is Global.MFWin.frmCompData Then
@@ -596,7 +530,7 @@ Public Class ModelAndDataTests
                 End If
             End Sub)
         Assert.Equal({MULTIFLASH & ": You must select a BIP dataset first before you can display the BIP values."}, msgs.ToArray())
-        Assert.Equal("RKSABIP", listed)
+        Assert.True("RKSABIP" = listed AndAlso Main.Enabled)
         Dim shown = NewOutput(before)
         Assert.Contains("show bipset RKSABIP;", shown)
         Assert.Contains("TEMPERATURE FUNCTION: EOS", shown)
@@ -608,6 +542,29 @@ Public Class ModelAndDataTests
         NewFluid("METHANE", "WATER")
         Dim msgs = RunDialogs(Sub() Harness.Click("mnuToolsShowBIPs_Click", Main.mnuToolsShowBIPs), Sub(fm) fm.Hide())
         Assert.Equal({MULTIFLASH & ": There are currently no BIP datasets to display."}, msgs.ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub BipUnitsGiveTheEditorBack()
+        NewFluid("METHANE", "WATER")
+        Harness.Engine("bipset NRTLBIP 1 activity;")
+        RunDialogs(Sub() Harness.Click("mnuToolsShowBIPs_Click", Main.mnuToolsShowBIPs),
+            Sub(fm)
+                If TypeOf fm Is Global.MFWin.frmBIPData Then
+                    Dim f = DirectCast(fm, Global.MFWin.frmBIPData)
+                    f.lstBIPsets.SelectedIndex = 0
+                    Press(f.cmdEdit)
+                    Press(f.cmdClose)
+                ElseIf TypeOf fm Is Global.MFWin.frmBIPUnits Then
+                    Press(DirectCast(fm, Global.MFWin.frmBIPUnits).CmdCancel)
+                Else
+                    ' The Units dialog hides itself: the editor takes input again.
+                    Dim e = DirectCast(fm, Global.MFWin.frmBIPSets)
+                    Press(e.CmdUnits)
+                    Press(e.cmdCancel)
+                End If
+            End Sub)
+        Assert.True(Main.Enabled)
     End Sub
 
 End Class
