@@ -236,10 +236,11 @@ Partial Module MFWin
 		' Any failure while rotating or opening the log leaves logging off. Execution resumes at
 		' BannerText, so start-up still completes.
 		MFLogFileOK = False
-		MFLogFile = vbNullString
 		MFMsg = "Error opening Multiflash log file: " & MFLogFile & vbNewLine
+		MFLogFile = vbNullString
 		MFMsg = MFMsg & ErrorToString(Err.Number) & vbNewLine
 		MFMsg = MFMsg & "Results will not be recorded in log file."
+		MsgBox(MFMsg, MsgBoxStyle.Exclamation, MULTIFLASH)
 		Err.Clear()
 		Resume BannerText
 		
@@ -330,7 +331,7 @@ Partial Module MFWin
 		AnAppPath = LCase(Environ("MFPSE43APP"))
 		COPP_Env = LCase(Environ("MF_CODIR")) 'problem solving environment data
 		
-		MFapp_path = vbNullString
+		MFapp_path = Trim(GetMFRegPath("InstallLoc"))
 		If (MFapp_path = vbNullString) Then
 			' The install folder comes from MFPSE43APP, or the executable's folder when that
 			' variable is empty.
