@@ -201,11 +201,13 @@ Partial Module MFWin
             If ILen > 0 Then
                 ErrNos(LocNErr) = Trim(Mid(aErrText, N1, ILen))
                 N2 = InStr(N1, aErrText, vbCr)
+                If N2 = 0 Then N2 = Len(aErrText) + 1
                 ' Skips the carriage return and line feed ending the header line, so the message
                 ' is taken from the line after the "*** ERROR" or "*** WARNING" header.
                 N1 = N2 + 2
 
                 N2 = InStr(N1, aErrText, vbCr)
+                If N2 = 0 Then N2 = Len(aErrText) + 1
                 ILen = N2 - N1
 
                 If ILen > 0 Then ErrMsgs(LocNErr) = Trim(Mid(aErrText, N1, ILen))
@@ -486,13 +488,13 @@ Partial Module MFWin
                 aPosMin = InStr(PosNow, TextIn, Chr(32)) 'space
                 aPosComma = InStr(PosNow, TextIn, Chr(44)) ', (comma)
                 If aPosComma > 0 Then
-                    If aPosComma < aPosMin Then
+                    If aPosComma < aPosMin Or aPosMin = 0 Then
                         aPosMin = aPosComma
                     End If
                 End If
                 aPosTab = InStr(PosNow, TextIn, Chr(9)) 'tab
                 If aPosTab > 0 Then
-                    If aPosTab < aPosMin Then
+                    If aPosTab < aPosMin Or aPosMin = 0 Then
                         aPosMin = aPosTab
                     End If
                 End If
@@ -833,6 +835,8 @@ ErrorHandler:
                     UnitAmount = Trim(Mid(MFOutText, CPos, ILen1))
                 End If
 
+            Else
+                NMFComps = 0
             End If
         End If
 
