@@ -460,8 +460,8 @@ Partial Module MFWin
 		Sno = 0
 		count = 0
 		While ComLength > 1
-            If count > MAXCOMPS Then Exit While
-            If temp = " " Then Exit While
+            If count >= MAXCOMPS Then Exit While
+            If Trim(temp) = vbNullString Then Exit While
             Posn1 = InStr(temp, vbCr)
             Posn = InStr(temp, "ALIAS")
             count = count + 1
@@ -475,18 +475,18 @@ Partial Module MFWin
                 ' otherwise that line is left for the next component.
                 If Posn < EndPosn Then
                     AliasStr(count) = Trim(Mid(temp, Posn + Len("ALIAS") + 1, EndPosn - Posn - 1 - Len("ALIAS")))
-                    temp = Trim(Mid(temp, EndPosn + 2, ComLength - EndPosn - 2))
-                    ComLength = ComLength - EndPosn - 2
+                    temp = Trim(Mid(temp, EndPosn + 2, ComLength - EndPosn - 1))
+                    ComLength = ComLength - EndPosn - 1
                 Else
                     AliasStr(count) = " "
-                    temp = Trim(Mid(temp, Posn1 + 2, ComLength - Posn1 - 2))
-                    ComLength = ComLength - Posn1 - 2
+                    temp = Trim(Mid(temp, Posn1 + 2, ComLength - Posn1 - 1))
+                    ComLength = ComLength - Posn1 - 1
                 End If
             ElseIf Posn = 0 And Posn1 > 0 Then 
 				AliasStr(count) = " "
 				CompStr(count) = Trim(Mid(temp, 1, Posn1 - 1))
 				temp = Trim(Mid(temp, Posn1 + 2, ComLength - -(Posn1) - 2))
-				ComLength = ComLength - Posn1 - 2
+				ComLength = ComLength - Posn1 - 1
 			Else
 				AliasStr(count) = " "
 				CompStr(count) = " "
@@ -572,10 +572,9 @@ Partial Module MFWin
 		End If
 		
 		If EndPosn <> 0 Then
-			' The PD block starts two characters past its label and excludes the last two
-			' characters of the output.
+			' The PD block starts two characters past its label and runs to the end of the output.
 			Posn2 = EndPosn + 2 + Len("PHASE DESCRIPTORS:")
-			Length1 = Len(MFOutput) - Posn2 - 2
+			Length1 = Len(MFOutput) - Posn2 + 1
 			temp1 = Trim(Mid(MFOutput, Posn2, Length1))
 			Sno1 = Length1
 		Else
@@ -586,8 +585,8 @@ Partial Module MFWin
 		count = 0
 		length2 = 0
 		While ComLength > 1
-            If count > MAXCOMPS Then Exit While
-            If temp = " " Then Exit While
+            If count >= MAXCOMPS Then Exit While
+            If Trim(temp) = vbNullString Then Exit While
             Posn = InStr(temp, vbCr)
             Posn2 = InStr(temp, "ALIAS")
             count = count + 1
@@ -597,18 +596,18 @@ Partial Module MFWin
                 EndPosn = InStr(Posn + 2, temp, vbCr)
                 If Posn2 < EndPosn Then
                     AliasStr(count) = Trim(Mid(temp, Posn2 + Len("ALIAS") + 1, EndPosn - Posn2 - 1 - Len("ALIAS")))
-                    temp = Trim(Mid(temp, EndPosn + 2, ComLength - EndPosn - 2))
-                    ComLength = ComLength - EndPosn - 2
+                    temp = Trim(Mid(temp, EndPosn + 2, ComLength - EndPosn - 1))
+                    ComLength = ComLength - EndPosn - 1
                 Else
                     AliasStr(count) = " "
-                    temp = Trim(Mid(temp, Posn + 2, ComLength - Posn - 2))
-                    ComLength = ComLength - Posn - 2
+                    temp = Trim(Mid(temp, Posn + 2, ComLength - Posn - 1))
+                    ComLength = ComLength - Posn - 1
                 End If
             ElseIf Posn2 = 0 And Posn > 0 Then 
 				AliasStr(count) = " "
 				CompStr(count) = Trim(Mid(temp, 1, Posn - 1))
 				temp = Trim(Mid(temp, Posn + 2, ComLength - -(Posn) - 2))
-				ComLength = ComLength - Posn - 2
+				ComLength = ComLength - Posn - 1
 			Else
 				AliasStr(count) = " "
 				CompStr(count) = " "
@@ -617,8 +616,8 @@ Partial Module MFWin
 		
 		count = 0
 		While Sno1 > 1
-            If count > 20 Then Exit While
-            If temp1 = " " Then Exit While
+            If count >= 20 Then Exit While
+            If Trim(temp1) = vbNullString Then Exit While
             Posn = InStr(temp1, vbCr)
             Posn2 = InStr(temp1, "ALIAS")
             count = count + 1
@@ -627,18 +626,18 @@ Partial Module MFWin
                 EndPosn = InStr(Posn + 2, temp1, vbCr)
                 If Posn2 < EndPosn Then
                     PDAlias(count) = Trim(Mid(temp1, Posn2 + Len("ALIAS") + 1, EndPosn - Posn2 - 1 - Len("ALIAS")))
-                    temp1 = Trim(Mid(temp1, EndPosn + 2, Sno1 - EndPosn - 2))
-                    Sno1 = Sno1 - EndPosn - 2
+                    temp1 = Trim(Mid(temp1, EndPosn + 2, Sno1 - EndPosn - 1))
+                    Sno1 = Sno1 - EndPosn - 1
                 Else
                     PDAlias(count) = " "
-                    temp1 = Trim(Mid(temp1, Posn + 2, Sno1 - Posn - 2))
-                    Sno1 = Sno1 - Posn - 2
+                    temp1 = Trim(Mid(temp1, Posn + 2, Sno1 - Posn - 1))
+                    Sno1 = Sno1 - Posn - 1
                 End If
             ElseIf Posn2 = 0 And Posn > 1 Then 
 				PDAlias(count) = " "
 				PDStr(count) = Trim(Mid(temp1, 1, Posn - 1))
-				temp1 = Trim(Mid(temp1, Posn + 2, Sno1 - Posn - 2))
-				Sno1 = Sno1 - Posn - 2
+				temp1 = Trim(Mid(temp1, Posn + 2, Sno1 - Posn - 1))
+				Sno1 = Sno1 - Posn - 1
 			ElseIf Posn2 >= Posn Then 
 				PDAlias(count) = " "
 				PDStr(count) = " "
