@@ -392,8 +392,8 @@ Partial Module MFWin
 
         If PDSetCompStart <> 0 Then
             PDSetCompEnd = PDSetCompStart + 2 + Len("PHASE DESCRIPTORS:")
-            ' The length drops the last 2 characters of the output.
-            PDSetCompLength = Len(mNewMFOutPut) - PDSetCompEnd - 2
+            ' The PD block runs to the end of the output.
+            PDSetCompLength = Len(mNewMFOutPut) - PDSetCompEnd + 1
             StreamTypePDList = Trim(Mid(mNewMFOutPut, PDSetCompEnd, PDSetCompLength))
             NoOfDescriptor = PDSetCompLength
         Else
@@ -403,8 +403,8 @@ Partial Module MFWin
 
         NoOfCompsConsidered = 0
         Do While SetCompLength > 1
-            If NoOfCompsConsidered > MAXCOMPS Then Exit Do
-            If CurrCompList = " " Then Exit Do
+            If NoOfCompsConsidered >= MAXCOMPS Then Exit Do
+            If Trim(CurrCompList) = vbNullString Then Exit Do
             EndLine = InStr(CurrCompList, vbCr)
             CompPos = InStr(CurrCompList, "ALIAS")
             NoOfCompsConsidered = NoOfCompsConsidered + 1
@@ -416,12 +416,12 @@ Partial Module MFWin
                 AltPos = InStr(EndLine + 2, CurrCompList, vbCr)
                 If CompPos < AltPos Then
                     AltName(NoOfCompsConsidered) = Trim(Mid(CurrCompList, CompPos + Len("ALIAS") + 1, AltPos - CompPos - 1 - Len("ALIAS")))
-                    CurrCompList = Trim(Mid(CurrCompList, AltPos + 2, SetCompLength - AltPos - 2))
-                    SetCompLength = SetCompLength - AltPos - 2
+                    CurrCompList = Trim(Mid(CurrCompList, AltPos + 2, SetCompLength - AltPos - 1))
+                    SetCompLength = SetCompLength - AltPos - 1
                 Else
                     AltName(NoOfCompsConsidered) = " "
-                    CurrCompList = Trim(Mid(CurrCompList, EndLine + 2, SetCompLength - EndLine - 2))
-                    SetCompLength = SetCompLength - EndLine - 2
+                    CurrCompList = Trim(Mid(CurrCompList, EndLine + 2, SetCompLength - EndLine - 1))
+                    SetCompLength = SetCompLength - EndLine - 1
                 End If
 
             ElseIf CompPos = 0 And EndLine > 0 Then
@@ -430,7 +430,7 @@ Partial Module MFWin
                 ' This length comes out larger than in the other branches. Mid clamps it at the
                 ' end of the string, so the rest of the list is kept.
                 CurrCompList = Trim(Mid(CurrCompList, EndLine + 2, SetCompLength - (0 - EndLine) - 2))
-                SetCompLength = SetCompLength - EndLine - 2
+                SetCompLength = SetCompLength - EndLine - 1
             Else
                 AltName(NoOfCompsConsidered) = " "
                 CompName(NoOfCompsConsidered) = " "
@@ -439,7 +439,7 @@ Partial Module MFWin
 
         NoOfPDsConsidered = 0
         Do While NoOfDescriptor > 1
-            If NoOfPDsConsidered > 20 Then Exit Do
+            If NoOfPDsConsidered >= 20 Then Exit Do
             If StreamTypePDList = " " Then Exit Do
 
             EndLine = InStr(StreamTypePDList, vbCr)
@@ -450,18 +450,18 @@ Partial Module MFWin
                 PDEndLine = InStr(EndLine + 2, StreamTypePDList, vbCr)
                 If PDAltPos < PDEndLine Then
                     PDAltName(NoOfPDsConsidered) = Trim(Mid(StreamTypePDList, PDAltPos + Len("ALIAS") + 1, PDEndLine - PDAltPos - 1 - Len("ALIAS")))
-                    StreamTypePDList = Trim(Mid(StreamTypePDList, PDEndLine + 2, NoOfDescriptor - PDEndLine - 2))
-                    NoOfDescriptor = NoOfDescriptor - PDEndLine - 2
+                    StreamTypePDList = Trim(Mid(StreamTypePDList, PDEndLine + 2, NoOfDescriptor - PDEndLine - 1))
+                    NoOfDescriptor = NoOfDescriptor - PDEndLine - 1
                 Else
                     PDAltName(NoOfPDsConsidered) = " "
-                    StreamTypePDList = Trim(Mid(StreamTypePDList, EndLine + 2, NoOfDescriptor - EndLine - 2))
-                    NoOfDescriptor = NoOfDescriptor - EndLine - 2
+                    StreamTypePDList = Trim(Mid(StreamTypePDList, EndLine + 2, NoOfDescriptor - EndLine - 1))
+                    NoOfDescriptor = NoOfDescriptor - EndLine - 1
                 End If
             ElseIf PDAltPos = 0 And EndLine > 1 Then
                 PDAltName(NoOfPDsConsidered) = " "
                 PDName(NoOfPDsConsidered) = Trim(Mid(StreamTypePDList, 1, EndLine - 1))
-                StreamTypePDList = Trim(Mid(StreamTypePDList, EndLine + 2, NoOfDescriptor - EndLine - 2))
-                NoOfDescriptor = NoOfDescriptor - EndLine - 2
+                StreamTypePDList = Trim(Mid(StreamTypePDList, EndLine + 2, NoOfDescriptor - EndLine - 1))
+                NoOfDescriptor = NoOfDescriptor - EndLine - 1
             ElseIf PDAltPos >= EndLine Then
                 PDAltName(NoOfPDsConsidered) = " "
                 PDName(NoOfPDsConsidered) = " "
@@ -729,7 +729,7 @@ Partial Module MFWin
     End Function
     Public Sub LockSheetCells(ByRef aSpread As FarPoint.Win.Spread.FpSpread, ByRef FromCol As Integer, ByRef ToCol As Integer, ByRef FromRow As Integer, ByRef ToRow As Integer, ByRef CellLock As Boolean)
         ' Cells takes rows before columns.
-        aSpread.ActiveSheet.Cells(FromRow, FromCol, ToRow, ToCol).Locked = True
+        aSpread.ActiveSheet.Cells(FromRow, FromCol, ToRow, ToCol).Locked = CellLock
     End Sub
     Public Sub MFGetBIPsets()
         'make a global array of BIPsetNames
