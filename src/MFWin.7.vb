@@ -185,7 +185,7 @@ Partial Module MFWin
 
     End Sub
 
-    Public Sub DefineWaxModels(ByVal Ok As Boolean)
+    Public Sub DefineWaxModels(ByRef Ok As Boolean)
 
         Dim mMfCommand As String
         ' Each step stops at the first nonzero status, so the later definitions are never sent
@@ -248,7 +248,7 @@ Partial Module MFWin
         Dim Ch As FixedLengthString
         Dim AChar As New FixedLengthString(1)
         Ch = New FixedLengthString(1)
-        Dim SpS As Integer = InStr(mLine, " ")
+        Dim SpS As Integer = InStr(Trim(mLine), " ")
         Dim CdS As Integer
         Dim Cde As Integer
         Dim mSubString As String
@@ -346,7 +346,7 @@ Partial Module MFWin
             Return
         End Try
 
-        Dim response As Stream, reader As StreamReader
+        Dim response As Stream = Nothing, reader As StreamReader = Nothing
         Dim line As String
         Try
             response = request.GetResponse().GetResponseStream()
@@ -357,6 +357,9 @@ Partial Module MFWin
         Catch ex As Exception
             MsgBox("Unable to contact Telbenix's website.", , MULTIFLASH)
             Return
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            If response IsNot Nothing Then response.Close()
         End Try
 
         ' The first three characters of the response are skipped before parsing.
@@ -571,7 +574,7 @@ Partial Module MFWin
         Dim RC As Integer
         Dim CC As Integer
 
-        CR1 = fpSpread.ActiveSheet.GetSelection(fpSpread.ActiveSheetIndex)
+        CR1 = fpSpread.ActiveSheet.GetSelection(0)
 
         ' With no selection the function returns False.
         If CR1 Is Nothing Then
@@ -622,7 +625,7 @@ Partial Module MFWin
         ' A row or column of -1 marks a whole-row or whole-column selection, which is refused like
         ' a locked one.
         If IsSelectionLocked(aGrid) OrElse CR1.Row = -1 OrElse CR1.Column = -1 Then
-            If aGrid.ActiveSheet.Columns(CR1.Column).label = "" Then
+            If CR1.Column = -1 OrElse aGrid.ActiveSheet.Columns(CR1.Column).label = "" Then
                 MsgBox("Column is locked so you can not delete the contents of this column.", MsgBoxStyle.Exclamation, MULTIFLASH)
                 Exit Sub
             Else
