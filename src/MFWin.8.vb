@@ -55,7 +55,8 @@ Partial Module MFWin
         For idx As Integer = 0 To 1
             prname = prname.Substring(prname.IndexOf(vbLf) + 1)
         Next
-        prname = prname.Substring(0, prname.IndexOf(vbNullChar) - 1)
+        Dim nullPos As Integer = prname.IndexOf(vbNullChar)
+        If nullPos >= 0 Then prname = prname.Substring(0, nullPos)
 
         Return prname
     End Function
@@ -117,9 +118,9 @@ Partial Module MFWin
             slopex = (chart.Axes.Bottom.Maximum - chart.Axes.Bottom.Minimum) / (xRight - xLeft)
             xIntcpt = chart.Axes.Bottom.Maximum - slopex * xRight
             If chart.Axes.Left.Logarithmic Then
-                ' The log-axis minimum is raised to at least 1 so that Math.Log never receives
-                ' zero or a negative value.
-                logminY = Math.Max(chart.Axes.Left.Minimum, 1)
+                ' A log-axis minimum that is not positive is replaced by 1 so that Math.Log never
+                ' receives zero or a negative value.
+                logminY = If(chart.Axes.Left.Minimum > 0, chart.Axes.Left.Minimum, 1)
                 slope = (Math.Log(chart.Axes.Left.Maximum) - Math.Log(logminY)) / (yTop - yBottom)
                 intcpt = Math.Log(chart.Axes.Left.Maximum) - slope * yTop
             Else
@@ -184,17 +185,21 @@ Partial Module MFWin
                 ' formatted E2 and becomes 200000.
                 .Bottom.Increment = (.Bottom.Maximum - .Bottom.Minimum) / (maxXticks / 2)
             End If
+            If .Bottom.Increment <> 0 Then
             For xx = TChart1.Axes.Bottom.Minimum To TChart1.Axes.Bottom.Maximum Step .Bottom.Increment
 
                 .Bottom.Labels.Items.Add(xx, xx.ToString(getFormat(.Bottom.Increment)))
             Next
+            End If
 
             .Left.Increment = (.Left.Maximum - .Left.Minimum) / maxYticks
 
             .Left.Labels.Items.Clear()
+            If .Left.Increment <> 0 Then
             For xx = TChart1.Axes.Left.Minimum To TChart1.Axes.Left.Maximum Step .Left.Increment
                 .Left.Labels.Items.Add(xx, xx.ToString(getFormat(.Left.Increment)))
             Next
+            End If
         End With
     End Sub
 
