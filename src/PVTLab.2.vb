@@ -213,7 +213,7 @@ Partial Module PVTLab
                             ' Ends only when the generated name equals the name after "...", so
                             ' that name must be "C" followed by a number larger than the start.
                             ' Names past MAXCOMPONENTS are counted but not stored.
-                            Do Until stemp = sToken  ' Add scn components in the uncovered range
+                            Do Until UCase(stemp) = sToken Or nScn >= MAXCOMPONENTS  ' Add scn components in the uncovered range
                                 nScn = nScn + 1 ' Increment scn
                                 nScnIdx = nScnIdx + 1
                                 sToken = "C" & nScnIdx
@@ -447,14 +447,14 @@ Partial Module PVTLab
 
                     ' A fraction unit matching neither InputFracUnits entry leaves the labels
                     ' unchanged and grPVTAmountUnitParaf at True.
-                    If UCase(InputFracUnits(2)) = UCase(unit_renamed) & " fraction" Then
-                        frm.lblParaffin(3).Text = InputFracUnits(2)
+                    If UCase(InputUnits(2)) = UCase(unit_renamed) & " %" Then
+                        frm.lblParaffin(2).Text = InputFracUnits(2)
                         frm.lblParaffin(4).Text = InputFracUnits(2)
 
                         grPVTAmountUnitParaf = False
 
-                    ElseIf UCase(InputFracUnits(1)) = UCase(unit_renamed) & " fraction" Then
-                        frm.lblParaffin(3).Text = InputFracUnits(1)
+                    ElseIf UCase(InputUnits(1)) = UCase(unit_renamed) & " %" Then
+                        frm.lblParaffin(2).Text = InputFracUnits(1)
                         frm.lblParaffin(4).Text = InputFracUnits(1)
 
                         grPVTAmountUnitParaf = True
