@@ -134,6 +134,7 @@ Friend Class frmAddExpGraphData
             If mExpSeries > 0 Then
                 cmdDelSeries.Enabled = True
                 NUpDnSeriesNo.Enabled = True
+                txtSeriesNo.Enabled = True
                 cmdSaveAndPlot.Enabled = True
             Else
                 cmdDelSeries.Enabled = False
@@ -206,6 +207,7 @@ Friend Class frmAddExpGraphData
                 ' grid would not be reloaded.
                 txtSeriesNo_Leave(txtSeriesNo, New System.EventArgs())
                 NUpDnSeriesNo.Enabled = True
+                txtSeriesNo.Enabled = True
                 mbAddSeries = False
                 DeletedPlot = 0
             End If
