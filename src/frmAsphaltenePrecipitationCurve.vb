@@ -48,6 +48,7 @@ Friend Class frmAsphaltenePrecipitationCurve
 
     Private Sub cmdAddData_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAddData.Click
         gCalledFrom = Me
+        cmdAsphalteneUnitsPressed = False
         ' Disposing the default instance first makes the next ShowDialog open a fresh data-entry
         ' form.
         My.Forms.frmAddExpGraphData.Dispose()
@@ -191,9 +192,9 @@ Friend Class frmAsphaltenePrecipitationCurve
                 NoOfPoints = TChart1.Series.Item(iCountSeries).Count
 
                 'Set the source data range.
-                DataSeriesRange = "=" & xlSheet.Name & "!R" & (RowIndex + 1) & "C" & VB6.Format(StartColIndex, "") & ":R" & VB6.Format(NoOfPoints + RowIndex + 1, "") & "C" & VB6.Format(StartColIndex, "")
+                DataSeriesRange = "=" & xlSheet.Name & "!R" & (RowIndex + 1) & "C" & VB6.Format(StartColIndex, "") & ":R" & VB6.Format(NoOfPoints + RowIndex, "") & "C" & VB6.Format(StartColIndex, "")
                 mygraph.SeriesCollection(iCountSeries + 1).XValues = DataSeriesRange
-                DataSeriesRange = "=" & xlSheet.Name & "!R" & (RowIndex + 1) & "C" & VB6.Format(StartColIndex + 1, "") & ":R" & VB6.Format(NoOfPoints + RowIndex + 1, "") & "C" & VB6.Format(StartColIndex + 1, "")
+                DataSeriesRange = "=" & xlSheet.Name & "!R" & (RowIndex + 1) & "C" & VB6.Format(StartColIndex + 1, "") & ":R" & VB6.Format(NoOfPoints + RowIndex, "") & "C" & VB6.Format(StartColIndex + 1, "")
                 mygraph.SeriesCollection(iCountSeries + 1).Values = DataSeriesRange
 
                 mygraph.SeriesCollection(iCountSeries + 1).Name = TChart1.Series.Item(iCountSeries).Title
@@ -337,6 +338,8 @@ Big:
         If fnd Then
             objExcel.DisplayAlerts = False
             objExcel.Quit()
+        Else
+            objExcel.Visible = True
         End If
 
         ' Both the success path and the error path leave through Middle, so the wait cursor is
@@ -598,7 +601,7 @@ Big:
         End If
     End Sub
     Public Sub FormActivate_Routine()
-        Dim j As Integer, i As Integer
+        Dim j As Integer, i As Integer, k As Integer
         Dim Units As String
         Dim pointsScale As Double
         Dim XAxisMaxE As String, XAxisMinE As String, YAxisMaxE As String, YAxisMinE As String, LabelFormat As String
@@ -672,7 +675,7 @@ Big:
             ' converted from it below.
             Units = Trim(Mid(TChart1.Axes.Bottom.Title.Caption, 1 + Len(XAxisTitle)))
 
-            If Units <> OutUnit(mDefaultUnits) Then
+            If Units <> OutUnit(mDefaultUnits) And mSetNo > 0 Then
                 RewriteXaxisValues = True
             End If
 
@@ -684,12 +687,17 @@ Big:
 
             If mSetNo > 0 Then
                 ' All plots share one temperature unit, because a unit change rewrites every entry
-                ' to gCondUnit(0). The first plot therefore stands for all of them.
-                If Trim(TUnitPlot(1)) <> gCondUnit(0) Then
+                ' to gCondUnit(0). The first plot that carries a unit (experimental sets carry
+                ' none) therefore stands for all of them.
+                k = 1
+                While k < mSetNo AndAlso Len(Trim(TUnitPlot(k))) = 0
+                    k = k + 1
+                End While
+                If Len(Trim(TUnitPlot(k))) > 0 AndAlso Trim(TUnitPlot(k)) <> gCondUnit(0) Then
                     TUnitFlag = True
                     lblAsphalteneTUnit.Text = "Temperature / " & Trim(gCondUnit(0))
                     TempValue = txtAsphalteneTemperature.Text
-                    UnT(TUnitPlot(1), gCondUnit(0), TempValue, 8)
+                    UnT(TUnitPlot(k), gCondUnit(0), TempValue, 8)
                     TempValue = MF_CDbl(TempValue)
                     txtAsphalteneTemperature.Text = TempValue
                 End If
@@ -770,7 +778,13 @@ Big:
                     ' When no new series is being added, the existing experimental series is
                     ' emptied and refilled from the dialog's data.
                     TChart1.Series(mExpSetNo - 1).Clear()
+                    mExpPointSeries = TChart1.Series(mExpSetNo - 1)
                 Else
+                    If mSetNo >= 50 Then
+                        MsgBox("The number of plots exceeds the maximum limit.", MsgBoxStyle.Exclamation)
+                        Me.Cursor = System.Windows.Forms.Cursors.Default
+                        Exit Sub
+                    End If
                     mExpPointSeries = New Steema.TeeChart.Styles.Points()
                     TChart1.Series.Add(mExpPointSeries)
 
@@ -781,10 +795,6 @@ Big:
                     End If
 
                     mExpSetNo = mSetNo
-                    If mSetNo > 50 Then
-                        MsgBox("The number of plots exceeds the maximum limit.", MsgBoxStyle.Exclamation)
-                        Exit Sub
-                    End If
                     TValPlot(mSetNo) = Nothing
                     TUnitPlot(mSetNo) = Nothing
                     mExpPointSeries.Pointer.Style = Steema.TeeChart.Styles.PointerStyles.Cross
@@ -833,16 +843,17 @@ Big:
                 ' Reset to RND so that later activations, such as returning from the options
                 ' dialog, exit early instead of adding the same curve again.
                 ButtonPressed = RND
+                If mSetNo >= 50 Then
+                    MsgBox("The number of plots exceeds the maximum limit.", MsgBoxStyle.Exclamation)
+                    Me.Cursor = System.Windows.Forms.Cursors.Default
+                    Exit Sub
+                End If
                 mSetNo = mSetNo + 1
                 TChart1.Axes.Visible = True
                 TChart1.Walls.Visible = True
                 mLineSeries = New Steema.TeeChart.Styles.Line
                 TChart1.Series.Add(mLineSeries)
                 mLineSeries.LinePen.Width = 2
-                If mSetNo > 50 Then
-                    MsgBox("The number of plots exceeds the maximum limit.", MsgBoxStyle.Exclamation)
-                    Exit Sub
-                End If
                 If Len(grTempValPlot) Then
                     TValPlot(mSetNo) = grTempValPlot
                 Else
@@ -907,7 +918,8 @@ Big:
                     End If
                 Next i
 
-                ctr_asphaltenePCurvepoints(mSetNo) = ctr_asphaltenepoints
+                ' MFASPHC returns points 0 to Npts, that is Npts + 1 of them.
+                ctr_asphaltenePCurvepoints(mSetNo) = ctr_asphaltenepoints + 1
 
             End If
 
@@ -1041,6 +1053,10 @@ Big:
             Exit Sub
         End If
 
+        If Not IsNumeric(Me.txtAsphalteneTemperature.Text) Then
+            MsgBox("A valid value for the temperature must be entered.", MsgBoxStyle.Exclamation, "Multiflash")
+            Exit Sub
+        End If
         tmpTempValue = Me.txtAsphalteneTemperature.Text
         dTempValue = tmpTempValue
 
