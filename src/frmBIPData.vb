@@ -237,10 +237,10 @@ Friend Class frmBIPData
 
             ' Before any id line has been read, Field1_data is Nothing, which does not compare
             ' greater than 0, so the read fails.
-            If Field1_data > 0 Then ComTmp = GetRowNo(Field1_data, iMult) Else ReadBipSetData = False : Exit Function
+            If Field1_data > 0 Then ComTmp = GetRowNo(Field1_data, iMult) Else ReadBipSetData = False : Exit Do
             If ComTmp = 0 Then
                 ReadBipSetData = False
-                Exit Function
+                Exit Do
             End If
 
 
@@ -256,10 +256,10 @@ Friend Class frmBIPData
                 BIPValue = Nothing
             End If
             'multiplicity 2
-            If Field2_data > 0 Then ComTmp = GetRowNo(Field2_data, iMult) Else ReadBipSetData = False : Exit Function
+            If Field2_data > 0 Then ComTmp = GetRowNo(Field2_data, iMult) Else ReadBipSetData = False : Exit Do
             If ComTmp = 0 Then
                 ReadBipSetData = False
-                Exit Function
+                Exit Do
             End If
             If Len(BIPDataline) > 38 Then
                 BIPValue = Trim(Mid(BIPDataline, 38, 12))
@@ -355,7 +355,7 @@ Friend Class frmBIPData
 				End If
 			Next 
             ' Selecting an item raises SelectedIndexChanged, which makes Edit the default button.
-            If NBIPsets > 0 Then lstBIPsets.SelectedIndex = 0 'highlight first item
+            If lstBIPsets.Items.Count > 0 Then lstBIPsets.SelectedIndex = 0 'highlight first item
         End If
     End Sub
 	
@@ -375,7 +375,8 @@ Friend Class frmBIPData
 		Dim SelectedBIPSetNo As Integer
 		Dim ErrStr As String
 		
-		SelectedBIPSetNo = lstBIPsets.SelectedIndex + 1 'index is zero based
+		SelectedBIPSetNo = 0 'position of the selected name in BIPsetNames
+		If lstBIPsets.SelectedIndex >= 0 Then SelectedBIPSetNo = Array.IndexOf(BIPsetNames, lstBIPsets.SelectedItem)
 		If SelectedBIPSetNo < 1 Or SelectedBIPSetNo > 11 Then
 			'bad BIP set selected
 			ErrStr = "You must select a BIP dataset first before you can display the BIP values."
@@ -423,6 +424,7 @@ Friend Class frmBIPData
 		WriteToOutput = True
 		' Reuses the Edit path, with the flag routing it to the output window.
 		CmdEdit_Click(cmdEdit, New System.EventArgs())
+		WriteToOutput = False
 		
 	End Sub
 	
