@@ -95,8 +95,8 @@ Friend Class frmBIPSets
                     ISField2 = Str(i) & " " & Str(j)
                     Dim NumPar As Integer = 0
 
-                    ' NumPar becomes the highest order row with any entry for this pair. Every
-                    ' block below then sends the same number of terms, with "*" for blanks.
+                    ' NumPar becomes the highest order row with any entry, old or new, for this
+                    ' pair. Every block below then sends the same number of terms, with "*" for blanks.
                     For BIPSpar = 0 To 2 'consider only symmetric for first numpar
                         ' Each component owns three consecutive 1-based rows: constant, linear and
                         ' quadratic. For i = 2 the base is 2*3-2 = 4, so rows 4, 5 and 6. Column
@@ -104,7 +104,7 @@ Friend Class frmBIPSets
                         ' labels.
                         ipar = (i * 3) - 2 + BIPSpar
 
-                        If MFWin.gBIPSData(ipar, j + 2) <> vbNullString And BIPSpar > NumPar Then
+                        If (MFWin.gBIPSData(ipar, j + 2) <> vbNullString Or TempBIPSData(ipar, j) <> vbNullString) And BIPSpar > NumPar Then
                             NumPar = BIPSpar
                         End If
 
@@ -113,7 +113,7 @@ Friend Class frmBIPSets
                     If MFWin.Multiplicity > 1 Then 'consider symmetric for asymmetric and nrtl
                         For BIPSpar = 0 To 2
                             ipar = (j * 3) - 2 + BIPSpar
-                            If MFWin.gBIPSData(ipar, i + 2) <> vbNullString And BIPSpar > NumPar Then
+                            If (MFWin.gBIPSData(ipar, i + 2) <> vbNullString Or TempBIPSData(ipar, i) <> vbNullString) And BIPSpar > NumPar Then
                                 NumPar = BIPSpar
                             End If
                         Next BIPSpar
@@ -122,7 +122,7 @@ Friend Class frmBIPSets
                     If MFWin.Multiplicity = 3 Then 'consider nrtl
                         For BIPSpar = 0 To 2
                             ipar = (i * 3) - 2 + BIPSpar
-                            If MFWin.gNRTLData(ipar, j + 2) <> vbNullString And BIPSpar > NumPar Then
+                            If (MFWin.gNRTLData(ipar, j + 2) <> vbNullString Or TempNRTLData(ipar, j) <> vbNullString) And BIPSpar > NumPar Then
                                 NumPar = BIPSpar
                             End If
                         Next BIPSpar
@@ -281,12 +281,19 @@ Friend Class frmBIPSets
 	End Sub
 	
 	Private Sub cmdUnits_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdUnits.Click
+		Dim EditedBIPS(,) As String = Nothing
+		Dim EditedNRTL(,) As String = Nothing
+		Call GetDataFromGrid(fpsBIPSData, EditedBIPS)
+		Call GetDataFromGrid(fpsNRTLData, EditedNRTL)
+
 		My.Forms.frmBIPUnits.ShowDialog()
 		My.Forms.frmBIPUnits.Dispose()
 		
 		' Rebuilds title, labels, snapshot and grids from the global arrays, so the unit label
-		' follows the choice just made.
+		' follows the choice just made. The values typed so far are then put back in the grids.
 		Call FormActivate_Routine()
+		Call SetDataInGrid(fpsBIPSData, EditedBIPS)
+		If MFWin.Multiplicity = 3 Then Call SetDataInGrid(fpsNRTLData, EditedNRTL)
 	End Sub
 	
 	Private Sub frmBIPSets_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
@@ -678,9 +685,9 @@ Friend Class frmBIPSets
                 For k = 1 To MFWin.ncomp
                     If CompI = MFWin.CompName(k) Then
                         If revInvert Then
-                            revText = CDbl(Text)
+                            If Not Double.TryParse(CStr(Text), revText) Then revText = 0
                             ' Values within 1e-35 of zero clear the mirrored cell instead of
-                            ' dividing. This includes an empty cell, which CDbl reads as 0.
+                            ' dividing. This includes an empty or non-numeric cell, read as 0.
                             If Math.Abs(revText) < 1.0E-35 Then
                                 fpsBIPSData.ActiveSheet.SetText(ii - 1, k + 1, Nothing)
                             Else
