@@ -164,7 +164,7 @@ Friend Class frmBlendFluids
 			
 			' The standard-condition check box decides whether the row's temperature, pressure and
 			' density stay locked.
-			tAmount = fpsData.ActiveSheet.GetText(j - 1, 4)
+			tAmount = (fpsData.ActiveSheet.GetText(j - 1, 4) <> vbNullString) AndAlso CBool(fpsData.ActiveSheet.GetText(j - 1, 4))
 			If tAmount Then
 				If tAmount = True Then
 					cel = fpsData.ActiveSheet.Cells(j - 1, 1, j - 1, 3)
@@ -345,7 +345,7 @@ err_Renamed:
 		Dim tk As Integer
 
 		If ncomp > 0 Then
-			If MsgBox("The currently defined fluid will be overwritten. Do you want to proceed?", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, "Multiflash") = MsgBoxResult.No Then
+			If MsgBox("The currently defined fluid will be overwritten. Do you want to proceed?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Multiflash") = MsgBoxResult.No Then
 				Exit Sub
 			End If
 		End If
@@ -674,7 +674,7 @@ skip2:
 
                 unitselected = Nothing
                 unitselected = fpsData.ActiveSheet.GetText(J - 1, 4)
-                If unitselected = True Then
+                If unitselected <> vbNullString AndAlso unitselected = True Then
                     UserCondVol(J) = 1
                 Else
                     UserCondVol(J) = 0
