@@ -355,6 +355,7 @@ Friend Class frmCompData
             RowIndex = RowIndex + 1
 
             pos = InStr(s, vbCrLf)
+            If pos = 0 Then Exit Do
             Output = Mid(s, 1, pos - 1)
             s = Mid(s, pos + Len(vbCrLf))
 
@@ -609,6 +610,7 @@ Friend Class frmCompData
             ' component.
             If LCase(ComponentName) <> LCase(Trim(txtComponentName.Text)) Then
                 UpdateComponentName(ComponentName, Trim(txtComponentName.Text))
+                ComponentName = Trim(txtComponentName.Text)
             End If
         Else
             MsgBox("Component name is not specified.", MsgBoxStyle.Exclamation, "Multiflash")
@@ -832,6 +834,7 @@ Friend Class frmCompData
                 End If
         End Select
 
+        AnyChange = False
     End Sub
 
     Private Sub ClipboardPasted(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.ClipboardPastedEventArgs) Handles fpsSaftBF.ClipboardPasted, fpsUnifac.ClipboardPasted, fpsCoefficients.ClipboardPasted
