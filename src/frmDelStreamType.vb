@@ -74,7 +74,8 @@ Public Class frmDelStreamType
                 If Code <> 0 Then
                     someChange = False
                     MsgBox(Trim(GetNewMFOutput(someChange, True)), MsgBoxStyle.Exclamation, "Multiflash")
-                    ' Leaving here skips the display refresh, and the form stays open.
+                    ' Refresh the display before leaving, and the form stays open.
+                    UpdateInputDisplayStr()
                     Exit Sub
                 End If
             End If
