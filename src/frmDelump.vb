@@ -213,7 +213,7 @@ Public Class frmDelump
 
         'load up CompName
         For i = 0 To nsol - 1
-            CompNames(i) = New String(" "c, 20)
+            CompNames(i) = New String(" "c, 30)
             Call AYPCNK(1, INDCOMP(i), -2, CompNames(i), 30, iismx, 200, JASTSiso(0))
         Next
 
@@ -535,7 +535,7 @@ Public Class frmDelump
                     'This is a normal paraffin
                     nnpar += 1
                 Case "A", "AS", "AI"
-                    AReq = CDbl(rowData(1))
+                    AReq += CDbl(rowData(1))
                 Case "R", "RI"
                     'This is a resin...
                     idummy += 1
