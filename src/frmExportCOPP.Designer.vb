@@ -92,7 +92,7 @@ Option Explicit On
         '
         'frmExportCOPP
         '
-        Me.AcceptButton = Me.cmdCancel
+        Me.AcceptButton = Me.cmdSave
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.Control
