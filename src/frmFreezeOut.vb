@@ -67,6 +67,8 @@ Friend Class frmFreezeOut
                     'Modify components in Current stream type
                     strTempName = fpsComponents.ActiveSheet.Cells(FCmp - 1, 1).Text
                     FindNameInCurrStreamType(strTempName, CmpDesc)
+                Else
+                    CmpDesc = fpsComponents.ActiveSheet.Cells(FCmp - 1, 1).Text
                 End If
 
                 SolidModelDesc = "SOLID" & CmpDesc
