@@ -56,7 +56,7 @@ Partial Friend Class frmInhibitorCalc
 					ElseIf (p > 0) Or (q > 0) Then 
 						tbsInhibitorCalc.SelectedTab = tbsInhibitorCalc.TabPages.Item(1)
 						If q > 0 Then
-							sdum1 = Trim(Mid(sdum1, p + 9))
+							sdum1 = Trim(Mid(sdum1, q + 9))
 							ISelect = True
 						End If
 						If p > 0 Then
@@ -126,7 +126,7 @@ Partial Friend Class frmInhibitorCalc
 							Else
 								sdum4 = Trim(sdum1)
 							End If
-							sdum1 = Mid(sdum1, valu + 2)
+							If valu > 0 Then sdum1 = Mid(sdum1, valu + 2) Else sdum1 = vbNullString
 							If Trim(sdum1) = ";" Or Trim(sdum1) = "" Then sdum1 = vbNullString
 							Do Until sdum4 = vbNullString
 								GetNextNameValue(sdum4, SaltName, SaltValue)
@@ -175,7 +175,7 @@ Partial Friend Class frmInhibitorCalc
 							Else
 								sdum4 = Trim(sdum1)
 							End If
-							sdum1 = Mid(sdum1, valu + 2)
+							If valu > 0 Then sdum1 = Mid(sdum1, valu + 2) Else sdum1 = vbNullString
 							If Trim(sdum1) = ";" Or Trim(sdum1) = "" Then sdum1 = vbNullString
 							sdum2 = ""
 							sdum3 = ""
@@ -245,7 +245,7 @@ Partial Friend Class frmInhibitorCalc
 						Else
 							sdum4 = Trim(CISalts)
 						End If
-						CISalts = Mid(CISalts, valu + 2)
+						If valu > 0 Then CISalts = Mid(CISalts, valu + 2) Else CISalts = vbNullString
 						If Trim(CISalts) = ";" Or Trim(CISalts) = "" Then CISalts = vbNullString
 						SaltName = ""
 
