@@ -31,6 +31,7 @@ Partial Friend Class frmInhibitorCalc
         ' is the one selected in cboDatabank
         ' Define the data bank
         SelectedDbk = cboDataBank.SelectedIndex + 1
+        If SelectedDbk > 0 Then SelectedDbk = Array.IndexOf(DBankDescription, cboDataBank.Text)
         ' DBank is indexed from 1, so the combo index is shifted by one. The data bank is set
         ' before any component is looked up or defined below, so those steps use the bank chosen
         ' here.
@@ -48,9 +49,8 @@ Partial Friend Class frmInhibitorCalc
         SalinityTab = tbsSalinityCalc.SelectedIndex + 1
         ' Check water amount
         If IsNumeric(txtWater.Text) Then
-            ' A zero amount passes this check; only a negative amount or a non-numeric entry stops
-            ' the add.
-            If MF_CDbl(txtWater.Text) < 0 Then
+            ' A zero or negative amount or a non-numeric entry stops the add.
+            If MF_CDbl(txtWater.Text) <= 0 Then
                 MsgBox("No water is present - cannot add inhibitors.", MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, "Multiflash")
                 Exit Sub
             End If
@@ -390,7 +390,10 @@ Partial Friend Class frmInhibitorCalc
         End If
         ' The combo items are added in FormLoad_Routine, which the constructor runs before this
         ' method is first called from Load.
-        cboDataBank.SelectedIndex = CurrentDbk - 1
+        cboDataBank.SelectedIndex = cboDataBank.Items.IndexOf(DBankDescription(CurrentDbk))
+        If cboDataBank.SelectedIndex < 0 And cboDataBank.Items.Count > 0 Then
+            cboDataBank.SelectedIndex = 0
+        End If
         ' Is the water component present in the mixture?
         GetSaltsIonsInhibtAnalysis()
         DummyStr = ""
@@ -563,5 +566,6 @@ Partial Friend Class frmInhibitorCalc
         e.Graphics.DrawString(_TabPage.Text, e.Font, _TextBrush, _TabBounds, _StringFlags)
         _BackBrush.Dispose()
         _TextBrush.Dispose()
+        _StringFlags.Dispose()
     End Sub
 End Class
