@@ -105,7 +105,7 @@ Public Class frmLiqdropoutCurve
     ''' removes that set first.
     ''' </summary>
     Public Sub FormActivate_Routine()
-        Dim i, j As Integer
+        Dim i, j, k As Integer
         Dim Guess As Double
         Dim lTempString, lXaxisLabelFormat, lYaxisLabelFormat, lXMinE, lYMinE, lXMaxE, lYMaxE As String
         Dim lString, lOldStr, lNewStr As String
@@ -164,7 +164,7 @@ Public Class frmLiqdropoutCurve
             'Temporary until check calls setAxesTitle
             lOldStr = Trim(Mid(TChart1.Axes.Bottom.Title.Caption, Len(lTempString) + 1))
 
-            If lOldStr <> OutUnit(3) Then UnitChanged = True
+            If lOldStr <> OutUnit(3) And mSetNo > 0 Then UnitChanged = True
             If UnitChanged = True Then
                 TChart1.Axes.Bottom.Title.Caption = "Pressure / " & OutUnit(3)
             End If
@@ -172,13 +172,17 @@ Public Class frmLiqdropoutCurve
             'check if condition unit/temperature has been changed
             'assumption - condition varible is temperature!!!
             If mSetNo > 0 Then
-                ' Only set 1's unit is compared with gCondUnit(0). The text box value is treated
-                ' as being in set 1's unit.
-                If Trim(TUnitPlot(1)) <> gCondUnit(0) Then
+                ' Only the first set that carries a unit is compared with gCondUnit(0). The text
+                ' box value is treated as being in that set's unit.
+                k = 1
+                While k < mSetNo AndAlso Len(Trim(TUnitPlot(k))) = 0
+                    k = k + 1
+                End While
+                If Len(Trim(TUnitPlot(k))) > 0 AndAlso Trim(TUnitPlot(k)) <> gCondUnit(0) Then
                     CondUnitChanged = True
                     lblLiquidDrpTunit.Text = "Temperature / " & Trim(gCondUnit(0))
                     lNewStr = txtLiquidDrpTemperature.Text
-                    Call UnT(TUnitPlot(1), gCondUnit(0), lNewStr, 8)
+                    Call UnT(TUnitPlot(k), gCondUnit(0), lNewStr, 8)
                     lNewStr = CStr(MF_CDbl(lNewStr))
                     txtLiquidDrpTemperature.Text = lNewStr
                 End If
@@ -257,19 +261,21 @@ NextPlot:
                 If frmAddExpGraphData.mbAddSeries = False Then
                     'Overwrite point
                     TChart1.Series(mExpSetNo - 1).Clear()
+                    mExpPointSeries = TChart1.Series(mExpSetNo - 1)
                 Else
                     'create point
+                    ' The cap is 50 sets, well below the 501-slot arrays.
+                    If mSetNo >= 50 Then
+                        MsgBox("The number of plots exceeds the maximum limit.", MsgBoxStyle.Exclamation)
+                        Me.Cursor = Cursors.Default
+                        Exit Sub
+                    End If
                     mExpPointSeries = New Steema.TeeChart.Styles.Points
                     TChart1.Series.Add(mExpPointSeries)
                     ' The new point series takes the next set number, and mExpSetNo now points at
                     ' it. Later overwrites then go to this series.
                     mSetNo = mSetNo + 1
                     mExpSetNo = mSetNo
-                    ' The cap is 50 sets, well below the 501-slot arrays.
-                    If mSetNo > 50 Then
-                        MsgBox("The number of plots exceeds the maximum limit.", MsgBoxStyle.Exclamation)
-                        Exit Sub
-                    End If
                     ' Experimental sets carry no temperature or unit.
                     TValPlot(mSetNo) = Nothing
                     TUnitPlot(mSetNo) = Nothing
@@ -314,16 +320,17 @@ NextPlot:
                 ' ButtonPressed = 4 makes any later call return at the top until a new calculation
                 ' sets 7 again. This stops the same curve from being added twice.
                 ButtonPressed = 4
+                If mSetNo >= 50 Then
+                    MsgBox("The number of plots exceeds the maximum limit.", MsgBoxStyle.Exclamation)
+                    Me.Cursor = Cursors.Default
+                    Exit Sub
+                End If
                 mSetNo = mSetNo + 1
                 TChart1.Axes.Visible = True
                 TChart1.Walls.Visible = True
                 mLineSeries = New Steema.TeeChart.Styles.Line
                 TChart1.Series.Add(mLineSeries)
                 mLineSeries.LinePen.Width = 2
-                If mSetNo > 50 Then
-                    MsgBox("The number of plots exceeds the maximum limit.", MsgBoxStyle.Exclamation)
-                    Exit Sub
-                End If
                 ' A non-empty grTempValPlot or grTempUnitPlot wins. An empty one falls back to the
                 ' global condition value or unit.
                 If Len(grTempValPlot) Then
@@ -698,10 +705,10 @@ NextPlot:
             row = row + 1
             For j = 0 To TChart1.Series.Count - 1
                 xrows = TChart1.Series(j).Count
-                transposeArray = "=" & xlSheet.Name & "!R" & (row + 1) & "C" & VB6.Format(col1count, "") & ":R" & VB6.Format(xrows + row + 1, "") & "C" & VB6.Format(col1count, "")
+                transposeArray = "=" & xlSheet.Name & "!R" & (row + 1) & "C" & VB6.Format(col1count, "") & ":R" & VB6.Format(xrows + row, "") & "C" & VB6.Format(col1count, "")
                 'UPGRADE_WARNING: Couldn't resolve default property of object xlchart.SeriesCollection().XValues. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
                 xlchart.SeriesCollection(j + 1).XValues = transposeArray
-                transposeArray = "=" & xlSheet.Name & "!R" & (row + 1) & "C" & VB6.Format(col1count + 1, "") & ":R" & VB6.Format(xrows + row + 1, "") & "C" & VB6.Format(col1count + 1, "")
+                transposeArray = "=" & xlSheet.Name & "!R" & (row + 1) & "C" & VB6.Format(col1count + 1, "") & ":R" & VB6.Format(xrows + row, "") & "C" & VB6.Format(col1count + 1, "")
                 'UPGRADE_WARNING: Couldn't resolve default property of object xlchart.SeriesCollection().Values. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
                 xlchart.SeriesCollection(j + 1).Values = transposeArray
 
@@ -843,6 +850,9 @@ ErrorHandler:
             xlObject.DisplayAlerts = False
             'UPGRADE_WARNING: Couldn't resolve default property of object xlObject.Quit. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
             xlObject.Quit()
+        Else
+            xlObject.Visible = True
+            xlObject.UserControl = True
         End If
 
         ' Resume clears the error state, and execution continues at ExitTry, which restores the
@@ -1051,6 +1061,10 @@ ErrorHandler:
 		Dim lTK As Double
 		Dim ierr As Integer
 
+		If Not IsNumeric(txtLiquidDrpTemperature.Text) Then
+			MsgBox("A valid value for the temperature must be entered.", MsgBoxStyle.Exclamation, "Multiflash")
+			Exit Sub
+		End If
 		lTStr = CDbl(txtLiquidDrpTemperature.Text)
 
 		lTK = lTStr
