@@ -344,7 +344,7 @@ ErrHandler:
 		
 		If IsBlockSelected(fpsOutput) Then
 			
-			lCellRange = fpsOutput.ActiveSheet.GetSelection(fpsOutput.ActiveSheetIndex)
+			lCellRange = fpsOutput.ActiveSheet.GetSelection(0)
 			
 			' Row -1 means whole columns are selected, so all rows are covered. Otherwise the span
 			' is Row..Row+RowCount-1; for example, Row 3 with RowCount 4 covers rows 3 to 6.
@@ -467,10 +467,6 @@ ErrHandler:
             RegQueryValueEx(lPageSetupKey, mCENTERONPAGEH, 0, REG_DWORD, lCenterOnPageH, 4)
             RegQueryValueEx(lPageSetupKey, mCENTERONPAGEV, 0, REG_DWORD, lCenterOnPageV, 4)
 
-            If lKeyVersionOriginal Then
-                SavePageSetupSettings()
-            End If
-
             Call RegCloseKey(lPageSetupKey)
 
             fpsOutput.ActiveSheet.PrintInfo.Orientation = lOrientation
@@ -496,6 +492,10 @@ ErrHandler:
                 Else
                     fpsOutput.ActiveSheet.PrintInfo.Centering = FarPoint.Win.Spread.Centering.Vertical
                 End If
+            End If
+
+            If lKeyVersionOriginal Then
+                SavePageSetupSettings()
             End If
         Else
             ' No key in either version; the sheet's current print setup is written to 4.3.
