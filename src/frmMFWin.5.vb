@@ -550,7 +550,7 @@ ErrorHandler:
 		On Error GoTo ErrorHandler
 		If cdbFilePrint.AllowSelection AndAlso cdbFilePrint.PrinterSettings.PrintRange = System.Drawing.Printing.PrintRange.Selection Then
 			fpsOutput.ActiveSheet.PrintInfo.PrintType = FarPoint.Win.Spread.PrintType.CellRange
-			TheCellRange = fpsOutput.ActiveSheet.GetSelection(fpsOutput.ActiveSheetIndex)
+			TheCellRange = fpsOutput.ActiveSheet.GetSelection(0)
 			fpsOutput.ActiveSheet.PrintInfo.ColStart = TheCellRange.Column
 			' The end is inclusive: a selection starting at column 2 with 3 columns prints columns
 			' 2 to 4.
