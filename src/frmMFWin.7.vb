@@ -728,7 +728,7 @@ CalcWaxOut:
         If MsgVal.Msg = &H10 Then IsMFClosing = True
         If MsgVal.Msg = &H112 Then  'Windows Message (Form is about to close)
             'Trap the close of the spread child form
-            If MsgVal.WParam.ToInt32() = SC_CLOSE Then  'SC_CLOSE
+            If (MsgVal.WParam.ToInt32() And &HFFF0) = SC_CLOSE Then  'SC_CLOSE
                 IsMFClosing = True 'Set spread close flag
             End If
         End If
