@@ -98,6 +98,7 @@ Partial Friend Class frmMFWin
         Else
             e.HasMorePages = False
         End If
+        printFont.Dispose()
     End Sub
     Private Sub fpsOutput_PrintPreviewShowing(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.PrintPreviewShowingEventArgs) Handles fpsOutput.PrintPreviewShowing
         Dim previewDialog As PrintPreviewDialog = fpsOutput.GetPrintPreview()
@@ -178,7 +179,7 @@ Partial Friend Class frmMFWin
         Dim CenterLeft As Integer
 
         'get the centre coordinates of the window.
-        CenterTop = (Screen.PrimaryScreen.Bounds.Width - Me.Width) \ 2
+        CenterTop = (Screen.PrimaryScreen.Bounds.Height - Me.Height) \ 2
 
         CenterLeft = (Screen.PrimaryScreen.Bounds.Width - Me.Width) \ 2
 
@@ -208,9 +209,9 @@ Partial Friend Class frmMFWin
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Telbenix\MultiflashDALSALIN\Version 4.2\GUI\" & sKey, mMF_MAIN_WINDOW_LEFT, MFLeft)
 
         sKey = mMAINWINDOW
-        vAllow = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Telbenix\MultiflashDALSALIN\Version 4.2\GUI\" & sKey, mALLOWUSERTORESIZE, String.Empty)
-        ShowHorizGrid = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Telbenix\MultiflashDALSALIN\Version 4.2\GUI\" & sKey, mSHOWHORIZGRID, String.Empty)
-        ShowVertGrid = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Telbenix\MultiflashDALSALIN\Version 4.2\GUI\" & sKey, mSHOWVERTGRID, String.Empty)
+        vAllow = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Telbenix\MultiflashDALSALIN\Version 4.2\GUI\" & sKey, mALLOWUSERTORESIZE, 0)
+        ShowHorizGrid = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Telbenix\MultiflashDALSALIN\Version 4.2\GUI\" & sKey, mSHOWHORIZGRID, 0)
+        ShowVertGrid = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Telbenix\MultiflashDALSALIN\Version 4.2\GUI\" & sKey, mSHOWVERTGRID, 0)
 
         ' 1 allows column resizing, 2 row resizing and 3 both; any other value leaves these
         ' globals untouched.
@@ -535,6 +536,7 @@ Partial Friend Class frmMFWin
         If vRange Is Nothing Then Exit Sub
 
         For vRow = 0 To fpsComposition.ActiveSheet.RowCount - 1
+            mAmountValid = True
             ValidateCompositionAmounts(vRow, 1)
         Next vRow
     End Sub
