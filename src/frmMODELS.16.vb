@@ -358,8 +358,17 @@ Partial Friend Class frmModels
 
         registryKey = "Software\Telbenix\MultiflashPSE\Version 4.3\GUI\Models\"
 
-        ' Result is not examined. The success message appears unless the call raises an error.
+        ' Result is not examined. The success message appears only if the call raises no error
+        ' and the key no longer exists afterwards.
         Result = RegFunctions.RegDeleteKey(HKEY_CURRENT_USER, registryKey)
+
+        Dim remainingKey As Microsoft.Win32.RegistryKey
+        remainingKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(registryKey)
+        If Not remainingKey Is Nothing Then
+            remainingKey.Close()
+            MsgBox("Error clearing preferences. The model preferences could not be removed.", MsgBoxStyle.Exclamation, "Multiflash")
+            Exit Sub
+        End If
 
         prompt = "Model preferences cleared."
         MsgBox(prompt, MsgBoxStyle.Information, "Multiflash")
