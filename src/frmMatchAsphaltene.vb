@@ -234,7 +234,7 @@ Friend Class frmMatchAsphaltene
 			Me.Cursor = System.Windows.Forms.Cursors.Default
 			Call DispOut(MFCmd, 0, "Missing")
 		ElseIf (CheckBubten) Then 
-			MFCmd = "match info bubblepoint 1.0 temperature " & CStr(TBubPoint) & " pressure * ;"
+			MFCmd = "match info bubblepoint 1.0 temperature " & Str(TBubPoint) & " pressure * ;"
 			Call MFCmdIn(MFCmd, ErrorCode, NbParam)
 		Else
 			MFCmd = "match info bubblepoint 1.0 temperature * pressure * ;"
@@ -249,15 +249,15 @@ Friend Class frmMatchAsphaltene
 				AmtHep = MF_CDbl(TempStr)
 			Else
 				Call MsgBox("The value entered for the amount of heptane must be a number", MsgBoxStyle.Exclamation)
-				Exit Sub
+				GoTo RestoreAmounts
 			End If
 		End If
 		'Check input reservoir temperature and pressure
 		If frmMFWin.SetConditions((txtInputTemp.Item(2)), 0) = False Then
-			Exit Sub
+			GoTo RestoreAmounts
 		End If
 		If frmMFWin.SetConditions((txtInputPress.Item(2)), 1) = False Then
-			Exit Sub
+			GoTo RestoreAmounts
 		End If
 		' Index 2 holds the first upper onset point, read into TBub2/PBub2. Index 1 holds the
 		' reservoir condition, read into TRes2/PRes2.
@@ -268,7 +268,7 @@ Friend Class frmMatchAsphaltene
 				Checkten2 = True
 			Else
 				Call MsgBox("The value for asphaltene ADE temperature must be a number", MsgBoxStyle.Exclamation)
-				Exit Sub
+				GoTo RestoreAmounts
 			End If
 		End If
 		TempStr = Trim(txtInputPress.Item(2).Text)
@@ -278,7 +278,7 @@ Friend Class frmMatchAsphaltene
 				CheckPBub2 = True
 			Else
 				Call MsgBox("The value for asphaltene ADE pressure must be a number", MsgBoxStyle.Exclamation)
-				Exit Sub
+				GoTo RestoreAmounts
 			End If
 		End If
 		TempStr = Trim(txtInputTemp.Item(3).Text)
@@ -288,7 +288,7 @@ Friend Class frmMatchAsphaltene
 				CheckTasp2 = True
 			Else
 				Call MsgBox("The value for second asphaltene ADE temperature must be a number", MsgBoxStyle.Exclamation)
-				Exit Sub
+				GoTo RestoreAmounts
 			End If
 		End If
 		TempStr = Trim(txtInputPress.Item(3).Text)
@@ -298,7 +298,7 @@ Friend Class frmMatchAsphaltene
 				CheckPasp2 = True
 			Else
 				Call MsgBox("The value for second asphaltene ADE pressure must be a number", MsgBoxStyle.Exclamation)
-				Exit Sub
+				GoTo RestoreAmounts
 			End If
 		End If
 		TempStr = Trim(txtInputTemp.Item(1).Text)
@@ -308,7 +308,7 @@ Friend Class frmMatchAsphaltene
 				TRes2 = MF_CDbl(TempStr)
 			Else
 				Call MsgBox("The value for asphaltene reservoir temperature must be a number", MsgBoxStyle.Exclamation)
-				Exit Sub
+				GoTo RestoreAmounts
 			End If
 		End If
 		TempStr = Trim(txtInputPress.Item(1).Text)
@@ -318,7 +318,7 @@ Friend Class frmMatchAsphaltene
 				PRes2 = MF_CDbl(TempStr)
 			Else
 				Call MsgBox("The value for asphaltene reservoir pressure must be a number", MsgBoxStyle.Exclamation)
-				Exit Sub
+				GoTo RestoreAmounts
 			End If
 		End If
 		'Create asphaltene match command string
@@ -332,7 +332,7 @@ Friend Class frmMatchAsphaltene
 			MFCmd = "match asphaltene ade temperature * pressure *  secondtemperature " & Str(TAsp2nd) & " secondpressure " & Str(PAsp2nd) & ";"
 		ElseIf (AmtHep > 0) Then 
 			' Heptane must be defined before a titration match; a failure aborts the match.
-			If Not DefineHeptane() Then Exit Sub
+			If Not DefineHeptane() Then GoTo RestoreAmounts
 			If (CheckTasp2) Then
 				If (CheckPasp2) Then
 					MFCmd = "match asphaltene titration " & Str(AmtHep) & " secondtemperature " & Str(TAsp2nd) & " secondpressure " & Str(PAsp2nd) & ";"
@@ -350,10 +350,10 @@ Friend Class frmMatchAsphaltene
 			End If
 		Else
 			If frmMFWin.SetConditions((txtInputTemp.Item(1)), 0) = False Then
-				Exit Sub
+				GoTo RestoreAmounts
 			End If
 			If frmMFWin.SetConditions((txtInputPress.Item(1)), 1) = False Then
-				Exit Sub
+				GoTo RestoreAmounts
 			End If
 			If (CheckTRes2 And CheckPRes2) Then
 				If (CheckTasp2) Then
@@ -376,7 +376,7 @@ Friend Class frmMatchAsphaltene
 				End If
 				' When the temperature is the bubble-point temperature and its pressure was given,
 				' that pressure is used and no flash is run.
-				If ((TRes3 = TBubPoint Or TRes2 = TBubPoint) And CheckPRes) Then
+				If ((TRes3 = TBubPoint Or TRes2 = TBubPoint) And CheckPRes And CheckBubten) Then
 					EstPres = Str(PBubPoint)
 					Unit_P = (Trim(lblPCondUnit.Item(2).Text))
 				Else
@@ -403,7 +403,7 @@ Friend Class frmMatchAsphaltene
 				'
 				If (Len(EstPres) = 0) Then
 					Call MsgBox("The procedure for estimating the reservoir pressure failed. ", MsgBoxStyle.Exclamation)
-					Exit Sub
+					GoTo RestoreAmounts
 				Else
 					' The estimated pressure is scaled by 2.5 before it becomes the pressure
 					' condition; a flash result of 120 is entered as 300.
@@ -448,15 +448,15 @@ Friend Class frmMatchAsphaltene
 		If MFCmd = "match asphaltene reservoir;" Then
 			CmdOut = vbNullString
 			If (CheckTRes2 And Not CheckPRes2) Then
-				CmdOut = "match info asphaltene reservoir temperature " & CStr(TRes2) & " pressure * ;"
+				CmdOut = "match info asphaltene reservoir temperature " & Str(TRes2) & " pressure * ;"
 			ElseIf TRes3 <> TRes2 And TRes2 = TBub2 Then 
 				If (CheckTasp2) Then
-					CmdOut = "match info asphaltene ade temperature " & CStr(TBub2) & " pressure *  secondtemperature " & CStr(TAsp2nd) & " ;"
+					CmdOut = "match info asphaltene ade temperature " & Str(TBub2) & " pressure *  secondtemperature " & Str(TAsp2nd) & " ;"
 				Else
-					CmdOut = "match info asphaltene ade temperature " & CStr(TBub2) & " pressure * ;"
+					CmdOut = "match info asphaltene ade temperature " & Str(TBub2) & " pressure * ;"
 				End If
 			ElseIf TRes3 <> TRes2 And TRes2 = TAsp2nd Then 
-				CmdOut = "match info asphaltene ade temperature * pressure *  secondtemperature " & CStr(TAsp2nd) & " ;"
+				CmdOut = "match info asphaltene ade temperature * pressure *  secondtemperature " & Str(TAsp2nd) & " ;"
 			ElseIf TRes3 <> TRes2 And TRes2 = TBubPoint Then 
 				CmdOut = "match info asphaltene reservoir temperature * pressure * ;"
 			End If
@@ -469,6 +469,12 @@ Friend Class frmMatchAsphaltene
 		End If
 		Call UpdateInputDisplayStr()
 		hasModifications = False
+		Exit Sub
+RestoreAmounts: 
+		' A match stopped after the composition check puts back the amounts the check changed.
+		If (AtLeastOneFracDisabled) Then
+			Call RestoreComponentAmountAfterMatch(NbComp, AtLeastOneFracDisabled)
+		End If
 	End Sub
 	
 	Private Sub cmdUnits_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdUnits.Click
@@ -549,7 +555,7 @@ Friend Class frmMatchAsphaltene
 			'can not flash out the asphaltene with the addition since
 			'the streams already contain heptane in some cases
 			' (instead, requires recombination and recalculation).
-			System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
+			Me.Cursor = System.Windows.Forms.Cursors.Default
 			
 			If IdStp > 0 Then
 				Tp1 = False
