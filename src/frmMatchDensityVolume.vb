@@ -294,7 +294,7 @@ Friend Class frmMatchDensityVolume
 	' GoodCell is the first row holding a partial point.
 	If GoodCell > 0 Then
         MsgBox("Each data point must contain a value for temperature, pressure and density/volume.", MsgBoxStyle.Exclamation, "Multiflash")
-        fpsData.ActiveSheet.SetActiveCell(GoodCell - 1, 1)
+        fpsData.ActiveSheet.SetActiveCell(GoodCell, 1)
 		fpsData.Focus()
 		Exit Sub
 	ElseIf CountInputCells = 0 Then 
@@ -679,14 +679,14 @@ Friend Class frmMatchDensityVolume
                 UnP(CurrentPressUnit, InUnit(3), FluidPhaseName, 0)
                 Temp = MF_CDbl(FluidPhaseName)
                 Temp = Round(Temp, 5)
-                txtPMin.Text = MF_CStr(Trim(FluidPhaseName))
+                txtPMin.Text = MF_CStr(Trim(Temp))
             End If
             FluidPhaseName = Trim(txtPMax.Text)
             If Len(FluidPhaseName) Then
                 UnP(CurrentPressUnit, InUnit(3), FluidPhaseName, 0)
                 Temp = MF_CDbl(FluidPhaseName)
                 Temp = Round(Temp, 5)
-                txtPMax.Text = MF_CStr(Trim(FluidPhaseName))
+                txtPMax.Text = MF_CStr(Trim(Temp))
             End If
             lblPress.Text = "P / " & InUnit(3)
         ElseIf Trim(CurrentPressUnit) <> "" Then
