@@ -195,7 +195,7 @@ Partial Friend Class frmMatchGraph
 									.Shadow = False
 								End With
 							End If
-							With ocChart.SeriesCollection(i + 1).Points(j)
+							With ocChart.SeriesCollection(i + 1).Points(j + 1)
 								.HasDataLabel = True
 								.DataLabel.Text = CType(TChart1(i)(j), Steema.TeeChart.Styles.SeriesPoint).Label
 								.DataLabel.Font.Color = ColorTranslator.ToOle(TChart1.Series(i).Color)
@@ -306,7 +306,11 @@ MyExit_Renamed:
 
 MyErrorHandler_Renamed: 
 		MsgBox("Unable to export results to excel because of the error: " & vbCrLf & ErrorToString(), MsgBoxStyle.Exclamation)
-		If ExcelAlreadyRunning = False Then GoTo MyExit_Renamed
+		If ExcelAlreadyRunning = False Then
+			If Not ocBook Is Nothing Then ocBook.Close(False)
+			mApp.Visible = True
+			GoTo MyExit_Renamed
+		End If
 		mApp.DisplayAlerts = False
 		mApp.Quit()
 		GoTo MyExit_Renamed
