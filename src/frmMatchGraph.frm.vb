@@ -23,7 +23,7 @@ Partial Friend Class frmMatchGraph
 				InUnitConvert = 1
 				
 			Case "mpas"
-				InUnitConvert = 1.0E-01
+				InUnitConvert = 1
 				
 			Case "micropas"
 				InUnitConvert = 1.0E+01
@@ -218,6 +218,7 @@ Partial Friend Class frmMatchGraph
         ' up.
         Do While Len(MFOut) > 0
             pos = InStr(MFOut, vbCrLf)
+            If pos = 0 Then pos = Len(MFOut) + 1
             If pos > 0 Then
                 FirstLineEnd = pos - 1
                 FirstLine = Mid(MFOut, 1, FirstLineEnd)
