@@ -562,6 +562,7 @@ Partial Friend Class frmMatchGraph
         mPhaseStr = GetNewMFOutput(True, True)
         While Len(mPhaseStr) > 0
             mLinePntr = InStr(mPhaseStr, vbCrLf)
+            If mLinePntr = 0 Then mLinePntr = Len(mPhaseStr) + 1
             If mLinePntr > 0 Then
                 mLocationP = mLinePntr - 1
                 mShortStr = Mid(mPhaseStr, 1, mLocationP)
@@ -688,7 +689,7 @@ Partial Friend Class frmMatchGraph
         ElseIf mDelta >= 10 Then
             mTempVar = 10 / 5
         ElseIf mDelta >= 1 Then
-            mTempVar = 0.25
+            mTempVar = 1
         Else
             mTempVar = 0.1
         End If
