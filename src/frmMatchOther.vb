@@ -138,7 +138,22 @@ Friend Class frmMatchOther
 
     Private Sub cboPhases_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboPhases.SelectedIndexChanged
         mPhaseNameMatch = Trim(cboPhases.Text)
+        mWaterSelected = 0
+        Dim iPhase As Integer = PhaseListIndex(cboPhases.SelectedIndex)
+        If iPhase > 0 AndAlso UCase(mPhaseNameMatch) = "WATER" AndAlso (gPDKeyComp(iPhase) = "WATER" Or gPDKeyComp(iPhase) = "007732-18-5") Then mWaterSelected = cboPhases.SelectedIndex + 1
     End Sub
+
+    Private Function PhaseListIndex(ByVal comboIndex As Integer) As Integer
+        Dim i, pos As Integer
+        pos = -1
+        For i = 1 To gNPD
+            If gPDPhaseType(i) <> "HYDRATE" And gPDPhaseType(i) <> "CONDENSED" And gPDKeyComp(i) <> "ASPHALTENE" Then
+                pos = pos + 1
+                If pos = comboIndex Then Return i
+            End If
+        Next i
+        Return 0
+    End Function
 
     Private Sub cboSolution_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboSolution.SelectedIndexChanged
         mSolutionType = cboSolution.SelectedIndex
@@ -489,7 +504,7 @@ Friend Class frmMatchOther
                 Me.cboPhases.Items.Add(gPDName(i_Renamed))
                 count = count + 1
                 ' TempPhase stays 1, the first item, when no phase name matches.
-                If gPDName(i_Renamed) = mPhaseNameMatch Then TempPhase = i_Renamed
+                If gPDName(i_Renamed) = mPhaseNameMatch Then TempPhase = count
             End If
         Next i_Renamed
 
@@ -524,8 +539,8 @@ Friend Class frmMatchOther
             ' match wins.
             If UCase(VB6.Support.GetItemString(cboPhases, FTemp)) = UCase(matchPhaseName) Then
                 cboPhases.SelectedIndex = FTemp
-                If UCase(matchPhaseName) = "WATER" And gPDKeyComp(FTemp + 1) = "WATER" Then
-                    mWaterSelected = FTemp
+                If UCase(matchPhaseName) = "WATER" And (gPDKeyComp(PhaseListIndex(FTemp)) = "WATER" Or gPDKeyComp(PhaseListIndex(FTemp)) = "007732-18-5") Then
+                    mWaterSelected = FTemp + 1
                     Exit For
                 Else
                     Exit For
