@@ -530,7 +530,7 @@ Friend Class frmMatchViscosity
             ' order.
             If gPDPhaseType(i) = "GAS" Or gPDPhaseType(i) = "VAPOUR" Or gPDPhaseType(i) = "VAPOR" Then
                 cboPhases.Items.Add(gPDName(i))
-                NComp = cboPhases.SelectedIndex + 1
+                NComp = cboPhases.Items.Count
             End If
         Next i
         For i = 1 To gNPD
@@ -732,7 +732,7 @@ Friend Class frmMatchViscosity
             If Len(Command) <> 0 Then 'With Input Data
                 UnT(Unit1, InUnit(2), Command, 0)
                 value = System.Math.Round(MF_CDbl(Command), 5)
-                txtTMax.Text = MF_CStr(Trim(Command))
+                txtTMax.Text = MF_CStr(Trim(CStr(value)))
             End If
             lblTemp.Text = "T / " & InUnit(2)
         Else
