@@ -12,13 +12,13 @@ Partial Friend Class frmModels
 	Private Sub ModelCSMA(ByRef stmode As Boolean, ByRef stpds As String, ByRef aEOSModel As Integer, ByRef aTPModel() As Integer, ByRef aDiffMod As Integer, ByRef Phases() As Boolean)
 		Dim status As Boolean
 		Dim UseOwnBIPs As Boolean ' flag to use own BIP databank
-		Dim Cmd(23) As String
+		Dim Cmd(25) As String
 		Dim NCmd As Integer, EOSNequCmd As String
 		Dim isat As Integer
 
 		Dim SolidCmd As String
 		Dim acmd, jcmd, bcmd As String
-		Dim Msg(23) As String
+		Dim Msg(25) As String
 		Dim EOSNequMsg As String
 		Dim stpm_str() As String ' for Mbl2pheq
 
@@ -55,7 +55,7 @@ Partial Friend Class frmModels
 
 		Dim mst As String
 
-		For ii As Integer = 1 To 23
+		For ii As Integer = 1 To 24
 			Cmd(ii) = vbNullString
 		Next
 
@@ -181,7 +181,7 @@ Partial Friend Class frmModels
 			' liquid side; 3 exists only for viscosity and serves the Water phase.
 			ModelTransportProps(aTPModel, aDiffMod, DiffModName, DiffModName, 5, aModName, TPmods, NCmd, mrule, rule, mrulem, rulem, VtpModName, EOSNequCmd, GRPDEF, NKEY)
 			For ii As Integer = 1 To NCmd
-				' Transport commands follow the EOS model, so they start at isat+1. Slots 14 to 22
+				' Transport commands follow the EOS model, so they start at isat+1. Slots 16 to 24
 				' are filled below with descriptor removal, phase descriptors and the output
 				' level.
 				Cmd(isat + ii) = mCmdTP(ii)
@@ -193,9 +193,9 @@ Partial Friend Class frmModels
 		End If
 
 		If stmode = False Then
-			Cmd(14) = "remove pd;"
+			Cmd(16) = "remove pd;"
 		End If
-		Msg(14) = "Cannot remove existing phase descriptors."
+		Msg(16) = "Cannot remove existing phase descriptors."
 		SolidCmd = "Cannot define phase descriptors."
 
 		' Define phase descriptor of the vapour phase.
@@ -214,11 +214,11 @@ Partial Friend Class frmModels
 			' whose name contains "lgst"; otherwise the field is "*". The liquid descriptors
 			' always carry it.
 			If VB.InStr(EOSNequCmd, "lgst") <> 0 Then
-				Cmd(15) = "pd Gas" & stpdn & " " & "gas" & " " & DiffModName & " * * " & rule(1) & " " & rulem(1) & " " & EOSNequCmd & " * " & NKEY(1) & ";"
+				Cmd(17) = "pd Gas" & stpdn & " " & "gas" & " " & DiffModName & " * * " & rule(1) & " " & rulem(1) & " " & EOSNequCmd & " * " & NKEY(1) & ";"
 			Else
-				Cmd(15) = "pd Gas" & stpdn & " " & "gas" & " " & DiffModName & " * * " & rule(1) & " " & rulem(1) & " * * " & NKEY(1) & ";"
+				Cmd(17) = "pd Gas" & stpdn & " " & "gas" & " " & DiffModName & " * * " & rule(1) & " " & rulem(1) & " * * " & NKEY(1) & ";"
 			End If
-			Msg(15) = SolidCmd
+			Msg(17) = SolidCmd
 		End If
 
 		' Define phase descriptor of the liquid phase.
@@ -230,12 +230,12 @@ Partial Friend Class frmModels
 			End If
 
 
-			Cmd(16) = "pd Liquid1" & stpdn & " " & "liquid" & " " & DiffModName & " * * " & rule(2) & " " & rulem(2) & " " & EOSNequCmd & " * " & NKEY(2) & ";"
-			Msg(16) = SolidCmd
+			Cmd(18) = "pd Liquid1" & stpdn & " " & "liquid" & " " & DiffModName & " * * " & rule(2) & " " & rulem(2) & " " & EOSNequCmd & " * " & NKEY(2) & ";"
+			Msg(18) = SolidCmd
 			' Hydrocarbon liquids are keyed to exclude component 007732-18-5, which the Water
 			' descriptor below takes as its key.
-			Cmd(17) = "key Liquid1" & stpdn & " not 007732-18-5;"
-			Msg(17) = "Cannot define key component."
+			Cmd(19) = "key Liquid1" & stpdn & " not 007732-18-5;"
+			Msg(19) = "Cannot define key component."
 		End If
 
 		' Define phase descriptor of the second liquid phase.
@@ -249,10 +249,10 @@ Partial Friend Class frmModels
 			End If
 
 
-			Cmd(18) = "pd Liquid2" & stpdn & " " & "liquid" & " " & DiffModName & " * * " & rule(2) & " " & rulem(2) & " " & EOSNequCmd & " * " & NKEY(2) & ";"
-			Msg(18) = SolidCmd
-			Cmd(19) = "key Liquid2" & stpdn & " not 007732-18-5;"
-			Msg(19) = "Cannot define key component."
+			Cmd(20) = "pd Liquid2" & stpdn & " " & "liquid" & " " & DiffModName & " * * " & rule(2) & " " & rulem(2) & " " & EOSNequCmd & " * " & NKEY(2) & ";"
+			Msg(20) = SolidCmd
+			Cmd(21) = "key Liquid2" & stpdn & " not 007732-18-5;"
+			Msg(21) = "Cannot define key component."
 		End If
 
 		' Define phase descriptor of the H2O phase.
@@ -266,16 +266,16 @@ Partial Friend Class frmModels
 
 			' The water phase takes the third viscosity entry but shares the liquid thermal
 			' conductivity and diffusion entries.
-			Cmd(20) = "pd Water" & stpdn & " " & "liquid" & " " & DiffModName & " * * " & rule(3) & " " & rulem(2) & " " & EOSNequCmd & " * " & NKEY(2) & ";"
-			Msg(20) = SolidCmd
-			Cmd(21) = "key Water" & stpdn & " 007732-18-5;"
-			Msg(21) = "Cannot define key component."
+			Cmd(22) = "pd Water" & stpdn & " " & "liquid" & " " & DiffModName & " * * " & rule(3) & " " & rulem(2) & " " & EOSNequCmd & " * " & NKEY(2) & ";"
+			Msg(22) = SolidCmd
+			Cmd(23) = "key Water" & stpdn & " 007732-18-5;"
+			Msg(23) = "Cannot define key component."
 		End If
 
-		' Slot 22 is filled by PropOutLevel and is the last slot used; unused slots hold
+		' Slot 24 is filled by PropOutLevel and is the last slot used; unused slots hold
 		' vbNullString from the loop at the top.
-		Call PropOutLevel(TPmods, aDiffMod, Cmd(22), Msg(22))
-		Call ModelDefine(aEOSModelName, 22, Cmd, Msg)
+		Call PropOutLevel(TPmods, aDiffMod, Cmd(24), Msg(24))
+		Call ModelDefine(aEOSModelName, 24, Cmd, Msg)
 
 		If UseOwnBIPs Then
 			UpdateInputDisplay()
