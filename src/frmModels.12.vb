@@ -174,7 +174,7 @@ Partial Friend Class frmModels
             If Not Defined Then                     'Nothing defined
                 ' When none of the tested options is enabled, no CSMA model is checked, and the
                 ' phase and property steps below then see neither option 3 nor option 4.
-                If optCSMA(0).Enabled Then
+                If optCSMA(2).Enabled Then
                     optCSMA(2).Checked = True
                 ElseIf optCSMA(3).Enabled Then
                     optCSMA(3).Checked = True
