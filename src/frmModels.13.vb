@@ -353,9 +353,9 @@ Partial Friend Class frmModels
 					'====================================================
 					If gPDPhaseType(I_Renamed) = "LIQUID" Then
 						If gPDKeyComp(I_Renamed) <> "WATER" And gPDKeyComp(I_Renamed) <> "007732-18-5" Then
-							If Not cbxPhases_EOS(1).CheckState Then
+							If cbxPhases_EOS(1).CheckState = System.Windows.Forms.CheckState.Unchecked Then
 								cbxPhases_EOS(1).CheckState = System.Windows.Forms.CheckState.Checked
-							ElseIf Not cbxPhases_EOS(2).CheckState Then
+							ElseIf cbxPhases_EOS(2).CheckState = System.Windows.Forms.CheckState.Unchecked Then
 								cbxPhases_EOS(2).CheckState = System.Windows.Forms.CheckState.Checked
 							End If
 							'====================================================
@@ -483,7 +483,7 @@ Partial Friend Class frmModels
 							If I0Ph = 1 Then
 								cbxPhases_HG(1).CheckState = System.Windows.Forms.CheckState.Checked
 							ElseIf I0Ph = 2 Then
-								cbxPhases_HG(2).CheckState = System.Windows.Forms.CheckState.Checked
+								cbxPhases_HG(1).CheckState = System.Windows.Forms.CheckState.Checked
 							Else
 								cbxPhases_HG(1).CheckState = System.Windows.Forms.CheckState.Checked
 								cbxPhases_HG(2).CheckState = System.Windows.Forms.CheckState.Checked
@@ -646,9 +646,9 @@ Partial Friend Class frmModels
 					'====================================================
 					If gPDPhaseType(I) = "LIQUID" Then
 						If gPDKeyComp(I) <> "WATER" And gPDKeyComp(I) <> "007732-18-5" Then
-							If Not cbxPhases_Hydrates(1).CheckState Then
+							If cbxPhases_Hydrates(1).CheckState = System.Windows.Forms.CheckState.Unchecked Then
 								cbxPhases_Hydrates(1).CheckState = System.Windows.Forms.CheckState.Checked
-							ElseIf Not cbxPhases_Hydrates(2).CheckState Then
+							ElseIf cbxPhases_Hydrates(2).CheckState = System.Windows.Forms.CheckState.Unchecked Then
 								cbxPhases_Hydrates(2).CheckState = System.Windows.Forms.CheckState.Checked
 							End If
 						End If
