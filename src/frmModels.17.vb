@@ -419,7 +419,7 @@ Partial Friend Class frmModels
                 End If
             Case 8 'Hydrate Wax Asphaltene
                 For ModelType = 0 To 9
-                    PhaseSet(ModelType) = cbxPhases_HydWaxAsphaltene(ModelType).CheckState <> System.Windows.Forms.CheckState.Unchecked
+                    PhaseSet(ModelType) = cbxPhases_HydWaxAsphaltene(ModelType).CheckState <> System.Windows.Forms.CheckState.Unchecked AndAlso (ModelType < 4 OrElse cbxPhases_HydWaxAsphaltene(ModelType).Enabled)
                     AnyFluidSelected = AnyFluidSelected Or PhaseSet(ModelType)
                 Next ModelType
                 If Not AnyFluidSelected Then
