@@ -24,7 +24,7 @@ Partial Friend Class frmModels
 		Dim gas_model As Integer
 		Dim PhasesPreferred(9) As Boolean
 		Dim HydratesPreferred(5) As Boolean
-		Dim i As Integer, j As Integer
+		Dim i As Integer, j As Integer, k As Integer
 		Dim PhaseStr As String
 		Dim HydrateFlg As Boolean
 		Dim AsphFlg As Boolean
@@ -206,7 +206,7 @@ Partial Friend Class frmModels
                         ' the saved choice between these three is not kept.
                         If mode = 2 Or mode = 3 Then mode = 1
                     End If
-                    If mode < -1 Then GoTo Cleanup
+                    If mode < 0 Then GoTo Cleanup
                     If gPreferModelEntryName(3) = "TP_VISC" Then PThC_SFT_flg_data(1) = Val(gPreferModelEntryValue(3))
                     If gPreferModelEntryName(4) = "TP_THC" Then PThC_SFT_flg_data(2) = Val(gPreferModelEntryValue(4))
                     If gPreferModelEntryName(5) = "TP_ST" Then PThC_SFT_flg_data(3) = Val(gPreferModelEntryValue(5))
@@ -294,7 +294,9 @@ Partial Friend Class frmModels
                     ModelHydWaxAsphaltene(False, StreamTypePDs, PhasesPreferred, PThC_SFT_flg_data, diff)
                     gLoadPreferredModel = False
                 Case "HGTab"
+                    k = 0
                     If gPreferModelEntryName(2) = "THERMO MODEL" Then
+                        k = 1
                         ' The mercury captions map to fixed mode codes rather than to button
                         ' positions, so the numbers passed on do not follow the order of these
                         ' controls.
@@ -309,10 +311,10 @@ Partial Friend Class frmModels
                         End If
                         If mode <= -1 Then GoTo Cleanup
                     End If
-                    If gPreferModelEntryName(2) = "TP_VISC" Then PThC_SFT_flg_data(1) = Val(gPreferModelEntryValue(2))
-                    If gPreferModelEntryName(3) = "TP_THC" Then PThC_SFT_flg_data(2) = Val(gPreferModelEntryValue(3))
-                    If gPreferModelEntryName(4) = "TP_ST" Then PThC_SFT_flg_data(3) = Val(gPreferModelEntryValue(4))
-                    If gPreferModelEntryName(5) = "DIFFUSIVITY" Then diff = Val(gPreferModelEntryValue(5))
+                    If gPreferModelEntryName(2 + k) = "TP_VISC" Then PThC_SFT_flg_data(1) = Val(gPreferModelEntryValue(2 + k))
+                    If gPreferModelEntryName(3 + k) = "TP_THC" Then PThC_SFT_flg_data(2) = Val(gPreferModelEntryValue(3 + k))
+                    If gPreferModelEntryName(4 + k) = "TP_ST" Then PThC_SFT_flg_data(3) = Val(gPreferModelEntryValue(4 + k))
+                    If gPreferModelEntryName(5 + k) = "DIFFUSIVITY" Then diff = Val(gPreferModelEntryValue(5 + k))
                     For j = 0 To 5
                         PhaseStr = UCase(Trim(cbxPhases_HG(j).Text))
                         For i = 6 To gPreferModelCtr
