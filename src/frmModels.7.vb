@@ -159,7 +159,7 @@ Partial Friend Class frmModels
 
             Case 8
                 aCommands(3) = Cmd & "bipset REGULARBIP 1;"
-                aDiagnostics(3) = Nothing
+                aDiagnostics(3) = "Cannot define BIPset for activity model."
 
                 stPREOS = "Mregular"
                 stName = stPREOS & stEOSFull
