@@ -308,12 +308,12 @@ Partial Friend Class frmModels
 		If Phases(9) = True Then
 			If stmode Then
 				pd_name = LigPropMod & Vis_names(2) & Thc_names(2) & St_name & Dif_names(2)
-				stpds = stpds & " Aspahltene" & pd_name & "&Asphaltene"
+				stpds = stpds & " Asphaltene" & pd_name & "&Asphaltene"
 			End If
 			mCmds(30) = "pd Asphaltene" & pd_name & " liquid " & aprops_mod & " * * " & Vis_mods(2) & " " & Thc_mods(2) & " " & EOSmodel_stype & " * " & Dif_mods(2) & ";"
 			mMsgs(30) = "cannot define asphaltene phase. "
 			'Add key component...
-			mCmds(31) = "key Asphaltene asphaltene;"
+			mCmds(31) = "key Asphaltene" & pd_name & " asphaltene;"
 			mMsgs(31) = "cannot define key component "
 		End If
 		'Define the Hydrate I phase descriptor...
@@ -355,7 +355,11 @@ Partial Friend Class frmModels
 		End If
 		'Define the Wax phase descriptor...
 		If Phases(8) = True Then
-			mCmds(36) = "pd Wax solidsolution " & aprops_diff & ";"
+			If stmode Then
+				pd_name = lg_mod & aprops_diff
+				stpds = stpds & " Wax" & pd_name & "&Wax"
+			End If
+			mCmds(36) = "pd Wax" & pd_name & " solidsolution " & aprops_diff & ";"
 			mMsgs(36) = "cannot define wax phase. "
 		End If
 
