@@ -83,7 +83,7 @@ Partial Friend Class frmModels
                 acmd(6) = "bipset ELECBIP-3 1 linear electhivi none;" : pmsg(6) = "Cannot define Bipset for Electrolyte model"
                 aTPname = "Mrksanrtl" : aDiffname = "MaddMrksanrtlMdh"
                 acmd(7) = "model " & aTPname & " rksa psat lden nrtl RKSABIP3;"
-                acmd(8) = "model Mdh lrelectrolyte dh born virial; model Mtest lrephcheck;"
+                acmd(8) = "model Mdh lrelectrolyte dh born virial ELECBIP ELECBIP-2 ELECBIP-3; model Mtest lrephcheck;"
                 ' The phase descriptors use the combined model name, but hydrate, ice and scale
                 ' models are built on the plain EOS model in aTPname.
                 acmd(9) = "model " & aDiffname & " add zanal Mtest " & aTPname & " Mdh;"
