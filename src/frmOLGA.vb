@@ -367,7 +367,7 @@ Friend Class frmOLGA
                 F1 = F2
                 ObjErr = fpsTemperatures.ActiveSheet.GetText(I - 1, 1)
                 F2 = MF_CDbl(ObjErr)
-                F1 = Math.Abs(F2 - F1)
+                F1 = F2 - F1
                 F1 = Math.Abs(F1 - F12)
                 If F1 > FileSize * 0.0001 Then
                     Equidistant = False
@@ -387,7 +387,7 @@ Friend Class frmOLGA
                 F1 = F2
                 ObjErr = fpsPressures.ActiveSheet.GetText(I - 1, 1)
                 F2 = MF_CDbl(ObjErr)
-                F1 = Math.Abs(F2 - F1)
+                F1 = F2 - F1
                 F1 = Math.Abs(F1 - PresStep)
                 If F1 > FileSize * 0.0001 Then
                     EqualPres = False
@@ -445,7 +445,7 @@ Friend Class frmOLGA
                 ObjErr = txtPstart.Text
                 If Len(ObjErr) <> 0 Then
                     UnP(mPUnit, InUnit(3), ObjErr, 0)
-                    ObjErr = MF_CDbl(ObjErr).ToString
+                    If ObjErr <> "*Error*" Then ObjErr = MF_CDbl(ObjErr).ToString
                     If ObjErr = "*Error*" Then
                         txtPstart.Text = ""
                     Else
@@ -456,7 +456,7 @@ Friend Class frmOLGA
                 ObjErr = txtPfinish.Text
                 If Len(ObjErr) <> 0 Then
                     UnP(mPUnit, InUnit(3), ObjErr, 0)
-                    ObjErr = MF_CDbl(ObjErr).ToString
+                    If ObjErr <> "*Error*" Then ObjErr = MF_CDbl(ObjErr).ToString
                     If ObjErr = "*Error*" Then
                         txtPfinish.Text = ""
                     Else
@@ -467,7 +467,7 @@ Friend Class frmOLGA
                 ObjErr = txtPstep.Text
                 If Len(ObjErr) <> 0 Then
                     UnPdiff(mPUnit, InUnit(3), ObjErr)
-                    ObjErr = MF_CDbl(ObjErr).ToString
+                    If ObjErr <> "*Error*" Then ObjErr = MF_CDbl(ObjErr).ToString
                     If ObjErr = "*Error*" Then
                         txtPstep.Text = ""
                     Else
@@ -481,7 +481,7 @@ Friend Class frmOLGA
                 ObjErr = txtTstart.Text
                 If Len(ObjErr) <> 0 Then
                     UnT(mTUnit, InUnit(2), ObjErr, 0)
-                    ObjErr = MF_CDbl(ObjErr).ToString
+                    If ObjErr <> "*Error*" Then ObjErr = MF_CDbl(ObjErr).ToString
                     If ObjErr = "*Error*" Then
                         txtTstart.Text = ""
                     Else
@@ -492,7 +492,7 @@ Friend Class frmOLGA
                 ObjErr = txtTfinish.Text
                 If Len(ObjErr) <> 0 Then
                     UnT(mTUnit, InUnit(2), ObjErr, 0)
-                    ObjErr = MF_CDbl(ObjErr).ToString
+                    If ObjErr <> "*Error*" Then ObjErr = MF_CDbl(ObjErr).ToString
                     If ObjErr = "*Error*" Then
                         txtTfinish.Text = ""
                     Else
@@ -503,7 +503,7 @@ Friend Class frmOLGA
                 ObjErr = txtTstep.Text
                 If Len(ObjErr) <> 0 Then
                     UnTdiff(mTUnit, InUnit(2), ObjErr)
-                    ObjErr = MF_CDbl(ObjErr).ToString
+                    If ObjErr <> "*Error*" Then ObjErr = MF_CDbl(ObjErr).ToString
                     If ObjErr = "*Error*" Then
                         txtTstep.Text = ""
                     Else
@@ -781,7 +781,7 @@ ErrorRoutine:
                 IvI = False : CCf = False
                 WaxType = 0
                 ' CCf means some liquid phase has a key component other than asphaltene or water
-                ' (matched by name or CAS number). IvI means a SOLIDSOLUTION phase exists. WaxType
+                ' (matched by name or CAS number). IvI means a SOLIDSOLUTION or MULTISOLID phase exists. WaxType
                 ' keeps the last solid phase type found in gPD order.
                 For I = 1 To gNPD
                     If gPDPhaseType(I) = "LIQUID" And _
@@ -794,6 +794,7 @@ ErrorRoutine:
                         IvI = True
                         WaxType = 1
                     ElseIf gPDPhaseType(I) = "MULTISOLID" Then
+                        IvI = True
                         WaxType = 2
                     End If
                 Next I
@@ -838,7 +839,7 @@ ErrorRoutine:
         Select Case kph
             Case 1
                 ' Flags: AJ means a start was given, EP a count, CD a step and HD a finish.
-                ' Math.Round without digits rounds half to even, so the finish of 2.5 becomes 2.
+                ' Start, step and finish are rounded to 1 decimal.
                 StCp = Trim$(txtPstart.Text)
                 AJ = False
                 If Len(StCp) <> 0 Then
@@ -899,7 +900,7 @@ ErrorRoutine:
                 If Len(UY) <> 0 Then
                     If MF_IsNumeric(UY) = True Then
                         ID = MF_CDbl(UY)
-                        ID = Math.Round(ID)
+                        ID = Math.Round(ID, 1)
                         HD = True
                     Else
                         MsgBox("Finishing point for pressure is not a valid " & _
@@ -1000,10 +1001,10 @@ ErrorRoutine:
                 If Len(TS) <> 0 Then
                     If MF_IsNumeric(TS) = True Then
                         TD = MF_CDbl(TS)
-                        ' Rounding differs from pressure: the temperature start and step are
-                        ' rounded to whole numbers and the finish to 1 decimal. The case rules for
+                        ' Rounding differs from pressure: the temperature start and finish are
+                        ' rounded to 5 decimals and the step to 1 decimal. The case rules for
                         ' temperature match those for pressure.
-                        TD = Math.Round(TD)
+                        TD = Math.Round(TD, 5)
                         LD = True
                     Else
                         MsgBox("Starting point for temperature is not a valid " & _
@@ -1041,7 +1042,7 @@ ErrorRoutine:
                 If Len(TX) <> 0 Then
                     If MF_IsNumeric(TX) = True Then
                         ND = MF_CDbl(TX)
-                        ND = Math.Round(ND)
+                        ND = Math.Round(ND, 1)
                         UD = True
                     Else
                         MsgBox("Step for temperature is not a valid number.", MsgBoxStyle.Exclamation, "Multiflash")
@@ -1055,7 +1056,7 @@ ErrorRoutine:
                 If Len(TY) <> 0 Then
                     If MF_IsNumeric(TY) = True Then
                         PD = MF_CDbl(TY)
-                        PD = Math.Round(PD, 1)
+                        PD = Math.Round(PD, 5)
                         KD = True
                     Else
                         MsgBox("Finishing point for temperature is not a valid " & _
@@ -1497,13 +1498,13 @@ ErrorRoutine:
             End If
         ElseIf Not UnitButtonPressed And mSelectedTab = 1 Then
             ' Coming from tab 1, the grid is generated from the boxes. A missing count is taken as
-            ' CInt(1 + (finish - start) / step), and CInt rounds to nearest. For example, 10 to
-            ' 100 with step 25 gives 5 points here, against 4 in cmdCalcTable_Click.
+            ' Int(1 + (finish - start) / step), rounded down as in cmdCalcTable_Click. For example,
+            ' 10 to 100 with step 25 gives 4 points.
             If Len(txtPstart.Text) <> 0 Then
                 TT = txtPstart.Text
                 A = MF_CDbl(TT)
                 Pstart = Math.Round(A, 1)
-                If Len(txtNPP.Text) <> 0 Then
+                If Len(txtNPP.Text) <> 0 AndAlso IsNumeric(txtNPP.Text) Then
                     IP = CInt(txtNPP.Text)
                 Else
                     If Len(txtPfinish.Text) <> 0 And Len(txtPstep.Text) <> 0 Then
@@ -1513,7 +1514,7 @@ ErrorRoutine:
                         If MF_CDbl(TT) > 0.0001 Then
                             TT = txtPfinish.Text
                             TT1 = txtPstep.Text
-                            IP = CInt(1 + (MF_CDbl(TT) - A) / MF_CDbl(TT1))
+                            IP = CInt(Int(1 + (MF_CDbl(TT) - A) / MF_CDbl(TT1)))
                         Else
                             IP = 1
                         End If
@@ -1537,7 +1538,7 @@ ErrorRoutine:
                 ' Without a start, count, step and finish must all be present; otherwise IP = 0.
                 ' Row 0 is then written and immediately blanked by the clearing loop, which starts
                 ' at J = 1, leaving the grid empty.
-                If Len(txtNPP.Text) <> 0 And Len(txtPstep.Text) <> 0 And Len(txtPfinish.Text) <> 0 Then
+                If Len(txtNPP.Text) <> 0 And Len(txtPstep.Text) <> 0 And Len(txtPfinish.Text) <> 0 And IsNumeric(txtNPP.Text) Then
                     TT = txtPstep.Text
                     Pstep = MF_CDbl(TT)
                     Pstep = Math.Round(Pstep, 1)
@@ -1566,7 +1567,7 @@ ErrorRoutine:
                 TT = txtTstart.Text
                 A = MF_CDbl(TT)
                 Tstart = Math.Round(A, 1)
-                If Len(txtNTP.Text) <> 0 Then
+                If Len(txtNTP.Text) <> 0 AndAlso IsNumeric(txtNTP.Text) Then
                     IT = CInt(txtNTP.Text)
                 Else
                     If Len(txtTfinish.Text) <> 0 And Len(txtTstep.Text) <> 0 Then
@@ -1574,7 +1575,7 @@ ErrorRoutine:
                         If MF_CDbl(TT) > 0.0001 Then
                             TT = txtTfinish.Text
                             TS = txtTstep.Text
-                            IT = CInt(1 + (MF_CDbl(TT) - A) / MF_CDbl(TS))
+                            IT = CInt(Int(1 + (MF_CDbl(TT) - A) / MF_CDbl(TS)))
                         Else
                             IT = 1
                         End If
@@ -1594,7 +1595,7 @@ ErrorRoutine:
                 Tstep = Math.Round(Tstep, 1)
                 If IT > MaxTemp Then IT = MaxTemp
             Else
-                If Len(txtNTP.Text) <> 0 And Len(txtTstep.Text) <> 0 And Len(txtTfinish.Text) <> 0 Then
+                If Len(txtNTP.Text) <> 0 And Len(txtTstep.Text) <> 0 And Len(txtTfinish.Text) <> 0 And IsNumeric(txtNTP.Text) Then
                     TT = txtTstep.Text
                     Tstep = MF_CDbl(TT)
                     Tstep = Math.Round(Tstep, 1)
@@ -1644,6 +1645,7 @@ ErrorRoutine:
 
         fillBrush.Dispose()
         textBrush.Dispose()
+        sf.Dispose()
     End Sub
 
     ''' <summary>
