@@ -81,6 +81,7 @@ Public Class frmPFInput
         'Dispose of the brushes
         oBack.Dispose()
         oText.Dispose()
+        oStringFormat.Dispose()
     End Sub
 
 
@@ -331,7 +332,7 @@ Public Class frmPFInput
         Dim s_TempCompName As String
 
         For i = 1 To ncomp
-            s_TempCompName = CompName(i).ToUpper()
+            s_TempCompName = If(CompName(i), "").ToUpper()
             If Not String.IsNullOrEmpty(s_TempCompName) AndAlso s_TempCompName = Ps_CompName.ToUpper() Then Return i
         Next
 
@@ -344,6 +345,7 @@ Public Class frmPFInput
 
         ' Pending erases run before inserts and amends. A deleted name that was typed again in a
         ' new row is therefore erased first and then inserted fresh.
+        mb_UpdationReqd = False 'Reset the flag
         DeletePFComps()
         UpdatePFComponentsinMF()            'Changes to the components in extended and standard screen
 
@@ -479,8 +481,6 @@ Public Class frmPFInput
         Dim ls_ChangedProp As String
 
         Dim PObj_CompIndexes As New List(Of Integer)
-
-        mb_UpdationReqd = False 'Reset the flag
 
         For IPosn = 0 To fpsStandardProp.ActiveSheet.RowCount - 1
 
@@ -1258,7 +1258,7 @@ Proceed:
         For i = 1 To NPROPS
             temp = MFOutputText
             pos = InStr(temp, PropNam(i))
-            temp = Mid(temp, pos)
+            If pos > 0 Then temp = Mid(temp, pos)
             lPosL = InStr(temp, vbCr)
             ' The value is read from character 25 of the text starting at the property name, up to
             ' the carriage return and at most 12 characters. A return at or before position 25
