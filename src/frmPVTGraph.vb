@@ -114,12 +114,17 @@ Friend Class frmPVTGraph
 
         mIncrement = dblIncrement
 
-        mMinY = CStr(Int(dblMinT / dblIncrement) * dblIncrement)
+        If dblIncrement <> 0 Then
+            mMinY = CStr(Int(dblMinT / dblIncrement) * dblIncrement)
 
 
-        ' The maximum is always one increment above the rounded-down maximum, even when it already
-        ' sits on a step. For example, min 0.3, max 8 and increment 2 give limits 0 and 10.
-        mMaxY = CStr((Int(dblMaxT / dblIncrement) + 1) * dblIncrement)
+            ' The maximum is always one increment above the rounded-down maximum, even when it already
+            ' sits on a step. For example, min 0.3, max 8 and increment 2 give limits 0 and 10.
+            mMaxY = CStr((Int(dblMaxT / dblIncrement) + 1) * dblIncrement)
+        Else
+            mMinY = CStr(dblMinT)
+            mMaxY = CStr(dblMaxT)
+        End If
 
 
         ' set number format of labels
@@ -188,8 +193,13 @@ Friend Class frmPVTGraph
         mIncrement = mDefaultIncr
 
         ' return arguments
-        mMinX = CStr(Int(dblMinT / mDefaultIncr) * mDefaultIncr)
-        mMaxX = CStr((Int(dblMaxT / mDefaultIncr) + 1) * mDefaultIncr)
+        If mDefaultIncr <> 0 Then
+            mMinX = CStr(Int(dblMinT / mDefaultIncr) * mDefaultIncr)
+            mMaxX = CStr((Int(dblMaxT / mDefaultIncr) + 1) * mDefaultIncr)
+        Else
+            mMinX = CStr(dblMinT)
+            mMaxX = CStr(dblMaxT)
+        End If
 
         ' set number format of labels
         If mIncrement <= 0.01 Then
@@ -400,11 +410,11 @@ Friend Class frmPVTGraph
                 ' R1C1 reference to the X column, e.g. column 1 from row 5 for the first series
                 ' and column 3 for the second.
                 mMinX = "=" & XLsheet.Name & "!R" & iSheet + 1 & "C" & VB6.Format(iChtNo, "") & _
-                ":R" & VB6.Format(r + iSheet + 1, "") & "C" & VB6.Format(iChtNo, "") 'Address of X values
+                ":R" & VB6.Format(r + iSheet, "") & "C" & VB6.Format(iChtNo, "") 'Address of X values
                 NewChart.SeriesCollection(j + 1).XValues = mMinX
 
                 mMinY = "=" & XLsheet.Name & "!R" & iSheet + 1 & "C" & VB6.Format(iChtNo + 1, "") & _
-                ":R" & VB6.Format(r + iSheet + 1, "") & "C" & VB6.Format(iChtNo + 1, "")
+                ":R" & VB6.Format(r + iSheet, "") & "C" & VB6.Format(iChtNo + 1, "")
                 ' address of Y values
                 NewChart.SeriesCollection(j + 1).Values = mMinY
                 NewChart.SeriesCollection(j + 1).Name = TChart1.Series(j).Title
@@ -414,6 +424,7 @@ Friend Class frmPVTGraph
                     Dim currentSeries As Steema.TeeChart.Styles.Line
                     Dim excel2007xlchartstyle As Integer
                     currentSeries = TChart1.Series(j)
+                    excel2007xlchartstyle = currentSeries.LinePen.Style
                     GetLineStyle(excel2007xlchartstyle)
                     NewChart.SeriesCollection(j + 1).Border.LineStyle = excel2007xlchartstyle
                 Else
@@ -537,6 +548,8 @@ writeToExcel_Error:
         If ExcelStarted Then
             XLApp.DisplayAlerts = False
             XLApp.Quit()
+        Else
+            XLApp.Visible = True
         End If
 
         GoTo writeToExcel_End
