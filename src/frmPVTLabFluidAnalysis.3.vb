@@ -466,7 +466,7 @@ Partial Friend Class frmPVTLabFluidAnalysis
 						SCN = CInt(Mid(Token, 2))
 						If SCN >= 5 And SCN <= 100 Then
 							Token = Nothing
-							Do While Dummy <> Token
+							Do While UCase(CStr(Dummy)) <> Token And j < 296
 								j = j + 1
 								SCN = SCN + 1
 								Token = "C" & CStr(SCN)
