@@ -152,10 +152,10 @@ Partial Friend Class frmPVTLabFluidAnalysis
                     .cboAnalMethod.Visible = False
                     .lblAnalMethod.Visible = False
                 End If
+                .cbxUserDefCuts(1).CheckState = System.Windows.Forms.CheckState.Unchecked
                 .lblNPara1.Enabled = False
                 .txtStartNPComp.Enabled = False
                 .NUpDnStartNPComp.Enabled = False
-                .cbxUserDefCuts(1).CheckState = System.Windows.Forms.CheckState.Unchecked
                 .cbxUserDefCuts(1).Enabled = False
                 .cmdDefCuts(1).Enabled = False
                 .fpsDefCuts(1).Visible = False
