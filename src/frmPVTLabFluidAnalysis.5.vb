@@ -311,7 +311,7 @@ Partial Friend Class frmPVTLabFluidAnalysis
 				End If
 			Next i
 			
-			If FirstCarbNo = 0 Then
+			If ColNum = 0 Then
 				CmdLine = CmdLine & " components " & Stcomp & ";"
 			Else
 				CmdLine = CmdLine & " components " & Stcomp & " & " & Chr(34) & UCase(FirstCompName) & Chr(34) & ";"
@@ -740,10 +740,11 @@ Partial Friend Class frmPVTLabFluidAnalysis
 			ide = UCase(VB.Trim(txtStartNPComp.Text))
 			dumStr = VB.Left(ide, 1)
 			SGstr = Mid(ide, 2)
-			' The n-paraffin start must be N followed by a number. An invalid one only warns, and
-			' the run goes on without npstartsplit.
+			' The n-paraffin start must be N followed by a number. An invalid one warns and stops
+			' the run.
 			If UCase(dumStr) <> "N" Or Not MF_IsNumeric(SGstr) Then
 				MsgBox("Invalid setting for starting n-paraffin pseudocomponent.", MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, "PVT Analysis")
+				Exit Sub
 			Else
 				CmdLine = CmdLine & " npstartsplit " & ide
 			End If
