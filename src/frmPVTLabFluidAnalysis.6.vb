@@ -331,6 +331,7 @@ Partial Friend Class frmPVTLabFluidAnalysis
                     txtStartNPComp.Enabled = False
                     NUpDnStartNPComp.Enabled = False
                     lblNPara2.Enabled = False
+                    NUpDnNoOfNPComp.Enabled = False
                     cbxUserDefCuts(1).Enabled = False
                 End If
         End Select
@@ -439,6 +440,7 @@ Partial Friend Class frmPVTLabFluidAnalysis
                     Dim selected_row, selected_col As Integer
                     MFCmdIn(frmDelump.OldFluid, selected_col, selected_row)
                     Me.Dispose()
+                    Exit Sub
                 End If
             End If
             ' Cancelling this prompt returns before HideForm, so the form stays visible with its
@@ -582,5 +584,6 @@ Partial Friend Class frmPVTLabFluidAnalysis
         End With
         tabBackground.Dispose()
         tabForeground.Dispose()
+        stringFormat.Dispose()
     End Sub
 End Class
