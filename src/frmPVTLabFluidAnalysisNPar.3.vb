@@ -329,7 +329,7 @@ Partial Friend Class frmPVTLabFluidAnalysisNPar
             End If
         Next FirstComp
 
-        If LastNPcomp = 0 Then
+        If i1 = 0 Then
             mfCommand = mfCommand & " components " & ConvComp & ";"
         Else
             ' When a run was found, ConvComp ends with the run's first name, and the last
@@ -708,6 +708,7 @@ Partial Friend Class frmPVTLabFluidAnalysisNPar
         ' The n-paraffin start must be N followed by a number, e.g. N7.
         If UCase(thisCompAmt) <> "N" Or MF_IsNumeric(thisPCompAmt) = False Then
             MsgBox("Invalid setting for starting n-paraffin pseudocomponent.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "PVT Analysis")
+            Exit Sub
         Else
             mfCommand = mfCommand & " npstartsplit " & tmpName
         End If
