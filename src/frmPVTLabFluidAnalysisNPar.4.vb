@@ -130,6 +130,7 @@ Partial Friend Class frmPVTLabFluidAnalysisNPar
 		' AddRows at the active index puts the new row at that index. The previously focused row
 		' moves down by one.
 		fpsComponents(Index).ActiveSheet.AddRows(RowNum, 1)
+		fpsComponents(Index).ActiveSheet.RowCount = 296
 		fpsComponents(Index).ActiveSheet.SetText(RowNum, 0, frmCompSelPVT.NewComp)
 		fpsComponents(Index).ActiveSheet.SetText(RowNum, 1, vbNullString)
 		fpsComponents(Index).ActiveSheet.SetText(RowNum, 2, vbNullString)
@@ -297,6 +298,7 @@ Partial Friend Class frmPVTLabFluidAnalysisNPar
 				'Restore old fluid if characterisation not performed
 				Call MFCmdIn(frmDelump.OldFluid, pPhaseID, pRetVal)
 				Me.Dispose()
+				Exit Sub
 			End If
 			
 			'Check for modifications
@@ -441,6 +443,7 @@ Partial Friend Class frmPVTLabFluidAnalysisNPar
 		
 		fillBrush.Dispose()
 		textBrush.Dispose()
+		stTabText.Dispose()
 	End Sub
 	
 	Private Sub getDelumped()
