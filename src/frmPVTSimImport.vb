@@ -61,6 +61,7 @@ Public Class frmPVTSimImport
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
                 txtFile.Text = .FileName
             Else
+                openDlg.Dispose()
                 Exit Sub
             End If
         End With
