@@ -3,6 +3,8 @@ Imports Microsoft.VisualBasic.Compatibility
 Friend Class frmPageSetup
     Inherits System.Windows.Forms.Form
 
+    Private blnLoadingSettings As Boolean
+
     Private Sub GetPageSetupSettings()
         On Error GoTo ErrHandler
 
@@ -130,9 +132,11 @@ ErrHandler:
         Me.Top = CInt(ypos)
         Me.Left = CInt(xpos)
 
-        ' This runs during Load while the form is still hidden. The scaling ValueChanged handler
-        ' checks Visible, so filling the boxes here does not change the chosen scaling option.
+        ' This runs during Load. The scaling ValueChanged handler checks the loading flag, so
+        ' filling the boxes here does not change the chosen scaling option.
+        blnLoadingSettings = True
         GetPageSetupSettings()
+        blnLoadingSettings = False
     End Sub
     Private Sub SetPageSetupValues()
         If Me.optOrientation(0).Checked Then
@@ -209,7 +213,7 @@ ErrHandler:
     Private Sub nudScaling_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudScaling1.ValueChanged, _
         nudScaling2.ValueChanged, nudScaling3.ValueChanged
 
-        If Me.Visible Then SelectScalingOption(CType(sender, NumericUpDown))
+        If Me.Visible AndAlso Not blnLoadingSettings Then SelectScalingOption(CType(sender, NumericUpDown))
     End Sub
 
     Private Sub tbsPageSetup_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbsPageSetup.SelectedIndexChanged
@@ -252,6 +256,7 @@ ErrHandler:
 
         backBrush.Dispose()
         foreBrush.Dispose()
+        sf.Dispose()
     End Sub
 
 End Class
