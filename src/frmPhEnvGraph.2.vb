@@ -264,6 +264,8 @@ Partial Friend Class frmPhEnvGraph
 		Else : mRange = mRange - Mf_Cdbl(mMinE)
 		End If
 		If mRange = 0 Then mRange = mMax
+		' All-zero data leaves no span, so the full mole fraction span of 1 is used.
+		If mRange = 0 Then mRange = 1
 		' Composition has no unit scaling. From a span of 2 up, the step is a fifth of the span;
 		' for example, a span of 3 gives 0.6.
 		If mRange >= 2 Then
