@@ -259,7 +259,7 @@ Partial Friend Class frmPhEnvGraph
 
                         ' The label text is also shown as a data label on the main series,
                         ' coloured like the TChart series.
-                        With NewChart.SeriesCollection(n + 1).Points(i)
+                        With NewChart.SeriesCollection(n + 1).Points(i + 1)
                             .HasDataLabel = True
                             .DataLabel.Text = TChart1(n)(i).Label
                             .DataLabel.Font.Color = System.Drawing.ColorTranslator.ToOle(TChart1.Series(n).Color)
@@ -449,6 +449,8 @@ QuitExcel:
             ' Suppress the save prompt for the unsaved new workbook so that Quit does not block.
             MyApp.DisplayAlerts = False
             MyApp.Quit()
+        Else
+            MyApp.Visible = True
         End If
         GoTo ExitSub
     End Sub
