@@ -512,7 +512,7 @@ Public Class frmPhEnvSolids
                                 End With
 
                             End If
-                            With objChart.SeriesCollection(index + 1).Points(rowIndex)
+                            With objChart.SeriesCollection(index + 1).Points(rowIndex + 1)
                                 .HasDataLabel = True
                                 .DataLabel.Text = TChart1.Item(index).Item(rowIndex).Label
                                 .DataLabel.Font.Color = ColorTranslator.ToOle(TChart1.Series.Item(index).Color)
@@ -638,6 +638,9 @@ CantStartExcel:
             ' unsaved workbook.
             objApp.DisplayAlerts = False
             objApp.Quit()
+        ElseIf objApp IsNot Nothing Then
+            If objBook IsNot Nothing Then objBook.Close(False)
+            objApp.Visible = True
         End If
         GoTo ReleaseObjects
 
