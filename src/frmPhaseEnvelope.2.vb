@@ -124,7 +124,7 @@ Partial Friend Class frmPhaseEnvelope
 		farRight = InStr(tBegX, tFullOut, "***")
 		If farRight = 0 Then farRight = Len(RTrim(tFullOut)) + 1
 		tRestOfLine = Mid(tFullOut, farRight)
-		tFullOut = VB.Left(tFullOut, farRight - 1)
+		tFullOut = Mid(tFullOut, tBegX, farRight - tBegX)
 		' The output is displayed before parsing, so it is shown even when the point limit ends
 		' the sub early.
 		Call DispOut(msg, sep, MFOutputText)
