@@ -588,6 +588,7 @@ Partial Friend Class frmPhaseEnvelope
 
         backBrush.Dispose()
         foreBrush.Dispose()
+        lFormat.Dispose()
 
     End Sub
 
