@@ -372,7 +372,7 @@ Friend Class frmPipesim
 				TempY = RefY
 				TempStr = fpsTemperatures.ActiveSheet.GetText(idx - 1, 1)
 				RefY = MF_CDbl(TempStr)
-				TempY = Math.Abs(RefY - TempY)
+				TempY = RefY - TempY
 				TempY = Math.Abs(TempY - DiffTy)
 				If TempY > ErrorBuff * 0.00001 Then
 					TySpecified = False
@@ -396,7 +396,7 @@ Friend Class frmPipesim
 				Py = RefY
 				TempStr = fpsPressures.ActiveSheet.GetText(idx - 1, 1)
 				RefY = MF_CDbl(TempStr)
-				Py = Math.Abs(RefY - Py)
+				Py = RefY - Py
 				Py = Math.Abs(Py - DiffPy)
 				If Py > ErrorBuff * 0.00001 Then
 					PySpecified = False
@@ -550,7 +550,7 @@ Friend Class frmPipesim
 		frmMFWin.cdbFileOpen.ShowReadOnly = False
 		Filt = "Pipesim table files (*.pvt)|*.pvt|All files (*.*)|*.*"
 		frmMFWin.cdbFileOpen.Filter = Filt
-		frmMFWin.cdbFileOpen.DefaultExt = OlgaFileExtension
+		frmMFWin.cdbFileOpen.DefaultExt = PipesimFileExtension
 		FileName = Trim(txtFileName.Text)
 		If FileName = vbNullString Then
 			' The counter advances every time the box is empty, even if the dialog is then
@@ -690,9 +690,8 @@ cmdBrowse_Error:
 				If Len(valueStr) <> 0 Then
 					If MF_IsNumeric(valueStr) Then
 						pvalue = MF_CDbl(valueStr)
-						' Rounding applied before the list is built: pressure start and step to
-						' 0.1, pressure finish to whole. Temperature start and step to whole,
-						' temperature finish to 0.1.
+						' Rounding applied before the list is built: start, step and finish of
+						' pressure and temperature to 0.1.
 						pvalue = Math.Round(pvalue, 1)
 						PstarValUndef = True
 					Else
@@ -751,7 +750,7 @@ cmdBrowse_Error:
 				If Len(Pfinish) <> 0 Then
 					If MF_IsNumeric(Pfinish) Then
 						fvalue = MF_CDbl(Pfinish)
-						fvalue = Math.Round(fvalue)
+						fvalue = Math.Round(fvalue, 1)
 						PfinValUndef = True
 					Else
 						MsgBox("Finishing point for pressure is not a valid number.", MsgBoxStyle.Exclamation, "Multiflash")
@@ -853,7 +852,7 @@ cmdBrowse_Error:
 				If Len(Tstart) <> 0 Then
 					If MF_IsNumeric(Tstart) Then
 						tvalue = MF_CDbl(Tstart)
-						tvalue = Math.Round(tvalue)
+						tvalue = Math.Round(tvalue, 1)
 						TstarValUndef = True
 					Else
 						MsgBox("Starting point for temperature is not a valid number.", MsgBoxStyle.Exclamation, "Multiflash")
@@ -894,7 +893,7 @@ cmdBrowse_Error:
 				If Len(valueStr) <> 0 Then
 					If MF_IsNumeric(valueStr) Then
 						tstepvalue = MF_CDbl(valueStr)
-						tstepvalue = Math.Round(tstepvalue)
+						tstepvalue = Math.Round(tstepvalue, 1)
 						TstepValUndef = True
 					Else
 						MsgBox("Step for temperature is not a valid number.", MsgBoxStyle.Exclamation, "Multiflash")
@@ -1368,7 +1367,7 @@ cmdBrowse_Error:
 				Py = MF_CDbl(TempStr)
 				DiffPres = Math.Round(Py, 1)
 				
-				If Len(txtNPP.Text) <> 0 Then
+				If Len(txtNPP.Text) <> 0 AndAlso IsNumeric(txtNPP.Text) Then
 					nP = CInt(txtNPP.Text)
 				ElseIf Len(txtPfinish.Text) <> 0 And Len(txtPstep.Text) <> 0 Then 
 					TempStr = txtPstep.Text
@@ -1377,9 +1376,9 @@ cmdBrowse_Error:
 						RefY = MF_CDbl(TempStr)
 						RefY = RefY - Py
 						TempStr = txtPstep.Text
-						' CInt rounds to the nearest whole, half to even. Example: 0 to 100 step
-						' 30 gives CInt(4.33) = 4 points. Step 40 gives CInt(3.5) = 4.
-						nP = CInt(1 + RefY / MF_CDbl(TempStr))
+						' Int rounds down, so the finish is not passed. Example: 0 to 100 step
+						' 30 gives Int(4.33) = 4 points. Step 40 gives Int(3.5) = 3.
+						nP = CInt(Int(1 + RefY / MF_CDbl(TempStr)))
 					Else
 						nP = 1
 					End If
@@ -1401,7 +1400,7 @@ cmdBrowse_Error:
 				
 				If nP > MaxPres Then nP = MaxPres
 				
-			ElseIf Len(txtNPP.Text) <> 0 And Len(txtPstep.Text) <> 0 And Len(txtPfinish.Text) <> 0 Then 
+			ElseIf Len(txtNPP.Text) <> 0 And Len(txtPstep.Text) <> 0 And Len(txtPfinish.Text) <> 0 And IsNumeric(txtNPP.Text) Then 
 				TempStr = txtPstep.Text
 				DiffPy = MF_CDbl(TempStr)
 				
@@ -1435,7 +1434,7 @@ cmdBrowse_Error:
 				TempY = MF_CDbl(TempStr)
 				DiffTemp = Math.Round(TempY, 1)
 				
-				If Len(txtNTP.Text) <> 0 Then
+				If Len(txtNTP.Text) <> 0 AndAlso IsNumeric(txtNTP.Text) Then
 					nT = CInt(txtNTP.Text)
 				ElseIf Len(txtTfinish.Text) <> 0 And Len(txtTstep.Text) <> 0 Then 
 					TempStr = txtTstep.Text
@@ -1444,7 +1443,7 @@ cmdBrowse_Error:
 						RefY = MF_CDbl(TempStr)
 						RefY = RefY - TempY
 						TempStr = txtTstep.Text
-						nT = CInt(1 + RefY / MF_CDbl(TempStr))
+						nT = CInt(Int(1 + RefY / MF_CDbl(TempStr)))
 					Else
 						nT = 1
 					End If
@@ -1466,7 +1465,7 @@ cmdBrowse_Error:
 				
 				If nT > MaxTemp Then nT = MaxTemp
 				
-			ElseIf Len(txtNTP.Text) <> 0 And Len(txtTstep.Text) <> 0 And Len(txtTfinish.Text) <> 0 Then 
+			ElseIf Len(txtNTP.Text) <> 0 And Len(txtTstep.Text) <> 0 And Len(txtTfinish.Text) <> 0 And IsNumeric(txtNTP.Text) Then 
 				TempStr = txtTstep.Text
 				DiffTy = MF_CDbl(TempStr)
 				DiffTy = Math.Round(DiffTy, 1)
@@ -1522,6 +1521,7 @@ cmdBrowse_Error:
 		e.Graphics.DrawString(tp.Text, e.Font, sbText, r, f)
 		sb.Dispose()
 		sbText.Dispose()
+		f.Dispose()
 	End Sub
 	
 	''' <summary>
@@ -1674,7 +1674,7 @@ cmdBrowse_Error:
 		Dim col As Integer
 		Dim row As Integer
 		
-		r = fpsPressures.ActiveSheet.GetSelection(fpsPressures.ActiveSheetIndex)
+		r = fpsPressures.ActiveSheet.GetSelection(0)
 		
 		If r Is Nothing Then
 			Return
