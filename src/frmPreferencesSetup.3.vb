@@ -390,6 +390,7 @@ err_trap:
 	    e.Graphics.DrawString(tPage.Text, e.Font, txtBrush, rec, stf)
 		FillBrush.Dispose()
 		txtBrush.Dispose()
+		stf.Dispose()
 	End Sub
 
 	Private Sub RefreshForms()
