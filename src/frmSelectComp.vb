@@ -209,6 +209,9 @@ Friend Class frmSelectComp
 						Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 						MFCmdIn(DBankEnt, MFErr, MFErrNo)
 						Me.Cursor = System.Windows.Forms.Cursors.Default
+						Ok = False
+						If Mode = MODE_REPLACE Then ncomp = ncomp - 1 : StoreCompDefinition(CompNo, MODE_DELETE) : UpdateCompsSelected()
+						Exit Sub
 					End If
 				End If
 			End If
@@ -237,6 +240,9 @@ Friend Class frmSelectComp
 						Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 						MFCmdIn(DBankEnt, MFErr, MFErrNo)
 						Me.Cursor = System.Windows.Forms.Cursors.Default
+						Ok = False
+						If Mode = MODE_REPLACE Then ncomp = ncomp - 1 : StoreCompDefinition(CompNo, MODE_DELETE) : UpdateCompsSelected()
+						Exit Sub
 					End If
 				End If
 			End If
