@@ -317,5 +317,6 @@ Friend Class frmTolCalc
 		e.Graphics.DrawString(currTab.Text, e.Font, fgColor, tbRect, textFormating)
 		bgColor.Dispose()
 		fgColor.Dispose()
+		textFormating.Dispose()
 	End Sub
 End Class
