@@ -194,11 +194,11 @@ Friend Class frmWaxPrecipitationCurve
 		For B = 0 To TChart1.Series.Count - 1
 			nRows = TChart1.Series(B).Count
 			' This builds an R1C1 reference to the block's X column. Example: the first series
-			' with 10 points gives "=Name!R5C1:R15C1".
-			RangeRef = "=" & objWorksheet.Name & "!R" & Row + 1 & "C" & VB6.Format(Col, "") & ":R" & VB6.Format(nRows + Row + 1, "") & "C" & VB6.Format(Col, "")
+			' with 10 points gives "=Name!R5C1:R14C1".
+			RangeRef = "=" & objWorksheet.Name & "!R" & Row + 1 & "C" & VB6.Format(Col, "") & ":R" & VB6.Format(nRows + Row, "") & "C" & VB6.Format(Col, "")
 			objChart.SeriesCollection(B + 1).XValues = RangeRef
 
-			RangeRef = "=" & objWorksheet.Name & "!R" & Row + 1 & "C" & VB6.Format(Col + 1, "") & ":R" & VB6.Format(nRows + Row + 1, "") & "C" & VB6.Format(Col + 1, "")
+			RangeRef = "=" & objWorksheet.Name & "!R" & Row + 1 & "C" & VB6.Format(Col + 1, "") & ":R" & VB6.Format(nRows + Row, "") & "C" & VB6.Format(Col + 1, "")
 			objChart.SeriesCollection(B + 1).Values = RangeRef
 
 			objChart.SeriesCollection(B + 1).Name = TChart1.Series(B).Title
@@ -321,7 +321,10 @@ L1:
 		Call MsgBox("Unable to export results to excel because of the error: " & vbCrLf & ErrorToString(), MsgBoxStyle.Exclamation, Nothing)
 		' Excel is quit on failure only if this code started it; an instance the user already had
 		' open is left running.
-		If ExcelAppBySetObject = False Then GoTo L0
+		If ExcelAppBySetObject = False Then
+			objExcel.Visible = True
+			GoTo L0
+		End If
 		objExcel.DisplayAlerts = False
 		objExcel.Quit()
 		GoTo L0
@@ -414,7 +417,7 @@ L1:
 			Ticks = RangeValue / 5
 		ElseIf RangeValue >= 1000000 Then 
 			Ticks = 200000
-		ElseIf RangeValue >= 1000000 Then 
+		ElseIf RangeValue >= 500000 Then 
 			Ticks = 100000
 		ElseIf RangeValue >= 100000 Then 
 			Ticks = 20000
@@ -552,7 +555,7 @@ L1:
 	''' temperature or pressure unit. Any error hides the form.
 	''' </summary>
 	Public Sub FormActivate_Routine()
-		Dim i As Integer
+		Dim i, k As Integer
 		Dim First As Boolean
         Dim Increment As Double
 		Dim xVar, xAxisMin, xAxisMax As String
@@ -627,22 +630,26 @@ L1:
 		' The unit currently shown is whatever follows "Temperature / " in the caption. A mismatch
 		' with OutUnit(2) means the stored temperatures are in the old unit.
 		xUnit = Trim(Mid(TChart1.Axes.Bottom.Title.Caption, Len(mBottomTitle) + 1))
-		If xUnit <> OutUnit(2) Then TempUnitChanged = True
+		If xUnit <> OutUnit(2) And mSetNo > 0 Then TempUnitChanged = True
 		If TempUnitChanged Then TChart1.Axes.Bottom.Title.Caption = "Temperature / " & OutUnit(2)
 
 		'Loading from file ?
 		If mSetNo > 0 Then
             'Yes
 			'Pressure Unit changed
-			If Trim(PUnitPlot(1)) <> gCondUnit(1) Then
-				' Set 1's pressure unit is taken as the unit of all sets, and the text box is
-				' converted from it.
+			' The first set that carries a unit (experimental sets carry none) is taken as the
+			' unit of all sets, and the text box is converted from it.
+			k = 1
+			While k < mSetNo AndAlso Len(Trim(PUnitPlot(k))) = 0
+				k = k + 1
+			End While
+			If Len(Trim(PUnitPlot(k))) > 0 AndAlso Trim(PUnitPlot(k)) <> gCondUnit(1) Then
 				CondsChanged = True
 				lblWaxPUnit.Text = "Pressure / " & Trim(gCondUnit(1))
 				xVar = txtWaxPressure.Text
 
 				'Convert pressure to new unit
-				Call UnP(PUnitPlot(1), gCondUnit(1), xVar, 8)
+				Call UnP(PUnitPlot(k), gCondUnit(1), xVar, 8)
                 xVar = MF_CDbl(xVar)
                 txtWaxPressure.Text = xVar
 			End If
@@ -717,13 +724,14 @@ L1:
 			If frmAddExpGraphData.mbAddSeries = False Then
 				'Update Experimental Data
 				TChart1.Series(mExpSetNo - 1).Clear()
+				mExpPointSeries = TChart1.Series(mExpSetNo - 1)
 			Else
                 ' A new experimental series is created only when mbAddSeries is True; otherwise
                 ' the existing one is cleared and refilled.
                 mExpPointSeries = New Steema.TeeChart.Styles.Points()
                 TChart1.Series.Add(mExpPointSeries)
-				' After the units button, the set count is not advanced.
-				If cmdWaxUnitsPressed = False Then mSetNo = mSetNo + 1
+				' Each new series takes the next set number.
+				mSetNo = mSetNo + 1
 				mExpSetNo = mSetNo
 				' More than MAXPLOTS sets would index past the PValPlot buffers.
 				If mSetNo > MAXPLOTS Then
@@ -975,14 +983,14 @@ L0:
         Dim NewPress As Double
         Dim Errs As Integer
 
-        ' The text box must parse as a number.
-        NewPress = CDbl(txtWaxPressure.Text)
+        ' A non-empty text box must parse as a number.
+        If Len(Trim(txtWaxPressure.Text)) > 0 Then NewPress = CDbl(txtWaxPressure.Text)
         Denom = NewPress
         Call UnP(gCondUnit(1), "Pa", Denom, 8)
 
-        If Denom <> vbNullString Then
+        If Len(Trim(txtWaxPressure.Text)) > 0 Then
             'Input pressure value
-            szInputs = "WAXPC " & CStr(NewPress) & ";"
+            szInputs = "WAXPC " & Str(NewPress) & ";"
         Else
             'Pressure value may not be known - let MULTIFLASH decides
             szInputs = "WAXPC;"
@@ -1055,6 +1063,7 @@ L0:
 
 
         i = InStr(outmult, "Wax mass percent")
+        If i = 0 Then Exit Sub
         ' The + 2 skips the CR LF after the heading, so parsing starts on the first data line.
         outmult = Mid(outmult, i + Len("Wax mass percent") + 2)
         ' From here on, each line's last token is the Y value (wax mass percent) and the token
@@ -1068,6 +1077,8 @@ L0:
             ' A last line without CR LF is not parsed.
             If B = 0 Then Exit While
             s = Trim(VB.Left(outmult, B - 1))
+            atemp = ""
+            temp = ""
             While Len(s) > 0
                 s1 = InStr(s, " ")
                 If s1 > 0 Then
@@ -1098,8 +1109,8 @@ L0:
 
 
 	''' <summary>
-	''' This uses the same ButtonPressed value as a new calculation; the flag stops an
-	''' experimental-series add from advancing the set count.
+	''' This uses the same ButtonPressed value as a new calculation; the flag records that the
+	''' units button was pressed.
 	''' </summary>
 	Private Sub cmdWaxUnits_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdWaxUnits.Click
 		ButtonPressed = 6
