@@ -291,7 +291,7 @@ Friend Class frmFixPhase
         ' Set on the title bar close command so the next txtFPFrac validation is skipped. That way
         ' invalid text in the box does not stop the dialog from closing.
         If MsgVal.Msg = &H112 Then 'WM_SYSCOMMAND = &H112
-            If MsgVal.WParam.ToInt32 = &HF060 Then 'SC_CLOSE = &HF060
+            If (MsgVal.WParam.ToInt32 And &HFFF0) = &HF060 Then 'SC_CLOSE = &HF060
                 IsFormClosing = True
             End If
         End If

@@ -502,6 +502,7 @@ Partial Friend Class frmInhibitorCalc
         ' ...now it will activated and components defined
         ' at this point the model should be activated
         Id_DataBank = cboDataBank.SelectedIndex + 1
+        If Id_DataBank > 0 Then Id_DataBank = Array.IndexOf(DBankDescription, cboDataBank.Text)
         ' All three flags stay False for any page other than 1 or 3, so only Na+ and Cl- get
         ' defined.
         ca = False : k = False : br = False

@@ -655,7 +655,7 @@ BadEditCommand:
         ' Errors from here on show a message, and the cursor is still reset at ErrMFSaveAll.
         On Error GoTo ErrSaveResults
 
-        selRange = fpsOutput.ActiveSheet.GetSelection(fpsOutput.ActiveSheetIndex)
+        selRange = fpsOutput.ActiveSheet.GetSelection(0)
         If (FileExt = ".OUT") Then
             If SaveAll Then
                 fpsOutput.ActiveSheet.SaveTextFile(ResultsPath, TextFileFlags.None, IncludeHeaders.None, vbNullString, vbNullString, "|~")

@@ -114,6 +114,7 @@ Partial Friend Class frmModels
 
 		FillBrush.Dispose()
 		TextBrush.Dispose()
+		SF.Dispose()
 
 	End Sub
 
