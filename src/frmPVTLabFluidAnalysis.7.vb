@@ -106,7 +106,7 @@ Partial Friend Class frmPVTLabFluidAnalysis
 
         ' For example, startSplit 7 gives "C7".
         txtStartComp.Text = "C" & frmDelump.startSplit
-        txtStartNPComp.Text = "C" & frmDelump.startNSplit
+        txtStartNPComp.Text = "N" & frmDelump.startNSplit
         ' NumericUpDown throws ArgumentOutOfRangeException when the value is outside Minimum to
         ' Maximum.
         NUpDnNoOfComp.Value = frmDelump.npseudo
