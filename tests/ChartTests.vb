@@ -284,15 +284,6 @@ Public Class ChartTests
         Assert.True(f.Visible)
     End Sub
 
-    ''' <summary>Runs a curve form's Calculate button, and again if no curve came: the program is left
-    ''' as it is, and after the chart's Clear (or a change of units) its first Calculate redraws with
-    ''' the emptied axis captions and adds no curve.</summary>
-    Private Shared Function Calculate(f As Form, handler As String, chart As Steema.TeeChart.TChart) As List(Of String)
-        Dim boxes = Press(f, handler)
-        If chart.Series.Count = 0 AndAlso boxes.Count = 0 Then boxes = Press(f, handler)
-        Return boxes
-    End Function
-
     ''' <summary>The buttons of a precipitation or dropout chart form with one calculated curve:
     ''' Add Data, Options, Copy, Print, Write to Excel and Clear.</summary>
     Private Shared Sub CurveChartButtons(f As Form, chart As Steema.TeeChart.TChart, x1 As String, y1 As String)
@@ -322,6 +313,10 @@ Public Class ChartTests
         Assert.Equal(chart.Series(0).YValues.Value(2), CDbl(sheet.Cells(7, 2).Value))
         Assert.Equal("Lab points", sheet.Cells(3, 3).Value)
         Assert.Equal(CDbl(y1), CDbl(sheet.Cells(5, 4).Value))
+        ' The chart's source ranges end on the last data row: rows 5 to 4 + Count.
+        Dim xlc = running(n).Workbooks(0).Charts(0)
+        Assert.Equal("=Sheet1!R5C1:R" & (4 + chart.Series(0).Count) & "C1", xlc.Series(0).XValues)
+        Assert.Equal("=Sheet1!R5C4:R5C4", xlc.Series(1).Values)
         ' Clear.
         Press(f, "cmdClear_Click")
         Assert.Equal(0, chart.Series.Count)
@@ -336,7 +331,7 @@ Public Class ChartTests
         f.txtWaxPressure.Text = "50"
         Dim before = Harness.OutputText()
         Dim chart = f.TChart1
-        Assert.Empty(Calculate(f, "cmdCalcWaxCurve_Click", chart))
+        Assert.Empty(Press(f, "cmdCalcWaxCurve_Click"))
         Assert.Contains("Pressure:", NewOutput(before))
         Assert.Equal(1, chart.Series.Count)
         Dim ts = Values(chart.Series(0), True), ws = Values(chart.Series(0), False)
@@ -344,6 +339,12 @@ Public Class ChartTests
         ' Wax mass % grows as the temperature falls below the appearance temperature.
         Assert.True(ws(Array.IndexOf(ts, ts.Min())) > ws(Array.IndexOf(ts, ts.Max())) AndAlso ws.Max() > 1, String.Join(" ", ws))
         CurveChartButtons(f, chart, "290", "3")
+        ' An empty pressure box lets the engine choose the pressure; one Calculate after Clear draws
+        ' the curve.
+        f.txtWaxPressure.Text = ""
+        Assert.Empty(Press(f, "cmdCalcWaxCurve_Click"))
+        Assert.Equal(1, chart.Series.Count)
+        Assert.StartsWith("P = ", chart.Series(0).Title)
         ' n-Paraffins with a multisolid wax phase: the Coutinho model is asked for.
         DefineModels(WaxModels)
         Assert.Equal({MULTIFLASH & ": n-Paraffins are present in the mixture. " & vbCrLf & "The Coutinho Wax model should be used."}, ClickToolbar("WPC"))
@@ -355,9 +356,12 @@ Public Class ChartTests
         DefineModels()
         Dim f = Forms.frmLiqdropoutCurve
         OpenCurveForm(f, "LDC")
+        ' An empty temperature box is refused; then one Calculate after Clear draws the curve.
+        f.txtLiquidDrpTemperature.Text = ""
+        Assert.Equal({MULTIFLASH & ": A valid value for the temperature must be entered."}, Press(f, "cmdCalcLiquidDrp_Click"))
         f.txtLiquidDrpTemperature.Text = "280"
         Dim chart = f.TChart1
-        Assert.Empty(Calculate(f, "cmdCalcLiquidDrp_Click", chart))
+        Assert.Empty(Press(f, "cmdCalcLiquidDrp_Click"))
         Assert.Equal(1, chart.Series.Count)
         Dim ps = Values(chart.Series(0), True), ls = Values(chart.Series(0), False)
         Assert.True(ps.Length > 10)
@@ -379,9 +383,12 @@ Public Class ChartTests
         DefineModels(AsphalteneModels)
         Dim f = Forms.frmAsphaltenePrecipitationCurve
         OpenCurveForm(f, "ASPHPC")
+        ' An empty temperature box is refused; then one Calculate after Clear draws the curve.
+        f.txtAsphalteneTemperature.Text = ""
+        Assert.Equal({MULTIFLASH & ": A valid value for the temperature must be entered."}, Press(f, "cmdCalcAsphalteneCurve_Click"))
         f.txtAsphalteneTemperature.Text = "350"
         Dim chart = f.TChart1
-        Assert.Empty(Calculate(f, "cmdCalcAsphalteneCurve_Click", chart))
+        Assert.Empty(Press(f, "cmdCalcAsphalteneCurve_Click"))
         Assert.Equal(1, chart.Series.Count)
         Dim ps = Values(chart.Series(0), True), ws = Values(chart.Series(0), False)
         Assert.True(ps.Length > 10)

@@ -86,6 +86,47 @@ Public Class FluidDefinitionTests
         Assert.Equal("METHANE", CompositionNames())
     End Sub
 
+    <Fact>
+    Public Sub CancelledIonIsTakenOutAndNotAskedAbout()
+        NewFluid("METHANE", "WATER")
+        ' GERG chosen on the models form: Select Components asks to remove each component it adds
+        ' that GERG cannot model.
+        Dim models = Forms.frmModels
+        Dim was = Enumerable.Range(0, 5).Select(Function(i) models.optCSMA(CShort(i)).Checked).ToArray()
+        models.optCSMA(0).Checked = True
+        Dim listed As New List(Of String)
+        Dim msgs As List(Of String)
+        Try
+            ' The ion warning (no model for ions) is answered Cancel, so the ion is taken out again.
+            msgs = WithDialogs(Sub() Harness.Click("mnuSelectComp_Click", Main.mnuSelectComp),
+                Function(fm)
+                    Dim f = DirectCast(fm, Global.MFWin.frmSelectComp)
+                    f.txtEnterName.Text = "SODIUM ION"
+                    f.cmdAdd.PerformClick()
+                    listed.Add(String.Join(",", f.lstCompsSelected.Items.Cast(Of String)()) & " " & ncomp)
+                    ' Replacing METHANE: the cancelled ion had overwritten it in the engine.
+                    f.lstCompsSelected.SelectedIndex = 0
+                    f.cmdReplace.PerformClick()
+                    listed.Add(String.Join(",", f.lstCompsSelected.Items.Cast(Of String)()) & " " & ncomp)
+                    f.cmdClose.PerformClick()
+                    Return True
+                End Function,
+                Function(text) If(text.Contains("adding an ion"), DialogResult.Cancel, DialogResult.OK))
+        Finally
+            For i As Short = 0 To 4
+                models.optCSMA(i).Checked = was(i)
+            Next
+        End Try
+        Assert.Equal(2, msgs.Count)
+        Assert.All(msgs, Sub(m) Assert.Contains("You are adding an ion", m))
+        Assert.Equal({"METHANE,WATER 2", "WATER 1"}, listed.ToArray())
+        Dim comps = Harness.Engine("show components;")
+        Assert.DoesNotContain("METHANE", comps)
+        Assert.DoesNotContain("SODIUM", comps)
+        Assert.Contains("WATER", comps)
+        Assert.Equal("WATER", CompositionNames())
+    End Sub
+
     Private Function ComponentData(name As String, prop As String) As Double
         Dim reply = Harness.Engine("show components """ & name & """ data;")
         Dim line = Split(reply, vbCrLf).First(Function(l) l.StartsWith(prop & " "))
@@ -315,6 +356,37 @@ Public Class FluidDefinitionTests
         Dim types = Harness.Engine("show streamtypes;")
         Assert.StartsWith("NO. OF STREAM TYPES        1", types)
         Assert.DoesNotContain("ST1", types)
+    End Sub
+
+    <Fact>
+    Public Sub StreamTypeOnCombinedSolidsTabKeysItsAsphaltenePhase()
+        NewFluid("METHANE", "N-HEPTANE", "WATER")
+        ' Define: hydrate, Coutinho wax and asphaltene phases on the combined solids tab (its licence
+        ' granted as InitialiseModels would), then stream type ST1 with all components.
+        Dim msgs = RunDialogs(Sub() Harness.Click("mnuSelectStreamTypesItem_Click", Main.mnuSelectStreamTypesItem(0)),
+            Sub(fm)
+                If TypeOf fm Is Global.MFWin.frmModels Then
+                    Dim m = DirectCast(fm, Global.MFWin.frmModels)
+                    DirectCast(Harness.GetField(m, "mTabEnabled"), Boolean())(8) = True
+                    m.tbsModels.SelectedIndex = 7
+                    Harness.CallPrivate(m, "tbsModels_SelectedIndexChanged", m.tbsModels, EventArgs.Empty)
+                    m.fraHydWaxAsphaltene.Enabled = True
+                    For i As Short = 0 To 9
+                        m.cbxPhases_HydWaxAsphaltene(i).Enabled = True
+                        m.cbxPhases_HydWaxAsphaltene(i).Checked = {0, 1, 3, 4, 9}.Contains(i)
+                    Next
+                    m.cmdModel.PerformClick()
+                    m.CmdClose.PerformClick()
+                Else
+                    Dim d = DirectCast(fm, Global.MFWin.frmDefStreamType)
+                    d.txtStreamName.Text = "ST1"
+                    d.cmdDefineStreamType.PerformClick()
+                    d.cmdClose.PerformClick()
+                End If
+            End Sub)
+        Assert.Contains(msgs, Function(m) m.EndsWith("model set successfully defined."))
+        Assert.Contains(msgs, Function(m) m.EndsWith("ST1 stream type successfully defined."))
+        Assert.Contains("ASPHALTENE", Harness.Engine("show streamtype ST1;"))
     End Sub
 
     <Fact>

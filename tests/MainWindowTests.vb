@@ -169,17 +169,24 @@ Public Class MainWindowTests
         Dim empty = Path.Combine(Harness.WorkDir, "emptyapp")
         Directory.CreateDirectory(empty)
         Dim args() As Object = {"", 0, ""}
+        Dim browsed() As Object = {"", 0, ""}
         Try
             Environment.SetEnvironmentVariable("MFPSE43APP", empty)
             Harness.CallPrivate(GetType(MFWin.MFWin), "GetMFPaths", args)
+            ' Yes at the prompt and a browse to the folder that holds the files (as start-up saves
+            ' it): the next check finds them there.
+            SaveMFInstallDir(app)
+            Harness.CallPrivate(GetType(MFWin.MFWin), "GetMFPaths", browsed)
         Finally
             Environment.SetEnvironmentVariable("MFPSE43APP", app)
+            Microsoft.Win32.Registry.CurrentUser.OpenSubKey(Global.MFWin.MFVBVER.gRegSubKey & "Paths", True)?.DeleteValue("InstallLoc", False)
             Dim again() As Object = {"", 0, ""}
             Harness.CallPrivate(GetType(MFWin.MFWin), "GetMFPaths", again)
         End Try
         Assert.Equal(8, CInt(args(1)))
         Assert.Contains("(infodata.bin, infodata.idx, mflash.msg, mflash.mix, mflash.err, mflash.eix, infobips.bin, infobips.idx)", CStr(args(2)))
         Assert.Contains("were not found in the directory " & empty, CStr(args(2)))
+        Assert.Equal(0, CInt(browsed(1)))
     End Sub
 
     <Fact>
@@ -329,6 +336,20 @@ Public Class MainWindowTests
         Assert.Contains("co package", IO.File.ReadAllText(file))
         Assert.Contains("Saved problem as a CAPE-OPEN package in: copack.mfl", Harness.OutputText())
         Assert.True(Main.Enabled)
+        ' Enter in the description (the form's accept button) saves as well.
+        Dim file2 = Path.Combine(Harness.WorkDir, "copack2.mfl")
+        Answering(Sub() Click("mnuFileExportCOTPP_Click", Main.mnuFileExportCOTPP), {},
+                  Function(fm)
+                      If TypeOf fm Is Global.MFWin.frmExportCOPP Then
+                          Dim ex = DirectCast(fm, Global.MFWin.frmExportCOPP)
+                          ex.txtPPDesc.Text = "second package"
+                          Later(ex, Sub() ex.AcceptButton.PerformClick())
+                          Return True
+                      End If
+                      Return FileDialogAnswer(file2)(fm)
+                  End Function)
+        Assert.True(IO.File.Exists(file2))
+        Assert.Contains("second package", IO.File.ReadAllText(file2))
     End Sub
 
     ' ---- J6 import PVTsim ----
@@ -385,6 +406,7 @@ Public Class MainWindowTests
             DispOut(Nothing, 0, "result row " & i)
         Next
         Dim sheet = Main.fpsOutput.ActiveSheet
+        Dim wide = sheet.PrintInfo.SmartPrintPagesWide
         Try
             ' File > Page Setup: landscape
             Answering(Sub() Click("mnuFilePageSetup_Click", Main.mnuFilePageSetup), {},
@@ -411,8 +433,49 @@ Public Class MainWindowTests
             printed = Harness.Printed(Sub() Assert.Empty(Answering(Sub() PressToolbarButton("ID_PRINT"), {}, AddressOf OkAnswer)))
             Assert.Contains("result row 1" & vbLf, printed)
             Assert.Contains("result row 90", printed)
+            ' Page Setup opened on a page count other than 1 keeps "Adjust to" chosen.
+            Dim adjustTo As Boolean
+            sheet.PrintInfo.SmartPrintPagesWide = 2
+            Answering(Sub() Click("mnuFilePageSetup_Click", Main.mnuFilePageSetup), {},
+                      Function(fm)
+                          If Not TypeOf fm Is Global.MFWin.frmPageSetup Then Return False
+                          Dim ps = DirectCast(fm, Global.MFWin.frmPageSetup)
+                          adjustTo = ps.optScaling(0).Checked
+                          Later(ps, Sub() ps.CmdCancel.PerformClick())
+                          Return True
+                      End Function)
+            Assert.True(adjustTo, "Adjust to stays chosen")
         Finally
+            sheet.PrintInfo.SmartPrintPagesWide = wide
             sheet.PrintInfo.Orientation = FarPoint.Win.Spread.PrintOrientation.Portrait
+            Main.SavePageSetupSettings()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J8_PageSetupOfThePreviousVersionIsCarriedOver()
+        Harness.Start()
+        Dim current = Global.MFWin.MFVBVER.gRegSubKey & "PageSetup"
+        Dim previous = Global.MFWin.MFVBVER.gRegSubKey0 & "PageSetup"
+        Dim sheet = Main.fpsOutput.ActiveSheet
+        Dim top = sheet.PrintInfo.Margin.Top
+        Try
+            ' Only the previous version's page setup is stored: start-up applies it and stores it
+            ' as this version's.
+            Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(current, False)
+            Using k = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(previous)
+                k.SetValue("Orientation", CInt(FarPoint.Win.Spread.PrintOrientation.Landscape), Microsoft.Win32.RegistryValueKind.DWord)
+                k.SetValue("TopMargin", 77, Microsoft.Win32.RegistryValueKind.DWord)
+            End Using
+            sheet.PrintInfo.Orientation = FarPoint.Win.Spread.PrintOrientation.Portrait
+            Harness.CallPrivate(Main, "GetPageSetupSettings")
+            Assert.Equal(FarPoint.Win.Spread.PrintOrientation.Landscape, sheet.PrintInfo.Orientation)
+            Assert.Equal(CInt(FarPoint.Win.Spread.PrintOrientation.Landscape), CInt(RegValue("PageSetup", "Orientation")))
+            Assert.Equal(77, CInt(RegValue("PageSetup", "TopMargin")))
+        Finally
+            Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(previous, False)
+            sheet.PrintInfo.Orientation = FarPoint.Win.Spread.PrintOrientation.Portrait
+            sheet.PrintInfo.Margin.Top = top
             Main.SavePageSetupSettings()
         End Try
     End Sub
@@ -560,6 +623,28 @@ Public Class MainWindowTests
         Assert.Equal("0.8", Main.fpsComposition.ActiveSheet.GetText(0, 1))
         Assert.Equal("0.2", Main.fpsComposition.ActiveSheet.GetText(1, 1))
         Assert.Equal("dry gas", Main.txtFluidComments.Text)
+    End Sub
+
+    <Fact>
+    Public Sub J12_EveryPastedAmountIsChecked()
+        DefineFluid("METHANE", "ETHANE")
+        SetAmount(0, "0.9")
+        SetAmount(1, "0.1")
+        ' Two amounts that are no numbers pasted at once: each is refused and the good one put back.
+        Dim sheet = Main.fpsComposition.ActiveSheet
+        sheet.SetText(0, 1, "lots")
+        sheet.SetText(1, 1, "few")
+        sheet.ClearSelection()
+        sheet.AddSelection(0, 1, 2, 1)
+        Dim boxes = Answering(Sub() Harness.CallPrivate(Main, "fpsComposition_ClipboardPasted", Main.fpsComposition, Nothing), {})
+        Assert.Equal(2, boxes.Count)
+        Assert.Contains("Amount entered for METHANE is not valid.", boxes(0))
+        Assert.Contains("Amount entered for ETHANE is not valid.", boxes(1))
+        Assert.Equal("0.9", sheet.GetText(0, 1))
+        Assert.Equal("0.1", sheet.GetText(1, 1))
+        Dim leave As New FarPoint.Win.Spread.LeaveCellEventArgs(1, 1, 0, 1)
+        Harness.CallPrivate(Main, "fpsComposition_LeaveCell", Main.fpsComposition, leave)
+        Assert.True(leave.Cancel)
     End Sub
 
     ' ---- J52 sheet configuration ----

@@ -123,6 +123,40 @@ Public Class ModelAndDataTests
         Assert.Contains("NO. OF MODELS        =     0", Harness.Engine("show models;"))
     End Sub
 
+    <Fact>
+    Public Sub CsmaGergWithAllTransportModelsDefinesDiffusion()
+        NewFluid("METHANE", "N-HEPTANE", "WATER")
+        Dim msgs As List(Of String) = Nothing
+        OpenModels("mnuSelectModel_Click",
+                   Sub(f)
+                       GrantTab(f, 3)
+                       f.optCSMA(0).Checked = True : Tick(f.cbxPhases_CSMA, 0, 1)
+                       f.CSMAViscModels.SelectedIndex = 1
+                       f.CSMATHCModels.SelectedIndex = 1
+                       f.CSMASTModels.SelectedIndex = 1
+                       f.cbxDiff_CSMA.Checked = True
+                       Press(f.cmdModel)
+                   End Sub, msgs)
+        Assert.Single(msgs)
+        Assert.EndsWith("model set successfully defined.", msgs(0))
+        ' The diffusion model and the gas phase both survive the transport models' commands.
+        Assert.Contains("MCED", Harness.Engine("show models;"))
+        Assert.Contains("GAS", Harness.Engine("show pd;"))
+    End Sub
+
+    <Fact>
+    Public Sub ModelsFormTicksLiquid2ForASecondHydrocarbonLiquid()
+        NewFluid("METHANE", "N-HEPTANE", "WATER")
+        Harness.Engine("model MRKSA rksa psat lden * RKSABIP; pd GAS gas MRKSA; pd LIQUID1 liquid MRKSA; key LIQUID1 not 007732-18-5; pd OIL liquid MRKSA; key OIL not 007732-18-5;")
+        Dim ticked As String = Nothing
+        Dim msgs As List(Of String) = Nothing
+        OpenModels("mnuSelectModel_Click",
+                   Sub(f) ticked = String.Join("", Enumerable.Range(0, 4).Select(Function(i) If(f.cbxPhases_EOS(CShort(i)).Checked, "1", "0"))),
+                   msgs)
+        ' Gas, Liquid1 and, for OIL, Liquid2; not Water.
+        Assert.Equal("1110", ticked)
+    End Sub
+
     Private Const ModelsKey As String = Global.MFWin.MFVBVER.gRegSubKey & "Models"
 
     Private Sub SaveRksaPreference(ByRef msgs As List(Of String))
@@ -158,6 +192,27 @@ Public Class ModelAndDataTests
             NewFluid("METHANE")
             Assert.Contains("MRKSA", Harness.Engine("show models;"))
             Assert.Contains("LIQUID1", Harness.Engine("show pd;"))
+        Finally
+            Registry.CurrentUser.DeleteSubKey(ModelsKey, False)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MercuryPreferenceKeepsItsTransportModels()
+        NewFluid("METHANE", "WATER")
+        Dim msgs As List(Of String) = Nothing
+        Try
+            OpenModels("mnuToolsPreferencesModels_Click",
+                       Sub(f)
+                           GrantTab(f, 9)
+                           ChooseOnTab(f, 9)
+                           f.HgViscModels.SelectedIndex = 2
+                           Press(f.cmdModel)
+                       End Sub, msgs)
+            Assert.Equal({MULTIFLASH & ": New model preference has been stored."}, msgs.ToArray())
+            ' Applied by File > Clear, the preference brings its viscosity model along.
+            NewFluid("METHANE", "WATER")
+            Assert.Contains("MPDVISC", Harness.Engine("show models;"))
         Finally
             Registry.CurrentUser.DeleteSubKey(ModelsKey, False)
         End Try
@@ -387,6 +442,87 @@ Public Class ModelAndDataTests
         Assert.Equal("10000/15000", ionsShown)
     End Sub
 
+    <Fact>
+    Public Sub InhibitorNeedsWater()
+        NewFluid("METHANE", "WATER")
+        Harness.Engine("inputunit amounts ""mol"";")
+        Harness.Engine("amounts 1 0.9 2 0;")
+        MFGetInputConditions()
+        Dim msgs = RunDialogs(Sub() Harness.Click("mnuToolsInhibitorCalc_Click", Main.mnuToolsInhibitorCalc),
+            Sub(fm)
+                Dim f = DirectCast(fm, Global.MFWin.frmInhibitorCalc)
+                f.optBasis(1).Checked = True
+                f.txtInhibitorValue(1).Text = "20"
+                Press(f.cmdAdd)
+                Press(f.cmdClose)
+            End Sub)
+        ' Refused before anything is defined.
+        Assert.Equal({MULTIFLASH & ": No water is present - cannot add inhibitors."}, msgs.ToArray())
+        Assert.DoesNotContain("METHANOL", Harness.Engine("show components;"))
+    End Sub
+
+    <Fact>
+    Public Sub InhibitorUsesTheBankShown()
+        WaterFluid()
+        ' With the first data bank not licensed, the calculator shows (and must use) the second.
+        Forms.frmInhibitorCalc = Nothing
+        DBankEnabled(1) = False
+        Dim shown As String = Nothing
+        Try
+            RunDialogs(Sub() Harness.Click("mnuToolsInhibitorCalc_Click", Main.mnuToolsInhibitorCalc),
+                Sub(fm)
+                    If TypeOf fm Is Global.MFWin.frmInhibitorCalc Then
+                        Dim f = DirectCast(fm, Global.MFWin.frmInhibitorCalc)
+                        shown = f.cboDataBank.Text
+                        f.optBasis(1).Checked = True
+                        f.txtInhibitorValue(1).Text = "20"
+                        Press(f.cmdAdd)
+                        Press(f.cmdClose)
+                    Else
+                        Press(DirectCast(fm, Global.MFWin.frmInhibitorOutput).CmdClose)
+                    End If
+                End Sub)
+        Finally
+            DBankEnabled(1) = True
+            Forms.frmInhibitorCalc = Nothing
+        End Try
+        Assert.Equal(DBankDescription(2), shown)
+        Assert.Contains(DBank(2), Harness.Engine("show puredata;"))
+    End Sub
+
+    <Fact>
+    Public Sub InhibitorJoinsAnActiveStreamTypeWhoseComponentsAndPDsHaveAliases()
+        ' The calculator adds METHANOL to the active stream type, which it reads back and sends
+        ' again: its last component and last PD have an alias, and LIQUID1 (between two aliased
+        ' PDs) has none.
+        WaterFluid()
+        Harness.DefineModels()
+        Dim st As Integer
+        Harness.Engine("streamtype ST1 components ""METHANE""&""C1"" ""WATER""&""H2O""; PDs ""GAS""&""G"" ""LIQUID1"" ""WATER""&""AQ"";;", st)
+        Assert.Equal(0, st)
+        Harness.Engine("set streamtype ST1;", st)
+        Assert.Equal(0, st)
+        Dim msgs = RunDialogs(Sub() Harness.Click("mnuToolsInhibitorCalc_Click", Main.mnuToolsInhibitorCalc),
+            Sub(fm)
+                If TypeOf fm Is Global.MFWin.frmInhibitorCalc Then
+                    Dim f = DirectCast(fm, Global.MFWin.frmInhibitorCalc)
+                    f.optBasis(1).Checked = True
+                    f.txtInhibitorValue(1).Text = "20"
+                    Press(f.cmdAdd)
+                    Press(f.cmdClose)
+                Else
+                    Press(DirectCast(fm, Global.MFWin.frmInhibitorOutput).CmdClose)
+                End If
+            End Sub)
+        Assert.Empty(msgs)
+        ' Every component and PD keeps its alias, and METHANOL joins the components.
+        Assert.Equal("COMPONENTS:" & vbCrLf & "METHANE" & vbCrLf & "ALIAS C1" & vbCrLf & "WATER" & vbCrLf & "ALIAS H2O" & vbCrLf &
+                     "METHANOL" & vbCrLf & "PHASE DESCRIPTORS:" & vbCrLf & "GAS" & vbCrLf & "ALIAS G" & vbCrLf &
+                     "LIQUID1" & vbCrLf & "WATER" & vbCrLf & "ALIAS AQ" & vbCrLf, Harness.Engine("show streamtype ST1;"))
+        Assert.StartsWith("ST1", Harness.Engine("show setstreamtype;"))
+        Assert.Contains("METHANOL", Harness.Engine("show components;"))
+    End Sub
+
     ' ---------------------------------------------------------------- J26: frmPureCompData, frmCompData
 
     Private Function RowOf(sheet As FarPoint.Win.Spread.SheetView, name As String) As Integer
@@ -503,6 +639,25 @@ Public Class ModelAndDataTests
         Assert.Contains("METHANE", Harness.Engine("show components;"))
     End Sub
 
+    <Fact>
+    Public Sub RenameAndConstantInOneOk()
+        NewFluid("METHANE", "WATER")
+        Dim msgs = PureData(
+            Sub(f)
+                f.lstComponents.SelectedIndex = 0
+                f.lstProperties.SelectedIndex = 0
+                Press(f.cmdEdit)
+            End Sub,
+            Sub(d)
+                d.fpsConstants.ActiveSheet.SetText(RowOf(d.fpsConstants.ActiveSheet, "TCRIT"), 1, "191.5")
+                d.txtComponentName.Text = "GAS1"
+                Press(d.cmdOK)
+            End Sub)
+        Assert.Empty(msgs)
+        ' The constant reaches the renamed component.
+        Assert.Contains("191.5", Harness.Engine("show components ""GAS1"" data TCRIT;"))
+    End Sub
+
     ' ---------------------------------------------------------------- J27: frmBIPData, frmBIPSets
 
     <Fact>
@@ -578,6 +733,118 @@ Public Class ModelAndDataTests
                 End If
             End Sub)
         Assert.True(Main.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub BipSetAfterARelatorSetIsTheOneShown()
+        NewFluid("METHANE", "WATER")
+        For Each c In {"bipset ELECBIP 1;", "bipset RKSABIP 1;"}
+            Harness.Engine(c)
+        Next
+        Dim before = Harness.OutputText()
+        Dim listed As String = Nothing
+        Dim msgs = RunDialogs(Sub() Harness.Click("mnuToolsShowBIPs_Click", Main.mnuToolsShowBIPs),
+            Sub(fm)
+                Dim f = DirectCast(fm, Global.MFWin.frmBIPData)
+                listed = String.Join(",", f.lstBIPsets.Items.Cast(Of Object)())
+                f.lstBIPsets.SelectedIndex = 0
+                Press(f.cmdWriteToOutput)
+                Press(f.cmdClose)
+            End Sub)
+        Assert.Empty(msgs)
+        ' The relator set is left out of the list; Write acts on the set picked.
+        Assert.Equal("RKSABIP", listed)
+        Dim shown = NewOutput(before)
+        Assert.Contains("show bipset RKSABIP;", shown)
+        Assert.DoesNotContain("show bipset ELECBIP;", shown)
+    End Sub
+
+    <Fact>
+    Public Sub OnlyRelatorBipSetsGiveAnEmptyList()
+        NewFluid("METHANE", "WATER")
+        Harness.Engine("bipset ELECBIP 1;")
+        Dim listed As String = Nothing
+        Dim msgs = RunDialogs(Sub() Harness.Click("mnuToolsShowBIPs_Click", Main.mnuToolsShowBIPs),
+            Sub(fm)
+                Dim f = DirectCast(fm, Global.MFWin.frmBIPData)
+                listed = String.Join(",", f.lstBIPsets.Items.Cast(Of Object)())
+                Press(f.cmdClose)
+            End Sub)
+        Assert.Empty(msgs)
+        Assert.Equal("", listed)
+        Assert.True(Main.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub ClearedLinearBipTermIsSent()
+        NewFluid("METHANE", "WATER")
+        Harness.Engine("bipset RKSABIP 1 linear eos none 1 2 .02 .05;")
+        Dim msgs = RunDialogs(Sub() Harness.Click("mnuToolsShowBIPs_Click", Main.mnuToolsShowBIPs),
+            Sub(fm)
+                If TypeOf fm Is Global.MFWin.frmBIPData Then
+                    Dim f = DirectCast(fm, Global.MFWin.frmBIPData)
+                    f.lstBIPsets.SelectedIndex = 0
+                    Press(f.cmdEdit)
+                    Press(f.cmdClose)
+                Else
+                    ' METHANE's linear row, WATER's column.
+                    Dim e = DirectCast(fm, Global.MFWin.frmBIPSets)
+                    TypeCell(e.fpsBIPSData, 1, 3, "")
+                    Press(e.cmdOK)
+                End If
+            End Sub)
+        Assert.Empty(msgs)
+        Assert.Contains("bipset RKSABIP 1 linear eos none 1 2 .02 *;", Harness.Engine("show problem;"))
+    End Sub
+
+    <Fact>
+    Public Sub BipEditsSurviveACancelledUnitsDialog()
+        NewFluid("METHANE", "WATER")
+        Harness.Engine("bipset NRTLBIP 1 activity;")
+        Dim msgs = RunDialogs(Sub() Harness.Click("mnuToolsShowBIPs_Click", Main.mnuToolsShowBIPs),
+            Sub(fm)
+                If TypeOf fm Is Global.MFWin.frmBIPData Then
+                    Dim f = DirectCast(fm, Global.MFWin.frmBIPData)
+                    f.lstBIPsets.SelectedIndex = 0
+                    Press(f.cmdEdit)
+                    Press(f.cmdClose)
+                ElseIf TypeOf fm Is Global.MFWin.frmBIPUnits Then
+                    Press(DirectCast(fm, Global.MFWin.frmBIPUnits).CmdCancel)
+                Else
+                    ' A value typed before Units stays in the editor and is sent on OK.
+                    Dim e = DirectCast(fm, Global.MFWin.frmBIPSets)
+                    TypeCell(e.fpsBIPSData, 0, 3, "300")
+                    Press(e.CmdUnits)
+                    Assert.Equal("300", e.fpsBIPSData.ActiveSheet.GetText(0, 3))
+                    Press(e.cmdOK)
+                End If
+            End Sub)
+        Assert.Empty(msgs)
+        Assert.Contains(" 1 2 300;", Harness.Engine("show problem;"))
+    End Sub
+
+    <Fact>
+    Public Sub NonNumericReciprocalBipIsNoCrash()
+        NewFluid("METHANE", "WATER")
+        Harness.Engine("bipset GTBIP 1 quadratic gergt none 1 2 1 1 1;")
+        Dim mirrored As String = Nothing
+        Dim msgs = RunDialogs(Sub() Harness.Click("mnuToolsShowBIPs_Click", Main.mnuToolsShowBIPs),
+            Sub(fm)
+                If TypeOf fm Is Global.MFWin.frmBIPData Then
+                    Dim f = DirectCast(fm, Global.MFWin.frmBIPData)
+                    f.lstBIPsets.SelectedIndex = 0
+                    Press(f.cmdEdit)
+                    Press(f.cmdClose)
+                Else
+                    ' METHANE's Reciprocal row, WATER's column; the mirror is WATER's Reciprocal row.
+                    Dim e = DirectCast(fm, Global.MFWin.frmBIPSets)
+                    TypeCell(e.fpsBIPSData, 2, 3, "x")
+                    mirrored = e.fpsBIPSData.ActiveSheet.GetText(5, 2)
+                    Press(e.cmdCancel)
+                End If
+            End Sub)
+        Assert.Empty(msgs)
+        Assert.Equal("", mirrored)
     End Sub
 
 End Class
