@@ -1,4 +1,4 @@
-' Stand-in for the update web server that Help > Check for Updates asks (checkMFUpdates, src/MFWin.7.vb).
+' Stand-in for the update web server that Help > Check for Updates asks (checkMFUpdates, src/MFWin.MatchingUpdatesAndGrids.vb).
 ' Usage: UpdateServer <port>. Listens on the loopback address only; runs reach it through http_proxy set
 ' to http://127.0.0.1:<port>/, so the request line names the update host (GET http://host/latest.php?...).
 ' GET .../latest.php answers with the latest engine and GUI versions from latest.txt beside this program,
