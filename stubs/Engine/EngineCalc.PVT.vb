@@ -483,7 +483,7 @@ Partial Friend Module EngineCalc
 		Return If(kw.ContainsKey(key), String.Join(" ", kw(key)), "")
 	End Function
 
-	''' <summary>show pvtanalysis: the input in the layout the PVT forms read back (PVTLab.2.vb).</summary>
+	''' <summary>show pvtanalysis: the input in the layout the PVT forms read back (PVTLab.PVTAnalysisReadback.vb).</summary>
 	Private Function PVTListing(kw As Dictionary(Of String, List(Of String)), names As List(Of String)) As String
 		Dim sb As New System.Text.StringBuilder("METHOD: " & If(kw.ContainsKey("INFOANAL1"), "INFOANAL1", "INFOANAL2") & vbCrLf)
 		For Each k As String() In {New String() {"MW", "MOLECULAR WEIGHT: "}, New String() {"SG", "SPECIFIC GRAVITY: "}}
