@@ -22,7 +22,7 @@ Public Class ModelAndDataTests
     ' ---------------------------------------------------------------- J16, J17: frmModels
 
     ''' <summary>
-    ''' The state InitialiseModels (frmModels.5.vb) leaves after WZSMOX granted the licences of
+    ''' The state InitialiseModels (frmModels.InitialiseControlsAndModels.vb) leaves after WZSMOX granted the licences of
     ''' one tab: the tab flag that tbsModels_SelectedIndexChanged copies to cmdModel, and the
     ''' controls the refused checks disabled. The program's checks themselves are not touched.
     ''' </summary>
