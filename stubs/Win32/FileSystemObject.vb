@@ -1,5 +1,5 @@
 ' Stand-in for the "Scripting.FileSystemObject" object that CreateObject makes in
-' src/frmPreferencesSetup.3.vb; Mono's CreateObject finds a class by its ProgId in the calling assembly.
+' src/frmPreferencesSetup.EventHandlers.vb; Mono's CreateObject finds a class by its ProgId in the calling assembly.
 ' Only the member the code calls: FolderExists.
 Option Strict Off
 Option Explicit On
