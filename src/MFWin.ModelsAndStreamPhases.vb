@@ -58,16 +58,16 @@ Partial Module MFWin
         If ErrNo Then
             SaltComponentExists = False
         Else
-            Dim aStr_Renamed As String
+            Dim serialText As String
             MFOutput = GetNewMFOutput(False, True)
             Posn = InStr(MFOutput, vbCr)
             ' A record counts only if its first line is longer than 55 characters. Serial comes
             ' from columns 1-3 and name from column 5, up to MAXPTS characters.
             If Posn > 55 Then
-                aStr_Renamed = Trim(Mid(MFOutput, 1, 3))
-                If Trim(aStr_Renamed) <> vbNullString Then
+                serialText = Trim(Mid(MFOutput, 1, 3))
+                If Trim(serialText) <> vbNullString Then
                     ' A non-numeric serial field throws here instead of returning False.
-                    SerNo = CShort(aStr_Renamed)
+                    SerNo = CShort(serialText)
                     Name = Trim(Mid(MFOutput, 5, MAXPTS))
                     SaltComponentExists = True
                 Else
@@ -284,14 +284,14 @@ Partial Module MFWin
         If ErrNo Then
             FormulaExists = False
         Else
-            Dim aStr_Renamed As String
+            Dim serialText As String
             MFOutput = GetNewMFOutput(True, True)
             Posn = InStr(MFOutput, vbCr)
             ' Same fixed-column layout, but the threshold is 56 and the name starts at column 6.
             If Posn > 56 Then
-                aStr_Renamed = Trim(Mid(MFOutput, 1, 3))
-                If Trim(aStr_Renamed) <> vbNullString Then
-                    SerNo = CShort(aStr_Renamed)
+                serialText = Trim(Mid(MFOutput, 1, 3))
+                If Trim(serialText) <> vbNullString Then
+                    SerNo = CShort(serialText)
                     Name = Trim(Mid(MFOutput, 6, MAXPTS))
                     FormulaExists = True
                 Else

@@ -36,7 +36,6 @@ Partial Friend Class frmMFWin
 	
     Sub CheckCond(ByRef ExitStatus As Boolean)
         Dim i As Integer
-        Dim CelColHead As Short
         Dim CondOK As Boolean
         Dim CompOK As Boolean
         Dim CompAmt As String
@@ -46,13 +45,12 @@ Partial Friend Class frmMFWin
         ExitStatus = False
         MFSetFluidTitle(txtFluidComments.Text)
 
-        For i = 0 To 5
+        For i = 0 To gMAXCOND
             If Not gCondValid(i) Then
-                CelColHead = CShort(i)
                 ' The validating handler is called directly because a condition box that still has
                 ' focus has not raised Validating yet; the CancelEventArgs result is not used,
                 ' only gCondValid.
-                txtCondIn_Validating(txtCondIn(CelColHead), New System.ComponentModel.CancelEventArgs(CondOK))
+                txtCondIn_Validating(txtCondIn(i), New System.ComponentModel.CancelEventArgs(CondOK))
                 ' Stops at the first invalid condition with ExitStatus still False, so callers
                 ' abandon their load or save.
                 If gCondValid(i) = False Then Exit Sub 'if cond not valid'
@@ -389,16 +387,16 @@ ErrHandler:
         Dim i, FrameGap, FormWidth As Integer
 
         'resize background frame
-        FraBackground.Width = CInt(Me.ClientRectangle.Width)
+        FraBackground.Width = Me.ClientRectangle.Width
         If (Me.ClientRectangle.Width) > 0 Then  'resize output spreadsheet
             FrameGap = 0
             If (FraBackground.Width > FrameGap) Then fpsOutput.Width = FraBackground.Width - FrameGap - 2
             ' resize toolbar
-            FormWidth = CInt((Me.Width) - 10)
-            If (FormWidth > 0) Then tbrToolbar.Width = CInt(FormWidth)
+            FormWidth = Me.Width - 10
+            If (FormWidth > 0) Then tbrToolbar.Width = FormWidth
         
             ' resize composition frame and spreadsheet
-            FormWidth = CInt((Me.Width) - 10 - cmdComposition.Left)
+            FormWidth = Me.Width - 10 - cmdComposition.Left
             If (FormWidth > 0) Then
                 cmdComposition.Width = FormWidth
                 cmdCompRollup.Left = cmdComposition.Left + cmdComposition.Width - cmdCompRollup.Width
@@ -409,13 +407,13 @@ ErrHandler:
             End If
 
             ' resize comment textbox
-            FormWidth = CInt((Me.Width) - 10 - fraFluidComments.Left)
+            FormWidth = Me.Width - 10 - fraFluidComments.Left
             If (FormWidth > 0) Then
-                fraFluidComments.Width = CInt(FormWidth)
-                txtFluidComments.Width = CInt(fraFluidComments.Width) - 10
+                fraFluidComments.Width = FormWidth
+                txtFluidComments.Width = fraFluidComments.Width - 10
             End If
         End If
-        FraBackground.Height = CInt(Me.ClientRectangle.Height)
+        FraBackground.Height = Me.ClientRectangle.Height
         If (Me.ClientRectangle.Height) > 0 Then
             FrameGap = 0
             If (FraBackground.Height > (fpsOutput.Top + FrameGap)) Then fpsOutput.Height = FraBackground.Height - fpsOutput.Top - FrameGap

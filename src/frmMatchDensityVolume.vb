@@ -49,7 +49,7 @@ Friend Class frmMatchDensityVolume
 		Dim Source As String
 
         pRowNo = 0
-	For iRow = 1 To 20
+	For iRow = 1 To MAXPOINTS
 	    xvar = fpsData.ActiveSheet.GetText(iRow, 1)
         If IsError(xvar) Then
             pRowNo = iRow
@@ -531,7 +531,7 @@ Friend Class frmMatchDensityVolume
         Dim iRow, nrows, currPindex As Integer
         Dim Msg As String
         Dim RetVal As Integer
-        Dim CurrentTempUnit, CurrentPressUnit, FluidPhaseName As String
+        Dim CurrentTempUnit, CurrentPressUnit, valueText As String
         Dim MFOutput As String
         Dim startPos, endPos As Integer
         Dim VolumeUnit As String
@@ -610,15 +610,15 @@ Friend Class frmMatchDensityVolume
             fpsData.ActiveSheet.ClearRange(1, 1, fpsData.ActiveSheet.RowCount, fpsData.ActiveSheet.ColumnCount, False)
         Else
             'Convert any input data
-            For iRow = 1 To 20
+            For iRow = 1 To MAXPOINTS
                 'Temperature
                 If CurrentTempUnit <> InUnit(2) Then
                     ' Only temperature and pressure are converted; density/volume keeps its
                     ' numbers. Results are rounded to 5 decimals.
-                    FluidPhaseName = fpsData.ActiveSheet.GetText(iRow, 1)
-                    If Len(FluidPhaseName) Then
-                        UnT(CurrentTempUnit, InUnit(2), FluidPhaseName, 0)
-                        Temp = MF_CDbl(FluidPhaseName)
+                    valueText = fpsData.ActiveSheet.GetText(iRow, 1)
+                    If Len(valueText) Then
+                        UnT(CurrentTempUnit, InUnit(2), valueText, 0)
+                        Temp = MF_CDbl(valueText)
                         Temp = Round(Temp, 5)
                         fpsData.ActiveSheet.SetText(iRow, 1, MF_CStr(Trim(Temp)))
                     End If
@@ -626,10 +626,10 @@ Friend Class frmMatchDensityVolume
 
                 'Pressure
                 If CurrentPressUnit <> InUnit(3) Then
-                    FluidPhaseName = fpsData.ActiveSheet.GetText(iRow, 2)
-                    If Len(FluidPhaseName) Then
-                        UnP(CurrentPressUnit, InUnit(3), FluidPhaseName, 0)
-                        Temp = MF_CDbl(FluidPhaseName)
+                    valueText = fpsData.ActiveSheet.GetText(iRow, 2)
+                    If Len(valueText) Then
+                        UnP(CurrentPressUnit, InUnit(3), valueText, 0)
+                        Temp = MF_CDbl(valueText)
                         Temp = Round(Temp, 5)
                         fpsData.ActiveSheet.SetText(iRow, 2, MF_CStr(Trim(Temp)))
                     End If
@@ -652,17 +652,17 @@ Friend Class frmMatchDensityVolume
         End If
 
         If CurrentTempUnit <> InUnit(2) Then
-            FluidPhaseName = Trim(txtTMin.Text)
-            If Len(FluidPhaseName) Then
-                UnT(CurrentTempUnit, InUnit(2), FluidPhaseName, 0)
-                Temp = MF_CDbl(FluidPhaseName)
+            valueText = Trim(txtTMin.Text)
+            If Len(valueText) Then
+                UnT(CurrentTempUnit, InUnit(2), valueText, 0)
+                Temp = MF_CDbl(valueText)
                 Temp = Round(Temp, 5)
                 txtTMin.Text = MF_CStr(Trim(Temp))
             End If
-            FluidPhaseName = Trim(txtTMax.Text)
-            If Len(FluidPhaseName) Then
-                UnT(CurrentTempUnit, InUnit(2), FluidPhaseName, 0)
-                Temp = MF_CDbl(FluidPhaseName)
+            valueText = Trim(txtTMax.Text)
+            If Len(valueText) Then
+                UnT(CurrentTempUnit, InUnit(2), valueText, 0)
+                Temp = MF_CDbl(valueText)
                 Temp = Round(Temp, 5)
                 txtTMax.Text = MF_CStr(Trim(Temp))
             End If
@@ -674,17 +674,17 @@ Friend Class frmMatchDensityVolume
         End If
 
         If CurrentPressUnit <> InUnit(3) Then
-            FluidPhaseName = Trim(txtPMin.Text)
-            If Len(FluidPhaseName) Then
-                UnP(CurrentPressUnit, InUnit(3), FluidPhaseName, 0)
-                Temp = MF_CDbl(FluidPhaseName)
+            valueText = Trim(txtPMin.Text)
+            If Len(valueText) Then
+                UnP(CurrentPressUnit, InUnit(3), valueText, 0)
+                Temp = MF_CDbl(valueText)
                 Temp = Round(Temp, 5)
                 txtPMin.Text = MF_CStr(Trim(Temp))
             End If
-            FluidPhaseName = Trim(txtPMax.Text)
-            If Len(FluidPhaseName) Then
-                UnP(CurrentPressUnit, InUnit(3), FluidPhaseName, 0)
-                Temp = MF_CDbl(FluidPhaseName)
+            valueText = Trim(txtPMax.Text)
+            If Len(valueText) Then
+                UnP(CurrentPressUnit, InUnit(3), valueText, 0)
+                Temp = MF_CDbl(valueText)
                 Temp = Round(Temp, 5)
                 txtPMax.Text = MF_CStr(Trim(Temp))
             End If
@@ -723,26 +723,26 @@ Friend Class frmMatchDensityVolume
                 startPos = InStr(MFOutput, vbCrLf)
                 ' Rows are fixed width: temperature in characters 8 to 26, pressure in 29 to 47,
                 ' density/volume from 50 to the line end. Pressure is not rounded.
-                FluidPhaseName = Trim(Mid(MFOutput, 8, 19))
+                valueText = Trim(Mid(MFOutput, 8, 19))
 
-                If Len(FluidPhaseName) Then
-                    Temp = MF_CDbl(FluidPhaseName)
+                If Len(valueText) Then
+                    Temp = MF_CDbl(valueText)
                     Temp = Round(Temp, 5)
                     fpsData.ActiveSheet.SetText(iRow, 1, CStr(Temp))
                 End If
-                FluidPhaseName = Trim(Mid(MFOutput, 29, 19))
+                valueText = Trim(Mid(MFOutput, 29, 19))
 
-                If Len(FluidPhaseName) Then
-                    Temp = MF_CDbl(FluidPhaseName)
+                If Len(valueText) Then
+                    Temp = MF_CDbl(valueText)
                     fpsData.ActiveSheet.SetText(iRow, 2, CStr(Temp))
                 End If
 
                 'The density/volume comes at the third column after the unit
                 'for the background information
-                FluidPhaseName = Trim(Mid(MFOutput, 50, startPos - 50))
+                valueText = Trim(Mid(MFOutput, 50, startPos - 50))
 
-                If Len(FluidPhaseName) Then
-                    Temp = MF_CDbl(FluidPhaseName)
+                If Len(valueText) Then
+                    Temp = MF_CDbl(valueText)
                     Temp = Round(Temp, 5)
                     fpsData.ActiveSheet.SetText(iRow, 3, CStr(Temp))
                 End If

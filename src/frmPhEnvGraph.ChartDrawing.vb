@@ -56,14 +56,14 @@ Partial Friend Class frmPhEnvGraph
         ' instead.
         If MFWin.DeletedPlot > 0 Then
             If MFWin.DeletedPlot < mSetNo Then
-                For ctr = MFWin.DeletedPlot To CInt(mSetNo - 1)
+                For ctr = MFWin.DeletedPlot To mSetNo - 1
                     MFWin.ctr_Points(ctr) = MFWin.ctr_Points(ctr + 1)
                 Next ctr
             End If
-            TChart1.Series.Remove(TChart1.Series(CInt(MFWin.DeletedPlot - 1)))
+            TChart1.Series.Remove(TChart1.Series(MFWin.DeletedPlot - 1))
 
-            MFWin.ctr_Points(CInt((mSetNo))) = 0
-            mSetNo = CInt(mSetNo - 1)
+            MFWin.ctr_Points(mSetNo) = 0
+            mSetNo = mSetNo - 1
             If mSetNo = 0 Then
                 cmdClear_Click(cmdClear, New System.EventArgs())
                 Exit Sub
@@ -268,11 +268,11 @@ nextsetnum1:
             ' refilled. Otherwise a new Points series becomes the last set and the experimental
             ' set.
             If Not frmAddExpGraphData.mbAddSeries Then
-                TChart1.Series(CInt(mExpSetNo - 1)).Clear()
+                TChart1.Series(mExpSetNo - 1).Clear()
             Else
                 mExpPointSeries = New Steema.TeeChart.Styles.Points
                 TChart1.Series.Add(mExpPointSeries)
-                mSetNo = CInt(mSetNo + 1)
+                mSetNo = mSetNo + 1
                 mExpSetNo = mSetNo
                 mExpPointSeries.Pointer.Style = Steema.TeeChart.Styles.PointerStyles.Cross
                 mExpPointSeries.Pointer.Pen.Color = MFWin.GetNextTChartGraphColour(mSetNo)
@@ -282,12 +282,12 @@ nextsetnum1:
                 mExpPointSeries.XValues.Order = Steema.TeeChart.Styles.ValueListOrder.None
                 mExpPointSeries.YValues.Order = Steema.TeeChart.Styles.ValueListOrder.None
             End If
-            TChart1.Series(CInt(mExpSetNo - 1)).Title = frmAddExpGraphData.txtSeriesTitle.Text
+            TChart1.Series(mExpSetNo - 1).Title = frmAddExpGraphData.txtSeriesTitle.Text
 
 
             ' Every point is added so the series keeps all the data. Only points within the limits
             ' and non-zero on both axes widen the axes.
-            For ctr1 = 1 To CInt(MFWin.ctr_press)
+            For ctr1 = 1 To MFWin.ctr_press
                 If ((MFWin.grPHENVYaxisExpData(ctr1) >= MinY) And (MFWin.grPHENVYaxisExpData(ctr1) <= MaxY)) Then
                     If MFWin.grPHENVXaxisExpData(ctr1) >= MinX And MFWin.grPHENVXaxisExpData(ctr1) <= MaxX Then
                         If MFWin.grPHENVYaxisExpData(ctr1) <> 0 And MFWin.grPHENVXaxisExpData(ctr1) <> 0 Then
@@ -298,19 +298,19 @@ nextsetnum1:
                             If MFWin.grPHENVXaxisExpData(ctr1) > TChart1.Axes.Bottom.Maximum Then TChart1.Axes.Bottom.Maximum = MFWin.grPHENVXaxisExpData(ctr1)
                             If MFWin.grPHENVXaxisExpData(ctr1) < TChart1.Axes.Bottom.Minimum Then TChart1.Axes.Bottom.Minimum = MFWin.grPHENVXaxisExpData(ctr1)
                         Else
-                            TChart1.Series(CInt(mExpSetNo - 1)).Add(MFWin.grPHENVXaxisExpData(ctr1), MFWin.grPHENVYaxisExpData(ctr1), "")
+                            TChart1.Series(mExpSetNo - 1).Add(MFWin.grPHENVXaxisExpData(ctr1), MFWin.grPHENVYaxisExpData(ctr1), "")
                         End If
                     Else
-                        TChart1.Series(CInt(mExpSetNo - 1)).Add(MFWin.grPHENVXaxisExpData(ctr1), MFWin.grPHENVYaxisExpData(ctr1), "")
+                        TChart1.Series(mExpSetNo - 1).Add(MFWin.grPHENVXaxisExpData(ctr1), MFWin.grPHENVYaxisExpData(ctr1), "")
                     End If
                 Else
-                    TChart1.Series(CInt(mExpSetNo - 1)).Add(MFWin.grPHENVXaxisExpData(ctr1), MFWin.grPHENVYaxisExpData(ctr1), "")
+                    TChart1.Series(mExpSetNo - 1).Add(MFWin.grPHENVXaxisExpData(ctr1), MFWin.grPHENVYaxisExpData(ctr1), "")
                 End If
             Next ctr1
 
             busyplotting = False
             ' Recording the count lets the conversion loop at 113 cover this set on later calls.
-            MFWin.ctr_Points(CInt((mExpSetNo))) = MFWin.ctr_press
+            MFWin.ctr_Points(mExpSetNo) = MFWin.ctr_press
         End If
 
         ' This runs once, and again each time the user chooses to continue past the point limit.
@@ -335,17 +335,17 @@ nextsetnum1:
                         Started = False
                     End If
 
-                    mSetNo = CInt(mSetNo + 1)
+                    mSetNo = mSetNo + 1
                     ' ctr_Points is 1-based by set number, while chart series are 0-based, so set
                     ' n is Series(n-1).
-                    MFWin.ctr_Points(CInt(mSetNo)) = MFWin.ctr_press
+                    MFWin.ctr_Points(mSetNo) = MFWin.ctr_press
 
                     mLineSeries.Clear()
                     mLineSeries.XValues.Order = Steema.TeeChart.Styles.ValueListOrder.None
                     mLineSeries.YValues.Order = Steema.TeeChart.Styles.ValueListOrder.None
                     ' All points are kept, including filtered ones, so each point index still
                     ' lines up with grPHENVSpecialPoint for the mark labels.
-                    For ctr1 = 1 To CInt(MFWin.ctr_press)
+                    For ctr1 = 1 To MFWin.ctr_press
                         If ((MFWin.grPHENVYaxisData(ctr1) >= MinY) And (MFWin.grPHENVYaxisData(ctr1) <= MaxY)) Then
                             If MFWin.grPHENVXaxisData(ctr1) >= MinX And MFWin.grPHENVXaxisData(ctr1) <= MaxX Then
                                 If MFWin.grPHENVXaxisData(ctr1) <> 0 And MFWin.grPHENVYaxisData(ctr1) <> 0 Then
@@ -462,13 +462,13 @@ nextsetnum1:
                 If frmMessage.YesNo Then
                     Cursor = System.Windows.Forms.Cursors.WaitCursor
                     MFWin.MFCmdIn("phenv continue;", cmdErr, cmdWarn)
-                    frmPhaseEnvelope.DispPhaseEnvelpeOut(Nothing, 0)
+                    frmPhaseEnvelope.DispPhaseEnvelopeOut(Nothing, 0)
                     limit = True
                     ' mSetNo is decremented here and incremented again when busyplotting re-adds
                     ' the series, so the set numbering is unchanged.
-                    TChart1.Series.Remove(TChart1.Series(CInt(mSetNo - 1)))
+                    TChart1.Series.Remove(TChart1.Series(mSetNo - 1))
                     busyplotting = True
-                    mSetNo = CInt(mSetNo - 1)
+                    mSetNo = mSetNo - 1
                     sMinY = OldMinY
                     sMaxY = OldMaxY
                     sMinX = OldMinX

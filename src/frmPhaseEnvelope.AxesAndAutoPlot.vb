@@ -18,11 +18,11 @@ Partial Friend Class frmPhaseEnvelope
 	
 	Public ReadOnly Property MAXPOINTS() As Integer
 		Get
-			Dim tMaxPints As String
+			Dim tMaxPoints As String
 			
-			tMaxPints = Trim(NUpDnMaxPoints.Value.ToString)
-			If Len(tMaxPints) Then
-				MAXPOINTS = Val(tMaxPints)
+			tMaxPoints = Trim(NUpDnMaxPoints.Value.ToString)
+			If Len(tMaxPoints) Then
+				MAXPOINTS = Val(tMaxPoints)
 			Else
 				MAXPOINTS = 0
 			End If
@@ -96,7 +96,7 @@ Partial Friend Class frmPhaseEnvelope
 		CheckDifferentQty = True
 	End Function
 	
-	Public Sub DispPhaseEnvelpeOut(ByRef msg As String, ByRef sep As Integer)
+	Public Sub DispPhaseEnvelopeOut(ByRef msg As String, ByRef sep As Integer)
 		Dim tEndX As Integer
 		Dim tBegY As Integer
 		Dim tEndY As Integer
@@ -285,82 +285,82 @@ Partial Friend Class frmPhaseEnvelope
 	End Sub
 	
 	Public Sub SetQuantityUnits(ByRef aQuantity As String, ByRef aMinUnit As System.Windows.Forms.Label, ByRef aMaxUnit As System.Windows.Forms.Label, ByRef aMinValue As System.Windows.Forms.TextBox, ByRef aMaxValue As System.Windows.Forms.TextBox)
-		Dim units_Renamed As String
-		Dim tMinUnit_Renamed As String
-		tMinUnit_Renamed = Trim(aMinUnit.Text)
-		Dim tMinValue_Renamed As String
-		tMinValue_Renamed = Trim(aMinValue.Text)
-		Dim tMaxValue_Renamed As String
-		tMaxValue_Renamed = Trim(aMaxValue.Text)
+		Dim units As String
+		Dim tMinUnit As String
+		tMinUnit = Trim(aMinUnit.Text)
+		Dim tMinValue As String
+		tMinValue = Trim(aMinValue.Text)
+		Dim tMaxValue As String
+		tMaxValue = Trim(aMaxValue.Text)
 		
 		Select Case aQuantity
 			Case "Temperature"
 				' Blank and "*" (unbounded) limits are left as they are.
-				If (Len(tMinValue_Renamed) <> 0 And tMinValue_Renamed <> "*") Then
-					Call UnT(tMinUnit_Renamed, OutUnit(2), tMinValue_Renamed, 0)
-					aMinValue.Text = MF_CStr(Trim(tMinValue_Renamed))
+				If (Len(tMinValue) <> 0 And tMinValue <> "*") Then
+					Call UnT(tMinUnit, OutUnit(2), tMinValue, 0)
+					aMinValue.Text = MF_CStr(Trim(tMinValue))
 				End If
-				If (Len(tMaxValue_Renamed) <> 0 And tMaxValue_Renamed <> "*") Then
-					Call UnT(tMinUnit_Renamed, OutUnit(2), tMaxValue_Renamed, 0)
-					aMaxValue.Text = MF_CStr(Trim(tMaxValue_Renamed))
+				If (Len(tMaxValue) <> 0 And tMaxValue <> "*") Then
+					Call UnT(tMinUnit, OutUnit(2), tMaxValue, 0)
+					aMaxValue.Text = MF_CStr(Trim(tMaxValue))
 				End If
-				units_Renamed = OutUnit(2)
+				units = OutUnit(2)
 			Case "Pressure"
-				If (Len(tMinValue_Renamed) <> 0 And tMinValue_Renamed <> "*") Then
-					Call UnP(tMinUnit_Renamed, OutUnit(3), tMinValue_Renamed, 0)
-					aMinValue.Text = MF_CStr(Trim(tMinValue_Renamed))
+				If (Len(tMinValue) <> 0 And tMinValue <> "*") Then
+					Call UnP(tMinUnit, OutUnit(3), tMinValue, 0)
+					aMinValue.Text = MF_CStr(Trim(tMinValue))
 				End If
-				If (Len(tMaxValue_Renamed) <> 0 And tMaxValue_Renamed <> "*") Then
-					Call UnP(tMinUnit_Renamed, OutUnit(3), tMaxValue_Renamed, 0)
-					aMaxValue.Text = MF_CStr(Trim(tMaxValue_Renamed))
+				If (Len(tMaxValue) <> 0 And tMaxValue <> "*") Then
+					Call UnP(tMinUnit, OutUnit(3), tMaxValue, 0)
+					aMaxValue.Text = MF_CStr(Trim(tMaxValue))
 				End If
-				units_Renamed = OutUnit(3)
+				units = OutUnit(3)
 			Case "Volume"
-				If (Len(tMinValue_Renamed) <> 0 And tMinValue_Renamed <> "*") Then
-					Call UnVol(tMinUnit_Renamed, OutUnit(4), tMinValue_Renamed, 0)
-					aMinValue.Text = MF_CStr(Trim(tMinValue_Renamed))
+				If (Len(tMinValue) <> 0 And tMinValue <> "*") Then
+					Call UnVol(tMinUnit, OutUnit(4), tMinValue, 0)
+					aMinValue.Text = MF_CStr(Trim(tMinValue))
 				End If
-				If (Len(tMaxValue_Renamed) <> 0 And tMaxValue_Renamed <> "*") Then
-					Call UnVol(tMinUnit_Renamed, OutUnit(4), tMaxValue_Renamed, 0)
-					aMaxValue.Text = MF_CStr(Trim(tMaxValue_Renamed))
+				If (Len(tMaxValue) <> 0 And tMaxValue <> "*") Then
+					Call UnVol(tMinUnit, OutUnit(4), tMaxValue, 0)
+					aMaxValue.Text = MF_CStr(Trim(tMaxValue))
 				End If
-				units_Renamed = OutUnit(4)
+				units = OutUnit(4)
 			Case "Enthalpy"
-				If (Len(tMinValue_Renamed) <> 0 And tMinValue_Renamed <> "*") Then
-					Call UnH(tMinUnit_Renamed, OutUnit(5), tMinValue_Renamed, 0)
-					aMinValue.Text = MF_CStr(Trim(tMinValue_Renamed))
+				If (Len(tMinValue) <> 0 And tMinValue <> "*") Then
+					Call UnH(tMinUnit, OutUnit(5), tMinValue, 0)
+					aMinValue.Text = MF_CStr(Trim(tMinValue))
 				End If
-				If (Len(tMaxValue_Renamed) <> 0 And tMaxValue_Renamed <> "*") Then
-					Call UnH(tMinUnit_Renamed, OutUnit(5), tMaxValue_Renamed, 0)
-					aMaxValue.Text = MF_CStr(Trim(tMaxValue_Renamed))
+				If (Len(tMaxValue) <> 0 And tMaxValue <> "*") Then
+					Call UnH(tMinUnit, OutUnit(5), tMaxValue, 0)
+					aMaxValue.Text = MF_CStr(Trim(tMaxValue))
 				End If
-				units_Renamed = OutUnit(5)
+				units = OutUnit(5)
 			Case "Internal Energy"
-				If (Len(tMinValue_Renamed) <> 0 And tMinValue_Renamed <> "*") Then
-					Call UnH(tMinUnit_Renamed, OutUnit(5), tMinValue_Renamed, 0)
-					aMinValue.Text = MF_CStr(Trim(tMinValue_Renamed))
+				If (Len(tMinValue) <> 0 And tMinValue <> "*") Then
+					Call UnH(tMinUnit, OutUnit(5), tMinValue, 0)
+					aMinValue.Text = MF_CStr(Trim(tMinValue))
 				End If
-				If (Len(tMaxValue_Renamed) <> 0 And tMaxValue_Renamed <> "*") Then
-					Call UnH(tMinUnit_Renamed, OutUnit(5), tMaxValue_Renamed, 0)
-					aMaxValue.Text = MF_CStr(Trim(tMaxValue_Renamed))
+				If (Len(tMaxValue) <> 0 And tMaxValue <> "*") Then
+					Call UnH(tMinUnit, OutUnit(5), tMaxValue, 0)
+					aMaxValue.Text = MF_CStr(Trim(tMaxValue))
 				End If
-				units_Renamed = OutUnit(5)
+				units = OutUnit(5)
 			Case "Entropy"
-				If (Len(tMinValue_Renamed) <> 0 And tMinValue_Renamed <> "*") Then
-					Call UnS(tMinUnit_Renamed, OutUnit(6), tMinValue_Renamed, 0)
-					aMinValue.Text = MF_CStr(Trim(tMinValue_Renamed))
+				If (Len(tMinValue) <> 0 And tMinValue <> "*") Then
+					Call UnS(tMinUnit, OutUnit(6), tMinValue, 0)
+					aMinValue.Text = MF_CStr(Trim(tMinValue))
 				End If
-				If (Len(tMaxValue_Renamed) <> 0 And tMaxValue_Renamed <> "*") Then
-					Call UnS(tMinUnit_Renamed, OutUnit(6), tMaxValue_Renamed, 0)
-					aMaxValue.Text = MF_CStr(Trim(tMaxValue_Renamed))
+				If (Len(tMaxValue) <> 0 And tMaxValue <> "*") Then
+					Call UnS(tMinUnit, OutUnit(6), tMaxValue, 0)
+					aMaxValue.Text = MF_CStr(Trim(tMaxValue))
 				End If
-				units_Renamed = OutUnit(6)
+				units = OutUnit(6)
 			' Other quantities get a fixed label and no value conversion.
 			Case Else
-				units_Renamed = "mole fraction"
+				units = "mole fraction"
 		End Select
-		aMinUnit.Text = units_Renamed
-		aMaxUnit.Text = units_Renamed
+		aMinUnit.Text = units
+		aMaxUnit.Text = units
 	End Sub
 	
 	Public Sub UpdateAxisQty()
@@ -380,7 +380,7 @@ Partial Friend Class frmPhaseEnvelope
 	Private Sub cboBasis_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboBasis.SelectedIndexChanged
 		Dim tHelgeson As Boolean
 		Dim tI As Integer
-		Dim enable_Renamed As Boolean
+		Dim fractionEnabled As Boolean
 		
 		' The basis is stored 1-based, and UpdateDisplay undoes this mapping.
 		mFPFFBasis = cboBasis.SelectedIndex + 1
@@ -391,12 +391,12 @@ Partial Friend Class frmPhaseEnvelope
 			lblPhenvUnits.Text = vbNullString
 			cboPhases.Enabled = True
 			lblSelPD.Enabled = True
-			enable_Renamed = Not tHelgeson
-			txtFPFrac.Enabled = enable_Renamed
-			lblSelFrac.Enabled = enable_Renamed
-			fraTypeOfSoln.Enabled = enable_Renamed
+			fractionEnabled = Not tHelgeson
+			txtFPFrac.Enabled = fractionEnabled
+			lblSelFrac.Enabled = fractionEnabled
+			fraTypeOfSoln.Enabled = fractionEnabled
 			For tI = optSolnType.LBound To optSolnType.UBound
-				optSolnType(tI).Enabled = enable_Renamed
+				optSolnType(tI).Enabled = fractionEnabled
 			Next 
 		Else
 			If mFPFFBasis = 5 Then
@@ -452,7 +452,7 @@ Partial Friend Class frmPhaseEnvelope
 	End Sub
 	
 	Private Sub cmdAutoPlot_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAutoPlot.Click
-		Dim aCommand_Renamed As String
+		Dim aCommand As String
 		Dim aNumCmdLines As Integer
 		Dim aCommandLine As Integer
 		Dim aCopy As Double
@@ -492,8 +492,8 @@ Partial Friend Class frmPhaseEnvelope
 		End If
 		
 		If txtFPFrac.Text = vbNullString Then txtFPFrac.Text = "0"
-		aCommand_Renamed = "set phenv maxpoints " & NUpDnMaxPoints.Value.ToString & " tmax " & mTxtTmaxC & " tmin " & mTxtTminC & " pmax " & mTxtPmaxC & " pmin " & mTxtPminC & ";"
-		Call MFCmdIn(aCommand_Renamed, aNumCmdLines, aCommandLine)
+		aCommand = "set phenv maxpoints " & NUpDnMaxPoints.Value.ToString & " tmax " & mTxtTmaxC & " tmin " & mTxtTminC & " pmax " & mTxtPmaxC & " pmin " & mTxtPminC & ";"
+		Call MFCmdIn(aCommand, aNumCmdLines, aCommandLine)
 		' A nonzero line count means the settings command was not accepted. Its output is shown,
 		' and the envelope is not run.
 		If aNumCmdLines Then
@@ -508,12 +508,12 @@ Partial Friend Class frmPhaseEnvelope
 		End If
 		' The arrays hold indices 0 to 3000 whatever the maxpoints setting is, so no more than
 		' 3000 points are stored. ReDim also discards the previous plot data.
-		ReDim grPHENVXaxisData(3000)
-		ReDim grPHENVYaxisData(3000)
-		ReDim grPHENVSpecialPoint(3000)
-		aCommand_Renamed = "phenv auto;"
-		Call MFCmdIn(aCommand_Renamed, aNumCmdLines, aCommandLine)
-		Call DispPhaseEnvelpeOut("Phase envelope output: ", 1)
+		ReDim grPHENVXaxisData(mMAXPOINTS)
+		ReDim grPHENVYaxisData(mMAXPOINTS)
+		ReDim grPHENVSpecialPoint(mMAXPOINTS)
+		aCommand = "phenv auto;"
+		Call MFCmdIn(aCommand, aNumCmdLines, aCommandLine)
+		Call DispPhaseEnvelopeOut("Phase envelope output: ", 1)
 		System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
 		Me.Cursor = System.Windows.Forms.Cursors.Default
 		If ctr_press > 0 Then

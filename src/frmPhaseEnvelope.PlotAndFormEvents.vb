@@ -239,9 +239,9 @@ Partial Friend Class frmPhaseEnvelope
 
         ' ReDim without Preserve empties the buffers before each run, so points from an earlier
         ' run cannot remain.
-        ReDim grPHENVXaxisData(3000), grPHENVYaxisData(3000), grPHENVSpecialPoint(3000)
+        ReDim grPHENVXaxisData(mMAXPOINTS), grPHENVYaxisData(mMAXPOINTS), grPHENVSpecialPoint(mMAXPOINTS)
         MFCmdIn(cmd & ";", ncalls, nocount)
-        DispPhaseEnvelpeOut("Phase envelope output: ", 1)
+        DispPhaseEnvelopeOut("Phase envelope output: ", 1)
         Cursor = System.Windows.Forms.Cursors.Default
         ' The graph opens only if ctr_press, reset to 0 above, is positive after the run's output
         ' has been displayed.
