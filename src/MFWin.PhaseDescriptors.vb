@@ -267,7 +267,7 @@ Trap_Error:
         Dim pname As String
         Dim i, ret As Integer
         Dim Safety As Integer
-        Dim dumm As String
+        Dim cOutput As String
         Dim bNoClump As Boolean
 
         'Get pd name, phase type and key component
@@ -278,65 +278,65 @@ Trap_Error:
         For i = 1 To gNPD 'Cycle over all defined pds
             ci = "show pds " & gPDName(i) & ";"
             MFCmdIn(ci, ret, Safety)
-            dumm = GetNewMFOutput(True, True)
+            cOutput = GetNewMFOutput(True, True)
             'Phase type
-            k1 = InStr(dumm, "PHASE TYPE:")
+            k1 = InStr(cOutput, "PHASE TYPE:")
             If k1 > 0 Then 'Not empty string
                 ' 11 is the length of "PHASE TYPE:"; the label offsets below (15, 16, 23, 8)
                 ' likewise match their label lengths.
                 k2 = k1 + 11
-                k3 = InStr(k2, dumm, vbCrLf)
-                pname = Trim(Mid(dumm, k2, k3 - k2))
+                k3 = InStr(k2, cOutput, vbCrLf)
+                pname = Trim(Mid(cOutput, k2, k3 - k2))
                 gPDPhaseType(i) = pname
             Else
                 gPDPhaseType(i) = vbNullString
             End If
             'Key component
-            k1 = InStr(dumm, "KEY COMPONENT:")
+            k1 = InStr(cOutput, "KEY COMPONENT:")
             If k1 > 0 Then 'Not empty string
                 ' The key component is on the line after its label, so parsing starts 2 characters
                 ' past the CR LF that ends the label line.
-                k3 = InStr(k1, dumm, vbCrLf)
+                k3 = InStr(k1, cOutput, vbCrLf)
                 k2 = k3 + 2
-                k3 = InStr(k2, dumm, vbCrLf)
-                pname = Trim(Mid(dumm, k2, k3 - k2))
+                k3 = InStr(k2, cOutput, vbCrLf)
+                pname = Trim(Mid(cOutput, k2, k3 - k2))
                 gPDKeyComp(i) = UCase(pname)
             Else
                 gPDKeyComp(i) = vbNullString
             End If
             'Fugacity model
-            k1 = InStr(dumm, "FUGACITY MODEL:")
+            k1 = InStr(cOutput, "FUGACITY MODEL:")
             If k1 > 0 Then 'Not empty string
                 k2 = k1 + 15
-                k3 = InStr(k2, dumm, vbCrLf)
-                gPDFugModName(i) = Trim(Mid(dumm, k2, k3 - k2))
+                k3 = InStr(k2, cOutput, vbCrLf)
+                gPDFugModName(i) = Trim(Mid(cOutput, k2, k3 - k2))
             Else
                 gPDFugModName(i) = vbNullString
             End If
             'Viscosity model
-            k1 = InStr(dumm, "VISCOSITY MODEL:")
+            k1 = InStr(cOutput, "VISCOSITY MODEL:")
             If k1 > 0 Then 'Not empty string
                 k2 = k1 + 16
-                k3 = InStr(k2, dumm, vbCrLf)
-                gPDViscModName(i) = Trim(Mid(dumm, k2, k3 - k2))
+                k3 = InStr(k2, cOutput, vbCrLf)
+                gPDViscModName(i) = Trim(Mid(cOutput, k2, k3 - k2))
             Else
                 gPDViscModName(i) = vbNullString
             End If
             'Th. conductivity model
-            k1 = InStr(dumm, "TH. CONDUCTIVITY MODEL:")
+            k1 = InStr(cOutput, "TH. CONDUCTIVITY MODEL:")
             If k1 > 0 Then 'Not empty string
                 k2 = k1 + 23
-                k3 = InStr(k2, dumm, vbCrLf)
-                gPDThermModName(i) = Trim(Mid(dumm, k2, k3 - k2))
+                k3 = InStr(k2, cOutput, vbCrLf)
+                gPDThermModName(i) = Trim(Mid(cOutput, k2, k3 - k2))
             Else
                 gPDThermModName(i) = vbNullString
             End If
             'Surface tension model
-            k1 = InStr(dumm, "SURFACE TENSION MODEL:")
+            k1 = InStr(cOutput, "SURFACE TENSION MODEL:")
             If k1 > 0 Then 'Not empty string
                 k2 = k1 + Len("SURFACE TENSION MODEL:")
-                k3 = InStr(k2, dumm, vbCrLf)
-                gPDSTModName(i) = Trim(Mid(dumm, k2, k3 - k2))
+                k3 = InStr(k2, cOutput, vbCrLf)
+                gPDSTModName(i) = Trim(Mid(cOutput, k2, k3 - k2))
             Else
                 gPDSTModName(i) = vbNullString
             End If
@@ -349,12 +349,12 @@ Trap_Error:
                 If gPDFugModName(i) <> vbNullString Then
                     ci = "show models " & gPDFugModName(i) & ";"
                     MFCmdIn(ci, ret, Safety)
-                    dumm = GetNewMFOutput(True, True)
-                    k1 = InStr(dumm, "VARIANT:")
+                    cOutput = GetNewMFOutput(True, True)
+                    k1 = InStr(cOutput, "VARIANT:")
                     If k1 > 0 Then   ' Not empty string
                         k2 = k1 + 8
-                        k3 = InStr(k2, dumm, vbCrLf)
-                        gPDHydType(i) = Trim(Mid(dumm, k2, k3 - k2))
+                        k3 = InStr(k2, cOutput, vbCrLf)
+                        gPDHydType(i) = Trim(Mid(cOutput, k2, k3 - k2))
                     End If
                 End If
             End If
@@ -362,18 +362,18 @@ Trap_Error:
 
         ci = "show problem;"
         MFCmdIn(ci, ret, Safety)
-        dumm = GetNewMFOutput(True, True)
+        cOutput = GetNewMFOutput(True, True)
 
         For i = 1 To gNPD 'Cycle over all defined pds
             gPDDefinition(i) = vbNullString
             pname = "pd " & gPDName(i)
-            k1 = InStr(dumm, pname)
+            k1 = InStr(cOutput, pname)
             If k1 > 0 Then
                 ' If no ";" follows, InStr returns 0 and k3 becomes 1, which the k3 > k1 check
                 ' rejects.
-                k3 = InStr(k1, dumm, ";") + 1
+                k3 = InStr(k1, cOutput, ";") + 1
                 If k3 > k1 Then
-                    gPDDefinition(i) = Mid(dumm, k1, k3 - k1)
+                    gPDDefinition(i) = Mid(cOutput, k1, k3 - k1)
                     ' Only the first CR LF in the definition is replaced by a space; any later
                     ' line breaks stay.
                     k1 = InStr(gPDDefinition(i), vbCrLf)

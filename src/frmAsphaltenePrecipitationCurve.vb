@@ -78,7 +78,7 @@ Friend Class frmAsphaltenePrecipitationCurve
         Dim j As Integer, SeriesCount As Integer
         Dim l As Integer, ChartTitle As String = ""
         Dim pointer As Integer
-        Dim fnd As Boolean = False
+        Dim ExcelStarted As Boolean = False
         Dim XLaxisMax As Double, XLaxisMin As Double
         Dim DataSeriesRange As String
         Dim NoOfPoints As Integer
@@ -90,12 +90,12 @@ Friend Class frmAsphaltenePrecipitationCurve
 
         Err.Clear()
         ' Attach to an Excel that is already running. Only if that fails is a new one started, and
-        ' fnd records that this routine owns it.
+        ' ExcelStarted records that this routine owns it.
         objExcel = VB.GetObject(, "Excel.Application")
         If Not Err.Number = 0 Then
             Err.Clear() 'Clear the error.
             objExcel = VB.CreateObject("Excel.Application") 'Start Excel
-            fnd = True 'An instance of Excel was started by our application
+            ExcelStarted = True 'An instance of Excel was started by our application
         End If
 
         Dim xlWBATWorksheet As Object, mygraph As Object, xlSheet As Object
@@ -335,7 +335,7 @@ Big:
         MsgBox("Unable to export results to excel because of the error: " & vbCrLf & ErrorToString(), MsgBoxStyle.Exclamation)
         ' Only an Excel started by this routine is quit. DisplayAlerts is off so the unsaved
         ' workbook does not raise a save prompt.
-        If fnd Then
+        If ExcelStarted Then
             objExcel.DisplayAlerts = False
             objExcel.Quit()
         Else

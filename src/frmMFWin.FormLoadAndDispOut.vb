@@ -66,9 +66,8 @@ Partial Friend Class frmMFWin
         fraConditions.Left = 0
         fraConditions.Top = (tbrToolbar.Top + tbrToolbar.Height)
         'Conditions frame width set at size required for longest label
-        'VBUPGRADE "SizeOfalabel" was replaced by "SizeOfalabel_Renamed"
-        Dim SizeOfalabel_Renamed As SizeF = lblCondIn(0).CreateGraphics.MeasureString(lblCondIn(0).Text, lblCondIn(0).Font)
-        Dim SizeOfalabel As Integer = SizeOfalabel_Renamed.Width
+        Dim LabelSize As SizeF = lblCondIn(0).CreateGraphics.MeasureString(lblCondIn(0).Text, lblCondIn(0).Font)
+        Dim SizeOfalabel As Integer = LabelSize.Width
         ' Example: a 100-pixel label and a 60-pixel text box give 3 × 100 + 2 × 60 + 80 = 500.
         fraConditions.Width = SizeOfalabel * 2 + SizeOfalabel + txtCondIn(0).Width * 2 + 80
         fraConditions.Height = 96
@@ -234,11 +233,11 @@ Partial Friend Class frmMFWin
         ' Retrieve window position and size from registry
         ' store as needed   16 March 2002
 
-        Dim error_Renamed As Integer
+        Dim regResult As Integer
         Dim WPKey As Integer
         Dim sbuffer As String
 
-        Dim top_Renamed As Integer
+        Dim top As Integer
         Dim left As Integer
         Dim width As Integer
         Dim Height As Integer
@@ -252,25 +251,25 @@ Partial Friend Class frmMFWin
         ' &H20019 = KEY_READ
         ' The key SaveApplicationPosition writes.
         sbuffer = "Software\Telbenix\MultiflashPSE\Version 4.3\GUI\AppSize\"
-        error_Renamed = RegFunctions.RegOpenKeyEx(HKEY_CURRENT_USER, sbuffer, 0, &H20019, WPKey)
-        If error_Renamed Then
+        regResult = RegFunctions.RegOpenKeyEx(HKEY_CURRENT_USER, sbuffer, 0, &H20019, WPKey)
+        If regResult Then
             ' The earlier settings key is read only if the current one cannot be opened.
             sbuffer = "Software\Telbenix\PelroTec\Version 4.2\GUI\AppSize\"
-            error_Renamed = RegFunctions.RegOpenKeyEx(HKEY_CURRENT_USER, sbuffer, 0, &H20019, WPKey)
-            If error_Renamed = 0 Then
+            regResult = RegFunctions.RegOpenKeyEx(HKEY_CURRENT_USER, sbuffer, 0, &H20019, WPKey)
+            If regResult = 0 Then
                 If MF_INT_VERS.Substring(0, 3) = 4.1 Then
                     Call ReadSettingsPriorToMF41()
                 End If
             End If
         End If
 
-        If error_Renamed = 0 Then
-            error_Renamed = RegFunctions.RegQueryValueEx(WPKey, mMF_MAIN_WINDOW_TOP, 0, REG_DWORD, top_Renamed, 4)
+        If regResult = 0 Then
+            regResult = RegFunctions.RegQueryValueEx(WPKey, mMF_MAIN_WINDOW_TOP, 0, REG_DWORD, top, 4)
             ' The four read results are summed, so any failed read makes the total non-zero and
             ' the default size is used instead.
-            error_Renamed = error_Renamed + RegFunctions.RegQueryValueEx(WPKey, mMF_MAIN_WINDOW_LEFT, 0, REG_DWORD, left, 4)
-            error_Renamed = error_Renamed + RegFunctions.RegQueryValueEx(WPKey, mMF_MAIN_WINDOW_WIDTH, 0, REG_DWORD, width, 4)
-            error_Renamed = error_Renamed + RegFunctions.RegQueryValueEx(WPKey, mMF_MAIN_WINDOW_HEIGHT, 0, REG_DWORD, Height, 4)
+            regResult = regResult + RegFunctions.RegQueryValueEx(WPKey, mMF_MAIN_WINDOW_LEFT, 0, REG_DWORD, left, 4)
+            regResult = regResult + RegFunctions.RegQueryValueEx(WPKey, mMF_MAIN_WINDOW_WIDTH, 0, REG_DWORD, width, 4)
+            regResult = regResult + RegFunctions.RegQueryValueEx(WPKey, mMF_MAIN_WINDOW_HEIGHT, 0, REG_DWORD, Height, 4)
 
             ' The window state is not added to the error total. If this read fails, WinState keeps
             ' its default of 0.
@@ -278,9 +277,9 @@ Partial Friend Class frmMFWin
             Call RegFunctions.RegCloseKey(WPKey)
         End If
 
-        If (error_Renamed = 0) Then
+        If (regResult = 0) Then
             Me.Left = left.ToString()
-            Me.Top = top_Renamed.ToString()
+            Me.Top = top.ToString()
             Me.Height = Height.ToString()
             Me.Width = width.ToString()
             ' Only Maximized or Normal is restored, so the window never reopens minimized.

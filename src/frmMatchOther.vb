@@ -160,13 +160,13 @@ Friend Class frmMatchOther
     End Sub
 
     Private Sub cmdClear_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClear.Click
-        Dim Str As String
+        Dim Cmd As String
         Dim ioflag As Integer
         Dim IOArg3 As Integer
 
         Me.Cursor = Cursors.WaitCursor
-        Str = "Match table phasefraction erase;"
-        MFCmdIn(Str, IOArg3, ioflag)
+        Cmd = "Match table phasefraction erase;"
+        MFCmdIn(Cmd, IOArg3, ioflag)
         Me.Cursor = Cursors.Default
 
         ' Starting at column 1 keeps the row numbers in column 0. The engine's stored table is
@@ -467,7 +467,7 @@ Friend Class frmMatchOther
 
     Public Sub FormActivate_Routine()
 
-        Dim i_Renamed As Integer
+        Dim i As Integer
         Dim sMatchString As String
         Dim irec, ioflag As Integer
         Dim nrec As String
@@ -497,16 +497,16 @@ Friend Class frmMatchOther
 
         'Populate the PHASES Combo box with the present phases
         Me.cboPhases.Items.Clear()
-        For i_Renamed = 1 To gNPD
+        For i = 1 To gNPD
             ' Hydrate and condensed phases, and phases whose key component is asphaltene, are left
             ' out of the phase list.
-            If gPDPhaseType(i_Renamed) <> "HYDRATE" And gPDPhaseType(i_Renamed) <> "CONDENSED" And gPDKeyComp(i_Renamed) <> "ASPHALTENE" Then
-                Me.cboPhases.Items.Add(gPDName(i_Renamed))
+            If gPDPhaseType(i) <> "HYDRATE" And gPDPhaseType(i) <> "CONDENSED" And gPDKeyComp(i) <> "ASPHALTENE" Then
+                Me.cboPhases.Items.Add(gPDName(i))
                 count = count + 1
                 ' TempPhase stays 1, the first item, when no phase name matches.
-                If gPDName(i_Renamed) = mPhaseNameMatch Then TempPhase = count
+                If gPDName(i) = mPhaseNameMatch Then TempPhase = count
             End If
-        Next i_Renamed
+        Next i
 
         If count > 0 Then
             Me.cboPhases.SelectedIndex = TempPhase - 1
@@ -771,14 +771,14 @@ Friend Class frmMatchOther
     Private Sub FormLoad_Routine()
         Dim tempDepV, tempDepD, windowState, i As Integer
         Dim wLeft, wTop As Single
-        Dim wHéjt, wWéjt As Single
+        Dim wHeight, wWidth As Single
 
         'Set the location of the form.
-        wHéjt = Me.Height
-        wWéjt = Me.Width
-        PosForm(wHéjt, wWéjt, wTop, wLeft)
-        Me.Width = CInt(wWéjt)
-        Me.Height = CInt(wHéjt)
+        wHeight = Me.Height
+        wWidth = Me.Width
+        PosForm(wHeight, wWidth, wTop, wLeft)
+        Me.Width = CInt(wWidth)
+        Me.Height = CInt(wHeight)
         Me.Top = CInt(wTop)
         Me.Left = CInt(wLeft)
 

@@ -277,15 +277,14 @@ Partial Friend Class frmModels
 		SetTransportPropertyModels()
 		'
 		Dim NL0Ph, I0Ph, NG As Integer
-		'UPGRADE_NOTE: I was upgraded to I_Renamed. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="A9E4979A-37FA-4718-9994-97DD76ED70A7"'
-		Dim I_Renamed, K_Renamed As Integer
-		Dim PDName_Renamed As String
+		Dim I, K As Integer
+		Dim PDName As String
 		'Multiflash-specific
 		NG = 0
-		K_Renamed = 0
-		For I_Renamed = 1 To gNPD
-			PDName_Renamed = gPDName(I_Renamed)
-			Select Case PDName_Renamed
+		K = 0
+		For I = 1 To gNPD
+			PDName = gPDName(I)
+			Select Case PDName
 				Case "GAS"
 					NG = NG + 1
 					' These routines only tick boxes and never clear them, so a box already ticked
@@ -293,47 +292,47 @@ Partial Friend Class frmModels
 					cbxPhases_EOS(0).CheckState = System.Windows.Forms.CheckState.Checked
 				Case "LIQUID1"
 					NG = NG + 1
-					K_Renamed = K_Renamed + 1
+					K = K + 1
 					cbxPhases_EOS(1).CheckState = System.Windows.Forms.CheckState.Checked
 				Case "LIQUID2"
 					NG = NG + 1
-					K_Renamed = K_Renamed + 1
+					K = K + 1
 					cbxPhases_EOS(2).CheckState = System.Windows.Forms.CheckState.Checked
 				Case "WATER"
 					NG = NG + 1
 					cbxPhases_EOS(3).CheckState = System.Windows.Forms.CheckState.Checked
 			End Select
-		Next I_Renamed
+		Next I
 		'====================================================
 		If NG < gNPD Then
 			'Undefined phases still exist
 			NL0Ph = 0
 			'====================================================
-			For I_Renamed = 1 To gNPD
+			For I = 1 To gNPD
 				' A GAS-type definition ticks the gas box even when its name was not matched.
-				If gPDPhaseType(I_Renamed) = "GAS" Then
+				If gPDPhaseType(I) = "GAS" Then
 					cbxPhases_EOS(0).CheckState = System.Windows.Forms.CheckState.Checked
-				ElseIf gPDPhaseType(I_Renamed) = "LIQUID" Then
+				ElseIf gPDPhaseType(I) = "LIQUID" Then
 					' Water is recognised either by its name or by its CAS number string. Any
 					' other liquid counts towards NL0Ph.
-					If gPDKeyComp(I_Renamed) = "WATER" Or gPDKeyComp(I_Renamed) = "007732-18-5" Then
+					If gPDKeyComp(I) = "WATER" Or gPDKeyComp(I) = "007732-18-5" Then
 						cbxPhases_EOS(3).CheckState = System.Windows.Forms.CheckState.Checked
 					Else
 						NL0Ph = NL0Ph + 1
 					End If
 				End If
-			Next I_Renamed
+			Next I
 			'====================================================
 			I0Ph = 0
 			' K counts LIQUID1 and LIQUID2 definitions matched by name. When there are none, the
 			' first non-aqueous liquid ticks box 1, the second ticks box 2, and a third or later
 			' ticks both. For example, three such liquids end with boxes 1 and 2 ticked.
-			If K_Renamed = 0 Then 'if NON AVAILABLE
+			If K = 0 Then 'if NON AVAILABLE
 				'====================================================
-				For I_Renamed = 1 To gNPD
+				For I = 1 To gNPD
 					'====================================================
-					If gPDPhaseType(I_Renamed) = "LIQUID" Then
-						If gPDKeyComp(I_Renamed) <> "WATER" And gPDKeyComp(I_Renamed) <> "007732-18-5" Then
+					If gPDPhaseType(I) = "LIQUID" Then
+						If gPDKeyComp(I) <> "WATER" And gPDKeyComp(I) <> "007732-18-5" Then
 							I0Ph = I0Ph + 1
 							If I0Ph = 1 Then
 								cbxPhases_EOS(1).CheckState = System.Windows.Forms.CheckState.Checked
@@ -346,13 +345,13 @@ Partial Friend Class frmModels
 						End If
 						'====================================================
 					End If
-				Next I_Renamed
-			ElseIf NL0Ph > K_Renamed And K_Renamed = 1 Then
+				Next I
+			ElseIf NL0Ph > K And K = 1 Then
 				'====================================================
-				For I_Renamed = 1 To gNPD
+				For I = 1 To gNPD
 					'====================================================
-					If gPDPhaseType(I_Renamed) = "LIQUID" Then
-						If gPDKeyComp(I_Renamed) <> "WATER" And gPDKeyComp(I_Renamed) <> "007732-18-5" Then
+					If gPDPhaseType(I) = "LIQUID" Then
+						If gPDKeyComp(I) <> "WATER" And gPDKeyComp(I) <> "007732-18-5" Then
 							If cbxPhases_EOS(1).CheckState = System.Windows.Forms.CheckState.Unchecked Then
 								cbxPhases_EOS(1).CheckState = System.Windows.Forms.CheckState.Checked
 							ElseIf cbxPhases_EOS(2).CheckState = System.Windows.Forms.CheckState.Unchecked Then
@@ -362,7 +361,7 @@ Partial Friend Class frmModels
 						End If
 						'====================================================
 					End If
-				Next I_Renamed
+				Next I
 			End If
 		End If
 	End Sub

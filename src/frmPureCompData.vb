@@ -151,21 +151,21 @@ Friend Class frmPureCompData
     End Sub
 
     Private Sub FormLoad_Routine()
-        Dim Left_Renamed As Single
-        Dim Top_Renamed As Single
-        Dim Height_Renamed As Single
-        Dim Width_Renamed As Single
+        Dim FormLeft As Single
+        Dim FormTop As Single
+        Dim FormHeight As Single
+        Dim FormWidth As Single
 
         'Multiflash 6/7/2011: added these bits for the resizing, moving, closing issue
-        Height_Renamed = Me.Height
-        Width_Renamed = Me.Width
+        FormHeight = Me.Height
+        FormWidth = Me.Width
 
-        MFWin.PosForm(Height_Renamed, Width_Renamed, Top_Renamed, Left_Renamed)
+        MFWin.PosForm(FormHeight, FormWidth, FormTop, FormLeft)
 
-        Me.Width = Width_Renamed
-        Me.Height = Height_Renamed
-        Me.Top = Top_Renamed
-        Me.Left = Left_Renamed
+        Me.Width = FormWidth
+        Me.Height = FormHeight
+        Me.Top = FormTop
+        Me.Left = FormLeft
 
         ' Zero forces the first refresh to fill the list whenever any component exists.
         NComp_old = 0

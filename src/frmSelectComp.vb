@@ -35,22 +35,22 @@ Friend Class frmSelectComp
 		Dim Cmd As String
 		Dim elv As Object
 		Dim CompsEntered As Integer
-		Dim MFName As String
+		Dim MsgTxt As String
 		Dim PDName As String
 		
 		Dim CompChange As Integer
 		
 		' At 200 components only an insert is refused. A replace keeps the count the same.
-		If ncomp >= 200 Then
+		If ncomp >= MAXCOMPS Then
 			If Mode = MODE_INSERT Then
-				MFName = "Cannot define any more components." & vbLf
-				MFName = MFName & "Maximum number of components is " & Str(200)
-				MsgBox(MFName, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Multiflash")
+				MsgTxt = "Cannot define any more components." & vbLf
+				MsgTxt = MsgTxt & "Maximum number of components is " & Str(MAXCOMPS)
+				MsgBox(MsgTxt, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Multiflash")
 				Exit Sub
 			End If
 		ElseIf CompNameEntered = vbNullString Then 
-			MFName = "Component name not set"
-			MsgBox(MFName, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Multiflash")
+			MsgTxt = "Component name not set"
+			MsgBox(MsgTxt, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Multiflash")
 			Exit Sub
 		End If
 		
@@ -64,8 +64,8 @@ Friend Class frmSelectComp
 		ElseIf DBankType = "User-defined" Then 
 			AddDBComponent(CompNo, Mode, CompChange)
 		Else
-			MFName = "Databank: " & DBankSet & " has unrecognised databank type: " & DBankType
-			MsgBox(MFName, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Multiflash")
+			MsgTxt = "Databank: " & DBankSet & " has unrecognised databank type: " & DBankType
+			MsgBox(MsgTxt, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Multiflash")
 			Exit Sub
 		End If
 		
