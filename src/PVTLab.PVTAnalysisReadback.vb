@@ -24,7 +24,6 @@ Partial Module PVTLab
 		Dim nAmtsNPara As Integer
 		Dim nTries As Object
 		Dim sListItems As String
-		Dim val_renamed As String
 		Dim stemp As Object
 		Dim TFrom As String
 		Dim rtemp(4) As Double
@@ -33,7 +32,7 @@ Partial Module PVTLab
 		' Shared scratch buffer for every list parsed below, indexes 1 to 296. Each list is copied
 		' out before the next parse reuses it, so no list may exceed 296 entries.
 		Dim nstr(296) As Object
-		Dim unit_renamed As String = ""
+		Dim AmountUnit As String = ""
 		Dim nIndex As Integer
 		Dim sToken As String
         Dim ExistingComp As String = ""
@@ -383,12 +382,12 @@ Partial Module PVTLab
 		nStartIdx = SearchAKeyword(ListOutput, "UNITS FOR TOTAL FLUID AMOUNTS:", TempStr, 1)
 		sToken = Trim(TempStr)
 		
-		Call CheckUnitAmounts(sToken, unit_renamed, IndUnitLiqAmt, ListUnitAmt)
+		Call CheckUnitAmounts(sToken, AmountUnit, IndUnitLiqAmt, ListUnitAmt)
 		
 		' The unit counts as a percent when it equals InputUnits(2) with " %" appended. A percent
 		' selects index 1 on all four liquid separator combos and clears grPVTAmountUnit; any
 		' other unit selects index 0.
-		If UCase(InputUnits(2)) = UCase(unit_renamed) & " %" Then
+		If UCase(InputUnits(2)) = UCase(AmountUnit) & " %" Then
 			For j = 1 To 4
 				With frm
                     .cboSeparatorLiquid(j).SelectedIndex = 1
@@ -415,9 +414,9 @@ Partial Module PVTLab
             sToken = Trim(TempStr)
 
             If Trim(sToken) <> "" Then
-                Call CheckUnitAmounts(sToken, unit_renamed, IndUnitLiqAmt, ListUnitAmt)
+                Call CheckUnitAmounts(sToken, AmountUnit, IndUnitLiqAmt, ListUnitAmt)
 
-                If UCase(InputUnits(2)) = UCase(unit_renamed) & " %" Then
+                If UCase(InputUnits(2)) = UCase(AmountUnit) & " %" Then
                     For j = 1 To 3 Step 2
                         With frm
                             .cboSeparatorPara(j).SelectedIndex = 1
@@ -443,17 +442,17 @@ Partial Module PVTLab
 
                 If Trim(sToken) <> "" Then
                     grPVTParaFraction = True
-                    Call CheckUnitAmounts(sToken, unit_renamed, IndUnitLiqAmt, ListUnitAmt)
+                    Call CheckUnitAmounts(sToken, AmountUnit, IndUnitLiqAmt, ListUnitAmt)
 
                     ' A fraction unit matching neither InputFracUnits entry leaves the labels
                     ' unchanged and grPVTAmountUnitParaf at True.
-                    If UCase(InputUnits(2)) = UCase(unit_renamed) & " %" Then
+                    If UCase(InputUnits(2)) = UCase(AmountUnit) & " %" Then
                         frm.lblParaffin(2).Text = InputFracUnits(2)
                         frm.lblParaffin(4).Text = InputFracUnits(2)
 
                         grPVTAmountUnitParaf = False
 
-                    ElseIf UCase(InputUnits(1)) = UCase(unit_renamed) & " %" Then
+                    ElseIf UCase(InputUnits(1)) = UCase(AmountUnit) & " %" Then
                         frm.lblParaffin(2).Text = InputFracUnits(1)
                         frm.lblParaffin(4).Text = InputFracUnits(1)
 
@@ -751,13 +750,13 @@ Partial Module PVTLab
 
         nStartIdx = SearchAKeyword(ListOutput, "UNITS FOR GAS AMOUNTS:", TempStr, 1)
         sToken = Trim(TempStr)
-        Call CheckUnitAmounts(sToken, unit_renamed, IndUnitGasAmt, ListUnitAmt)
+        Call CheckUnitAmounts(sToken, AmountUnit, IndUnitGasAmt, ListUnitAmt)
 
         If nParaffins Then
 
             ' Here a percent match selects index 0, the reverse of the liquid combos. The
             ' n-paraffin form uses gas combos 3 and 4, the other form uses 2 and 4.
-            If UCase(InputUnits(1)) = UCase(unit_renamed) & " %" Then
+            If UCase(InputUnits(1)) = UCase(AmountUnit) & " %" Then
                 frm.cboSeparatorGas(3).SelectedIndex = 0 ' mass %
                 frm.cboSeparatorGas(4).SelectedIndex = 0
             Else
@@ -767,7 +766,7 @@ Partial Module PVTLab
 
         Else
 
-            If UCase(InputUnits(1)) = UCase(unit_renamed) & " %" Then
+            If UCase(InputUnits(1)) = UCase(AmountUnit) & " %" Then
                 frm.cboSeparatorGas(2).SelectedIndex = 0 ' mass %
                 frm.cboSeparatorGas(4).SelectedIndex = 0 ' mass %
             Else
@@ -834,9 +833,7 @@ Partial Module PVTLab
                 sToken = vbNullString
             End If
         Else
-            val_renamed = "007732-18-5"
-
-            If ComponentExists(val_renamed, nmon, ExistingComp) Then ' Water is present in gComponents
+            If ComponentExists("007732-18-5", nmon, ExistingComp) Then ' Water is present in gComponents
 
                 frm.cbxWaterPresent.CheckState = System.Windows.Forms.CheckState.Checked
             End If
@@ -870,9 +867,9 @@ Partial Module PVTLab
             Next j
         End If
 
-        rtemp(2) = CDbl(0)
-        rtemp(3) = CDbl(0)
-        rtemp(4) = CDbl(0)
+        rtemp(2) = 0
+        rtemp(3) = 0
+        rtemp(4) = 0
 
         NumLiqComps = 0
         nNumParaffinComps = 0

@@ -278,8 +278,8 @@ Friend Class frmBlendFluids
 	End Sub
 	
 	Private Sub cmdBrowse_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdBrowse.Click
-		' Any error ends the handler silently through err_Renamed.
-		On Error GoTo err_Renamed
+		' Any error ends the handler silently through ErrHandler.
+		On Error GoTo ErrHandler
 		Dim Index As Short
 		Dim CmtFileName, file As String
 		Dim Title As String = "Multiflash Problem Setup File"
@@ -299,8 +299,8 @@ Friend Class frmBlendFluids
 		' An empty box suggests the next default file name. This uses up a sequence number even
 		' when the dialog is cancelled.
 		If CmtFileName = vbNullString Then
-			ProblemFileSeqNo = CInt(ProblemFileSeqNo) + 1
-			CmtFileName = CStr(CStr(ProblemFileDefName & CStr(ProblemFileSeqNo)) & "." & ProblemFileExtension)
+			ProblemFileSeqNo = ProblemFileSeqNo + 1
+			CmtFileName = ProblemFileDefName & CStr(ProblemFileSeqNo) & "." & ProblemFileExtension
 		End If
 		frmMFWin.cdbFileOpen.FileName = CmtFileName
 		If frmMFWin.cdbFileOpen.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -309,7 +309,7 @@ Friend Class frmBlendFluids
 			' The snapshot is written too, so Cancel keeps a browsed name.
 			FluidFileName(Index) = file
 		End If
-err_Renamed: 
+ErrHandler: 
 	End Sub
 	
 	Private Sub cmdcancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click

@@ -19,7 +19,7 @@ Partial Friend Class frmInhibitorCalc
     Private Sub cmdAdd_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAdd.Click
         ' Write out the inhibitor data to Multiflash
         Dim Sendcmd As String
-        Dim loop_Renamed, dummyInt, CmdStatus, InhibitorCode As Integer
+        Dim i, dummyInt, CmdStatus, InhibitorCode As Integer
         Dim SelectedDbk, InhibitorTab, SalinityTab As Integer
         Dim TextNo As Double
         Dim TextVar(5) As String
@@ -59,27 +59,27 @@ Partial Friend Class frmInhibitorCalc
             Exit Sub
         End If
         ' Check entered values of Methanol, MEG, DEG, TEG, Ethanol
-        For loop_Renamed = 1 To 5
+        For i = 1 To 5
             ' Indexes 1 to 5 of TextVar, txtInhibitorValue, lblInhibitorName, CompConstNo and
             ' CompName must refer to the same inhibitor. Index 0 is never used.
-            TextVar(loop_Renamed) = Trim(txtInhibitorValue(loop_Renamed).Text)
-            If TextVar(loop_Renamed) <> vbNullString Then
-                If Not IsNumeric(TextVar(loop_Renamed)) Then
-                    MsgBox("Entry for " & lblInhibitorName(loop_Renamed).Text & " is not a valid number", MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, "Multiflash")
+            TextVar(i) = Trim(txtInhibitorValue(i).Text)
+            If TextVar(i) <> vbNullString Then
+                If Not IsNumeric(TextVar(i)) Then
+                    MsgBox("Entry for " & lblInhibitorName(i).Text & " is not a valid number", MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, "Multiflash")
                     Exit Sub
                 Else
-                    TextNo = MF_CDbl(TextVar(loop_Renamed))
+                    TextNo = MF_CDbl(TextVar(i))
                     ' The range is 0 to 100 inclusive, so an entry of 0 still counts as an entered
                     ' inhibitor. Blank boxes are skipped and not counted.
                     If TextNo < 0 Or TextNo > 100 Then
-                        MsgBox("Invalid entry for " & lblInhibitorName(loop_Renamed).Text, MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, "Multiflash")
+                        MsgBox("Invalid entry for " & lblInhibitorName(i).Text, MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, "Multiflash")
                         Exit Sub
                     Else
                         EnteredInhibitor = True
                     End If
                 End If
             End If
-        Next loop_Renamed
+        Next i
         ' Check that user has entered something for inhibitor
         If Not EnteredInhibitor And InhibitorTab = SaltInput.IonAnalysis Then
             MsgBox("You have not specified any inhibitor component.", MsgBoxStyle.Information + MsgBoxStyle.OKOnly, "Multiflash")
@@ -88,35 +88,35 @@ Partial Friend Class frmInhibitorCalc
             SaltFormNo = ""
             ' The Tag of the checked basis option becomes the first token of the inhibitor
             ' command. If no option is checked, the token is empty.
-            For loop_Renamed = 1 To 3
-                If optBasis(loop_Renamed).Checked Then
-                    SaltFormNo = CStr(optBasis(loop_Renamed).Tag)
+            For i = 1 To 3
+                If optBasis(i).Checked Then
+                    SaltFormNo = CStr(optBasis(i).Tag)
                     Exit For
                 End If
-            Next loop_Renamed
+            Next i
             inhib = ""
             salt = ""
             If EnteredInhibitor And InhibitorTab = SaltInput.IonAnalysis Then
                 InhibitorClick = True
                 ' Build command for multiflash to update inhibitor flowrates
                 Sendcmd = "inhibitor " & SaltFormNo
-                For loop_Renamed = 1 To 5
-                    If Len(TextVar(loop_Renamed)) <> 0 Then
+                For i = 1 To 5
+                    If Len(TextVar(i)) <> 0 Then
                         ' Percent is sent as a fraction, so 25 becomes 0.25. Str always writes a
                         ' period as the decimal separator, whatever the culture.
-                        TextNo = MF_CDbl(TextVar(loop_Renamed)) / 100
-                        TextVar(loop_Renamed) = Str(TextNo)
+                        TextNo = MF_CDbl(TextVar(i)) / 100
+                        TextVar(i) = Str(TextNo)
                         ' The component is matched by its constant number. When it is found, inhib
                         ' receives the engine's name for it; otherwise the component is defined
                         ' under CompName. A failed define stops before any inhibitor command is
                         ' sent, though components defined earlier in this loop stay defined.
-                        If Not ComponentExists(CompConstNo(loop_Renamed), InhibitorCode, inhib) Then
-                            If Not DefineComponent(CompName(loop_Renamed)) Then
+                        If Not ComponentExists(CompConstNo(i), InhibitorCode, inhib) Then
+                            If Not DefineComponent(CompName(i)) Then
                                 UpdateInputDisplay()
                                 UpdateInputDisplayStr()
                                 Exit Sub
                             Else
-                                inhib = CompName(loop_Renamed)
+                                inhib = CompName(i)
                             End If
                         End If
                         ' The stream type receives the bare name. Quoting must come after this
@@ -125,9 +125,9 @@ Partial Friend Class frmInhibitorCalc
                         inhib = """" & inhib & """"
                         ' Pairs are appended as name then fraction, so two entries give a command
                         ' of the form inhibitor <basis> "methanol" 0.25 "meg" 0.1.
-                        Sendcmd = Sendcmd & " " & inhib & " " & TextVar(loop_Renamed)
+                        Sendcmd = Sendcmd & " " & inhib & " " & TextVar(i)
                     End If
-                Next loop_Renamed
+                Next i
                 Sendcmd = Sendcmd & ";"
                 MFCmdIn(Sendcmd, CmdStatus, dummyInt)
                 Me.Cursor = Cursors.Default
@@ -210,14 +210,14 @@ Partial Friend Class frmInhibitorCalc
     Private Sub InitialiseInhibitorSalinity(ByRef OptionClear As Integer)
         ' Initialises the inhibitor panels depending on the panel clicked
         ' when the latter calls this routine.
-        Dim loop_Renamed As Integer
+        Dim i As Integer
         ' An OptionClear of 1 clears the inhibitor fields, 2 clears only the visible salinity
         ' page, and any other value clears everything.
         If OptionClear = 1 Then
             txtWater.Text = vbNullString
-            For loop_Renamed = 1 To 5
-                txtInhibitorValue(loop_Renamed).Text = vbNullString
-            Next loop_Renamed
+            For i = 1 To 5
+                txtInhibitorValue(i).Text = vbNullString
+            Next i
             optBasis(1).Checked = True
         ElseIf OptionClear = 2 Then
             If tbsSalinityCalc.SelectedIndex = 1 Then
@@ -225,18 +225,18 @@ Partial Friend Class frmInhibitorCalc
                 txtTDS.Text = CStr(0)
                 txtSgOfSolution.Text = vbNullString
             ElseIf tbsSalinityCalc.SelectedIndex = 0 Then
-                For loop_Renamed = 1 To MAXIONS
+                For i = 1 To MAXIONS
                     ' Sheet rows are 0-based, and column 1 holds the entered values.
-                    fpsIonAnalysis.ActiveSheet.SetText(loop_Renamed - 1, 1, vbNullString)
-                Next loop_Renamed
+                    fpsIonAnalysis.ActiveSheet.SetText(i - 1, 1, vbNullString)
+                Next i
                 txtDensity.Text = vbNullString
                 If tbsInhibitorCalc.SelectedIndex = 2 Then
                     optIonsOutput(0).Checked = True
                 End If
             ElseIf tbsSalinityCalc.SelectedIndex = 2 Then
-                For loop_Renamed = 1 To MAXSALTS
-                    fpsSaltAnalysis.ActiveSheet.SetText(loop_Renamed - 1, 1, vbNullString)
-                Next loop_Renamed
+                For i = 1 To MAXSALTS
+                    fpsSaltAnalysis.ActiveSheet.SetText(i - 1, 1, vbNullString)
+                Next i
                 OptMass.Checked = True
                 If tbsInhibitorCalc.SelectedIndex = 2 Then
                     optIonsOutput(3).Checked = True
@@ -245,19 +245,19 @@ Partial Friend Class frmInhibitorCalc
         Else
             ' Initialize everything
             txtWater.Text = vbNullString
-            For loop_Renamed = 1 To 5
-                txtInhibitorValue(loop_Renamed).Text = vbNullString
-            Next loop_Renamed
+            For i = 1 To 5
+                txtInhibitorValue(i).Text = vbNullString
+            Next i
             optBasis(1).Checked = True
             txtTDS.Text = CStr(0)
             txtSgOfSolution.Text = vbNullString
-            For loop_Renamed = 1 To MAXIONS
-                fpsIonAnalysis.ActiveSheet.SetText(loop_Renamed - 1, 1, vbNullString)
-            Next loop_Renamed
+            For i = 1 To MAXIONS
+                fpsIonAnalysis.ActiveSheet.SetText(i - 1, 1, vbNullString)
+            Next i
             txtDensity.Text = vbNullString
-            For loop_Renamed = 1 To MAXSALTS
-                fpsSaltAnalysis.ActiveSheet.SetText(loop_Renamed - 1, 1, vbNullString)
-            Next loop_Renamed
+            For i = 1 To MAXSALTS
+                fpsSaltAnalysis.ActiveSheet.SetText(i - 1, 1, vbNullString)
+            Next i
             OptMass.Checked = True
         End If
     End Sub
@@ -303,7 +303,7 @@ Partial Friend Class frmInhibitorCalc
         End If
     End Sub
     Private Sub tbsInhibitorCalc_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles tbsInhibitorCalc.SelectedIndexChanged
-        Dim loop_Renamed, CurrentTab As Integer
+        Dim i, CurrentTab As Integer
         CurrentTab = tbsInhibitorCalc.SelectedIndex + 1
         ' The NaCl and salt model frames appear only on the second inhibitor tab.
         If CurrentTab = 2 Then
@@ -315,26 +315,26 @@ Partial Friend Class frmInhibitorCalc
             frmNaClEq.Visible = False
             frm_SaltModel_pic2.Visible = False
         End If
-        For loop_Renamed = 1 To 2
-            If CurrentTab = loop_Renamed Then
-                picInhibitorCalc(loop_Renamed).Visible = True
+        For i = 1 To 2
+            If CurrentTab = i Then
+                picInhibitorCalc(i).Visible = True
             Else
-                picInhibitorCalc(loop_Renamed).Visible = False
+                picInhibitorCalc(i).Visible = False
             End If
-        Next loop_Renamed
+        Next i
         ' CurrentTab is 1-based to match the panel arrays.
         picInhibitorCalc(CurrentTab).BringToFront()
     End Sub
     Private Sub tbsSalinityCalc_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles tbsSalinityCalc.SelectedIndexChanged
-        Dim loop_Renamed, CurrentTab As Integer
+        Dim i, CurrentTab As Integer
         CurrentTab = tbsSalinityCalc.SelectedIndex + 1
-        For loop_Renamed = 1 To 3
-            If CurrentTab = loop_Renamed Then
-                picSalinityCalc(loop_Renamed).Visible = True
+        For i = 1 To 3
+            If CurrentTab = i Then
+                picSalinityCalc(i).Visible = True
             Else
-                picSalinityCalc(loop_Renamed).Visible = False
+                picSalinityCalc(i).Visible = False
             End If
-        Next loop_Renamed
+        Next i
         picSalinityCalc(CurrentTab).BringToFront()
     End Sub
 	Private Sub txtWater_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtWater.TextChanged
@@ -449,7 +449,7 @@ Partial Friend Class frmInhibitorCalc
     End Sub
     Private Sub FormLoad_Routine()
         Dim X1, Y1 As Single
-        Dim loop_Renamed As Integer
+        Dim i As Integer
         'Right align the form to the right of the screen and just a little out of the way at the top
         Call PosForm(Me.Height, Me.Width, Y1, X1)
         Me.Top = Y1
@@ -473,25 +473,25 @@ Partial Friend Class frmInhibitorCalc
         CompName(4) = "teg"
         CompName(5) = "ethanol"
         ' Only the first two data banks are offered, and only the enabled ones.
-        For loop_Renamed = 1 To 2
-            If DBankEnabled(loop_Renamed) Then
-                cboDataBank.Items.Add((DBankDescription(loop_Renamed)))
+        For i = 1 To 2
+            If DBankEnabled(i) Then
+                cboDataBank.Items.Add((DBankDescription(i)))
             End If
-        Next loop_Renamed
+        Next i
         txtTDS.Text = CStr(0)
         'resize the tab control at runtime as it is graphical by nature and thus sensitive to sizing
         tbsInhibitorCalc.Width = 433
         tbsInhibitorCalc.Height = 433
         tbsInhibitorCalc.Left = 14
         tbsInhibitorCalc.Top = 41
-        For loop_Renamed = 1 To 2
+        For i = 1 To 2
             ' this is the size of the tabcontrols page (the frame)
-            picInhibitorCalc(loop_Renamed).Width = tbsInhibitorCalc.TabPages(0).Width
-            picInhibitorCalc(loop_Renamed).Height = tbsInhibitorCalc.TabPages(0).Height
+            picInhibitorCalc(i).Width = tbsInhibitorCalc.TabPages(0).Width
+            picInhibitorCalc(i).Height = tbsInhibitorCalc.TabPages(0).Height
             ' compensated for the slant and the top of the tab control but not the
             ' left--this is the reason for adding the width difference for the tabs
-            picInhibitorCalc(loop_Renamed).Location = New System.Drawing.Point(tbsInhibitorCalc.Location.X + 5, tbsInhibitorCalc.TabPages(0).Top + tbsInhibitorCalc.Top)
-        Next loop_Renamed
+            picInhibitorCalc(i).Location = New System.Drawing.Point(tbsInhibitorCalc.Location.X + 5, tbsInhibitorCalc.TabPages(0).Top + tbsInhibitorCalc.Top)
+        Next i
         picInhibitorCalc(1).Visible = True
         picInhibitorCalc(1).BringToFront()
         'resize the tab control at runtime as it is graphical by nature and thus sensitive to sizing
@@ -499,14 +499,14 @@ Partial Friend Class frmInhibitorCalc
         tbsSalinityCalc.Height = 433
         tbsSalinityCalc.Left = 10
         tbsSalinityCalc.Top = 3
-        For loop_Renamed = 1 To 3
+        For i = 1 To 3
             ' this is the size of the tabcontrols page (the frame)
-            picSalinityCalc(loop_Renamed).Width = tbsSalinityCalc.TabPages(0).Width - 10
-            picSalinityCalc(loop_Renamed).Height = tbsSalinityCalc.TabPages(0).Height
+            picSalinityCalc(i).Width = tbsSalinityCalc.TabPages(0).Width - 10
+            picSalinityCalc(i).Height = tbsSalinityCalc.TabPages(0).Height
             ' compensated for the slant and the top of the tab control but not the
             ' left--this is the reason for adding the width difference for the tabs
-            picSalinityCalc(loop_Renamed).Location = New System.Drawing.Point(tbsSalinityCalc.Location.X + 5, tbsSalinityCalc.TabPages(0).Top + tbsSalinityCalc.Top)
-        Next loop_Renamed
+            picSalinityCalc(i).Location = New System.Drawing.Point(tbsSalinityCalc.Location.X + 5, tbsSalinityCalc.TabPages(0).Top + tbsSalinityCalc.Top)
+        Next i
         picSalinityCalc(1).Visible = True
         picSalinityCalc(1).BringToFront()
         fpsIonAnalysis.Height = GetSpreadHeight(fpsIonAnalysis, MAXIONS)

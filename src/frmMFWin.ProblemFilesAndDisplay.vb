@@ -178,9 +178,9 @@ DisplayRecentFilesError:
 	
     Private Sub LoadProblemFile(ByRef aFileName As String, ByRef aDisplayName As Boolean, Optional ByVal tempfile As Boolean = False)
         Dim bTitleSet As Boolean, Columns() As String, row() As String
-        Dim sMsgBuffer As String, IERR As Integer, aStr As String
+        Dim sMsgBuffer As String, IERR As Integer
         Dim buff As String, nErrors As Integer
-        Dim len_Renamed As Integer
+        Dim nameLen As Integer
 
         buff = ""
 
@@ -196,13 +196,12 @@ DisplayRecentFilesError:
         'the following lines will extract the real string if needed
 
         If InStr(aFileName, Chr(34)) = 1 Then 'Found quote at start of string
-            len_Renamed = Len(aFileName)
+            nameLen = Len(aFileName)
             ' Quotes are stripped only when they sit at both ends and enclose at least one
             ' character. For example, "C:\d\a.mfl" in quotes becomes C:\d\a.mfl.
-            If len_Renamed > 2 And Mid(aFileName, len_Renamed, 1) = Chr(34) Then
+            If nameLen > 2 And Mid(aFileName, nameLen, 1) = Chr(34) Then
                 ' Found quote at end of string, this should be the case
-                aStr = Mid(aFileName, 2, len_Renamed - 2)
-                aFileName = aStr
+                aFileName = Mid(aFileName, 2, nameLen - 2)
             End If
         End If
 

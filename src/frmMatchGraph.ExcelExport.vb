@@ -51,7 +51,7 @@ Partial Friend Class frmMatchGraph
 			Err.Clear()
 			' From here on, any failure jumps to the handler, which reports the error and resets
 			' the cursor.
-			On Error GoTo MyErrorHandler_Renamed
+			On Error GoTo MyErrorHandler
 			mApp.Visible = False    'We don't need to display the Excel app because this causes a co-operative error
 
 			ocBook = mApp.Workbooks.add
@@ -300,19 +300,19 @@ Partial Friend Class frmMatchGraph
 			mApp.UserControl = True
 		End If
 
-MyExit_Renamed: 
+MyExit: 
 		Me.Cursor = System.Windows.Forms.Cursors.Default
 		Exit Sub
 
-MyErrorHandler_Renamed: 
+MyErrorHandler: 
 		MsgBox("Unable to export results to excel because of the error: " & vbCrLf & ErrorToString(), MsgBoxStyle.Exclamation)
 		If ExcelAlreadyRunning = False Then
 			If Not ocBook Is Nothing Then ocBook.Close(False)
 			mApp.Visible = True
-			GoTo MyExit_Renamed
+			GoTo MyExit
 		End If
 		mApp.DisplayAlerts = False
 		mApp.Quit()
-		GoTo MyExit_Renamed
+		GoTo MyExit
 	End Sub
 End Class

@@ -528,7 +528,7 @@ Friend Class frmOLGA
         '  reads in the PVT table file name.
         On Error GoTo ErrorRoutine
         '
-        Dim FILECHoSEN As String
+        Dim FileChosen As String
         Dim OpenFLTitle As String
 
         OpenFLTitle = "Olga PVT Table File"
@@ -539,17 +539,17 @@ Friend Class frmOLGA
         Dim sFilter As String = "Olga PVT table files (*.tab)|*.tab|All files (*.*)|*.*"
         frmMFWin.cdbFileOpen.Filter = sFilter
         frmMFWin.cdbFileOpen.DefaultExt = OlgaFileExtension
-        FILECHoSEN = Trim$(txtFileName.Text)
-        If FILECHoSEN = vbNullString Then
+        FileChosen = Trim$(txtFileName.Text)
+        If FileChosen = vbNullString Then
             ' When the box is empty a default name is proposed. The sequence number advances even
             ' if the dialog is then cancelled.
             OlgaFileSeqNo = OlgaFileSeqNo + 1
-            FILECHoSEN = OlgaFileDefName & CStr(OlgaFileSeqNo) & "." & OlgaFileExtension
+            FileChosen = OlgaFileDefName & CStr(OlgaFileSeqNo) & "." & OlgaFileExtension
         End If
-        frmMFWin.cdbFileOpen.FileName = FILECHoSEN
+        frmMFWin.cdbFileOpen.FileName = FileChosen
         If frmMFWin.cdbFileOpen.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            FILECHoSEN = frmMFWin.cdbFileOpen.FileName
-            txtFileName.Text = FILECHoSEN
+            FileChosen = frmMFWin.cdbFileOpen.FileName
+            txtFileName.Text = FileChosen
         End If
 ErrorRoutine:
     End Sub
@@ -561,7 +561,7 @@ ErrorRoutine:
         '
         On Error GoTo ErrorRoutine
         '
-        Dim FILECHoSEN As String
+        Dim FileChosen As String
         Dim OpenFLTitle As String
 
         OpenFLTitle = "Olga Hydrate Formation File"
@@ -572,15 +572,15 @@ ErrorRoutine:
         Dim sFilter As String = "Olga hydrate formation files (*.hyd)|*.hyd|All files (*.*)|*.*"
         frmMFWin.cdbFileOpen.Filter = sFilter
         frmMFWin.cdbFileOpen.DefaultExt = OlgaHydrateFileExtension
-        FILECHoSEN = Trim$(txtHydrateFileName.Text)
-        If FILECHoSEN = vbNullString Then
+        FileChosen = Trim$(txtHydrateFileName.Text)
+        If FileChosen = vbNullString Then
             OlgaHydrateFileSeqNo = OlgaHydrateFileSeqNo + 1
-            FILECHoSEN = OlgaHydrateFileDefName & CStr(OlgaHydrateFileSeqNo) & "." & OlgaHydrateFileExtension
+            FileChosen = OlgaHydrateFileDefName & CStr(OlgaHydrateFileSeqNo) & "." & OlgaHydrateFileExtension
         End If
-        frmMFWin.cdbFileOpen.FileName = FILECHoSEN
+        frmMFWin.cdbFileOpen.FileName = FileChosen
         If frmMFWin.cdbFileOpen.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            FILECHoSEN = frmMFWin.cdbFileOpen.FileName
-            txtHydrateFileName.Text = FILECHoSEN
+            FileChosen = frmMFWin.cdbFileOpen.FileName
+            txtHydrateFileName.Text = FileChosen
         End If
 ErrorRoutine:
     End Sub
@@ -592,7 +592,7 @@ ErrorRoutine:
         '
         On Error GoTo ErrorRoutine
         '
-        Dim FILECHoSEN As String
+        Dim FileChosen As String
         Dim OpenFLTitle As String
 
         OpenFLTitle = "Olga Wax Formation File"
@@ -603,15 +603,15 @@ ErrorRoutine:
         Dim sFilter As String = "Olga wax formation files (*.wax)|*.wax|All files (*.*)|*.*"
         frmMFWin.cdbFileOpen.Filter = sFilter
         frmMFWin.cdbFileOpen.DefaultExt = OlgaWaxFileExtension
-        FILECHoSEN = Trim$(txtWaxFileName.Text)
-        If FILECHoSEN = vbNullString Then
+        FileChosen = Trim$(txtWaxFileName.Text)
+        If FileChosen = vbNullString Then
             OlgaWaxFileSeqNo = OlgaWaxFileSeqNo + 1
-            FILECHoSEN = OlgaWaxFileDefName & CStr(OlgaWaxFileSeqNo) & "." & OlgaWaxFileExtension
+            FileChosen = OlgaWaxFileDefName & CStr(OlgaWaxFileSeqNo) & "." & OlgaWaxFileExtension
         End If
-        frmMFWin.cdbFileOpen.FileName = FILECHoSEN
+        frmMFWin.cdbFileOpen.FileName = FileChosen
         If frmMFWin.cdbFileOpen.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            FILECHoSEN = frmMFWin.cdbFileOpen.FileName
-            txtWaxFileName.Text = FILECHoSEN
+            FileChosen = frmMFWin.cdbFileOpen.FileName
+            txtWaxFileName.Text = FileChosen
         End If
 ErrorRoutine:
     End Sub
@@ -626,9 +626,9 @@ ErrorRoutine:
         Dim StCp As String
         Dim RcmL, RcmP As String
         Dim FileNotEx, UTemp, TempF, iden As String
-        Dim ES As Boolean
+        Dim LgstSelected As Boolean
         Dim multiphase As Boolean
-        Dim IvI, CCf, NParaffin As Boolean
+        Dim WaxPhaseFound, LiquidPhaseFound, NParaffin As Boolean
         Dim WaxType As Integer
         Dim kph As Integer
         Dim PY, MY, UY As String
@@ -658,12 +658,12 @@ ErrorRoutine:
         '
         'check whether models / phases are defined
         '
-        Dim IvVi, IvvP As Boolean
+        Dim ThermModelFound, ViscModelFound As Boolean
 
-        ES = False
+        LgstSelected = False
 
-        IvVi = False
-        IvvP = False
+        ThermModelFound = False
+        ViscModelFound = False
         MFGetPDsEx()
         'gets phase data
         If gNPD <= 0 Then
@@ -675,33 +675,33 @@ ErrorRoutine:
         ' model only produces a warning.
         For J = 1 To gNPD
             If gPDPhaseType(J) = "GAS" Or gPDPhaseType(J) = "LIQUID" Then
-                If Trim$(gPDViscModName(J)) <> "" Then IvvP = True
-                If Trim$(gPDThermModName(J)) <> "" Then IvVi = True
+                If Trim$(gPDViscModName(J)) <> "" Then ViscModelFound = True
+                If Trim$(gPDThermModName(J)) <> "" Then ThermModelFound = True
 
                 If gPDSTModName(J) <> vbNullString Then
-                    If Not ES Then
-                        ES = gPDSTModName(J).Contains("MLGST")
+                    If Not LgstSelected Then
+                        LgstSelected = gPDSTModName(J).Contains("MLGST")
                     End If
                 End If
             End If
         Next J
-        If IvvP = False Or IvVi = False Then
-            If Not IvvP And Not IvVi Then
+        If ViscModelFound = False Or ThermModelFound = False Then
+            If Not ViscModelFound And Not ThermModelFound Then
                 MsgBox("Viscosity and thermal conductvity models are not defined", _
                     MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Multiflash")
                 Exit Sub
-            ElseIf Not IvvP Then
+            ElseIf Not ViscModelFound Then
                 MsgBox("Viscosity model is not defined", _
                     MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Multiflash")
                 Exit Sub
-            ElseIf Not IvVi Then
+            ElseIf Not ThermModelFound Then
                 MsgBox("Thermal conductvity model is not defined", _
                     MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Multiflash")
                 Exit Sub
             End If
         End If
 
-        If ES Then MsgBox("The linear gradient theory (LGST) surface" & _
+        If LgstSelected Then MsgBox("The linear gradient theory (LGST) surface" & _
                 " tension model is selected. " & vbCrLf & _
                 "Surface tension values outside the phase envelope" & _
                 " will *not* be calculated.", MsgBoxStyle.Exclamation)
@@ -778,10 +778,10 @@ ErrorRoutine:
                     End If
                 End If
                 MFGetPDsEx()
-                IvI = False : CCf = False
+                WaxPhaseFound = False : LiquidPhaseFound = False
                 WaxType = 0
-                ' CCf means some liquid phase has a key component other than asphaltene or water
-                ' (matched by name or CAS number). IvI means a SOLIDSOLUTION or MULTISOLID phase exists. WaxType
+                ' LiquidPhaseFound means some liquid phase has a key component other than asphaltene or water
+                ' (matched by name or CAS number). WaxPhaseFound means a SOLIDSOLUTION or MULTISOLID phase exists. WaxType
                 ' keeps the last solid phase type found in gPD order.
                 For I = 1 To gNPD
                     If gPDPhaseType(I) = "LIQUID" And _
@@ -789,19 +789,19 @@ ErrorRoutine:
                     gPDKeyComp(I) <> "WATER" And _
                     gPDKeyComp(I) <> "007732-18-5" _
                     Then
-                        CCf = True
+                        LiquidPhaseFound = True
                     ElseIf gPDPhaseType(I) = "SOLIDSOLUTION" Then
-                        IvI = True
+                        WaxPhaseFound = True
                         WaxType = 1
                     ElseIf gPDPhaseType(I) = "MULTISOLID" Then
-                        IvI = True
+                        WaxPhaseFound = True
                         WaxType = 2
                     End If
                 Next I
                 ' When both the wax phase and the liquid phase are missing, the message names the
                 ' missing wax.
-                If Not IvI Or Not CCf Then
-                    If Not IvI Then
+                If Not WaxPhaseFound Or Not LiquidPhaseFound Then
+                    If Not WaxPhaseFound Then
                         UTemp = "No wax"
                     Else
                         UTemp = "No liquid"

@@ -305,18 +305,18 @@ Friend Class frmTolCalc
 		Dim currTab As TabPage = tabCtl.TabPages(e.Index)
 		Dim bgColor As SolidBrush = New SolidBrush(System.Drawing.Color.FromKnownColor(System.Drawing.KnownColor.Control))
 		Dim fgColor As SolidBrush = New SolidBrush(System.Drawing.Color.Black)
-		Dim textFormating As StringFormat = New StringFormat()
+		Dim textFormatting As StringFormat = New StringFormat()
 		Dim tbRect As Rectangle = tabCtl.GetTabRect(e.Index)
-		textFormating.Alignment = System.Drawing.StringAlignment.Center
-		textFormating.LineAlignment = System.Drawing.StringAlignment.Center
+		textFormatting.Alignment = System.Drawing.StringAlignment.Center
+		textFormatting.LineAlignment = System.Drawing.StringAlignment.Center
 		If (e.State And System.Windows.Forms.DrawItemState.Selected) <> 0 Then
 			' The selected tab is drawn 2 pixels larger on each side.
 			tbRect.Inflate(2, 2)
 		End If
 		e.Graphics.FillRectangle(bgColor, tbRect)
-		e.Graphics.DrawString(currTab.Text, e.Font, fgColor, tbRect, textFormating)
+		e.Graphics.DrawString(currTab.Text, e.Font, fgColor, tbRect, textFormatting)
 		bgColor.Dispose()
 		fgColor.Dispose()
-		textFormating.Dispose()
+		textFormatting.Dispose()
 	End Sub
 End Class
