@@ -232,7 +232,6 @@ Partial Module MFWin
         Dim OutText As String
         Dim N3 As Integer
         Dim TitleLen As Integer
-        Dim aTitleLen As String
         Dim aTitlePart As String
         Dim aCommand As String
         Dim NErrs As Integer, NCmds As Integer
@@ -257,8 +256,7 @@ Partial Module MFWin
                 N3 = InStr(N2 + 1, OutText, Chr(34))
                 If N3 = 0 Then Exit Do
 
-                aTitleLen = Mid(OutText, (N2 + 1), (N3 - N2 - 1))
-                aTitlePart = aTitlePart & aTitleLen
+                aTitlePart = aTitlePart & Mid(OutText, (N2 + 1), (N3 - N2 - 1))
 
                 N1 = N3 + 1
             Loop

@@ -76,14 +76,14 @@ Partial Module PVTLab
     Public Sub UpDownStartComp_Click(ByRef nParaffins As Boolean, ByRef mAction As Integer)
         Dim I As Integer
         Dim J As Integer
-        Dim vDirection As Integer
+        Dim vEndIndex As Integer
         Dim myValue As String
         Dim Found As Boolean = False
         Dim frm As Object
         If mAction = 1 Then
-            vDirection = MAXCOMPONENTS
+            vEndIndex = MAXCOMPONENTS
         ElseIf mAction = -1 Then
-            vDirection = 1
+            vEndIndex = 1
         End If
         If nParaffins Then
             frm = My.Forms.frmPVTLabFluidAnalysisNPar
@@ -96,7 +96,7 @@ Partial Module PVTLab
         For I = 1 To MAXCOMPONENTS
             ' The text is upper-cased before comparing, so only upper-case list entries can match.
             If gComponents(I) = myValue Then
-                For J = I + mAction To vDirection Step mAction
+                For J = I + mAction To vEndIndex Step mAction
                     ' Only "C" followed by a number counts, so "C10" qualifies and "CO2" is
                     ' skipped.
                     If UCase(VB.Left(gComponents(J), 1)) = "C" AndAlso IsNumeric(Mid(gComponents(J), 2)) Then
@@ -115,11 +115,11 @@ Partial Module PVTLab
         If Not Found Then
             ' no neighbour in list, reset loop
             If mAction = -1 Then
-                J = MAXCOMPONENTS : vDirection = 1
+                J = MAXCOMPONENTS : vEndIndex = 1
             ElseIf mAction = 1 Then
-                J = 1 : vDirection = MAXCOMPONENTS
+                J = 1 : vEndIndex = MAXCOMPONENTS
             End If
-            For I = J To vDirection Step mAction
+            For I = J To vEndIndex Step mAction
                 If UCase(VB.Left(gComponents(I), 1)) = "C" AndAlso IsNumeric(Mid(gComponents(I), 2)) Then
                     frm.txtStartComp.Text = gComponents(I)
                     Exit For
@@ -131,14 +131,14 @@ Partial Module PVTLab
     Public Sub UpDownStartNPComp_Click(ByRef nParaffins As Boolean, ByRef mAction As Integer)
         Dim I As Integer
         Dim J As Integer
-        Dim vDirection As Integer
+        Dim vEndIndex As Integer
         Dim myValue As String
         Dim Found As Boolean = False
         Dim frm As Object
         If mAction = 1 Then
-            vDirection = MAXCOMPONENTS
+            vEndIndex = MAXCOMPONENTS
         ElseIf mAction = -1 Then
-            vDirection = 1
+            vEndIndex = 1
         End If
         If nParaffins Then
             frm = My.Forms.frmPVTLabFluidAnalysisNPar
@@ -153,7 +153,7 @@ Partial Module PVTLab
         ' search for value in component array
         For I = 1 To MAXCOMPONENTS
             If gComponents(I) = myValue Then
-                For J = I + mAction To vDirection Step mAction
+                For J = I + mAction To vEndIndex Step mAction
                     If UCase(VB.Left(gComponents(J), 1)) = "C" AndAlso IsNumeric(Mid(gComponents(J), 2)) Then
                         ' Converted back to the "N" form for display.
                         frm.txtStartNPComp.Text = "N" & Mid(gComponents(J), 2)
@@ -167,11 +167,11 @@ Partial Module PVTLab
         If Not Found Then
             ' no neighbour in list, reset loop
             If mAction = -1 Then
-                J = MAXCOMPONENTS : vDirection = 1
+                J = MAXCOMPONENTS : vEndIndex = 1
             ElseIf mAction = 1 Then
-                J = 1 : vDirection = MAXCOMPONENTS
+                J = 1 : vEndIndex = MAXCOMPONENTS
             End If
-            For I = J To vDirection Step mAction
+            For I = J To vEndIndex Step mAction
                 If UCase(VB.Left(gComponents(I), 1)) = "C" AndAlso IsNumeric(Mid(gComponents(I), 2)) Then
                     frm.txtStartNPComp.Text = "N" & Mid(gComponents(I), 2)
                     Exit For

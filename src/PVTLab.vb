@@ -84,9 +84,7 @@ Partial Module PVTLab
         Dim errCode, errPos As Integer
         amfCommand = "Show pvtplot;"
         MFCmdIn(amfCommand, errCode, errPos)
-        Dim Final As Boolean = True
-        Dim Modify As Boolean = True
-        amfOutput = GetNewMFOutput(Final, Modify)
+        amfOutput = GetNewMFOutput(True, True)
         ' Counts are reset so that a section missing from this output does not reuse counts from
         ' the previous plot.
         grMaxCalcSCNPoints = 0
@@ -412,15 +410,11 @@ Partial Module PVTLab
 
         MFCmdIn(amfCommand, errCode, errPos)
         If errCode <> 0 Then
-            Dim Final As Boolean = False
-            Dim Modify As Boolean = True
-            MsgBox(Trim(GetNewMFOutput(Final, Modify)), MsgBoxStyle.Exclamation, "Multiflash")
+            MsgBox(Trim(GetNewMFOutput(False, True)), MsgBoxStyle.Exclamation, "Multiflash")
             Exit Sub
         End If
         'OK, issued 'show allunits amounts' to MF
-        Dim Final1 As Boolean = True
-        Dim Modify1 As Boolean = True
-        amfOutput = GetNewMFOutput(Final1, Modify1)
+        amfOutput = GetNewMFOutput(True, True)
 
         posLim = InStr(amfOutput, "AMOUNTS")
         BegPosTot = Len(amfOutput) + 1

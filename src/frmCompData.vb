@@ -337,7 +337,7 @@ Friend Class frmCompData
 
         Do While Len(s) > 0
             ' At most four segments fit the grid; any further segments are not shown.
-            If RowIndex > 4 Then Exit Do
+            If RowIndex > MAXSEGMENTS Then Exit Do
 
             ' Extract the segment name
             fpsSaftBF.ActiveSheet.SetText(RowIndex - 1, 0, Trim(Mid(Output, NameBeg, NameEnd - NameBeg + 1)))
@@ -554,7 +554,7 @@ Friend Class frmCompData
 
             Cmd = "components amend """ & mComponent & """ data SAFTBOND"
 
-            For RowIndex = 1 To 4
+            For RowIndex = 1 To MAXSEGMENTS
                 Dim Valid As Boolean = Len(fpsSaftBF.ActiveSheet.Cells(RowIndex - 1, 0).Text) <> 0
                 ' A row is sent only if its name and all RowIndex fractions are filled, and partly
                 ' filled rows are dropped without a message. Row 2 adds its name and two values to
@@ -719,7 +719,7 @@ Friend Class frmCompData
         AnyChange = True
         If Trim(txtEquationNo.Text) = vbNullString Then Exit Sub
         ' MaxLength 1 limits the equation number to a single character.
-        NoOfCoeffs = GetNoOfCoefficients(propertycode, CStr(CInt(txtEquationNo.Text)))
+        NoOfCoeffs = GetNoOfCoefficients(propertycode, CInt(txtEquationNo.Text))
         fpsCoefficients.ActiveSheet.RowCount = NoOfCoeffs
     End Sub
 

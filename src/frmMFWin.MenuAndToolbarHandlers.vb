@@ -228,7 +228,7 @@ Err_Handler:
         Dim Index As Short = mnuCalcBDewItem.GetIndex(eventSender)
         Dim What As New VB6.FixedLengthString(4)
         Dim cmd As String
-        Dim noutt As String
+        Dim gasPhaseName As String
         Dim ok As Boolean
         Dim istat As Integer
         Dim lvol As Integer
@@ -253,21 +253,21 @@ Err_Handler:
             'Retrograde dew point flash
             'need to set fixed phase to normal and calculate gas phase
             'find gas phase name
-            noutt = ""
+            gasPhaseName = ""
             cmd = ""
             Call MFGetPDsEx()
             For i = 0 To gNPD
                 If gPDPhaseType(i) = "GAS" Then
-                    noutt = gPDName(i)
+                    gasPhaseName = gPDName(i)
                     ' The phase name is quoted in the command, and Exit For keeps the first GAS
                     ' descriptor found.
-                    cmd = "fixedphase """ & noutt & """ 1.0 upper retrograde molefraction ; tfracflash;"
+                    cmd = "fixedphase """ & gasPhaseName & """ 1.0 upper retrograde molefraction ; tfracflash;"
                     Exit For
                 End If
             Next i
             ' The wait cursor is already on, so it is reset before the message box and the early
             ' exit.
-            If noutt = vbNullString Then
+            If gasPhaseName = vbNullString Then
                 Me.Cursor = System.Windows.Forms.Cursors.Default
                 MsgBox("A gas phase was not found." & vbCrLf & " Calculation not possible.", MsgBoxStyle.Critical, "Multiflash")
                 Exit Sub

@@ -51,23 +51,23 @@ Partial Friend Class frmMFWin
         Dim yPos As Single = 0
         Dim count As Integer
         Dim line As String
-        Dim leftMargin As Single
+        Dim topMargin As Single
         Dim printFont As Font
-        Dim printFontName As Font
+        Dim sheetFont As Font
 
         count = 0
-        leftMargin = 15
+        topMargin = 15
         line = Nothing
 
         'uses the default font of the sheet
-        printFontName = Me.fpsOutput.ActiveSheet.DefaultStyle.Font
+        sheetFont = Me.fpsOutput.ActiveSheet.DefaultStyle.Font
 
         'just copy the font
-        printFont = New Font(printFontName.Name, printFontName.Size, printFontName.Style)
-        printFontName = Nothing
+        printFont = New Font(sheetFont.Name, sheetFont.Size, sheetFont.Style)
+        sheetFont = Nothing
 
         'get lines per page
-        linesPerPage = (e.PageBounds.Height - 3 * leftMargin) / (printFont.GetHeight(e.Graphics))
+        linesPerPage = (e.PageBounds.Height - 3 * topMargin) / (printFont.GetHeight(e.Graphics))
 
         'round to number below if necessary
         linesPerPage = Math.Floor(linesPerPage)
@@ -87,7 +87,7 @@ Partial Friend Class frmMFWin
             End If
 
             'calculate y-coordinate and output line
-            yPos = leftMargin + (count * printFont.GetHeight(e.Graphics))
+            yPos = topMargin + (count * printFont.GetHeight(e.Graphics))
             e.Graphics.DrawString(line, printFont, System.Drawing.Brushes.Black, e.MarginBounds.Left, yPos)
             count += 1
         End While

@@ -9,7 +9,7 @@ Partial Friend Class frmModels
         Dim PM, ModelType As Integer
         Dim AnyFluidSelected As Boolean
         Dim HydSet As Boolean
-        Dim AsphSet() As Boolean
+        Dim HydratePhaseSet() As Boolean
         Dim StreamTypeCount As Integer
         ' Index 0 is unused: 1 is viscosity, 2 is thermal conductivity and 3 is surface tension,
         ' on every tab.
@@ -17,7 +17,7 @@ Partial Friend Class frmModels
         Dim Temp As Integer
         Dim PhaseSet() As Boolean
         Dim ControlStrID As String
-        Dim MassBasedInt, VolBasedInt As Integer
+        Dim MassBasedInt, GasModelIndex As Integer
         Dim iErrChk As Integer
         Dim ModelSave(3) As String
         Dim ModelString As String
@@ -27,10 +27,10 @@ Partial Friend Class frmModels
         Dim ionerr As Boolean
 
         ' PhaseSet(0..9) covers the largest tab, which is Hydrate Wax Asphaltene with ten boxes.
-        ' AsphSet(0..5) holds the six hydrate boxes. Both are recreated on every click, so entries
+        ' HydratePhaseSet(0..5) holds the six hydrate boxes. Both are recreated on every click, so entries
         ' a tab does not fill stay False.
         ReDim PhaseSet(9)
-        ReDim AsphSet(5)
+        ReDim HydratePhaseSet(5)
         StrTypeArray = Nothing
 
         ' The caption selects the mode. "Models Preferences" only stores choices and never touches
@@ -255,10 +255,10 @@ Partial Friend Class frmModels
                 Else
                     ' If no gas-phase option is checked, -1 goes to ModelActivity and an empty
                     ' name goes to the preferences; no message is shown.
-                    VolBasedInt = -1
+                    GasModelIndex = -1
                     For ModelType = 0 To 2
                         If optGasPhase_Activity(ModelType).Checked Then
-                            VolBasedInt = ModelType
+                            GasModelIndex = ModelType
                             SelectedGasPhaseModel = optGasPhase_Activity(ModelType).Text
                             Exit For
                         End If
@@ -290,7 +290,7 @@ Partial Friend Class frmModels
                             StoreModelsPreferences("ACTTab", ModelSave, MassBasedInt, ModelString, SelectedGasPhaseModel, False)
                             Exit Select
                         Else
-                            ModelActivity(mFromDefine, StreamTypePDs, PM, ModelPref, MassBasedInt, VolBasedInt, PhaseSet)
+                            ModelActivity(mFromDefine, StreamTypePDs, PM, ModelPref, MassBasedInt, GasModelIndex, PhaseSet)
                         End If
                     End If
                 End If
@@ -317,11 +317,11 @@ Partial Friend Class frmModels
                         Exit Sub
                     Else
                         For ModelType = 0 To 5
-                            ' AsphSet is reused here for the six hydrate boxes. Only boxes 0 to 2
+                            ' HydratePhaseSet holds the six hydrate boxes. Only boxes 0 to 2
                             ' count toward HydSet.
-                            AsphSet(ModelType) = cbxHydrates(ModelType).CheckState <> System.Windows.Forms.CheckState.Unchecked
+                            HydratePhaseSet(ModelType) = cbxHydrates(ModelType).CheckState <> System.Windows.Forms.CheckState.Unchecked
                         Next ModelType
-                        HydSet = AsphSet(0) Or AsphSet(1) Or AsphSet(2)
+                        HydSet = HydratePhaseSet(0) Or HydratePhaseSet(1) Or HydratePhaseSet(2)
                         ' This message is informational only. The model is still defined or stored
                         ' without water or hydrate phases.
                         If Not PhaseSet(3) Or Not HydSet Then
@@ -346,7 +346,7 @@ Partial Friend Class frmModels
                             StoreModelsPreferences("HYDTab", ModelSave, MassBasedInt, ModelString, "", False)
                             Exit Select
                         Else
-                            ModelHydrates(mFromDefine, StreamTypePDs, PM, AsphSet, ModelPref, MassBasedInt, PhaseSet)
+                            ModelHydrates(mFromDefine, StreamTypePDs, PM, HydratePhaseSet, ModelPref, MassBasedInt, PhaseSet)
                         End If
                     End If
                 End If

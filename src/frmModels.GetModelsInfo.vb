@@ -9,7 +9,7 @@ Partial Friend Class frmModels
 		
 		Dim BinaryType As String
 		Dim OptBIPs As Boolean
-        Dim Neos As Integer, cmd As String, MFHandle As Integer
+        Dim NCmds As Integer, cmd As String, NErrs As Integer
         Dim OneOfEosAlone As Boolean
         Dim resultString As String
         Dim FoundString As Boolean, FoundPosition As Integer
@@ -18,7 +18,7 @@ Partial Friend Class frmModels
         Dim NoOfModelsInModelEntries As Integer
         Dim models() As String
         Dim ModelsFound As Boolean
-        Dim i As Integer, Nrk As Integer, Nga As Integer, Nna As Integer
+        Dim i As Integer, NHydrateModels As Integer, NAsphalteneModels As Integer, NWaxModels As Integer
         Dim ncFoundInEos As Boolean
         Dim modelName As String
         Dim HGFound As Boolean
@@ -29,7 +29,7 @@ Partial Friend Class frmModels
             ' this run.
             cbxOwnBIPs.CheckState = System.Windows.Forms.CheckState.Unchecked
             cmd = "show bipdata;"
-            Call MFCmdIn(cmd, MFHandle, Neos)
+            Call MFCmdIn(cmd, NErrs, NCmds)
 
             resultString = GetNewMFOutput(True, True)
 
@@ -48,7 +48,7 @@ Partial Friend Class frmModels
         mNoOfModels = 0
 
         cmd = "show setmodels;"
-        Call MFCmdIn(cmd, MFHandle, Neos)
+        Call MFCmdIn(cmd, NErrs, NCmds)
 
         resultString = GetNewMFOutput(True, True)
 
@@ -102,26 +102,26 @@ Partial Friend Class frmModels
 
         OneOfEosAlone = True
 
-        Nrk = 0
-        Nga = 0
-        Nna = 0
+        NHydrateModels = 0
+        NAsphalteneModels = 0
+        NWaxModels = 0
         For i = 1 To mNoOfModels
 
             ' first see if we have Hydrate or Asphaltene models with any of the EOS models in Models
             Select Case ModelsInfo(i).Model
                 Case "HYDRATE"
-                    Nrk = Nrk + 1
+                    NHydrateModels = NHydrateModels + 1
                 Case "RAEQUIL", "ASPHALTENE"
-                    Nga = Nga + 1
+                    NAsphalteneModels = NAsphalteneModels + 1
                 Case "COUTINHO"
-                    Nna = Nna + 1
+                    NWaxModels = NWaxModels + 1
                 Case Else
             End Select
         Next i
 
         ' Any two of the hydrate, wax and asphaltene families together open the combined solids
         ' tab. The wax and asphaltene counts must be exactly 1, not just nonzero.
-        If (Nrk > 0 And Nna = 1) Or (Nrk > 0 And Nga = 1) Or (Nna = 1 And Nga = 1) Then
+        If (NHydrateModels > 0 And NWaxModels = 1) Or (NHydrateModels > 0 And NAsphalteneModels = 1) Or (NWaxModels = 1 And NAsphalteneModels = 1) Then
 
             tbsModels.SelectedIndex = 7
             OneOfEosAlone = False

@@ -22,17 +22,17 @@ Partial Friend Class frmModels
         Dim stName As String
         Dim stModels As String
         Dim redundant As Boolean
-        Dim aCommands(19), stEOS, stMoleFract, stMassFract As String
+        Dim aCommands(19), stEOS, stSurfTensSuffix, stSurfTensModel As String
         Dim aDiagnostics(19) As String
-        Dim aCirticalValue(2) As String
-        Dim aMoleFractionValue(3) As String
-        Dim aMassFractionValue(3) As String
-        Dim aNormBoilBPtValue(2) As String
-        Dim aActKey(2) As String
-        Dim aActVal(2) As String
-        Dim aPhaseFlags(3) As Boolean
+        Dim aThCondSuffix(2) As String
+        Dim aViscSuffix(3) As String
+        Dim aViscModel(3) As String
+        Dim aThCondModel(2) As String
+        Dim aDiffusionSuffix(2) As String
+        Dim aDiffusionModel(2) As String
+        Dim aTPFlags(3) As Boolean
         Dim aPhaseDescLine As String
-        Dim aNORMD As Integer
+        Dim aNTPCmds As Integer
         Dim bInitialise As Boolean
 
         ' ModelDefine sends slots in index order and skips empty ones, so every slot starts as
@@ -40,7 +40,7 @@ Partial Friend Class frmModels
         For I = 1 To 19 : aCommands(I) = Nothing : Next I
         aPhaseDescLine = Nothing : stpds = Nothing
         stEOS = "" : stEOSFull = "" : stName = "" : stModels = ""
-        stPREOS = "" : stVal = "" : stMoleFract = "" : stMassFract = ""
+        stPREOS = "" : stVal = "" : stSurfTensSuffix = "" : stSurfTensModel = ""
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         If Not (stmode) Then
             aCommands(1) = "remove pds; remove models; remove bipsets;"
@@ -189,11 +189,11 @@ Partial Friend Class frmModels
         '
         ' Define Thermal Conductivity and Viscocity Coods;
         '
-        ModelTransportProps(aTPModel, aDiffMod, stEOS, stName, 1, stVal, aPhaseFlags, aNORMD, aMoleFractionValue, aMassFractionValue, aCirticalValue, aNormBoilBPtValue, stMoleFract, stMassFract, aActKey, aActVal)
+        ModelTransportProps(aTPModel, aDiffMod, stEOS, stName, 1, stVal, aTPFlags, aNTPCmds, aViscSuffix, aViscModel, aThCondSuffix, aThCondModel, stSurfTensSuffix, stSurfTensModel, aDiffusionSuffix, aDiffusionModel)
         stModels = stModels & " with " & stVal
-        ' Transport commands fill slots 5 to 4+aNORMD. With aNORMD above 9 they reach slot 14,
+        ' Transport commands fill slots 5 to 4+aNTPCmds. With aNTPCmds above 9 they reach slot 14,
         ' where the descriptor removal and definitions start.
-        For I = 1 To aNORMD
+        For I = 1 To aNTPCmds
             aCommands(4 + I) = mCmdTP(I)
             aDiagnostics(4 + I) = mMsgTP(I)
         Next I
@@ -209,19 +209,19 @@ Partial Friend Class frmModels
         ' "Gas", "Liquid1" and "Liquid2".
         If Phases(0) Then
             If (stmode) Then
-                aPhaseDescLine = stEOSFull & aMoleFractionValue(1) & aCirticalValue(1) & aActKey(1)
+                aPhaseDescLine = stEOSFull & aViscSuffix(1) & aThCondSuffix(1) & aDiffusionSuffix(1)
                 stpds = stpds & " Gas" & aPhaseDescLine & "&Gas"
             End If
-            aCommands(15) = "pd Gas" & aPhaseDescLine & " gas " & stEOS & " * * " & aMassFractionValue(1) & " " & aNormBoilBPtValue(1) & " * * " & aActVal(1) & ";"
+            aCommands(15) = "pd Gas" & aPhaseDescLine & " gas " & stEOS & " * * " & aViscModel(1) & " " & aThCondModel(1) & " * * " & aDiffusionModel(1) & ";"
             aDiagnostics(15) = "Cannot define phase descriptor for gas phase"
         End If
 
         If Phases(1) Then
             If (stmode) Then
-                aPhaseDescLine = stPREOS & aMoleFractionValue(2) & aCirticalValue(2) & stMoleFract & aActKey(2)
+                aPhaseDescLine = stPREOS & aViscSuffix(2) & aThCondSuffix(2) & stSurfTensSuffix & aDiffusionSuffix(2)
                 stpds = stpds & " Liquid1" & aPhaseDescLine & "&Liquid1"
             End If
-            aCommands(16) = "pd Liquid1" & aPhaseDescLine & " liquid " & stName & " * * " & aMassFractionValue(2) & " " & aNormBoilBPtValue(2) & " " & stMassFract & " * " & aActVal(2) & ";"
+            aCommands(16) = "pd Liquid1" & aPhaseDescLine & " liquid " & stName & " * * " & aViscModel(2) & " " & aThCondModel(2) & " " & stSurfTensModel & " * " & aDiffusionModel(2) & ";"
             aDiagnostics(16) = "Cannot define phase descriptor for liquid phase"
         End If
 
@@ -232,14 +232,14 @@ Partial Friend Class frmModels
                 If (stmode) Then
                     ' Liquid2 uses the same suffix parts as Liquid1, so the two names differ only
                     ' in their prefix.
-                    aPhaseDescLine = stPREOS & aMoleFractionValue(2) & aCirticalValue(2) & stMoleFract & aActKey(2)
+                    aPhaseDescLine = stPREOS & aViscSuffix(2) & aThCondSuffix(2) & stSurfTensSuffix & aDiffusionSuffix(2)
                     stpds = stpds & " Liquid2" & aPhaseDescLine & "&Liquid2"
                 End If
-                aCommands(17) = "pd Liquid2" & aPhaseDescLine & " liquid " & stName & " * * " & aMassFractionValue(2) & " " & aNormBoilBPtValue(2) & " " & stMassFract & " * " & aActVal(2) & ";"
+                aCommands(17) = "pd Liquid2" & aPhaseDescLine & " liquid " & stName & " * * " & aViscModel(2) & " " & aThCondModel(2) & " " & stSurfTensModel & " * " & aDiffusionModel(2) & ";"
                 aDiagnostics(17) = "Cannot define phase descriptor for liquid phase"
             End If
         End If
-        PropOutLevel(aPhaseFlags, aDiffMod, aCommands(18), aDiagnostics(18))
+        PropOutLevel(aTPFlags, aDiffMod, aCommands(18), aDiagnostics(18))
         ' Slot 18 holds the output level command, and ModelDefine writes its purge into slot 19,
         ' the last slot of the arrays.
         ModelDefine(stModels, 18, aCommands, aDiagnostics)
@@ -263,24 +263,24 @@ Partial Friend Class frmModels
         Dim stMod As String
         Dim aCommands(25) As String
         Dim aDiagnostics(25) As String
-        Dim stMoleFract, stMassFract As String
+        Dim stSurfTensSuffix, stSurfTensModel As String
         Dim stMissingDiagnosis As String
         Dim bInitialise As Boolean
         Dim redundant As Boolean
-        Dim aCirticalValue(2) As String
-        Dim aMoleFractionValue(3) As String
-        Dim aMassFractionValue(3) As String
-        Dim aNormBoilBPtValue(2) As String
-        Dim aActKey(2) As String
-        Dim aActVal(2) As String
-        Dim aPhaseFlags(3) As Boolean
+        Dim aThCondSuffix(2) As String
+        Dim aViscSuffix(3) As String
+        Dim aViscModel(3) As String
+        Dim aThCondModel(2) As String
+        Dim aDiffusionSuffix(2) As String
+        Dim aDiffusionModel(2) As String
+        Dim aTPFlags(3) As Boolean
         Dim aPhaseDesc As String
-        Dim aNORMD As Integer
+        Dim aNTPCmds As Integer
 
         For I = 1 To 25 : aCommands(I) = Nothing : Next I
 
         aPhaseDesc = Nothing : stpds = Nothing
-        stMod = "" : stMoleFract = "" : stMassFract = ""
+        stMod = "" : stSurfTensSuffix = "" : stSurfTensModel = ""
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         RemoveIonSalt(6, 3, bInitialise, redundant)
         If redundant Then
@@ -336,11 +336,11 @@ Partial Friend Class frmModels
         '
         ' Define Thermal Conductivity and Viscocity Coods;
         '
-        ModelTransportProps(aTPModel, aDiffMod, stName, stName, 5, stMod, aPhaseFlags, aNORMD, aMoleFractionValue, aMassFractionValue, aCirticalValue, aNormBoilBPtValue, stMoleFract, stMassFract, aActKey, aActVal)
+        ModelTransportProps(aTPModel, aDiffMod, stName, stName, 5, stMod, aTPFlags, aNTPCmds, aViscSuffix, aViscModel, aThCondSuffix, aThCondModel, stSurfTensSuffix, stSurfTensModel, aDiffusionSuffix, aDiffusionModel)
         stModels = "Asphaltene model with " & stMod
-        ' Transport commands fill slots 7 to 6+aNORMD. With aNORMD above 9 they reach slot 16,
+        ' Transport commands fill slots 7 to 6+aNTPCmds. With aNTPCmds above 9 they reach slot 16,
         ' where descriptor removal starts.
-        For I = 1 To aNORMD
+        For I = 1 To aNTPCmds
             aCommands(6 + I) = mCmdTP(I)
             aDiagnostics(6 + I) = mMsgTP(I)
         Next I
@@ -360,10 +360,10 @@ Partial Friend Class frmModels
         If (AsphaltenePhase(0)) Then
 
             If (stmode) Then
-                aPhaseDesc = stName & aMoleFractionValue(1) & aCirticalValue(1) & aActKey(1)
+                aPhaseDesc = stName & aViscSuffix(1) & aThCondSuffix(1) & aDiffusionSuffix(1)
                 stpds = stpds & " Gas" & aPhaseDesc & "&Gas"
             End If
-            aCommands(17) = "pd Gas" & aPhaseDesc & " gas " & stName & " * * " & aMassFractionValue(1) & " " & aNormBoilBPtValue(1) & " * * " & aActVal(1) & ";"
+            aCommands(17) = "pd Gas" & aPhaseDesc & " gas " & stName & " * * " & aViscModel(1) & " " & aThCondModel(1) & " * * " & aDiffusionModel(1) & ";"
             aDiagnostics(17) = stMissingDiagnosis
 
         End If
@@ -373,10 +373,10 @@ Partial Friend Class frmModels
         If (AsphaltenePhase(1)) Then
 
             If (stmode) Then
-                aPhaseDesc = stName & aMoleFractionValue(2) & aCirticalValue(2) & stMoleFract & aActKey(2)
+                aPhaseDesc = stName & aViscSuffix(2) & aThCondSuffix(2) & stSurfTensSuffix & aDiffusionSuffix(2)
                 stpds = stpds & " Liquid1" & aPhaseDesc & "&Liquid1"
             End If
-            aCommands(18) = "pd Liquid1" & aPhaseDesc & " liquid " & stName & " * * " & aMassFractionValue(2) & " " & aNormBoilBPtValue(2) & " " & stMassFract & " * " & aActVal(2) & ";"
+            aCommands(18) = "pd Liquid1" & aPhaseDesc & " liquid " & stName & " * * " & aViscModel(2) & " " & aThCondModel(2) & " " & stSurfTensModel & " * " & aDiffusionModel(2) & ";"
             aDiagnostics(18) = stMissingDiagnosis
             ' The key command reuses the Liquid1 suffix just built, before the Water block
             ' overwrites aPhaseDesc. Liquid1 excludes the component only when a Water phase is
@@ -394,12 +394,12 @@ Partial Friend Class frmModels
         If (AsphaltenePhase(2)) Then
 
             If (stmode) Then
-                ' The Water phase takes mole and mass fraction entries from index 3, while the
+                ' The Water phase takes viscosity entries from index 3, while the
                 ' other liquids use index 2.
-                aPhaseDesc = stName & aMoleFractionValue(3) & aCirticalValue(2) & stMoleFract & aActKey(2)
+                aPhaseDesc = stName & aViscSuffix(3) & aThCondSuffix(2) & stSurfTensSuffix & aDiffusionSuffix(2)
                 stpds = stpds & " Water" & aPhaseDesc & "&Water"
             End If
-            aCommands(20) = "pd Water" & aPhaseDesc & " liquid " & stName & " * * " & aMassFractionValue(3) & " " & aNormBoilBPtValue(2) & " " & stMassFract & " * " & aActVal(2) & ";"
+            aCommands(20) = "pd Water" & aPhaseDesc & " liquid " & stName & " * * " & aViscModel(3) & " " & aThCondModel(2) & " " & stSurfTensModel & " * " & aDiffusionModel(2) & ";"
             aDiagnostics(20) = stMissingDiagnosis
             aCommands(21) = "key Water" & aPhaseDesc & " 007732-18-5;"
             aDiagnostics(21) = "Cannot define key component."
@@ -412,10 +412,10 @@ Partial Friend Class frmModels
         If (AsphaltenePhase(3)) Then
 
             If (stmode) Then
-                aPhaseDesc = stName & aMoleFractionValue(2) & aCirticalValue(2) & stMoleFract & aActKey(2)
+                aPhaseDesc = stName & aViscSuffix(2) & aThCondSuffix(2) & stSurfTensSuffix & aDiffusionSuffix(2)
                 stpds = stpds & " Asphaltene" & aPhaseDesc & "&Asphaltene"
             End If
-            aCommands(22) = "pd Asphaltene" & aPhaseDesc & " liquid " & stName & " * * " & aMassFractionValue(2) & " " & aNormBoilBPtValue(2) & " " & stMassFract & " * " & aActVal(2) & ";"
+            aCommands(22) = "pd Asphaltene" & aPhaseDesc & " liquid " & stName & " * * " & aViscModel(2) & " " & aThCondModel(2) & " " & stSurfTensModel & " * " & aDiffusionModel(2) & ";"
             aDiagnostics(22) = stMissingDiagnosis
             aCommands(23) = "key Asphaltene" & aPhaseDesc & " asphaltene;"
             aDiagnostics(23) = "Cannot define key component."
@@ -425,7 +425,7 @@ Partial Friend Class frmModels
         '
         ' Propeerty Output Level Controls;
         '
-        PropOutLevel(aPhaseFlags, aDiffMod, aCommands(24), aDiagnostics(24))
+        PropOutLevel(aTPFlags, aDiffMod, aCommands(24), aDiagnostics(24))
 
         ' Slot 24 holds the output level command, and the purge goes into slot 25, the last slot
         ' of the arrays.

@@ -22,7 +22,7 @@ Public Class frmPFInput
     ''' Held until the next Calculate, while the rows leave the grids at once.
     ''' </summary>
     Private mObj_CompToDel As New List(Of String)           'Hold the component names, which are to be deleted from the MF container components list
-    Private CBoxDensity As New CellType.ComboBoxCellType   'Combo box cell with pseudocomponent types
+    Private CBoxCompType As New CellType.ComboBoxCellType   'Combo box cell with pseudocomponent types
     ''' <summary>
     ''' Indexes 0 to 6 hold seven type names. LoadPetroleumComps and GetTypeKeyword compare against
     ''' the same strings.
@@ -192,12 +192,12 @@ Public Class frmPFInput
         ms_PseudoComponent(6) = "Resin(non-normal)"
 
         'Define the combo box cell style for petroleum fraction component
-        CBoxDensity.Items = ms_PseudoComponent
+        CBoxCompType.Items = ms_PseudoComponent
 
         'Set the combo cell style to the component type column
         For i_rindx = 1 To Me.fpsExtendedProp.ActiveSheet.RowCount
             Me.fpsExtendedProp.ActiveSheet.Cells(i_rindx - 1, 0).Locked = True
-            Me.fpsExtendedProp.ActiveSheet.Cells(i_rindx - 1, 1).CellType = CBoxDensity
+            Me.fpsExtendedProp.ActiveSheet.Cells(i_rindx - 1, 1).CellType = CBoxCompType
         Next
 
     End Sub
@@ -267,7 +267,7 @@ Public Class frmPFInput
         ' New rows get the same locked name cell and type combo that SetPseudoComponents gives the
         ' first rows, so names are edited only on the standard grid.
         fpsExtendedProp.ActiveSheet.Cells(fpsExtendedProp.ActiveSheet.RowCount - 1, 0).Locked = True
-        fpsExtendedProp.ActiveSheet.Cells(fpsExtendedProp.ActiveSheet.RowCount - 1, 1).CellType = CBoxDensity
+        fpsExtendedProp.ActiveSheet.Cells(fpsExtendedProp.ActiveSheet.RowCount - 1, 1).CellType = CBoxCompType
 
         If pSetFocus = True Then
             ' Set the active cell create new row
@@ -377,17 +377,17 @@ Public Class frmPFInput
 
     Private Sub fpsStandardProp_TopChange(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.TopChangeEventArgs) Handles fpsStandardProp.TopChange, fpsExtendedProp.TopChange
 
-        Dim li_Sender As FarPoint.Win.Spread.FpSpread
+        Dim lOtherSpread As FarPoint.Win.Spread.FpSpread
 
         If sender Is fpsStandardProp Then
-            li_Sender = fpsExtendedProp
+            lOtherSpread = fpsExtendedProp
         Else
-            li_Sender = fpsStandardProp
+            lOtherSpread = fpsStandardProp
         End If
 
         ' Keeps both grids scrolled to the same top row, since row i in each is the same
         ' component.
-        li_Sender.SetViewportTopRow(e.RowViewportIndex, e.NewTop)
+        lOtherSpread.SetViewportTopRow(e.RowViewportIndex, e.NewTop)
 
     End Sub
 

@@ -382,12 +382,12 @@ Partial Friend Class frmPVTLabFluidAnalysis
         PVTLab.SetGridForPseudoComponents(False, 1, NUpDnNoOfNPComp.Value)
     End Sub
     Private Sub NUpDnStartComp_StatusChanged(ByVal sender As Object, ByVal e As Integer)
-        Dim IsStart As Boolean = False
-        PVTLab.UpDownStartComp_Click(IsStart, e)
+        Dim nParaffins As Boolean = False
+        PVTLab.UpDownStartComp_Click(nParaffins, e)
     End Sub
     Private Sub NUpDnStartNPComp_StatusChanged(ByVal sender As Object, ByVal e As Integer)
-        Dim IsStart As Boolean = False
-        PVTLab.UpDownStartNPComp_Click(IsStart, e)
+        Dim nParaffins As Boolean = False
+        PVTLab.UpDownStartNPComp_Click(nParaffins, e)
     End Sub
 
     Public Sub New()
@@ -482,7 +482,7 @@ Partial Friend Class frmPVTLabFluidAnalysis
 
     Private Sub FormActivate_Routine()
 
-        Dim Waxkij As Boolean
+        Dim AnalysisOk As Boolean
         Dim cbxWaterPresent_Checked As Integer
 
         Dim AnalysisMethod As String = ""
@@ -494,17 +494,17 @@ Partial Friend Class frmPVTLabFluidAnalysis
             End If
         End If
 
-        Waxkij = True
+        AnalysisOk = True
         ' Active False means the analysis must be read in, from the delumped fluid or from the PVT
         ' data. Active True only restores the tab and the water flag.
         If Active = False Then
             If Not (My.Forms.m_frmDelump Is Nothing) And frmDelump.load_delumped = True Then
                 Call getDelumped()
             Else
-                Call GetPVTAnalysisInfo(Waxkij)
-                ' A False Waxkij after the read closes the form at once, so no tab is selected and
+                Call GetPVTAnalysisInfo(AnalysisOk)
+                ' A False AnalysisOk after the read closes the form at once, so no tab is selected and
                 ' Active stays False.
-                If Waxkij = False Then
+                If AnalysisOk = False Then
                     ' Goes through the normal close path, so FormClosing decides between hiding
                     ' and closing.
                     cmdClose_Click(cmdClose, New System.EventArgs())

@@ -88,10 +88,10 @@ Partial Friend Class frmPhEnvGraph
         UnT(OutUnit(2), InUnit(2), t_System, 10)
         frmMFWin.txtCondIn(0).Text = t_System
         frmMFWin.txtCondIn(1).Text = p_System
-        Dim TweqPtf As String
-        TweqPtf = "temp " & t_System & " ;press " & p_System & " ; ptf; "
-        Dim Npi, ipot As Integer
-        MFCmdIn(TweqPtf, Npi, ipot)
+        Dim flashCommand As String
+        flashCommand = "temp " & t_System & " ;press " & p_System & " ; ptf; "
+        Dim NErrs, NCmds As Integer
+        MFCmdIn(flashCommand, NErrs, NCmds)
         DispOut("Flash at fixed T and P:", 1, "Missing")
         frmMFWin.BringToFront()
     End Sub

@@ -25,17 +25,14 @@ Friend Class frmWaxATemp
 
         ' Call user specified defaults and if already calculated results
         inputstr = "show waxat;"
-        MFCmdIn(inputstr, CInt(0), NumRows)
+        MFCmdIn(inputstr, 0, NumRows)
 
         Dim valstr As String
         Dim msgstr As String
-        Dim ans As Boolean, raw As Boolean
         Dim keyval As String
         Dim FoundAt As Integer
 
-        ans = True
-        raw = True
-        msgstr = GetNewMFOutput(ans, raw)
+        msgstr = GetNewMFOutput(True, True)
 
         keyval = ""
         'First find use of mole % to decide initially which to show.
@@ -194,7 +191,7 @@ Friend Class frmWaxATemp
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         'Call the MFCmdIn routine to fill glMasterString
-        Call MFCmdIn(inputstr, CInt(0), NumRows)
+        Call MFCmdIn(inputstr, 0, NumRows)
 
         errmsg = "Wax Appearance Temperature for " & txtWATFrac.Text & msWaxAmountBasis(basis) & "wax:"
         Call DispOut(errmsg, 1, "Missing")
