@@ -424,10 +424,10 @@ ErrHandler:
 		gFontName = lblSheetFormat(1).Font.Name
 		' SizeInPoints stores the size in points, whatever unit the font was created with.
 		gFontSize = lblSheetFormat(1).Font.SizeInPoints
-		gFontBold = CBool(lblSheetFormat(1).Font.Bold)
-		gFontItalic = CBool(lblSheetFormat(1).Font.Italic)
-		gFontUnderline = CBool(lblSheetFormat(1).Font.Underline)
-		gFontStrikethru = CBool(lblSheetFormat(1).Font.Strikeout)
+		gFontBold = lblSheetFormat(1).Font.Bold
+		gFontItalic = lblSheetFormat(1).Font.Italic
+		gFontUnderline = lblSheetFormat(1).Font.Underline
+		gFontStrikethru = lblSheetFormat(1).Font.Strikeout
 		
 		
 		gMaxCols = CInt(NudMaxCols.Value)

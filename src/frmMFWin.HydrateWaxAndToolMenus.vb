@@ -36,7 +36,7 @@ Partial Friend Class frmMFWin
         Dim OK As Boolean
         Dim PhaseTypeAny As Boolean
         Dim tstr As String
-        Dim Hydates(3) As Integer
+        Dim Hydrates(3) As Integer
         Dim HydIsOK() As Boolean
         Dim WaterAmount, PresHyd As Double
         Dim CurrentT() As String
@@ -63,7 +63,7 @@ Partial Friend Class frmMFWin
 
         'Check that hydrate phase has been defined
         For ct = 1 To 3
-            Hydates(ct) = 0
+            Hydrates(ct) = 0
         Next
         OutTypes(1) = "II"
         OutTypes(2) = "I"
@@ -75,7 +75,7 @@ Partial Friend Class frmMFWin
         'Set up pointer to hydrate PD
         cteq = 0
         ' np collects the index of every hydrate PD, with room for 20. If two PDs share a hydrate
-        ' type, the later one replaces the earlier in Hydates.
+        ' type, the later one replaces the earlier in Hydrates.
         For ic = 1 To gNPD
             If gPDPhaseType(ic) = "HYDRATE" Then
                 cteq = cteq + 1
@@ -83,7 +83,7 @@ Partial Friend Class frmMFWin
                 'set up pointers to possible hydrate phases
                 For ct = 1 To 3
                     If gPDHydType(ic) = OutTypes(ct) Then
-                        Hydates(ct) = ic
+                        Hydrates(ct) = ic
                         Exit For
                     End If
                 Next ct
@@ -173,7 +173,7 @@ Partial Friend Class frmMFWin
         PhaseTypeAny = False
         For ct = 1 To 3
             HydIsOK(ct) = False
-            ic = Hydates(ct)
+            ic = Hydrates(ct)
             If ic Then
                 'Unset the restriction for this hydrate
                 pdcmd = gPDDefinition(ic)

@@ -55,7 +55,7 @@ Partial Friend Class frmMFWin
 				MFWin.PreferOCompDisp = lLocalOCD
 			Else
 				sErrorMessage = "Error setting output amounts/fractions"
-				MsgBox(sErrorMessage, CShort(vbOKOnly + vbExclamation), "Multiflash")
+				MsgBox(sErrorMessage, vbOKOnly + vbExclamation, "Multiflash")
 			End If
 			
 			' Now, get enthalpy datum
@@ -72,7 +72,7 @@ Partial Friend Class frmMFWin
 				MFWin.PreferOHDatum = lLocalOHD
 			Else
 				sErrorMessage = "Error setting enthalpy datum"
-				MsgBox(sErrorMessage, CShort(vbOKOnly + vbExclamation), "Multiflash")
+				MsgBox(sErrorMessage, vbOKOnly + vbExclamation, "Multiflash")
 			End If
 			
 			' Now, get entropy datum
@@ -92,7 +92,7 @@ Partial Friend Class frmMFWin
 				MFWin.PreferOSDatum = lLocalOSD
 			Else
 				sErrorMessage = "Error setting entropy datum"
-				MsgBox(sErrorMessage, CShort(vbOKOnly + vbExclamation), "Multiflash")
+				MsgBox(sErrorMessage, vbOKOnly + vbExclamation, "Multiflash")
 			End If
 			
 			Call RegCloseKey(lGlobalKey)
@@ -123,7 +123,7 @@ Partial Friend Class frmMFWin
 		Exit Sub
 		
 ErrHandler: 
-		MsgBox("A run-time error has occured in ApplyUnitsSettings. Error details are as follows:" & vbCr & vbCr & ErrorToString(), CShort(vbOKOnly + vbExclamation), "Multiflash")
+		MsgBox("A run-time error has occured in ApplyUnitsSettings. Error details are as follows:" & vbCr & vbCr & ErrorToString(), vbOKOnly + vbExclamation, "Multiflash")
 	End Sub
 	
 	''' <summary>
@@ -164,7 +164,7 @@ ErrHandler:
 						GetPreferencesUnit = lData
 					Else
 						lMessage = "Error setting input unit " & lData & " for " & MFWin.ChangePropUnit(aIndex)
-						MsgBox(lMessage, CShort(vbOKOnly + vbExclamation), "Multiflash")
+						MsgBox(lMessage, vbOKOnly + vbExclamation, "Multiflash")
 						GetPreferencesUnit = ""
 					End If
 				End If
@@ -174,7 +174,7 @@ ErrHandler:
 		Exit Function
 		
 ErrHandler: 
-		MsgBox("A run-time error has occured in GetPreferencesUnit. Error details are as follows:" & vbCr & vbCr & ErrorToString(), CShort(vbOKOnly + vbExclamation), "Multiflash")
+		MsgBox("A run-time error has occured in GetPreferencesUnit. Error details are as follows:" & vbCr & vbCr & ErrorToString(), vbOKOnly + vbExclamation, "Multiflash")
 	End Function
 	
 	'SAVE THE UNITS SETTINGS
@@ -207,7 +207,7 @@ ErrHandler:
 		Exit Sub
 		
 ErrHandler: 
-		MsgBox("A run-time error has occured in SaveUnitsSettings. Error details are as follows:" & vbCr & vbCr & ErrorToString(), CShort(vbOKOnly + vbExclamation), "Multiflash")
+		MsgBox("A run-time error has occured in SaveUnitsSettings. Error details are as follows:" & vbCr & vbCr & ErrorToString(), vbOKOnly + vbExclamation, "Multiflash")
 	End Sub
 	
 	
@@ -321,7 +321,7 @@ ErrHandler:
 		Exit Sub
 		
 ErrHandler: 
-		MsgBox("A run-time error has occured in GetMFMainSheetSettings. Error details are as follows:" & vbCr & vbCr & ErrorToString(), CShort(vbOKOnly + vbExclamation), "Multiflash")
+		MsgBox("A run-time error has occured in GetMFMainSheetSettings. Error details are as follows:" & vbCr & vbCr & ErrorToString(), vbOKOnly + vbExclamation, "Multiflash")
 	End Sub
 	
 	''' <summary>
@@ -423,7 +423,7 @@ ErrHandler:
 		Exit Sub
 		
 ErrHandler: 
-		MsgBox("A run-time error has occured in ApplyMFMainSheetSettings. Error details are as follows:" & vbCr & vbCr & ErrorToString(), CShort(vbOKOnly + vbExclamation), "Multiflash")
+		MsgBox("A run-time error has occured in ApplyMFMainSheetSettings. Error details are as follows:" & vbCr & vbCr & ErrorToString(), vbOKOnly + vbExclamation, "Multiflash")
 	End Sub
 	
 	

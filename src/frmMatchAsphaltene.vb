@@ -30,7 +30,7 @@ Friend Class frmMatchAsphaltene
 	''' stay empty if NbParam is non-zero or no "P (" is found; the caller treats an empty Press as
 	''' failure.
 	''' </summary>
-	Private Sub EstimateReserviorPressure(ByRef Temp As Double, ByRef Press As String, ByRef unit_P As String)
+	Private Sub EstimateReservoirPressure(ByRef Temp As Double, ByRef Press As String, ByRef unit_P As String)
 		Dim DummyStr As String
 		Dim TempStr As String
 		Dim HoldChar As Boolean
@@ -383,7 +383,7 @@ Friend Class frmMatchAsphaltene
 					'
 					' estimates pressure for matching
 					'
-					Call EstimateReserviorPressure(TRes2, EstPres, Unit_P)
+					Call EstimateReservoirPressure(TRes2, EstPres, Unit_P)
 				End If
 				'
 				' the following lines just set the Unit for the estimated 

@@ -47,7 +47,7 @@ Partial Friend Class frmModels
 		End If
 		Dim L1, L2 As Integer
 		' Models 6, 7, 8 and 11 pass 3 as the second argument; every other model passes 1.
-		If aEOSModel = 7 Or aEOSModel = 11 Or aEOSModel = 6 Or aEOSModel = 8 Then
+		If aEOSModel = CPAMod Or aEOSModel = ZJMod Or aEOSModel = PSRKMod Or aEOSModel = PSRKNRTLMod Then
 			'Always we need salt databank in case we want to
 			'include electrolyte in calculations
 			L1 = 1 : L2 = 3
@@ -64,67 +64,67 @@ Partial Friend Class frmModels
 		End If
 		Dim EosName As String
 		Select Case aEOSModel
-			Case 0 'RKS
+			Case RKSMod 'RKS
 				If cbxOwnBIPs.CheckState = CheckState.Checked Then ECmd(2) = "bipdata owninfobips """ & MFapp_path & "owninfobips.bin"" oilandgas;" Else ECmd(2) = "bipdata oilandgas infobips;" ' Use customised BIPS?
 				ECmd(3) = "bipset RKSBIP 1;"
 				tagm = "Mrks"
 				ECmd(4) = "model " & tagm & " rks rks RKSBIP;"
 				name1 = "RKS"
-			Case 1 'RKS-API
+			Case RKSAPIMod 'RKS-API
 				If cbxOwnBIPs.CheckState = CheckState.Checked Then ECmd(2) = "bipdata owninfobips """ & MFapp_path & "owninfobips.bin"" oilandgas;" Else ECmd(2) = "bipdata oilandgas infobips;" ' Use customised BIPS?
 				ECmd(3) = "bipset RKSBIP 1;"
 				tagm = "Mapi"
 				ECmd(4) = "model " & tagm & " rks api RKSBIP;"
 				name1 = "RKS-API"
-			Case 2 'RKSA
+			Case RKSAMod 'RKSA
 				If cbxOwnBIPs.CheckState = CheckState.Checked Then ECmd(2) = "bipdata owninfobips """ & MFapp_path & "owninfobips.bin"" oilandgas;" Else ECmd(2) = "bipdata oilandgas infobips;" ' Use customised BIPS?
 				ECmd(3) = "bipset RKSABIP 1;"
 				tagm = "Mrksa"
 				ECmd(4) = "model " & tagm & " rksa psat lden * RKSABIP;"
 				name1 = "RKS (Advanced)"
-			Case 3 'RKSA TELBENIX
+			Case RKSAIMod 'RKSA TELBENIX
 				If cbxOwnBIPs.CheckState = CheckState.Checked Then ECmd(2) = "bipdata owninfobips """ & MFapp_path & "owninfobips.bin"" oilandgas;" Else ECmd(2) = "bipdata oilandgas infobips;" ' Use customised BIPS?
 				ECmd(3) = "bipset RKSABIP3 3;"
 				tagm = "Mrksanrtl"
 				ECmd(4) = "model " & tagm & " rksa psat lden nrtl RKSABIP3;"
 				name1 = "RKSA (Telbenix)"
-			Case 12 'RKSA with HVPmod
+			Case RKS_HVPMod 'RKSA with HVPmod
 				If cbxOwnBIPs.CheckState = CheckState.Checked Then ECmd(2) = "bipdata owninfobips """ & MFapp_path & "owninfobips.bin"" oilandgas;" Else ECmd(2) = "bipdata oilandgas infobips;" ' Use customised BIPS?
 				ECmd(3) = "bipset RKSABIP3 3;"
 				tagm = "Mrkshvp"
 				ECmd(4) = "model " & tagm & " rksa rks lden hvpsm RKSABIP3;"
 				name1 = "RKS-HVP"
-			Case 4 'PR
+			Case PRMod 'PR
 				If cbxOwnBIPs.CheckState = CheckState.Checked Then ECmd(2) = "bipdata owninfobips """ & MFapp_path & "owninfobips.bin"" oilandgas;" Else ECmd(2) = "bipdata oilandgas infobips;" ' Use customised BIPS?
 				ECmd(3) = "bipset PRBIP 1;"
 				tagm = "Mpr"
 				ECmd(4) = "model " & tagm & " pr PRBIP;"
 				name1 = "PR"
-			Case 5 'PRA
+			Case PRAMod 'PRA
 				If cbxOwnBIPs.CheckState = CheckState.Checked Then ECmd(2) = "bipdata owninfobips """ & MFapp_path & "owninfobips.bin"" oilandgas;" Else ECmd(2) = "bipdata oilandgas infobips;" ' Use customised BIPS?
 				ECmd(3) = "bipset PRABIP 1;"
 				tagm = "Mpra"
 				ECmd(4) = "model " & tagm & " pra psat lden * PRABIP;"
 				name1 = "PR (Advanced)"
-			Case 13 'PRA with HVPMod
+			Case PR_HVPMod 'PRA with HVPMod
 				If cbxOwnBIPs.CheckState = CheckState.Checked Then ECmd(2) = "bipdata owninfobips """ & MFapp_path & "owninfobips.bin"" oilandgas;" Else ECmd(2) = "bipdata oilandgas infobips;" ' Use customised BIPS?
 				ECmd(3) = "bipset PRABIP3 3;"
 				tagm = "Mprhvp"
 				ECmd(4) = "model " & tagm & " pra pr lden hvpsm PRABIP3;"
 				name1 = "PR-HVP"
-			Case 9 'PR78
+			Case PR78Mod 'PR78
 				If cbxOwnBIPs.CheckState = CheckState.Checked Then ECmd(2) = "bipdata owninfobips """ & MFapp_path & "owninfobips.bin"" oilandgas;" Else ECmd(2) = "bipdata oilandgas infobips;" ' Use customised BIPS?
 				ECmd(3) = "bipset PR78BIP 1;"
 				tagm = "Mpr78"
 				ECmd(4) = "model " & tagm & " pra pr78 lden * PR78BIP;"
 				name1 = "PR78"
-			Case 10 'PR78A
+			Case PR78AMod 'PR78A
 				If cbxOwnBIPs.CheckState = CheckState.Checked Then ECmd(2) = "bipdata owninfobips """ & MFapp_path & "owninfobips.bin"" oilandgas;" Else ECmd(2) = "bipdata oilandgas infobips;" ' Use customised BIPS?
 				ECmd(3) = "bipset PR78ABIP 1;"
 				tagm = "Mpr78a"
 				ECmd(4) = "model " & tagm & " pra psat78 lden * PR78ABIP;"
 				name1 = "PR78 (Advanced)"
-			Case 6 'PSRK
+			Case PSRKMod 'PSRK
 				tagm = "Mrksapsrk"
 				tagii = "Munifacpsrk"
 				' No bipdata or bipset is issued for this case. The UNIFAC model in slot 4 must
@@ -132,7 +132,7 @@ Partial Friend Class frmModels
 				ECmd(4) = "model " & tagii & " unifac psrk;"
 				ECmd(5) = "model " & tagm & " rksa mc vshift psrk " & tagii & ";"
 				name1 = "PSRK"
-			Case 8 'Modified PSRK with NRTL activity
+			Case PSRKNRTLMod 'Modified PSRK with NRTL activity
 				' Unlike the other cases, neither databank form includes "oilandgas".
 				If cbxOwnBIPs.CheckState = CheckState.Checked Then ECmd(2) = "bipdata owninfobips """ & MFapp_path & "owninfobips.bin"";" Else ECmd(2) = "bipdata infobips;" ' Use customised BIPS?
 				ECmd(3) = "bipset NRTLBIP3 3;"
@@ -143,13 +143,13 @@ Partial Friend Class frmModels
 				' it.
 				ECmd(5) = "model " & tagm & " rksa mc vshift psrk " & tagnrtlb & ";"
 				name1 = "PSRK-NRTL"
-			Case 7 ' CPA-Telbenix
+			Case CPAMod ' CPA-Telbenix
 				If cbxOwnBIPs.CheckState = CheckState.Checked Then ECmd(2) = "bipdata owninfobips """ & MFapp_path & "owninfobips.bin"" oilandgas;" Else ECmd(2) = "bipdata oilandgas infobips;" ' Use customised BIPS?
 				ECmd(3) = "bipset ASSOCBIP 1; bipset ASSOCBIP-2 1 quadratic association;"
 				tagm = "Massoc"
 				ECmd(4) = "model " & tagm & " assoc psat ASSOCBIP ASSOCBIP-2;"
 				name1 = "CPA-Telbenix"
-			Case 11 ' ZJ
+			Case ZJMod ' ZJ
 				If cbxOwnBIPs.CheckState = CheckState.Checked Then ECmd(2) = "bipdata owninfobips """ & MFapp_path & "owninfobips.bin"" oilandgas;" Else ECmd(2) = "bipdata oilandgas infobips;" ' Use customised BIPS?
 				ECmd(3) = "bipset ZJBIP 1; "
 				tagm = "Mzj"
@@ -277,7 +277,7 @@ Partial Friend Class frmModels
         Dim tagrho, tagkw As String
         Dim tagtp(3), tagTPName(3) As String
         Dim tagtpm(2), tagTPCalc(2), tagbb(2), tagicet(2) As String
-        Dim CalcPhas(3) As Boolean
+        Dim CalcPhase(3) As Boolean
 
         For I = 1 To 27
             ECmd(I) = Nothing
@@ -299,19 +299,19 @@ Partial Friend Class frmModels
         If cbxOwnBIPs.CheckState = CheckState.Checked Then ECmd(2) = "bipdata owninfobips """ & MFapp_path & "owninfobips.bin"" oilandgas;" Else ECmd(2) = "bipdata oilandgas infobips;" ' Use customised BIPs?
         EMsg(2) = "Cannot define BIP databank."
         Select Case HgEosMod
-            Case 2 'RKSA
+            Case RKSAMod 'RKSA
                 If cbxOwnBIPs.CheckState = CheckState.Checked Then ECmd(2) = "bipdata owninfobips """ & MFapp_path & "owninfobips.bin"" oilandgas;" Else ECmd(2) = "bipdata oilandgas infobips;" ' Use customised BIPS?
                 ECmd(3) = "bipset RKSABIP 1;"
                 tagm = "Mrksa"
                 ECmd(4) = "model " & tagm & " rksa psat lden * RKSABIP;"
                 name1 = "RKS (Advanced) + Mercury"
-            Case 10 'PR78A
+            Case PR78AMod 'PR78A
                 If cbxOwnBIPs.CheckState = CheckState.Checked Then ECmd(2) = "bipdata owninfobips """ & MFapp_path & "owninfobips.bin"" oilandgas;" Else ECmd(2) = "bipdata oilandgas infobips;" ' Use customised BIPS?
                 ECmd(3) = "bipset PR78ABIP 1;"
                 tagm = "Mpr78a"
                 ECmd(4) = "model " & tagm & " pra psat78 lden * PR78ABIP;"
                 name1 = "PR78 (Advanced) + Mercury"
-            Case 7 ' CPA-Telbenix
+            Case CPAMod ' CPA-Telbenix
                 If cbxOwnBIPs.CheckState = CheckState.Checked Then ECmd(2) = "bipdata owninfobips """ & MFapp_path & "owninfobips.bin"" oilandgas;" Else ECmd(2) = "bipdata oilandgas infobips;" ' Use customised BIPS?
                 ECmd(3) = "bipset ASSOCBIP 1; bipset ASSOCBIP-2 1 quadratic association;"
                 tagm = "Massoc"
@@ -323,7 +323,7 @@ Partial Friend Class frmModels
                 Exit Sub
         End Select
         tagm1 = tagm : EMsg(2) = "Cannot define BIP databank." : EMsg(3) = "Cannot define BIPset for EOS model." : EMsg(4) = "Cannot define EOS model."
-        ModelTransportProps(aTPModel, aDiffMod, tagm1, tagm1, 5, tag, CalcPhas, NumCalcs, tagtp, tagTPName, tagtpm, tagTPCalc, tagrho, tagkw, tagbb, tagicet)
+        ModelTransportProps(aTPModel, aDiffMod, tagm1, tagm1, 5, tag, CalcPhase, NumCalcs, tagtp, tagTPName, tagtpm, tagTPCalc, tagrho, tagkw, tagbb, tagicet)
         name1 = name1 & " with " & tag
         ' Transport commands go into slots 5 to 4+NumCalcs, and slot 14 onward is fixed. NumCalcs
         ' must therefore stay at 9 or less, or the solid mercury and ice models are overwritten.
@@ -383,7 +383,7 @@ Partial Friend Class frmModels
         End If
         ' The output-level command always occupies slot 26, and ModelDefine is told there are 26
         ' entries. Unused slots stay Nothing.
-        PropOutLevel(CalcPhas, aDiffMod, ECmd(26), EMsg(26))
+        PropOutLevel(CalcPhase, aDiffMod, ECmd(26), EMsg(26))
         ModelDefine(name1, 26, ECmd, EMsg)
         If ChangeDB Then
             UpdateInputDisplay()

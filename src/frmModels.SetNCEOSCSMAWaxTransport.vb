@@ -19,7 +19,7 @@ Partial Friend Class frmModels
         Input.value(2) = "LKBIP"
         FoundModel = SearchModel(Input, Num)
         If FoundModel Then
-            optNCEOS.Item(4).Checked = True
+            optNCEOS.Item(LKMod).Checked = True
         Else
             'Check for LKP version
             Num = 2
@@ -31,7 +31,7 @@ Partial Friend Class frmModels
             FoundModel = SearchModel(Input, Num)
 
             If FoundModel Then
-                optNCEOS.Item(0).Checked = True
+                optNCEOS.Item(LKPMod).Checked = True
             Else
                 'Check for BWRS version
                 Input.Model = "BWRS"
@@ -42,7 +42,7 @@ Partial Friend Class frmModels
                 FoundModel = SearchModel(Input, Num)
 
                 If FoundModel Then
-                    optNCEOS.Item(1).Checked = True
+                    optNCEOS.Item(BWRSMod).Checked = True
                 Else
                     'Check for SAFT general method
                     Num = 3
@@ -58,7 +58,7 @@ Partial Friend Class frmModels
                     FoundModel = SearchModel(Input, Num)
 
                     If FoundModel Then
-                        optNCEOS.Item(2).Checked = True
+                        optNCEOS.Item(SAFTMod).Checked = True
                     Else
                         'Check for SAFT - LB version
                         Input.value(1) = "LYNGBY"
@@ -67,7 +67,7 @@ Partial Friend Class frmModels
                         FoundModel = SearchModel(Input, Num)
 
                         If FoundModel Then
-                            optNCEOS.Item(3).Checked = True
+                            optNCEOS.Item(SAFTLMod).Checked = True
                         End If
 
                     End If
@@ -175,7 +175,7 @@ Partial Friend Class frmModels
         Input.value(2) = "CSMABIP"
         FoundModel = SearchModel(Input, Num)
         If FoundModel Then
-            optCSMA.Item(1).Checked = True
+            optCSMA.Item(CSMAMod).Checked = True
         Else
             'Check for GERG mixing rule
             Num = 2
@@ -187,7 +187,7 @@ Partial Friend Class frmModels
             FoundModel = SearchModel(Input, Num)
 
             If FoundModel Then
-                optCSMA.Item(0).Checked = True
+                optCSMA.Item(GERGMod).Checked = True
             Else
                 Num = 2
                 Input.Model = "CSMA"
@@ -197,7 +197,7 @@ Partial Friend Class frmModels
                 Input.value(2) = "CSMABIP"
                 FoundModel = SearchModel(Input, Num)
                 If FoundModel Then
-                    optCSMA.Item(2).Checked = True
+                    optCSMA.Item(CSMA_GERGMod).Checked = True
                 Else
                     Num = 1
                     Input.Model = "CSM"
@@ -205,7 +205,7 @@ Partial Friend Class frmModels
                     Input.value(1) = "CSMBIP"
                     FoundModel = SearchModel(Input, Num)
                     If FoundModel Then
-                        optCSMA.Item(1).Checked = True
+                        optCSMA.Item(CSMAMod).Checked = True
                     Else
                         'no vap liq data
                         Num = 0
@@ -213,13 +213,13 @@ Partial Friend Class frmModels
                         FoundModel = SearchModel(Input, Num)
 
                         If FoundModel Then
-                            optCSMA.Item(3).Checked = True
+                            optCSMA.Item(IAPWSMod).Checked = True
                         Else
                             Num = 0
                             Input.Model = "HACO2"
                             FoundModel = SearchModel(Input, Num)
                             If FoundModel Then
-                                optCSMA.Item(4).Checked = True
+                                optCSMA.Item(CO2Mod).Checked = True
                             End If
                         End If
                     End If
@@ -323,48 +323,48 @@ Partial Friend Class frmModels
         VE = False
         CheckDiffusivity = Nothing
         Select Case c
-            Case 1
+            Case CEOSTab
                 i4Cbxs(1) = EoSViscModels
                 i4Cbxs(2) = EoSTHCModels
                 i4Cbxs(3) = EoSSTModels
                 CheckDiffusivity = cbxDiff_EOS
-            Case 2
+            Case NCEOSTab
                 i4Cbxs(1) = NCEoSViscModels
                 i4Cbxs(2) = NCEoSTHCModels
                 i4Cbxs(3) = NCEoSSTModels
                 CheckDiffusivity = cbxDiff_NCEOS
-            Case 3
+            Case CSMATab
                 i4Cbxs(1) = CSMAViscModels
                 i4Cbxs(2) = CSMATHCModels
                 i4Cbxs(3) = CSMASTModels
                 CheckDiffusivity = cbxDiff_CSMA
-            Case 4
+            Case ACTTab
                 i4Cbxs(1) = ActivityViscModels
                 i4Cbxs(2) = ActivityTHCModels
                 i4Cbxs(3) = ActivitySTModels
                 CheckDiffusivity = cbxDiff_Activity
                 VE = True
-            Case 5
+            Case HYDTab
                 i4Cbxs(1) = HydrateViscModels
                 i4Cbxs(2) = HydrateTHCModels
                 i4Cbxs(3) = HydrateSTModels
                 CheckDiffusivity = cbxDiff_Hydrate
-            Case 6
+            Case ASPHTab
                 i4Cbxs(1) = AsphaltenesViscModels
                 i4Cbxs(2) = AsphaltenesTHCModels
                 i4Cbxs(3) = AsphaltenesSTModels
                 CheckDiffusivity = cbxDiff_Asphaltenes
-            Case 7
+            Case WAXTab
                 i4Cbxs(1) = WaxViscModels
                 i4Cbxs(2) = WaxTHCModels
                 i4Cbxs(3) = WaxSTModels
                 CheckDiffusivity = cbxDiff_Waxes
-            Case 8
+            Case CSOLTab
                 i4Cbxs(1) = CombSolViscModels
                 i4Cbxs(2) = CombSolTHCModels
                 i4Cbxs(3) = CombSolSTModels
                 CheckDiffusivity = cbxDiff_HydWaxAsphaltene
-            Case 9
+            Case HGTab
                 i4Cbxs(1) = HgViscModels
                 i4Cbxs(2) = HgTHCModels
                 i4Cbxs(3) = HgSTModels
@@ -499,12 +499,12 @@ Partial Friend Class frmModels
 		
 		Input.Model = "COUTINHO"
 		If SearchModel(Input, Num) Then
-			optWaxModel.Item(1).Checked = True
+			optWaxModel.Item(COUTMod).Checked = True
 		Else
 			Input.Model = "GFP"
 			' Assigning the search result clears option 0 when neither wax model is found. Option
 			' 1 is only ever set.
-			optWaxModel.Item(0).Checked = SearchModel(Input, Num)
+			optWaxModel.Item(GFPMod).Checked = SearchModel(Input, Num)
 		End If
 		
 		SetTransportPropertyModels()

@@ -20,7 +20,7 @@ Partial Friend Class frmPVTLabFluidAnalysis
 		Dim Sarastr As String
 		Dim IncludeWaxTot, ShowSCNPlot, NormalAmounts, HaveInitialAmt As Boolean
 		Dim MTV1, MTV2 As String
-		Dim Cumvalue, CumNormFac, Sum_Renamed, LiqWtPer, GasWtPer, CompAmt, CumTempVal As Double
+		Dim Cumvalue, CumNormFac, SaraSum, LiqWtPer, GasWtPer, CompAmt, CumTempVal As Double
 		Dim Lbound, LBstr, LBstr2 As String
 		Dim NoNBPvalue, i, DbaseLNo, NoRows, ColNum, FirstCarbNo, CutLBNSpec, SplitNo As Integer
 		Dim Response, Errornum, NoErrorLines, ComSpec As Integer
@@ -848,7 +848,7 @@ Partial Friend Class frmPVTLabFluidAnalysis
 		AsphFr = (VB.Trim(txtAsphaltenes.Text) <> vbNullString)
 		
 		If SatFr = True Or AromFr = True Or ResinFr = True Or AsphFr = True Then
-			Sum_Renamed = 0
+			SaraSum = 0
 			If SatFr = True Then
 				dumStr = VB.Trim(txtSaturates.Text)
 				If MF_IsNumeric(dumStr) = False Then
@@ -860,7 +860,7 @@ Partial Friend Class frmPVTLabFluidAnalysis
 					MsgBox("Entry for Saturates in SARA Analysis must be positive.", MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, "PVT Analysis")
 					Exit Sub
 				End If
-				Sum_Renamed = Sum_Renamed + SatWtPer
+				SaraSum = SaraSum + SatWtPer
 			End If
 			If AromFr = True Then
 				dumStr = VB.Trim(txtAromatics.Text)
@@ -873,7 +873,7 @@ Partial Friend Class frmPVTLabFluidAnalysis
 					MsgBox("Entry for Aromatics in SARA Analysis must be positive.", MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, "PVT Analysis")
 					Exit Sub
 				End If
-				Sum_Renamed = Sum_Renamed + AromWtPer
+				SaraSum = SaraSum + AromWtPer
 			End If
 			If ResinFr = True Then
 				dumStr = VB.Trim(txtResins.Text)
@@ -886,7 +886,7 @@ Partial Friend Class frmPVTLabFluidAnalysis
 					MsgBox("Entry for Resins in SARA Analysis must be positive.", MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, "PVT Analysis")
 					Exit Sub
 				End If
-				Sum_Renamed = Sum_Renamed + ResinWtPer
+				SaraSum = SaraSum + ResinWtPer
 			End If
 			If AsphFr = True Then
 				dumStr = VB.Trim(txtAsphaltenes.Text)
@@ -899,33 +899,33 @@ Partial Friend Class frmPVTLabFluidAnalysis
 					MsgBox("Entry for Asphaltenes in SARA Analysis must be positive.", MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, "PVT Analysis")
 					Exit Sub
 				End If
-				Sum_Renamed = Sum_Renamed + AsphWtPer
+				SaraSum = SaraSum + AsphWtPer
 			End If
 			
 			' When all the given SARA values are zero, no sara term is sent, and estimatesara is
 			' not added either.
-			If Sum_Renamed > 0 Then
+			If SaraSum > 0 Then
 				' Normalising is offered only when resins, asphaltenes and at least one of
 				' saturates or aromatics are given. Example: 40, 30, 20, 5 sum to 95, and the
 				' factor 100/95 turns 40 into about 42.11.
 				AmounttoNormalise = (SatFr Or AromFr) And ResinFr And AsphFr
-				If AmounttoNormalise And System.Math.Abs(Sum_Renamed - 100) > 0.000001 Then
+				If AmounttoNormalise And System.Math.Abs(SaraSum - 100) > 0.000001 Then
 					If MsgBox("SARA Analysis values do not sum to 100. Do you want to normalise them?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "PVT Analysis") = MsgBoxResult.Yes Then
-						Sum_Renamed = 100 / Sum_Renamed
+						SaraSum = 100 / SaraSum
 						If SatFr = True Then
-							SatWtPer = SatWtPer * Sum_Renamed
+							SatWtPer = SatWtPer * SaraSum
 							txtSaturates.Text = SatWtPer
 						End If
 						If AromFr = True Then
-							AromWtPer = AromWtPer * Sum_Renamed
+							AromWtPer = AromWtPer * SaraSum
 							txtAromatics.Text = AromWtPer
 						End If
 						If ResinFr = True Then
-							ResinWtPer = ResinWtPer * Sum_Renamed
+							ResinWtPer = ResinWtPer * SaraSum
 							txtResins.Text = ResinWtPer
 						End If
 						If AsphFr = True Then
-							AsphWtPer = AsphWtPer * Sum_Renamed
+							AsphWtPer = AsphWtPer * SaraSum
 							txtAsphaltenes.Text = AsphWtPer
 						End If
 						System.Windows.Forms.Application.DoEvents()

@@ -1588,12 +1588,12 @@ cmdBrowse_Error:
 		Me.Left = CInt(FL)
 		
 		' 50 rows matches MaxPres/MaxTemp. Column 0 holds the locked row numbers.
-		fpsPressures.ActiveSheet.RowCount = 50
+		fpsPressures.ActiveSheet.RowCount = MaxPres
 		For i = 1 To MaxPres
 			fpsPressures.ActiveSheet.SetText(i - 1, 0, Str(i))
 		Next 
 		
-		fpsTemperatures.ActiveSheet.RowCount = 50
+		fpsTemperatures.ActiveSheet.RowCount = MaxTemp
 		For i = 1 To MaxTemp
 			fpsTemperatures.ActiveSheet.SetText(i - 1, 0, Str(i))
 		Next 

@@ -559,7 +559,7 @@ L1:
 		Dim First As Boolean
         Dim Increment As Double
 		Dim xVar, xAxisMin, xAxisMax As String
-		Dim yAxisMin, ymAXVal As String
+		Dim yAxisMin, yAxisMax As String
 		Dim LabelFormat As String
 		Dim AddDataPlot As Boolean
 		Dim CondsChanged As Boolean
@@ -574,7 +574,7 @@ L1:
 
 		LabelFormat = ""
 		yAxisMin = ""
-		ymAXVal = ""
+		yAxisMax = ""
 		xAxisMin = ""
 		xAxisMax = ""
 
@@ -878,18 +878,18 @@ L1:
         Next y1
 cont:
 		System.Windows.Forms.Application.DoEvents()
-        Call GetYAxisLimits(TChart1.Axes.Left.Minimum, TChart1.Axes.Left.Maximum, yAxisMin, ymAXVal, Increment, LabelFormat)
-		If MF_CDbl(ymAXVal) >= TChart1.Axes.Left.Minimum Then
-			TChart1.Axes.Left.Maximum = MF_CDbl(ymAXVal)
+        Call GetYAxisLimits(TChart1.Axes.Left.Minimum, TChart1.Axes.Left.Maximum, yAxisMin, yAxisMax, Increment, LabelFormat)
+		If MF_CDbl(yAxisMax) >= TChart1.Axes.Left.Minimum Then
+			TChart1.Axes.Left.Maximum = MF_CDbl(yAxisMax)
 			TChart1.Axes.Left.Minimum = MF_CDbl(yAxisMin)
 		Else
 			TChart1.Axes.Left.Minimum = MF_CDbl(yAxisMin)
-			TChart1.Axes.Left.Maximum = MF_CDbl(ymAXVal)
+			TChart1.Axes.Left.Maximum = MF_CDbl(yAxisMax)
 		End If
         TChart1.Axes.Left.Increment = Increment
         TChart1.Axes.Left.Labels.ValueFormat = LabelFormat
         If Increment = 0 Then GoTo conty
-        Noticks = System.Math.Round((ymAXVal - yAxisMin) / Increment)
+        Noticks = System.Math.Round((yAxisMax - yAxisMin) / Increment)
         If Noticks > 20 Then GoTo conty
         TChart1.Axes.Left.Labels.Items.Clear()
         For y1 = TChart1.Axes.Left.Minimum To TChart1.Axes.Left.Maximum Step Increment
