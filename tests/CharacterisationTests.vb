@@ -138,6 +138,28 @@ Public Class CharacterisationTests
     End Sub
 
     <Fact>
+    Public Sub J24_BlendVolumeUnitAfterStandardBoxCleared()
+        Harness.DefineFluid({"METHANE", "ETHANE"}, {"0.5", "0.5"}, "300", "10")
+        Dim err As Exception = Nothing
+        ClickToolbar("ID_BlendFluids", Sub(fm)
+                                           Dim f = DirectCast(fm, Global.MFWin.frmBlendFluids)
+                                           Try
+                                               f.cboUnit(1).SelectedIndex = NUnits(1)
+                                               ' The user clears that row's standard-condition box with Delete.
+                                               f.fpsData.ActiveSheet.ClearSelection()
+                                               f.fpsData.ActiveSheet.AddSelection(2, 4, 1, 1)
+                                               Harness.CallPrivate(f, "fpsData_KeyDown", f.fpsData, New KeyEventArgs(Keys.Delete))
+                                               f.cboUnit(1).SelectedIndex = NUnits(1) + 1
+                                               f.FormActivate_Routine()  ' as the Units dialog's refresh does
+                                           Catch ex As Exception
+                                               err = ex
+                                           End Try
+                                           f.cmdCancel.PerformClick()
+                                       End Sub)
+        Assert.Null(err)
+    End Sub
+
+    <Fact>
     Public Sub J25_DelumpRevertAndPVTTool()
         ' A fluid with no pseudo-component cannot be delumped.
         Harness.DefineFluid({"METHANE", "PROPANE"}, {"1", "1"}, "300", "10")
@@ -288,6 +310,71 @@ Public Class CharacterisationTests
         Assert.Equal(0.25, comp("NC7") / comp("C7"), 4)
         Assert.Contains("NC23", comp.Keys)
         Assert.True(series.Count >= 4, String.Join(",", series))
+    End Sub
+
+    <Fact>
+    Public Sub J22_J23_InvalidNParaffinStartIsRefused()
+        Harness.DefineFluid({}, {}, "300", "10")
+        Dim msgs As New List(Of String)
+        ClickToolbar("ID_SelPVTLab", Sub(fm)
+                                         Dim f = DirectCast(fm, Global.MFWin.frmPVTLabFluidAnalysis)
+                                         f.tbsPVTAnalysis.SelectedIndex = 0
+                                         TypeRows(f, f.fpsComponents(1), {
+                                             New String() {"METHANE", "40"}, New String() {"PROPANE", "20"},
+                                             New String() {"C7", "15"}, New String() {"C8", "10"}, New String() {"C10", "15"}})
+                                         f.txtMW.Text = "180" : f.optHeavSCN.Checked = True : f.txtStartComp.Text = "C10"
+                                         f.cbxDisplaySCN.Checked = False
+                                         f.cbxEstWaxContent.Checked = True
+                                         f.txtStartNPComp.Text = "X7"
+                                         msgs.AddRange(Answering(Sub() f.cmdCharacterisation.PerformClick()))
+                                         f.cbxEstWaxContent.Checked = False
+                                         msgs.AddRange(Answering(Sub() f.cmdClose.PerformClick()))
+                                     End Sub)
+        ClickToolbar("ID_SelPVTNP", Sub(fm)
+                                        Dim f = DirectCast(fm, Global.MFWin.frmPVTLabFluidAnalysisNPar)
+                                        f.tbsPVTAnalysis.SelectedIndex = 0
+                                        TypeRows(f, f.fpsComponents(1), {
+                                             New String() {"METHANE", "", "40"}, New String() {"PROPANE", "", "20"},
+                                             New String() {"C7", "3", "15"}, New String() {"C8", "2", "10"}, New String() {"C9", "4.5", "15"}})
+                                        f.txtMW.Text = "180" : f.optHeavSCN.Checked = True : f.txtStartComp.Text = "C9"
+                                        f.txtStartNPComp.Text = "X7"
+                                        f.cbxDisplaySCN.Checked = False
+                                        msgs.AddRange(Answering(Sub() f.cmdCharacterisation.PerformClick()))
+                                        msgs.AddRange(Answering(Sub() f.cmdClose.PerformClick()))
+                                    End Sub)
+        ' Both forms warn and send nothing.
+        Assert.Equal(2, msgs.Where(Function(m) m = "Invalid setting for starting n-paraffin pseudocomponent.").Count())
+        Assert.DoesNotContain(msgs, Function(m) m.Contains("successfully"))
+    End Sub
+
+    <Theory>
+    <InlineData(1, "molar fraction/molar fraction/True/False")>
+    <InlineData(0, "mass fraction/mass fraction/True/True")>
+    Public Sub J23_NParaffinFractionUnitsAreReloaded(unitIndex As Integer, expected As String)
+        Harness.DefineFluid({}, {}, "300", "10")
+        Forms.frmPVTLabFluidAnalysisNPar.Dispose()
+        ClickToolbar("ID_SelPVTNP", Sub(fm)
+                                        Dim f = DirectCast(fm, Global.MFWin.frmPVTLabFluidAnalysisNPar)
+                                        f.tbsPVTAnalysis.SelectedIndex = 1
+                                        f.cboSeparatorLiquid(2).SelectedIndex = unitIndex
+                                        TypeRows(f, f.fpsComponents(2), {
+                                             New String() {"METHANE", "", "40"}, New String() {"PROPANE", "", "20"},
+                                             New String() {"C7", "0.2", "15"}, New String() {"C8", "0.2", "10"}, New String() {"C9", "0.3", "15"}})
+                                        f.txtMW.Text = "180" : f.optHeavSCN.Checked = True : f.txtStartComp.Text = "C9"
+                                        f.cbxDisplaySCN.Checked = False
+                                        Answering(Sub() f.cmdCharacterisation.PerformClick())
+                                        Answering(Sub() f.cmdClose.PerformClick())
+                                    End Sub)
+        ' A fresh form reads the analysis back: the fraction labels and unit flags follow the saved unit.
+        Forms.frmPVTLabFluidAnalysisNPar.Dispose()
+        Dim lab As String = ""
+        ClickToolbar("ID_SelPVTNP", Sub(fm)
+                                        Dim f = DirectCast(fm, Global.MFWin.frmPVTLabFluidAnalysisNPar)
+                                        lab = f.lblParaffin(2).Text & "/" & f.lblParaffin(4).Text & "/" &
+                                              Global.MFWin.PVTLab.grPVTParaFraction & "/" & Global.MFWin.PVTLab.grPVTAmountUnitParaf
+                                        Answering(Sub() f.cmdClose.PerformClick())
+                                    End Sub)
+        Assert.Equal(expected, lab)
     End Sub
 
     <Fact>

@@ -321,33 +321,27 @@ Public Class MainWindowTests
         For Each cmd In {"model Mpr pr;", "pd Gas gas Mpr * * * * * * ;"}
             Harness.Engine(cmd)
         Next
+        ' Save, or Enter in the description (the form's accept button), writes the package.
+        Dim export = Function(target As String, desc As String, enter As Boolean)
+                         Return Answering(Sub() Click("mnuFileExportCOTPP_Click", Main.mnuFileExportCOTPP), {},
+                                          Function(fm)
+                                              If TypeOf fm Is Global.MFWin.frmExportCOPP Then
+                                                  Dim ex = DirectCast(fm, Global.MFWin.frmExportCOPP)
+                                                  ex.txtPPDesc.Text = desc
+                                                  Later(ex, Sub() Call If(enter, ex.AcceptButton, ex.cmdSave).PerformClick())
+                                                  Return True
+                                              End If
+                                              Return FileDialogAnswer(target)(fm)
+                                          End Function)
+                     End Function
         Dim file = Path.Combine(Harness.WorkDir, "copack.mfl")
-        boxes = Answering(Sub() Click("mnuFileExportCOTPP_Click", Main.mnuFileExportCOTPP), {},
-                          Function(fm)
-                              If TypeOf fm Is Global.MFWin.frmExportCOPP Then
-                                  Dim ex = DirectCast(fm, Global.MFWin.frmExportCOPP)
-                                  ex.txtPPDesc.Text = "co package"
-                                  Later(ex, Sub() ex.cmdSave.PerformClick())
-                                  Return True
-                              End If
-                              Return FileDialogAnswer(file)(fm)
-                          End Function)
+        boxes = export(file, "co package", False)
         Assert.True(IO.File.Exists(file))
         Assert.Contains("co package", IO.File.ReadAllText(file))
         Assert.Contains("Saved problem as a CAPE-OPEN package in: copack.mfl", Harness.OutputText())
         Assert.True(Main.Enabled)
-        ' Enter in the description (the form's accept button) saves as well.
         Dim file2 = Path.Combine(Harness.WorkDir, "copack2.mfl")
-        Answering(Sub() Click("mnuFileExportCOTPP_Click", Main.mnuFileExportCOTPP), {},
-                  Function(fm)
-                      If TypeOf fm Is Global.MFWin.frmExportCOPP Then
-                          Dim ex = DirectCast(fm, Global.MFWin.frmExportCOPP)
-                          ex.txtPPDesc.Text = "second package"
-                          Later(ex, Sub() ex.AcceptButton.PerformClick())
-                          Return True
-                      End If
-                      Return FileDialogAnswer(file2)(fm)
-                  End Function)
+        export(file2, "second package", True)
         Assert.True(IO.File.Exists(file2))
         Assert.Contains("second package", IO.File.ReadAllText(file2))
     End Sub

@@ -77,6 +77,58 @@ Public Class MatchingAndHelpTests
         Assert.Equal({"MFWin: The value entered for the amount of heptane must be a number"}, boxes)
     End Sub
 
+    <Fact>
+    Public Sub J45_MatchAsphaltene_StoppedMatchKeepsAmounts()
+        ' Water is left out of the match (its amount set to zero for it); a match stopped by a heptane
+        ' amount that is not a number puts the water back.
+        DefineFluid({"METHANE", "PROPANE", "N-DECANE", "WATER", "petrofracs insert ""C20"" Normal data MW 282 SG 0.86 ;;",
+                     "petrofracs insert ""ASPH"" Asphaltene data MW 800 SG 1.1 ;;"},
+                    {"0.3", "0.1", "0.35", "0.05", "0.17", "0.03"}, "350", "200")
+        DefineModels()
+        Dim boxes = ClickMatching(2, New Dictionary(Of Type, Action(Of Form)) From {
+            {GetType(Global.MFWin.frmMatchAsphaltene), Sub(fm)
+                                                           Dim f = DirectCast(fm, Global.MFWin.frmMatchAsphaltene)
+                                                           Press(f, "cmdClear_Click")
+                                                           f.txtInputTemp(0).Text = "350"
+                                                           f.txtInputPress(0).Text = "120"
+                                                           f.txtHeptane.Text = "lots"
+                                                           Press(f, "cmdMatch_Click")
+                                                           Press(f, "cmdClear_Click")
+                                                           Press(f, "cmdClose_Click")
+                                                       End Sub}})
+        ' The heptane message has no caption of its own, so it carries the program's title.
+        Assert.Equal({MULTIFLASH & ": The Component: WATER is ignored in the matching.",
+                      Global.MFWin.My.MyProject.Application.Info.Title & ": The value entered for the amount of heptane must be a number"}, boxes)
+        Dim water = Harness.Engine("show amounts;").Split({vbCrLf}, StringSplitOptions.None).First(Function(l) l.Contains("WATER"))
+        Assert.Equal(0.05, Double.Parse(water.Split(vbTab(0)).Last(), Globalization.CultureInfo.InvariantCulture), 6)
+    End Sub
+
+    <Fact>
+    Public Sub J45_MatchAsphaltene_CommaDecimalLocale()
+        ' Temperatures typed as 350,5 and 360,5 in a comma-decimal locale reach the engine as 350.5 and 360.5.
+        DefineAsphalteneOil()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Dim pointSep = gbPointDSep, commaSep = gbCommaDSep, comma = bCommaDSep
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+            gbPointDSep = False : gbCommaDSep = True : bCommaDSep = True
+            ClickMatching(2, New Dictionary(Of Type, Action(Of Form)) From {
+                {GetType(Global.MFWin.frmMatchAsphaltene), Sub(fm)
+                                                               Dim f = DirectCast(fm, Global.MFWin.frmMatchAsphaltene)
+                                                               Press(f, "cmdClear_Click")
+                                                               f.txtInputTemp(0).Text = "350,5"   ' bubble point, no pressure
+                                                               f.txtInputTemp(1).Text = "360,5"   ' reservoir, no pressure
+                                                               Press(f, "cmdMatch_Click")
+                                                               Press(f, "cmdClose_Click")
+                                                           End Sub}})
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            gbPointDSep = pointSep : gbCommaDSep = commaSep : bCommaDSep = comma
+        End Try
+        Assert.Contains("350.5", Harness.Engine("show match bubblepoint;"))
+        Assert.Contains("360.5", Harness.Engine("show match asphaltene;"))
+    End Sub
+
     ''' <summary>A live oil: light ends, n-decane and a heavy petroleum fraction, with the RKSA model set.</summary>
     Private Shared Sub DefineOil()
         DefineFluid({"METHANE", "PROPANE", "N-DECANE", "petrofracs insert ""C20"" Normal data MW 282 SG 0.86 ;;"},
@@ -213,6 +265,22 @@ Public Class MatchingAndHelpTests
     End Sub
 
     <Fact>
+    Public Sub J48_MatchViscosity_GasOnly()
+        ' A model with a gas phase only opens the form on that phase.
+        DefineFluid({"METHANE", "PROPANE"}, {"0.9", "0.1"}, "300", "50")
+        Harness.SendModels("remove pds; remove models; remove bipsets;", "bipdata oilandgas infobips;", "bipset RKSABIP 1;",
+                           "model Mrksa rksa psat lden * RKSABIP;", "remove pd;", "pd Gas gas Mrksa * * * * * * ;")
+        Dim shown As String = "(not opened)"
+        Dim boxes = ClickMatching(5, New Dictionary(Of Type, Action(Of Form)) From {
+            {GetType(Global.MFWin.frmMatchViscosity), Sub(fm)
+                                                          shown = DirectCast(fm, Global.MFWin.frmMatchViscosity).cboPhases.Text
+                                                          Press(fm, "cmdClose_Click")
+                                                      End Sub}})
+        Assert.Empty(boxes)
+        Assert.Equal("GAS", shown)
+    End Sub
+
+    <Fact>
     Public Sub J46_MatchWax()
         DefineFluid({"METHANE", "N-DECANE", NC20, "petrofracs insert ""C30"" Normal data MW 420 SG 0.9 ;;"},
                     {"0.3", "0.5", "0.1", "0.1"}, "300", "10")
@@ -269,6 +337,39 @@ Public Class MatchingAndHelpTests
         ' The listing reports both points, measured and calculated after the fit.
         Assert.Contains("EXPERIMENTAL VALUES: 2", o)
         Assert.Contains("CALCULATED VALUES: 2", o)
+    End Sub
+
+    <Fact>
+    Public Sub J47_MatchOtherPhases_HydrateAndWaterListedFirst()
+        ' A hydrate phase (not in the list) and a water phase come before the fluid phases.
+        DefineFluid({"METHANE", "PROPANE", "N-DECANE", "WATER", "petrofracs insert ""C20"" Normal data MW 282 SG 0.86 ;;"},
+                    {"0.4", "0.1", "0.2", "0.1", "0.2"}, "300", "50")
+        Harness.SendModels("remove pds; remove models; remove bipsets;", "bipdata oilandgas infobips;", "bipset RKSABIP 1;",
+                           "model Mrksa rksa psat lden * RKSABIP;", "remove pd;", "model Mhyd1Mrksa hydrate I Mrksa;", "pd Hydrate1 hydrate Mhyd1Mrksa;",
+                           "pd Water liquid Mrksa * * * * * * ;", "key Water 007732-18-5;",
+                           "pd Gas gas Mrksa * * * * * * ;", "pd Liquid1 liquid Mrksa * * * * * * ;", "key Liquid1 not 007732-18-5;")
+        Dim shown As String = ""
+        Dim boxes = ClickMatching(4, New Dictionary(Of Type, Action(Of Form)) From {
+            {GetType(Global.MFWin.frmMatchOther), Sub(fm)
+                                                      Dim f = DirectCast(fm, Global.MFWin.frmMatchOther)
+                                                      Press(f, "cmdClear_Click")
+                                                      ' The chosen liquid is shown again when the form is refreshed.
+                                                      Try
+                                                          f.cboPhases.SelectedIndex = f.cboPhases.FindStringExact("LIQUID1")
+                                                          f.FormActivate_Routine()
+                                                          shown = f.cboPhases.Text
+                                                      Catch ex As Exception
+                                                          shown = ex.GetType().Name
+                                                      End Try
+                                                      ' With the water phase chosen, water stays in the match.
+                                                      f.cboPhases.SelectedIndex = f.cboPhases.FindStringExact("WATER")
+                                                      Dim sh = f.fpsData.ActiveSheet
+                                                      sh.SetText(0, 1, "300") : sh.SetText(0, 2, "50") : sh.SetText(0, 3, "0.1")
+                                                      Press(f, "cmdMatch_Click")
+                                                      Press(f, "cmdClose_Click")
+                                                  End Sub}})
+        Assert.Equal("LIQUID1", shown)
+        Assert.DoesNotContain(boxes, Function(b) b.Contains("WATER is ignored"))
     End Sub
 
     ' ---- Help ---------------------------------------------------------------------------------

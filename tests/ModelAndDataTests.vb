@@ -712,11 +712,12 @@ Public Class ModelAndDataTests
         Assert.Equal({MULTIFLASH & ": There are currently no BIP datasets to display."}, msgs.ToArray())
     End Sub
 
-    <Fact>
-    Public Sub BipUnitsGiveTheEditorBack()
+    ''' <summary>Opens the editor on the only BIP set of a METHANE + WATER fluid (Tools > BIPs, Edit) and
+    ''' runs edit in it; the Units dialog is cancelled.</summary>
+    Private Function EditBipSet(bipset As String, edit As Action(Of Global.MFWin.frmBIPSets)) As List(Of String)
         NewFluid("METHANE", "WATER")
-        Harness.Engine("bipset NRTLBIP 1 activity;")
-        RunDialogs(Sub() Harness.Click("mnuToolsShowBIPs_Click", Main.mnuToolsShowBIPs),
+        Harness.Engine(bipset)
+        Return RunDialogs(Sub() Harness.Click("mnuToolsShowBIPs_Click", Main.mnuToolsShowBIPs),
             Sub(fm)
                 If TypeOf fm Is Global.MFWin.frmBIPData Then
                     Dim f = DirectCast(fm, Global.MFWin.frmBIPData)
@@ -726,13 +727,25 @@ Public Class ModelAndDataTests
                 ElseIf TypeOf fm Is Global.MFWin.frmBIPUnits Then
                     Press(DirectCast(fm, Global.MFWin.frmBIPUnits).CmdCancel)
                 Else
-                    ' The Units dialog hides itself: the editor takes input again.
-                    Dim e = DirectCast(fm, Global.MFWin.frmBIPSets)
-                    Press(e.CmdUnits)
-                    Press(e.cmdCancel)
+                    edit(DirectCast(fm, Global.MFWin.frmBIPSets))
                 End If
             End Sub)
+    End Function
+
+    <Fact>
+    Public Sub BipUnitsGiveTheEditorBack()
+        ' The Units dialog hides itself: the editor takes input again, and a value typed before Units
+        ' stays in it and is sent on OK.
+        Dim msgs = EditBipSet("bipset NRTLBIP 1 activity;",
+            Sub(e)
+                TypeCell(e.fpsBIPSData, 0, 3, "300")
+                Press(e.CmdUnits)
+                Assert.Equal("300", e.fpsBIPSData.ActiveSheet.GetText(0, 3))
+                Press(e.cmdOK)
+            End Sub)
+        Assert.Empty(msgs)
         Assert.True(Main.Enabled)
+        Assert.Contains(" 1 2 300;", Harness.Engine("show problem;"))
     End Sub
 
     <Fact>
@@ -777,71 +790,25 @@ Public Class ModelAndDataTests
 
     <Fact>
     Public Sub ClearedLinearBipTermIsSent()
-        NewFluid("METHANE", "WATER")
-        Harness.Engine("bipset RKSABIP 1 linear eos none 1 2 .02 .05;")
-        Dim msgs = RunDialogs(Sub() Harness.Click("mnuToolsShowBIPs_Click", Main.mnuToolsShowBIPs),
-            Sub(fm)
-                If TypeOf fm Is Global.MFWin.frmBIPData Then
-                    Dim f = DirectCast(fm, Global.MFWin.frmBIPData)
-                    f.lstBIPsets.SelectedIndex = 0
-                    Press(f.cmdEdit)
-                    Press(f.cmdClose)
-                Else
-                    ' METHANE's linear row, WATER's column.
-                    Dim e = DirectCast(fm, Global.MFWin.frmBIPSets)
-                    TypeCell(e.fpsBIPSData, 1, 3, "")
-                    Press(e.cmdOK)
-                End If
+        ' METHANE's linear row, WATER's column.
+        Dim msgs = EditBipSet("bipset RKSABIP 1 linear eos none 1 2 .02 .05;",
+            Sub(e)
+                TypeCell(e.fpsBIPSData, 1, 3, "")
+                Press(e.cmdOK)
             End Sub)
         Assert.Empty(msgs)
         Assert.Contains("bipset RKSABIP 1 linear eos none 1 2 .02 *;", Harness.Engine("show problem;"))
     End Sub
 
     <Fact>
-    Public Sub BipEditsSurviveACancelledUnitsDialog()
-        NewFluid("METHANE", "WATER")
-        Harness.Engine("bipset NRTLBIP 1 activity;")
-        Dim msgs = RunDialogs(Sub() Harness.Click("mnuToolsShowBIPs_Click", Main.mnuToolsShowBIPs),
-            Sub(fm)
-                If TypeOf fm Is Global.MFWin.frmBIPData Then
-                    Dim f = DirectCast(fm, Global.MFWin.frmBIPData)
-                    f.lstBIPsets.SelectedIndex = 0
-                    Press(f.cmdEdit)
-                    Press(f.cmdClose)
-                ElseIf TypeOf fm Is Global.MFWin.frmBIPUnits Then
-                    Press(DirectCast(fm, Global.MFWin.frmBIPUnits).CmdCancel)
-                Else
-                    ' A value typed before Units stays in the editor and is sent on OK.
-                    Dim e = DirectCast(fm, Global.MFWin.frmBIPSets)
-                    TypeCell(e.fpsBIPSData, 0, 3, "300")
-                    Press(e.CmdUnits)
-                    Assert.Equal("300", e.fpsBIPSData.ActiveSheet.GetText(0, 3))
-                    Press(e.cmdOK)
-                End If
-            End Sub)
-        Assert.Empty(msgs)
-        Assert.Contains(" 1 2 300;", Harness.Engine("show problem;"))
-    End Sub
-
-    <Fact>
     Public Sub NonNumericReciprocalBipIsNoCrash()
-        NewFluid("METHANE", "WATER")
-        Harness.Engine("bipset GTBIP 1 quadratic gergt none 1 2 1 1 1;")
+        ' METHANE's Reciprocal row, WATER's column; the mirror is WATER's Reciprocal row.
         Dim mirrored As String = Nothing
-        Dim msgs = RunDialogs(Sub() Harness.Click("mnuToolsShowBIPs_Click", Main.mnuToolsShowBIPs),
-            Sub(fm)
-                If TypeOf fm Is Global.MFWin.frmBIPData Then
-                    Dim f = DirectCast(fm, Global.MFWin.frmBIPData)
-                    f.lstBIPsets.SelectedIndex = 0
-                    Press(f.cmdEdit)
-                    Press(f.cmdClose)
-                Else
-                    ' METHANE's Reciprocal row, WATER's column; the mirror is WATER's Reciprocal row.
-                    Dim e = DirectCast(fm, Global.MFWin.frmBIPSets)
-                    TypeCell(e.fpsBIPSData, 2, 3, "x")
-                    mirrored = e.fpsBIPSData.ActiveSheet.GetText(5, 2)
-                    Press(e.cmdCancel)
-                End If
+        Dim msgs = EditBipSet("bipset GTBIP 1 quadratic gergt none 1 2 1 1 1;",
+            Sub(e)
+                TypeCell(e.fpsBIPSData, 2, 3, "x")
+                mirrored = e.fpsBIPSData.ActiveSheet.GetText(5, 2)
+                Press(e.cmdCancel)
             End Sub)
         Assert.Empty(msgs)
         Assert.Equal("", mirrored)
