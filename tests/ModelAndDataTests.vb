@@ -442,20 +442,31 @@ Public Class ModelAndDataTests
         Assert.Equal("10000/15000", ionsShown)
     End Sub
 
+    ''' <summary>Adds 20 mass % methanol in the water phase from Tools > Inhibitor Calculator; look
+    ''' sees the calculator before that.</summary>
+    Private Function AddMethanol(Optional look As Action(Of Global.MFWin.frmInhibitorCalc) = Nothing) As List(Of String)
+        Return RunDialogs(Sub() Harness.Click("mnuToolsInhibitorCalc_Click", Main.mnuToolsInhibitorCalc),
+            Sub(fm)
+                If TypeOf fm Is Global.MFWin.frmInhibitorCalc Then
+                    Dim f = DirectCast(fm, Global.MFWin.frmInhibitorCalc)
+                    If look IsNot Nothing Then look(f)
+                    f.optBasis(1).Checked = True
+                    f.txtInhibitorValue(1).Text = "20"
+                    Press(f.cmdAdd)
+                    Press(f.cmdClose)
+                Else
+                    Press(DirectCast(fm, Global.MFWin.frmInhibitorOutput).CmdClose)
+                End If
+            End Sub)
+    End Function
+
     <Fact>
     Public Sub InhibitorNeedsWater()
         NewFluid("METHANE", "WATER")
         Harness.Engine("inputunit amounts ""mol"";")
         Harness.Engine("amounts 1 0.9 2 0;")
         MFGetInputConditions()
-        Dim msgs = RunDialogs(Sub() Harness.Click("mnuToolsInhibitorCalc_Click", Main.mnuToolsInhibitorCalc),
-            Sub(fm)
-                Dim f = DirectCast(fm, Global.MFWin.frmInhibitorCalc)
-                f.optBasis(1).Checked = True
-                f.txtInhibitorValue(1).Text = "20"
-                Press(f.cmdAdd)
-                Press(f.cmdClose)
-            End Sub)
+        Dim msgs = AddMethanol()
         ' Refused before anything is defined.
         Assert.Equal({MULTIFLASH & ": No water is present - cannot add inhibitors."}, msgs.ToArray())
         Assert.DoesNotContain("METHANOL", Harness.Engine("show components;"))
@@ -469,19 +480,7 @@ Public Class ModelAndDataTests
         DBankEnabled(1) = False
         Dim shown As String = Nothing
         Try
-            RunDialogs(Sub() Harness.Click("mnuToolsInhibitorCalc_Click", Main.mnuToolsInhibitorCalc),
-                Sub(fm)
-                    If TypeOf fm Is Global.MFWin.frmInhibitorCalc Then
-                        Dim f = DirectCast(fm, Global.MFWin.frmInhibitorCalc)
-                        shown = f.cboDataBank.Text
-                        f.optBasis(1).Checked = True
-                        f.txtInhibitorValue(1).Text = "20"
-                        Press(f.cmdAdd)
-                        Press(f.cmdClose)
-                    Else
-                        Press(DirectCast(fm, Global.MFWin.frmInhibitorOutput).CmdClose)
-                    End If
-                End Sub)
+            AddMethanol(Sub(f) shown = f.cboDataBank.Text)
         Finally
             DBankEnabled(1) = True
             Forms.frmInhibitorCalc = Nothing
@@ -502,19 +501,7 @@ Public Class ModelAndDataTests
         Assert.Equal(0, st)
         Harness.Engine("set streamtype ST1;", st)
         Assert.Equal(0, st)
-        Dim msgs = RunDialogs(Sub() Harness.Click("mnuToolsInhibitorCalc_Click", Main.mnuToolsInhibitorCalc),
-            Sub(fm)
-                If TypeOf fm Is Global.MFWin.frmInhibitorCalc Then
-                    Dim f = DirectCast(fm, Global.MFWin.frmInhibitorCalc)
-                    f.optBasis(1).Checked = True
-                    f.txtInhibitorValue(1).Text = "20"
-                    Press(f.cmdAdd)
-                    Press(f.cmdClose)
-                Else
-                    Press(DirectCast(fm, Global.MFWin.frmInhibitorOutput).CmdClose)
-                End If
-            End Sub)
-        Assert.Empty(msgs)
+        Assert.Empty(AddMethanol())
         ' Every component and PD keeps its alias, and METHANOL joins the components.
         Assert.Equal("COMPONENTS:" & vbCrLf & "METHANE" & vbCrLf & "ALIAS C1" & vbCrLf & "WATER" & vbCrLf & "ALIAS H2O" & vbCrLf &
                      "METHANOL" & vbCrLf & "PHASE DESCRIPTORS:" & vbCrLf & "GAS" & vbCrLf & "ALIAS G" & vbCrLf &
