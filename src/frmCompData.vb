@@ -337,7 +337,7 @@ Friend Class frmCompData
 
         Do While Len(s) > 0
             ' At most four segments fit the grid; any further segments are not shown.
-            If RowIndex > 4 Then Exit Do
+            If RowIndex > MAXSEGMENTS Then Exit Do
 
             ' Extract the segment name
             fpsSaftBF.ActiveSheet.SetText(RowIndex - 1, 0, Trim(Mid(Output, NameBeg, NameEnd - NameBeg + 1)))
@@ -355,6 +355,7 @@ Friend Class frmCompData
             RowIndex = RowIndex + 1
 
             pos = InStr(s, vbCrLf)
+            If pos = 0 Then Exit Do
             Output = Mid(s, 1, pos - 1)
             s = Mid(s, pos + Len(vbCrLf))
 
@@ -553,7 +554,7 @@ Friend Class frmCompData
 
             Cmd = "components amend """ & mComponent & """ data SAFTBOND"
 
-            For RowIndex = 1 To 4
+            For RowIndex = 1 To MAXSEGMENTS
                 Dim Valid As Boolean = Len(fpsSaftBF.ActiveSheet.Cells(RowIndex - 1, 0).Text) <> 0
                 ' A row is sent only if its name and all RowIndex fractions are filled, and partly
                 ' filled rows are dropped without a message. Row 2 adds its name and two values to
@@ -609,6 +610,7 @@ Friend Class frmCompData
             ' component.
             If LCase(ComponentName) <> LCase(Trim(txtComponentName.Text)) Then
                 UpdateComponentName(ComponentName, Trim(txtComponentName.Text))
+                ComponentName = Trim(txtComponentName.Text)
             End If
         Else
             MsgBox("Component name is not specified.", MsgBoxStyle.Exclamation, "Multiflash")
@@ -717,7 +719,7 @@ Friend Class frmCompData
         AnyChange = True
         If Trim(txtEquationNo.Text) = vbNullString Then Exit Sub
         ' MaxLength 1 limits the equation number to a single character.
-        NoOfCoeffs = GetNoOfCoefficients(propertycode, CStr(CInt(txtEquationNo.Text)))
+        NoOfCoeffs = GetNoOfCoefficients(propertycode, CInt(txtEquationNo.Text))
         fpsCoefficients.ActiveSheet.RowCount = NoOfCoeffs
     End Sub
 
@@ -832,6 +834,7 @@ Friend Class frmCompData
                 End If
         End Select
 
+        AnyChange = False
     End Sub
 
     Private Sub ClipboardPasted(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.ClipboardPastedEventArgs) Handles fpsSaftBF.ClipboardPasted, fpsUnifac.ClipboardPasted, fpsCoefficients.ClipboardPasted

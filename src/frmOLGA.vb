@@ -367,7 +367,7 @@ Friend Class frmOLGA
                 F1 = F2
                 ObjErr = fpsTemperatures.ActiveSheet.GetText(I - 1, 1)
                 F2 = MF_CDbl(ObjErr)
-                F1 = Math.Abs(F2 - F1)
+                F1 = F2 - F1
                 F1 = Math.Abs(F1 - F12)
                 If F1 > FileSize * 0.0001 Then
                     Equidistant = False
@@ -387,7 +387,7 @@ Friend Class frmOLGA
                 F1 = F2
                 ObjErr = fpsPressures.ActiveSheet.GetText(I - 1, 1)
                 F2 = MF_CDbl(ObjErr)
-                F1 = Math.Abs(F2 - F1)
+                F1 = F2 - F1
                 F1 = Math.Abs(F1 - PresStep)
                 If F1 > FileSize * 0.0001 Then
                     EqualPres = False
@@ -445,7 +445,7 @@ Friend Class frmOLGA
                 ObjErr = txtPstart.Text
                 If Len(ObjErr) <> 0 Then
                     UnP(mPUnit, InUnit(3), ObjErr, 0)
-                    ObjErr = MF_CDbl(ObjErr).ToString
+                    If ObjErr <> "*Error*" Then ObjErr = MF_CDbl(ObjErr).ToString
                     If ObjErr = "*Error*" Then
                         txtPstart.Text = ""
                     Else
@@ -456,7 +456,7 @@ Friend Class frmOLGA
                 ObjErr = txtPfinish.Text
                 If Len(ObjErr) <> 0 Then
                     UnP(mPUnit, InUnit(3), ObjErr, 0)
-                    ObjErr = MF_CDbl(ObjErr).ToString
+                    If ObjErr <> "*Error*" Then ObjErr = MF_CDbl(ObjErr).ToString
                     If ObjErr = "*Error*" Then
                         txtPfinish.Text = ""
                     Else
@@ -467,7 +467,7 @@ Friend Class frmOLGA
                 ObjErr = txtPstep.Text
                 If Len(ObjErr) <> 0 Then
                     UnPdiff(mPUnit, InUnit(3), ObjErr)
-                    ObjErr = MF_CDbl(ObjErr).ToString
+                    If ObjErr <> "*Error*" Then ObjErr = MF_CDbl(ObjErr).ToString
                     If ObjErr = "*Error*" Then
                         txtPstep.Text = ""
                     Else
@@ -481,7 +481,7 @@ Friend Class frmOLGA
                 ObjErr = txtTstart.Text
                 If Len(ObjErr) <> 0 Then
                     UnT(mTUnit, InUnit(2), ObjErr, 0)
-                    ObjErr = MF_CDbl(ObjErr).ToString
+                    If ObjErr <> "*Error*" Then ObjErr = MF_CDbl(ObjErr).ToString
                     If ObjErr = "*Error*" Then
                         txtTstart.Text = ""
                     Else
@@ -492,7 +492,7 @@ Friend Class frmOLGA
                 ObjErr = txtTfinish.Text
                 If Len(ObjErr) <> 0 Then
                     UnT(mTUnit, InUnit(2), ObjErr, 0)
-                    ObjErr = MF_CDbl(ObjErr).ToString
+                    If ObjErr <> "*Error*" Then ObjErr = MF_CDbl(ObjErr).ToString
                     If ObjErr = "*Error*" Then
                         txtTfinish.Text = ""
                     Else
@@ -503,7 +503,7 @@ Friend Class frmOLGA
                 ObjErr = txtTstep.Text
                 If Len(ObjErr) <> 0 Then
                     UnTdiff(mTUnit, InUnit(2), ObjErr)
-                    ObjErr = MF_CDbl(ObjErr).ToString
+                    If ObjErr <> "*Error*" Then ObjErr = MF_CDbl(ObjErr).ToString
                     If ObjErr = "*Error*" Then
                         txtTstep.Text = ""
                     Else
@@ -528,7 +528,7 @@ Friend Class frmOLGA
         '  reads in the PVT table file name.
         On Error GoTo ErrorRoutine
         '
-        Dim FILECHoSEN As String
+        Dim FileChosen As String
         Dim OpenFLTitle As String
 
         OpenFLTitle = "Olga PVT Table File"
@@ -539,17 +539,17 @@ Friend Class frmOLGA
         Dim sFilter As String = "Olga PVT table files (*.tab)|*.tab|All files (*.*)|*.*"
         frmMFWin.cdbFileOpen.Filter = sFilter
         frmMFWin.cdbFileOpen.DefaultExt = OlgaFileExtension
-        FILECHoSEN = Trim$(txtFileName.Text)
-        If FILECHoSEN = vbNullString Then
+        FileChosen = Trim$(txtFileName.Text)
+        If FileChosen = vbNullString Then
             ' When the box is empty a default name is proposed. The sequence number advances even
             ' if the dialog is then cancelled.
             OlgaFileSeqNo = OlgaFileSeqNo + 1
-            FILECHoSEN = OlgaFileDefName & CStr(OlgaFileSeqNo) & "." & OlgaFileExtension
+            FileChosen = OlgaFileDefName & CStr(OlgaFileSeqNo) & "." & OlgaFileExtension
         End If
-        frmMFWin.cdbFileOpen.FileName = FILECHoSEN
+        frmMFWin.cdbFileOpen.FileName = FileChosen
         If frmMFWin.cdbFileOpen.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            FILECHoSEN = frmMFWin.cdbFileOpen.FileName
-            txtFileName.Text = FILECHoSEN
+            FileChosen = frmMFWin.cdbFileOpen.FileName
+            txtFileName.Text = FileChosen
         End If
 ErrorRoutine:
     End Sub
@@ -561,7 +561,7 @@ ErrorRoutine:
         '
         On Error GoTo ErrorRoutine
         '
-        Dim FILECHoSEN As String
+        Dim FileChosen As String
         Dim OpenFLTitle As String
 
         OpenFLTitle = "Olga Hydrate Formation File"
@@ -572,15 +572,15 @@ ErrorRoutine:
         Dim sFilter As String = "Olga hydrate formation files (*.hyd)|*.hyd|All files (*.*)|*.*"
         frmMFWin.cdbFileOpen.Filter = sFilter
         frmMFWin.cdbFileOpen.DefaultExt = OlgaHydrateFileExtension
-        FILECHoSEN = Trim$(txtHydrateFileName.Text)
-        If FILECHoSEN = vbNullString Then
+        FileChosen = Trim$(txtHydrateFileName.Text)
+        If FileChosen = vbNullString Then
             OlgaHydrateFileSeqNo = OlgaHydrateFileSeqNo + 1
-            FILECHoSEN = OlgaHydrateFileDefName & CStr(OlgaHydrateFileSeqNo) & "." & OlgaHydrateFileExtension
+            FileChosen = OlgaHydrateFileDefName & CStr(OlgaHydrateFileSeqNo) & "." & OlgaHydrateFileExtension
         End If
-        frmMFWin.cdbFileOpen.FileName = FILECHoSEN
+        frmMFWin.cdbFileOpen.FileName = FileChosen
         If frmMFWin.cdbFileOpen.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            FILECHoSEN = frmMFWin.cdbFileOpen.FileName
-            txtHydrateFileName.Text = FILECHoSEN
+            FileChosen = frmMFWin.cdbFileOpen.FileName
+            txtHydrateFileName.Text = FileChosen
         End If
 ErrorRoutine:
     End Sub
@@ -592,7 +592,7 @@ ErrorRoutine:
         '
         On Error GoTo ErrorRoutine
         '
-        Dim FILECHoSEN As String
+        Dim FileChosen As String
         Dim OpenFLTitle As String
 
         OpenFLTitle = "Olga Wax Formation File"
@@ -603,15 +603,15 @@ ErrorRoutine:
         Dim sFilter As String = "Olga wax formation files (*.wax)|*.wax|All files (*.*)|*.*"
         frmMFWin.cdbFileOpen.Filter = sFilter
         frmMFWin.cdbFileOpen.DefaultExt = OlgaWaxFileExtension
-        FILECHoSEN = Trim$(txtWaxFileName.Text)
-        If FILECHoSEN = vbNullString Then
+        FileChosen = Trim$(txtWaxFileName.Text)
+        If FileChosen = vbNullString Then
             OlgaWaxFileSeqNo = OlgaWaxFileSeqNo + 1
-            FILECHoSEN = OlgaWaxFileDefName & CStr(OlgaWaxFileSeqNo) & "." & OlgaWaxFileExtension
+            FileChosen = OlgaWaxFileDefName & CStr(OlgaWaxFileSeqNo) & "." & OlgaWaxFileExtension
         End If
-        frmMFWin.cdbFileOpen.FileName = FILECHoSEN
+        frmMFWin.cdbFileOpen.FileName = FileChosen
         If frmMFWin.cdbFileOpen.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            FILECHoSEN = frmMFWin.cdbFileOpen.FileName
-            txtWaxFileName.Text = FILECHoSEN
+            FileChosen = frmMFWin.cdbFileOpen.FileName
+            txtWaxFileName.Text = FileChosen
         End If
 ErrorRoutine:
     End Sub
@@ -626,9 +626,9 @@ ErrorRoutine:
         Dim StCp As String
         Dim RcmL, RcmP As String
         Dim FileNotEx, UTemp, TempF, iden As String
-        Dim ES As Boolean
+        Dim LgstSelected As Boolean
         Dim multiphase As Boolean
-        Dim IvI, CCf, NParaffin As Boolean
+        Dim WaxPhaseFound, LiquidPhaseFound, NParaffin As Boolean
         Dim WaxType As Integer
         Dim kph As Integer
         Dim PY, MY, UY As String
@@ -658,12 +658,12 @@ ErrorRoutine:
         '
         'check whether models / phases are defined
         '
-        Dim IvVi, IvvP As Boolean
+        Dim ThermModelFound, ViscModelFound As Boolean
 
-        ES = False
+        LgstSelected = False
 
-        IvVi = False
-        IvvP = False
+        ThermModelFound = False
+        ViscModelFound = False
         MFGetPDsEx()
         'gets phase data
         If gNPD <= 0 Then
@@ -675,33 +675,33 @@ ErrorRoutine:
         ' model only produces a warning.
         For J = 1 To gNPD
             If gPDPhaseType(J) = "GAS" Or gPDPhaseType(J) = "LIQUID" Then
-                If Trim$(gPDViscModName(J)) <> "" Then IvvP = True
-                If Trim$(gPDThermModName(J)) <> "" Then IvVi = True
+                If Trim$(gPDViscModName(J)) <> "" Then ViscModelFound = True
+                If Trim$(gPDThermModName(J)) <> "" Then ThermModelFound = True
 
                 If gPDSTModName(J) <> vbNullString Then
-                    If Not ES Then
-                        ES = gPDSTModName(J).Contains("MLGST")
+                    If Not LgstSelected Then
+                        LgstSelected = gPDSTModName(J).Contains("MLGST")
                     End If
                 End If
             End If
         Next J
-        If IvvP = False Or IvVi = False Then
-            If Not IvvP And Not IvVi Then
+        If ViscModelFound = False Or ThermModelFound = False Then
+            If Not ViscModelFound And Not ThermModelFound Then
                 MsgBox("Viscosity and thermal conductvity models are not defined", _
                     MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Multiflash")
                 Exit Sub
-            ElseIf Not IvvP Then
+            ElseIf Not ViscModelFound Then
                 MsgBox("Viscosity model is not defined", _
                     MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Multiflash")
                 Exit Sub
-            ElseIf Not IvVi Then
+            ElseIf Not ThermModelFound Then
                 MsgBox("Thermal conductvity model is not defined", _
                     MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Multiflash")
                 Exit Sub
             End If
         End If
 
-        If ES Then MsgBox("The linear gradient theory (LGST) surface" & _
+        If LgstSelected Then MsgBox("The linear gradient theory (LGST) surface" & _
                 " tension model is selected. " & vbCrLf & _
                 "Surface tension values outside the phase envelope" & _
                 " will *not* be calculated.", MsgBoxStyle.Exclamation)
@@ -778,10 +778,10 @@ ErrorRoutine:
                     End If
                 End If
                 MFGetPDsEx()
-                IvI = False : CCf = False
+                WaxPhaseFound = False : LiquidPhaseFound = False
                 WaxType = 0
-                ' CCf means some liquid phase has a key component other than asphaltene or water
-                ' (matched by name or CAS number). IvI means a SOLIDSOLUTION phase exists. WaxType
+                ' LiquidPhaseFound means some liquid phase has a key component other than asphaltene or water
+                ' (matched by name or CAS number). WaxPhaseFound means a SOLIDSOLUTION or MULTISOLID phase exists. WaxType
                 ' keeps the last solid phase type found in gPD order.
                 For I = 1 To gNPD
                     If gPDPhaseType(I) = "LIQUID" And _
@@ -789,18 +789,19 @@ ErrorRoutine:
                     gPDKeyComp(I) <> "WATER" And _
                     gPDKeyComp(I) <> "007732-18-5" _
                     Then
-                        CCf = True
+                        LiquidPhaseFound = True
                     ElseIf gPDPhaseType(I) = "SOLIDSOLUTION" Then
-                        IvI = True
+                        WaxPhaseFound = True
                         WaxType = 1
                     ElseIf gPDPhaseType(I) = "MULTISOLID" Then
+                        WaxPhaseFound = True
                         WaxType = 2
                     End If
                 Next I
                 ' When both the wax phase and the liquid phase are missing, the message names the
                 ' missing wax.
-                If Not IvI Or Not CCf Then
-                    If Not IvI Then
+                If Not WaxPhaseFound Or Not LiquidPhaseFound Then
+                    If Not WaxPhaseFound Then
                         UTemp = "No wax"
                     Else
                         UTemp = "No liquid"
@@ -838,7 +839,7 @@ ErrorRoutine:
         Select Case kph
             Case 1
                 ' Flags: AJ means a start was given, EP a count, CD a step and HD a finish.
-                ' Math.Round without digits rounds half to even, so the finish of 2.5 becomes 2.
+                ' Start, step and finish are rounded to 1 decimal.
                 StCp = Trim$(txtPstart.Text)
                 AJ = False
                 If Len(StCp) <> 0 Then
@@ -899,7 +900,7 @@ ErrorRoutine:
                 If Len(UY) <> 0 Then
                     If MF_IsNumeric(UY) = True Then
                         ID = MF_CDbl(UY)
-                        ID = Math.Round(ID)
+                        ID = Math.Round(ID, 1)
                         HD = True
                     Else
                         MsgBox("Finishing point for pressure is not a valid " & _
@@ -1000,10 +1001,10 @@ ErrorRoutine:
                 If Len(TS) <> 0 Then
                     If MF_IsNumeric(TS) = True Then
                         TD = MF_CDbl(TS)
-                        ' Rounding differs from pressure: the temperature start and step are
-                        ' rounded to whole numbers and the finish to 1 decimal. The case rules for
+                        ' Rounding differs from pressure: the temperature start and finish are
+                        ' rounded to 5 decimals and the step to 1 decimal. The case rules for
                         ' temperature match those for pressure.
-                        TD = Math.Round(TD)
+                        TD = Math.Round(TD, 5)
                         LD = True
                     Else
                         MsgBox("Starting point for temperature is not a valid " & _
@@ -1041,7 +1042,7 @@ ErrorRoutine:
                 If Len(TX) <> 0 Then
                     If MF_IsNumeric(TX) = True Then
                         ND = MF_CDbl(TX)
-                        ND = Math.Round(ND)
+                        ND = Math.Round(ND, 1)
                         UD = True
                     Else
                         MsgBox("Step for temperature is not a valid number.", MsgBoxStyle.Exclamation, "Multiflash")
@@ -1055,7 +1056,7 @@ ErrorRoutine:
                 If Len(TY) <> 0 Then
                     If MF_IsNumeric(TY) = True Then
                         PD = MF_CDbl(TY)
-                        PD = Math.Round(PD, 1)
+                        PD = Math.Round(PD, 5)
                         KD = True
                     Else
                         MsgBox("Finishing point for temperature is not a valid " & _
@@ -1497,13 +1498,13 @@ ErrorRoutine:
             End If
         ElseIf Not UnitButtonPressed And mSelectedTab = 1 Then
             ' Coming from tab 1, the grid is generated from the boxes. A missing count is taken as
-            ' CInt(1 + (finish - start) / step), and CInt rounds to nearest. For example, 10 to
-            ' 100 with step 25 gives 5 points here, against 4 in cmdCalcTable_Click.
+            ' Int(1 + (finish - start) / step), rounded down as in cmdCalcTable_Click. For example,
+            ' 10 to 100 with step 25 gives 4 points.
             If Len(txtPstart.Text) <> 0 Then
                 TT = txtPstart.Text
                 A = MF_CDbl(TT)
                 Pstart = Math.Round(A, 1)
-                If Len(txtNPP.Text) <> 0 Then
+                If Len(txtNPP.Text) <> 0 AndAlso IsNumeric(txtNPP.Text) Then
                     IP = CInt(txtNPP.Text)
                 Else
                     If Len(txtPfinish.Text) <> 0 And Len(txtPstep.Text) <> 0 Then
@@ -1513,7 +1514,7 @@ ErrorRoutine:
                         If MF_CDbl(TT) > 0.0001 Then
                             TT = txtPfinish.Text
                             TT1 = txtPstep.Text
-                            IP = CInt(1 + (MF_CDbl(TT) - A) / MF_CDbl(TT1))
+                            IP = CInt(Int(1 + (MF_CDbl(TT) - A) / MF_CDbl(TT1)))
                         Else
                             IP = 1
                         End If
@@ -1537,7 +1538,7 @@ ErrorRoutine:
                 ' Without a start, count, step and finish must all be present; otherwise IP = 0.
                 ' Row 0 is then written and immediately blanked by the clearing loop, which starts
                 ' at J = 1, leaving the grid empty.
-                If Len(txtNPP.Text) <> 0 And Len(txtPstep.Text) <> 0 And Len(txtPfinish.Text) <> 0 Then
+                If Len(txtNPP.Text) <> 0 And Len(txtPstep.Text) <> 0 And Len(txtPfinish.Text) <> 0 And IsNumeric(txtNPP.Text) Then
                     TT = txtPstep.Text
                     Pstep = MF_CDbl(TT)
                     Pstep = Math.Round(Pstep, 1)
@@ -1566,7 +1567,7 @@ ErrorRoutine:
                 TT = txtTstart.Text
                 A = MF_CDbl(TT)
                 Tstart = Math.Round(A, 1)
-                If Len(txtNTP.Text) <> 0 Then
+                If Len(txtNTP.Text) <> 0 AndAlso IsNumeric(txtNTP.Text) Then
                     IT = CInt(txtNTP.Text)
                 Else
                     If Len(txtTfinish.Text) <> 0 And Len(txtTstep.Text) <> 0 Then
@@ -1574,7 +1575,7 @@ ErrorRoutine:
                         If MF_CDbl(TT) > 0.0001 Then
                             TT = txtTfinish.Text
                             TS = txtTstep.Text
-                            IT = CInt(1 + (MF_CDbl(TT) - A) / MF_CDbl(TS))
+                            IT = CInt(Int(1 + (MF_CDbl(TT) - A) / MF_CDbl(TS)))
                         Else
                             IT = 1
                         End If
@@ -1594,7 +1595,7 @@ ErrorRoutine:
                 Tstep = Math.Round(Tstep, 1)
                 If IT > MaxTemp Then IT = MaxTemp
             Else
-                If Len(txtNTP.Text) <> 0 And Len(txtTstep.Text) <> 0 And Len(txtTfinish.Text) <> 0 Then
+                If Len(txtNTP.Text) <> 0 And Len(txtTstep.Text) <> 0 And Len(txtTfinish.Text) <> 0 And IsNumeric(txtNTP.Text) Then
                     TT = txtTstep.Text
                     Tstep = MF_CDbl(TT)
                     Tstep = Math.Round(Tstep, 1)
@@ -1644,6 +1645,7 @@ ErrorRoutine:
 
         fillBrush.Dispose()
         textBrush.Dispose()
+        sf.Dispose()
     End Sub
 
     ''' <summary>

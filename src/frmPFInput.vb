@@ -22,7 +22,7 @@ Public Class frmPFInput
     ''' Held until the next Calculate, while the rows leave the grids at once.
     ''' </summary>
     Private mObj_CompToDel As New List(Of String)           'Hold the component names, which are to be deleted from the MF container components list
-    Private CBoxDensity As New CellType.ComboBoxCellType   'Combo box cell with pseudocomponent types
+    Private CBoxCompType As New CellType.ComboBoxCellType   'Combo box cell with pseudocomponent types
     ''' <summary>
     ''' Indexes 0 to 6 hold seven type names. LoadPetroleumComps and GetTypeKeyword compare against
     ''' the same strings.
@@ -81,6 +81,7 @@ Public Class frmPFInput
         'Dispose of the brushes
         oBack.Dispose()
         oText.Dispose()
+        oStringFormat.Dispose()
     End Sub
 
 
@@ -191,12 +192,12 @@ Public Class frmPFInput
         ms_PseudoComponent(6) = "Resin(non-normal)"
 
         'Define the combo box cell style for petroleum fraction component
-        CBoxDensity.Items = ms_PseudoComponent
+        CBoxCompType.Items = ms_PseudoComponent
 
         'Set the combo cell style to the component type column
         For i_rindx = 1 To Me.fpsExtendedProp.ActiveSheet.RowCount
             Me.fpsExtendedProp.ActiveSheet.Cells(i_rindx - 1, 0).Locked = True
-            Me.fpsExtendedProp.ActiveSheet.Cells(i_rindx - 1, 1).CellType = CBoxDensity
+            Me.fpsExtendedProp.ActiveSheet.Cells(i_rindx - 1, 1).CellType = CBoxCompType
         Next
 
     End Sub
@@ -266,7 +267,7 @@ Public Class frmPFInput
         ' New rows get the same locked name cell and type combo that SetPseudoComponents gives the
         ' first rows, so names are edited only on the standard grid.
         fpsExtendedProp.ActiveSheet.Cells(fpsExtendedProp.ActiveSheet.RowCount - 1, 0).Locked = True
-        fpsExtendedProp.ActiveSheet.Cells(fpsExtendedProp.ActiveSheet.RowCount - 1, 1).CellType = CBoxDensity
+        fpsExtendedProp.ActiveSheet.Cells(fpsExtendedProp.ActiveSheet.RowCount - 1, 1).CellType = CBoxCompType
 
         If pSetFocus = True Then
             ' Set the active cell create new row
@@ -331,7 +332,7 @@ Public Class frmPFInput
         Dim s_TempCompName As String
 
         For i = 1 To ncomp
-            s_TempCompName = CompName(i).ToUpper()
+            s_TempCompName = If(CompName(i), "").ToUpper()
             If Not String.IsNullOrEmpty(s_TempCompName) AndAlso s_TempCompName = Ps_CompName.ToUpper() Then Return i
         Next
 
@@ -344,6 +345,7 @@ Public Class frmPFInput
 
         ' Pending erases run before inserts and amends. A deleted name that was typed again in a
         ' new row is therefore erased first and then inserted fresh.
+        mb_UpdationReqd = False 'Reset the flag
         DeletePFComps()
         UpdatePFComponentsinMF()            'Changes to the components in extended and standard screen
 
@@ -375,17 +377,17 @@ Public Class frmPFInput
 
     Private Sub fpsStandardProp_TopChange(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.TopChangeEventArgs) Handles fpsStandardProp.TopChange, fpsExtendedProp.TopChange
 
-        Dim li_Sender As FarPoint.Win.Spread.FpSpread
+        Dim lOtherSpread As FarPoint.Win.Spread.FpSpread
 
         If sender Is fpsStandardProp Then
-            li_Sender = fpsExtendedProp
+            lOtherSpread = fpsExtendedProp
         Else
-            li_Sender = fpsStandardProp
+            lOtherSpread = fpsStandardProp
         End If
 
         ' Keeps both grids scrolled to the same top row, since row i in each is the same
         ' component.
-        li_Sender.SetViewportTopRow(e.RowViewportIndex, e.NewTop)
+        lOtherSpread.SetViewportTopRow(e.RowViewportIndex, e.NewTop)
 
     End Sub
 
@@ -479,8 +481,6 @@ Public Class frmPFInput
         Dim ls_ChangedProp As String
 
         Dim PObj_CompIndexes As New List(Of Integer)
-
-        mb_UpdationReqd = False 'Reset the flag
 
         For IPosn = 0 To fpsStandardProp.ActiveSheet.RowCount - 1
 
@@ -1258,7 +1258,7 @@ Proceed:
         For i = 1 To NPROPS
             temp = MFOutputText
             pos = InStr(temp, PropNam(i))
-            temp = Mid(temp, pos)
+            If pos > 0 Then temp = Mid(temp, pos)
             lPosL = InStr(temp, vbCr)
             ' The value is read from character 25 of the text starting at the property name, up to
             ' the carriage return and at most 12 characters. A return at or before position 25

@@ -22,7 +22,7 @@ Public Class ModelAndDataTests
     ' ---------------------------------------------------------------- J16, J17: frmModels
 
     ''' <summary>
-    ''' The state InitialiseModels (frmModels.5.vb) leaves after WZSMOX granted the licences of
+    ''' The state InitialiseModels (frmModels.InitialiseControlsAndModels.vb) leaves after WZSMOX granted the licences of
     ''' one tab: the tab flag that tbsModels_SelectedIndexChanged copies to cmdModel, and the
     ''' controls the refused checks disabled. The program's checks themselves are not touched.
     ''' </summary>
@@ -123,6 +123,40 @@ Public Class ModelAndDataTests
         Assert.Contains("NO. OF MODELS        =     0", Harness.Engine("show models;"))
     End Sub
 
+    <Fact>
+    Public Sub CsmaGergWithAllTransportModelsDefinesDiffusion()
+        NewFluid("METHANE", "N-HEPTANE", "WATER")
+        Dim msgs As List(Of String) = Nothing
+        OpenModels("mnuSelectModel_Click",
+                   Sub(f)
+                       GrantTab(f, 3)
+                       f.optCSMA(0).Checked = True : Tick(f.cbxPhases_CSMA, 0, 1)
+                       f.CSMAViscModels.SelectedIndex = 1
+                       f.CSMATHCModels.SelectedIndex = 1
+                       f.CSMASTModels.SelectedIndex = 1
+                       f.cbxDiff_CSMA.Checked = True
+                       Press(f.cmdModel)
+                   End Sub, msgs)
+        Assert.Single(msgs)
+        Assert.EndsWith("model set successfully defined.", msgs(0))
+        ' The diffusion model and the gas phase both survive the transport models' commands.
+        Assert.Contains("MCED", Harness.Engine("show models;"))
+        Assert.Contains("GAS", Harness.Engine("show pd;"))
+    End Sub
+
+    <Fact>
+    Public Sub ModelsFormTicksLiquid2ForASecondHydrocarbonLiquid()
+        NewFluid("METHANE", "N-HEPTANE", "WATER")
+        Harness.Engine("model MRKSA rksa psat lden * RKSABIP; pd GAS gas MRKSA; pd LIQUID1 liquid MRKSA; key LIQUID1 not 007732-18-5; pd OIL liquid MRKSA; key OIL not 007732-18-5;")
+        Dim ticked As String = Nothing
+        Dim msgs As List(Of String) = Nothing
+        OpenModels("mnuSelectModel_Click",
+                   Sub(f) ticked = String.Join("", Enumerable.Range(0, 4).Select(Function(i) If(f.cbxPhases_EOS(CShort(i)).Checked, "1", "0"))),
+                   msgs)
+        ' Gas, Liquid1 and, for OIL, Liquid2; not Water.
+        Assert.Equal("1110", ticked)
+    End Sub
+
     Private Const ModelsKey As String = Global.MFWin.MFVBVER.gRegSubKey & "Models"
 
     Private Sub SaveRksaPreference(ByRef msgs As List(Of String))
@@ -158,6 +192,27 @@ Public Class ModelAndDataTests
             NewFluid("METHANE")
             Assert.Contains("MRKSA", Harness.Engine("show models;"))
             Assert.Contains("LIQUID1", Harness.Engine("show pd;"))
+        Finally
+            Registry.CurrentUser.DeleteSubKey(ModelsKey, False)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MercuryPreferenceKeepsItsTransportModels()
+        NewFluid("METHANE", "WATER")
+        Dim msgs As List(Of String) = Nothing
+        Try
+            OpenModels("mnuToolsPreferencesModels_Click",
+                       Sub(f)
+                           GrantTab(f, 9)
+                           ChooseOnTab(f, 9)
+                           f.HgViscModels.SelectedIndex = 2
+                           Press(f.cmdModel)
+                       End Sub, msgs)
+            Assert.Equal({MULTIFLASH & ": New model preference has been stored."}, msgs.ToArray())
+            ' Applied by File > Clear, the preference brings its viscosity model along.
+            NewFluid("METHANE", "WATER")
+            Assert.Contains("MPDVISC", Harness.Engine("show models;"))
         Finally
             Registry.CurrentUser.DeleteSubKey(ModelsKey, False)
         End Try
@@ -387,6 +442,74 @@ Public Class ModelAndDataTests
         Assert.Equal("10000/15000", ionsShown)
     End Sub
 
+    ''' <summary>Adds 20 mass % methanol in the water phase from Tools > Inhibitor Calculator; look
+    ''' sees the calculator before that.</summary>
+    Private Function AddMethanol(Optional look As Action(Of Global.MFWin.frmInhibitorCalc) = Nothing) As List(Of String)
+        Return RunDialogs(Sub() Harness.Click("mnuToolsInhibitorCalc_Click", Main.mnuToolsInhibitorCalc),
+            Sub(fm)
+                If TypeOf fm Is Global.MFWin.frmInhibitorCalc Then
+                    Dim f = DirectCast(fm, Global.MFWin.frmInhibitorCalc)
+                    If look IsNot Nothing Then look(f)
+                    f.optBasis(1).Checked = True
+                    f.txtInhibitorValue(1).Text = "20"
+                    Press(f.cmdAdd)
+                    Press(f.cmdClose)
+                Else
+                    Press(DirectCast(fm, Global.MFWin.frmInhibitorOutput).CmdClose)
+                End If
+            End Sub)
+    End Function
+
+    <Fact>
+    Public Sub InhibitorNeedsWater()
+        NewFluid("METHANE", "WATER")
+        Harness.Engine("inputunit amounts ""mol"";")
+        Harness.Engine("amounts 1 0.9 2 0;")
+        MFGetInputConditions()
+        Dim msgs = AddMethanol()
+        ' Refused before anything is defined.
+        Assert.Equal({MULTIFLASH & ": No water is present - cannot add inhibitors."}, msgs.ToArray())
+        Assert.DoesNotContain("METHANOL", Harness.Engine("show components;"))
+    End Sub
+
+    <Fact>
+    Public Sub InhibitorUsesTheBankShown()
+        WaterFluid()
+        ' With the first data bank not licensed, the calculator shows (and must use) the second.
+        Forms.frmInhibitorCalc = Nothing
+        DBankEnabled(1) = False
+        Dim shown As String = Nothing
+        Try
+            AddMethanol(Sub(f) shown = f.cboDataBank.Text)
+        Finally
+            DBankEnabled(1) = True
+            Forms.frmInhibitorCalc = Nothing
+        End Try
+        Assert.Equal(DBankDescription(2), shown)
+        Assert.Contains(DBank(2), Harness.Engine("show puredata;"))
+    End Sub
+
+    <Fact>
+    Public Sub InhibitorJoinsAnActiveStreamTypeWhoseComponentsAndPDsHaveAliases()
+        ' The calculator adds METHANOL to the active stream type, which it reads back and sends
+        ' again: its last component and last PD have an alias, and LIQUID1 (between two aliased
+        ' PDs) has none.
+        WaterFluid()
+        Harness.DefineModels()
+        Dim st As Integer
+        Harness.Engine("streamtype ST1 components ""METHANE""&""C1"" ""WATER""&""H2O""; PDs ""GAS""&""G"" ""LIQUID1"" ""WATER""&""AQ"";;", st)
+        Assert.Equal(0, st)
+        Harness.Engine("set streamtype ST1;", st)
+        Assert.Equal(0, st)
+        Assert.Empty(AddMethanol())
+        ' Every component and PD keeps its alias, and METHANOL joins the components.
+        Assert.Equal("COMPONENTS:" & vbCrLf & "METHANE" & vbCrLf & "ALIAS C1" & vbCrLf & "WATER" & vbCrLf & "ALIAS H2O" & vbCrLf &
+                     "METHANOL" & vbCrLf & "PHASE DESCRIPTORS:" & vbCrLf & "GAS" & vbCrLf & "ALIAS G" & vbCrLf &
+                     "LIQUID1" & vbCrLf & "WATER" & vbCrLf & "ALIAS AQ" & vbCrLf, Harness.Engine("show streamtype ST1;"))
+        Assert.StartsWith("ST1", Harness.Engine("show setstreamtype;"))
+        Assert.Contains("METHANOL", Harness.Engine("show components;"))
+    End Sub
+
     ' ---------------------------------------------------------------- J26: frmPureCompData, frmCompData
 
     Private Function RowOf(sheet As FarPoint.Win.Spread.SheetView, name As String) As Integer
@@ -503,6 +626,25 @@ Public Class ModelAndDataTests
         Assert.Contains("METHANE", Harness.Engine("show components;"))
     End Sub
 
+    <Fact>
+    Public Sub RenameAndConstantInOneOk()
+        NewFluid("METHANE", "WATER")
+        Dim msgs = PureData(
+            Sub(f)
+                f.lstComponents.SelectedIndex = 0
+                f.lstProperties.SelectedIndex = 0
+                Press(f.cmdEdit)
+            End Sub,
+            Sub(d)
+                d.fpsConstants.ActiveSheet.SetText(RowOf(d.fpsConstants.ActiveSheet, "TCRIT"), 1, "191.5")
+                d.txtComponentName.Text = "GAS1"
+                Press(d.cmdOK)
+            End Sub)
+        Assert.Empty(msgs)
+        ' The constant reaches the renamed component.
+        Assert.Contains("191.5", Harness.Engine("show components ""GAS1"" data TCRIT;"))
+    End Sub
+
     ' ---------------------------------------------------------------- J27: frmBIPData, frmBIPSets
 
     <Fact>
@@ -557,11 +699,12 @@ Public Class ModelAndDataTests
         Assert.Equal({MULTIFLASH & ": There are currently no BIP datasets to display."}, msgs.ToArray())
     End Sub
 
-    <Fact>
-    Public Sub BipUnitsGiveTheEditorBack()
+    ''' <summary>Opens the editor on the only BIP set of a METHANE + WATER fluid (Tools > BIPs, Edit) and
+    ''' runs edit in it; the Units dialog is cancelled.</summary>
+    Private Function EditBipSet(bipset As String, edit As Action(Of Global.MFWin.frmBIPSets)) As List(Of String)
         NewFluid("METHANE", "WATER")
-        Harness.Engine("bipset NRTLBIP 1 activity;")
-        RunDialogs(Sub() Harness.Click("mnuToolsShowBIPs_Click", Main.mnuToolsShowBIPs),
+        Harness.Engine(bipset)
+        Return RunDialogs(Sub() Harness.Click("mnuToolsShowBIPs_Click", Main.mnuToolsShowBIPs),
             Sub(fm)
                 If TypeOf fm Is Global.MFWin.frmBIPData Then
                     Dim f = DirectCast(fm, Global.MFWin.frmBIPData)
@@ -571,13 +714,91 @@ Public Class ModelAndDataTests
                 ElseIf TypeOf fm Is Global.MFWin.frmBIPUnits Then
                     Press(DirectCast(fm, Global.MFWin.frmBIPUnits).CmdCancel)
                 Else
-                    ' The Units dialog hides itself: the editor takes input again.
-                    Dim e = DirectCast(fm, Global.MFWin.frmBIPSets)
-                    Press(e.CmdUnits)
-                    Press(e.cmdCancel)
+                    edit(DirectCast(fm, Global.MFWin.frmBIPSets))
                 End If
             End Sub)
+    End Function
+
+    <Fact>
+    Public Sub BipUnitsGiveTheEditorBack()
+        ' The Units dialog hides itself: the editor takes input again, and a value typed before Units
+        ' stays in it and is sent on OK.
+        Dim msgs = EditBipSet("bipset NRTLBIP 1 activity;",
+            Sub(e)
+                TypeCell(e.fpsBIPSData, 0, 3, "300")
+                Press(e.CmdUnits)
+                Assert.Equal("300", e.fpsBIPSData.ActiveSheet.GetText(0, 3))
+                Press(e.cmdOK)
+            End Sub)
+        Assert.Empty(msgs)
         Assert.True(Main.Enabled)
+        Assert.Contains(" 1 2 300;", Harness.Engine("show problem;"))
+    End Sub
+
+    <Fact>
+    Public Sub BipSetAfterARelatorSetIsTheOneShown()
+        NewFluid("METHANE", "WATER")
+        For Each c In {"bipset ELECBIP 1;", "bipset RKSABIP 1;"}
+            Harness.Engine(c)
+        Next
+        Dim before = Harness.OutputText()
+        Dim listed As String = Nothing
+        Dim msgs = RunDialogs(Sub() Harness.Click("mnuToolsShowBIPs_Click", Main.mnuToolsShowBIPs),
+            Sub(fm)
+                Dim f = DirectCast(fm, Global.MFWin.frmBIPData)
+                listed = String.Join(",", f.lstBIPsets.Items.Cast(Of Object)())
+                f.lstBIPsets.SelectedIndex = 0
+                Press(f.cmdWriteToOutput)
+                Press(f.cmdClose)
+            End Sub)
+        Assert.Empty(msgs)
+        ' The relator set is left out of the list; Write acts on the set picked.
+        Assert.Equal("RKSABIP", listed)
+        Dim shown = NewOutput(before)
+        Assert.Contains("show bipset RKSABIP;", shown)
+        Assert.DoesNotContain("show bipset ELECBIP;", shown)
+    End Sub
+
+    <Fact>
+    Public Sub OnlyRelatorBipSetsGiveAnEmptyList()
+        NewFluid("METHANE", "WATER")
+        Harness.Engine("bipset ELECBIP 1;")
+        Dim listed As String = Nothing
+        Dim msgs = RunDialogs(Sub() Harness.Click("mnuToolsShowBIPs_Click", Main.mnuToolsShowBIPs),
+            Sub(fm)
+                Dim f = DirectCast(fm, Global.MFWin.frmBIPData)
+                listed = String.Join(",", f.lstBIPsets.Items.Cast(Of Object)())
+                Press(f.cmdClose)
+            End Sub)
+        Assert.Empty(msgs)
+        Assert.Equal("", listed)
+        Assert.True(Main.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub ClearedLinearBipTermIsSent()
+        ' METHANE's linear row, WATER's column.
+        Dim msgs = EditBipSet("bipset RKSABIP 1 linear eos none 1 2 .02 .05;",
+            Sub(e)
+                TypeCell(e.fpsBIPSData, 1, 3, "")
+                Press(e.cmdOK)
+            End Sub)
+        Assert.Empty(msgs)
+        Assert.Contains("bipset RKSABIP 1 linear eos none 1 2 .02 *;", Harness.Engine("show problem;"))
+    End Sub
+
+    <Fact>
+    Public Sub NonNumericReciprocalBipIsNoCrash()
+        ' METHANE's Reciprocal row, WATER's column; the mirror is WATER's Reciprocal row.
+        Dim mirrored As String = Nothing
+        Dim msgs = EditBipSet("bipset GTBIP 1 quadratic gergt none 1 2 1 1 1;",
+            Sub(e)
+                TypeCell(e.fpsBIPSData, 2, 3, "x")
+                mirrored = e.fpsBIPSData.ActiveSheet.GetText(5, 2)
+                Press(e.cmdCancel)
+            End Sub)
+        Assert.Empty(msgs)
+        Assert.Equal("", mirrored)
     End Sub
 
 End Class
