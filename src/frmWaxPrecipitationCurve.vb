@@ -15,7 +15,6 @@ Friend Class frmWaxPrecipitationCurve
 	''' While True, FormActivate_Routine returns early unless the legend dialog deleted a plot.
 	''' </summary>
 	Dim cmdLegendPressed As Boolean
-	Dim cmdWaxUnitsPressed As Boolean
 	
 	'Check MaxCoordinates
 	Const MAXPLOTS As Integer = 500
@@ -74,7 +73,6 @@ Friend Class frmWaxPrecipitationCurve
 	''' This hides the form only; the plotted data is kept.
 	''' </summary>
 	Private Sub cmdClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClose.Click
-		cmdWaxUnitsPressed = False
         MFWin.HideForm(Me)
 	End Sub
 	
@@ -717,8 +715,6 @@ L1:
             Next NoticsCtr
 		Next i
 
-        'cmdWaxUnitsPressed flag indicates that cmdWaxUnits was pressed while calculated
-        'curve was displayed and not while form was first loaded.
 		If ButtonPressed = 5 Then
 			'Add Experimental Data
 			If frmAddExpGraphData.mbAddSeries = False Then
@@ -967,7 +963,6 @@ L0:
 		End If
 
 		mBottomTitle = "Temperature / "
-		cmdWaxUnitsPressed = False
 
 		s2 = Trim(Mid(TChart1.Axes.Bottom.Title.Caption, Len(mBottomTitle) + 1))
 		If s2 <> OutUnit(2) Then
@@ -978,15 +973,12 @@ L0:
 
     Private Sub cmdCalcWaxCurve_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdCalcWaxCurve.Click
         Dim szInputs As String
-        Dim Denom As Double
         Dim Errnum As Integer
         Dim NewPress As Double
         Dim Errs As Integer
 
         ' A non-empty text box must parse as a number.
         If Len(Trim(txtWaxPressure.Text)) > 0 Then NewPress = CDbl(txtWaxPressure.Text)
-        Denom = NewPress
-        Call UnP(gCondUnit(1), "Pa", Denom, 8)
 
         If Len(Trim(txtWaxPressure.Text)) > 0 Then
             'Input pressure value
@@ -1109,12 +1101,10 @@ L0:
 
 
 	''' <summary>
-	''' This uses the same ButtonPressed value as a new calculation; the flag records that the
-	''' units button was pressed.
+	''' This uses the same ButtonPressed value as a new calculation.
 	''' </summary>
 	Private Sub cmdWaxUnits_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdWaxUnits.Click
 		ButtonPressed = 6
-		cmdWaxUnitsPressed = True
 		DisplayUnitsForm()
 	End Sub
 
