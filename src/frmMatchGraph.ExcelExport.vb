@@ -8,8 +8,8 @@ Partial Friend Class frmMatchGraph
 	Inherits System.Windows.Forms.Form
 	Private Sub cmdWriteToExcel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdWriteToExcel.Click
 		Dim CurCol, j, i As Integer
-		Dim ExcelAlreadyRunning As Boolean
-		ExcelAlreadyRunning = False
+		Dim ExcelStarted As Boolean
+		ExcelStarted = False
 
 		Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 		' Resume Next lets a failed GetObject show up in Err, so the code can fall back to
@@ -33,7 +33,7 @@ Partial Friend Class frmMatchGraph
 			mApp = CreateObject("Excel.Application")
 			' The flag is set only when this routine starts Excel itself, and the error handler
 			' quits Excel only in that case.
-			ExcelAlreadyRunning = True
+			ExcelStarted = True
 		End If
 
 		Dim ocBook As Object
@@ -306,7 +306,7 @@ MyExit:
 
 MyErrorHandler: 
 		MsgBox("Unable to export results to excel because of the error: " & vbCrLf & ErrorToString(), MsgBoxStyle.Exclamation)
-		If ExcelAlreadyRunning = False Then
+		If ExcelStarted = False Then
 			If Not ocBook Is Nothing Then ocBook.Close(False)
 			mApp.Visible = True
 			GoTo MyExit
