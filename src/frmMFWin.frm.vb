@@ -324,7 +324,7 @@ ErrHandler:
             ' The backup sits beside the problem file with a .mfb extension. File.Copy does not
             ' overwrite, so an existing .mfb is kept, and any copy failure is ignored and the save
             ' goes on.
-            Dim bk As String = MFWin.ProblemFileName.Substring(0, MFWin.ProblemFileName.LastIndexOf(".")) & ".mfb"
+            Dim bk As String = IO.Path.ChangeExtension(MFWin.ProblemFileName, ".mfb")
             Try
                 IO.File.Copy(MFWin.ProblemFileName, bk)
             Catch ex As Exception

@@ -307,6 +307,13 @@ Public Class MainWindowTests
         Assert.True(IO.File.Exists(backup))
         Assert.DoesNotContain("350", IO.File.ReadAllText(backup))
         Assert.Contains("350", IO.File.ReadAllText(file))
+        ' a problem loaded under a name without an extension (All files) is saved the same way
+        Dim bare = ProblemFile("bare", "bare gas")
+        Answering(Sub() Click("mnuFileLoad_Click", Main.mnuFileLoad), {}, FileDialogAnswer(bare, 3))
+        TypeCondition(0, "360")
+        Answering(Sub() Harness.PressToolbarButton("ID_SAVE"), {})
+        Assert.True(IO.File.Exists(bare & ".mfb"))
+        Assert.Contains("360", IO.File.ReadAllText(bare))
     End Sub
 
     ' ---- J5 export CAPE-OPEN ----
