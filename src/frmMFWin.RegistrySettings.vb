@@ -470,7 +470,8 @@ ErrHandler:
             Call RegCloseKey(lPageSetupKey)
 
             fpsOutput.ActiveSheet.PrintInfo.Orientation = lOrientation
-            fpsOutput.ActiveSheet.PrintInfo.ZoomFactor = lZoomFactor
+            ' A percentage; 5 or less is a whole factor, as the previous version stored it.
+            fpsOutput.ActiveSheet.PrintInfo.ZoomFactor = If(lZoomFactor > 5, lZoomFactor / 100, lZoomFactor)
             fpsOutput.ActiveSheet.PrintInfo.SmartPrintPagesWide = BestFitPagesWide
             fpsOutput.ActiveSheet.PrintInfo.SmartPrintPagesTall = BestFitPagesTall
             fpsOutput.ActiveSheet.PrintInfo.FirstPageNumber = lFirstPageNumber
@@ -524,9 +525,8 @@ ErrHandler:
         Dim lPageSetupKey As Integer
 
         lOrientation = fpsOutput.ActiveSheet.PrintInfo.Orientation
-        ' CInt rounds to a whole number with halves going to even, so a zoom of 0.75 is stored as
-        ' 1 and 0.5 as 0.
-        lZoomFactor = CInt(fpsOutput.ActiveSheet.PrintInfo.ZoomFactor)
+        ' The zoom is stored as a whole percentage, so 1.5 is stored as 150.
+        lZoomFactor = CInt(fpsOutput.ActiveSheet.PrintInfo.ZoomFactor * 100)
         BestFitPagesWide = fpsOutput.ActiveSheet.PrintInfo.SmartPrintPagesWide
         BestFitPagesTall = fpsOutput.ActiveSheet.PrintInfo.SmartPrintPagesTall
         lFirstPageNumber = fpsOutput.ActiveSheet.PrintInfo.FirstPageNumber

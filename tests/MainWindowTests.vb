@@ -409,17 +409,22 @@ Public Class MainWindowTests
         Dim sheet = Main.fpsOutput.ActiveSheet
         Dim wide = sheet.PrintInfo.SmartPrintPagesWide
         Try
-            ' File > Page Setup: landscape
+            ' File > Page Setup: landscape at 150%
             Answering(Sub() Click("mnuFilePageSetup_Click", Main.mnuFilePageSetup), {},
                       Function(fm)
                           If Not TypeOf fm Is Global.MFWin.frmPageSetup Then Return False
                           Dim ps = DirectCast(fm, Global.MFWin.frmPageSetup)
                           ps.optOrientation(1).Checked = True
+                          ps.nudScaling1.Value = 150
                           Later(ps, Sub() ps.CmdOk.PerformClick())
                           Return True
                       End Function)
             Assert.Equal(FarPoint.Win.Spread.PrintOrientation.Landscape, sheet.PrintInfo.Orientation)
             Assert.Equal(CInt(FarPoint.Win.Spread.PrintOrientation.Landscape), CInt(RegValue("PageSetup", "Orientation")))
+            ' the next start reads the zoom back as it was set
+            sheet.PrintInfo.ZoomFactor = 1
+            Harness.CallPrivate(Main, "GetPageSetupSettings")
+            Assert.Equal(1.5F, sheet.PrintInfo.ZoomFactor)
             ' output popup > Print Preview, with the program's caption; its Print puts the rows on pages
             Dim caption = ""
             Dim printed = Harness.Printed(Sub() Assert.Empty(Answering(Sub() Main.mnuPopupItem_Click(Main.mnuPopupItem(14), EventArgs.Empty), {},
@@ -448,6 +453,7 @@ Public Class MainWindowTests
             Assert.True(adjustTo, "Adjust to stays chosen")
         Finally
             sheet.PrintInfo.SmartPrintPagesWide = wide
+            sheet.PrintInfo.ZoomFactor = 1
             sheet.PrintInfo.Orientation = FarPoint.Win.Spread.PrintOrientation.Portrait
             Main.SavePageSetupSettings()
         End Try
@@ -467,16 +473,20 @@ Public Class MainWindowTests
             Using k = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(previous)
                 k.SetValue("Orientation", CInt(FarPoint.Win.Spread.PrintOrientation.Landscape), Microsoft.Win32.RegistryValueKind.DWord)
                 k.SetValue("TopMargin", 77, Microsoft.Win32.RegistryValueKind.DWord)
+                k.SetValue("ZoomFactor", 2, Microsoft.Win32.RegistryValueKind.DWord)
             End Using
             sheet.PrintInfo.Orientation = FarPoint.Win.Spread.PrintOrientation.Portrait
             Harness.CallPrivate(Main, "GetPageSetupSettings")
             Assert.Equal(FarPoint.Win.Spread.PrintOrientation.Landscape, sheet.PrintInfo.Orientation)
             Assert.Equal(CInt(FarPoint.Win.Spread.PrintOrientation.Landscape), CInt(RegValue("PageSetup", "Orientation")))
             Assert.Equal(77, CInt(RegValue("PageSetup", "TopMargin")))
+            Assert.Equal(2.0F, sheet.PrintInfo.ZoomFactor)
+            Assert.Equal(200, CInt(RegValue("PageSetup", "ZoomFactor")))
         Finally
             Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(previous, False)
             sheet.PrintInfo.Orientation = FarPoint.Win.Spread.PrintOrientation.Portrait
             sheet.PrintInfo.Margin.Top = top
+            sheet.PrintInfo.ZoomFactor = 1
             Main.SavePageSetupSettings()
         End Try
     End Sub
