@@ -977,11 +977,9 @@ L0:
         Dim NewPress As Double
         Dim Errs As Integer
 
-        ' A non-empty text box must parse as a number.
-        If Len(Trim(txtWaxPressure.Text)) > 0 Then NewPress = CDbl(txtWaxPressure.Text)
-
         If Len(Trim(txtWaxPressure.Text)) > 0 Then
-            'Input pressure value
+            'Input pressure value; a non-empty text box must parse as a number.
+            NewPress = CDbl(txtWaxPressure.Text)
             szInputs = "WAXPC " & Str(NewPress) & ";"
         Else
             'Pressure value may not be known - let MULTIFLASH decides
